@@ -1,0 +1,65 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents Image3 As System.Windows.Forms.PictureBox
+    Public WithEvents Image2 As System.Windows.Forms.PictureBox
+    Public WithEvents LblCom12 As System.Windows.Forms.Label
+    Public WithEvents LblCom11 As System.Windows.Forms.Label
+    Public WithEvents LblCom10 As System.Windows.Forms.Label
+    Public WithEvents LblCom8 As System.Windows.Forms.Label
+    Public WithEvents LblCom7 As System.Windows.Forms.Label
+    Public WithEvents LblCom6 As System.Windows.Forms.Label
+    Public WithEvents LblCom5 As System.Windows.Forms.Label
+    Public WithEvents PicCom12 As System.Windows.Forms.PictureBox
+    Public WithEvents PicCom11 As System.Windows.Forms.PictureBox
+    Public WithEvents PicCom10 As System.Windows.Forms.PictureBox
+    Public WithEvents PicCom8 As System.Windows.Forms.PictureBox
+    Public WithEvents PicCom7 As System.Windows.Forms.PictureBox
+    Public WithEvents PicCom6 As System.Windows.Forms.PictureBox
+    Public WithEvents PicCom5 As System.Windows.Forms.PictureBox
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Image8 As System.Windows.Forms.PictureBox
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents label1 As System.Windows.Forms.Label
+    Public WithEvents ImgCom6 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgCom7 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgCom8 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgCom10 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgCom11 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgCom12 As System.Windows.Forms.PictureBox
+    Public WithEvents ClkImgCom6 As System.Windows.Forms.PictureBox
+    Public WithEvents ClkImgCom7 As System.Windows.Forms.PictureBox
+    Public WithEvents ClkImgCom8 As System.Windows.Forms.PictureBox
+    Public WithEvents ClkImgCom10 As System.Windows.Forms.PictureBox
+    Public WithEvents ClkImgCom11 As System.Windows.Forms.PictureBox
+    Public WithEvents ClkImgCom12 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnOpt2 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnOpt3 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnOpt4 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgOpt2 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgOpt3 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgOpt4 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgChk3 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnChk3 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgOpt1 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnOpt1 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgCom5 As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,63 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents BrwsInv As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents bcid As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ins As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents CD As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents CR As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents CPrnt As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Inv As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents cdb As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents btr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents lsr As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents cstrep As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents rpts As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ri As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Hs As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Gi As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents rds As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents rss As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents qmb As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents scrt As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Stp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pi As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents lpi As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents PLI As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents hst As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ref As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tor As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents et As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tct As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents CP As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mm As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ap As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ci As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MLS As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents bcd As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents lwy As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents cc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Stt As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents St As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents cust As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Acc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ix As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ud As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents id As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents abt As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents hlp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ext As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents Text8 As System.Windows.Forms.TextBox
+    Public WithEvents Text4 As System.Windows.Forms.TextBox
+    Public WithEvents Text7 As System.Windows.Forms.TextBox
+    Public WithEvents Text6 As System.Windows.Forms.TextBox
+    Public WithEvents Text5 As System.Windows.Forms.TextBox
+    Public WithEvents Text3 As System.Windows.Forms.TextBox
+    Public WithEvents Text2 As System.Windows.Forms.TextBox
+    Public WithEvents Text1 As System.Windows.Forms.TextBox
+
+End Class

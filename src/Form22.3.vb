@@ -1,0 +1,562 @@
+#Region "Import Namespaces"
+Imports System.Data.SqlClient
+Imports System.Data.SqlServerCe
+Imports System.Math
+Imports System.Data.SQLite
+Imports Microsoft.VisualBasic.Compatibility
+
+
+#End Region
+
+Partial Friend Class Form22
+    Inherits System.Windows.Forms.Form
+
+    Dim NumEmployees As Int16
+    Dim i As Int16
+    Dim Form22Loading As Boolean
+    Dim GridStartTime As String
+    Dim GridEndTime As String
+    Dim oColumnLefts() As Integer
+    Dim oColumnWidths() As Integer
+    Dim oColumnTypes() As Object
+
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+
+
+        Dim dateString As Date
+        Dim timeString As Date
+        Dim timeString2 As Date
+        Dim employeenumberr As String
+
+        ' Moving the button down one pixel and back gives a pressed look before the work starts.
+        Button21.Top = Button21.Top + 1
+        Pause(0.04)
+        Button21.Top = Button21.Top - 1
+
+        Dim msg As String
+
+
+        msg = "Are you sure you want to delete the selected appointment?" ' Define message.
+        ' Display message.
+
+        ' Deal with the fact that the user clicked
+
+
+        If msgboxYN(msg, "Yes", "No", False) = "vbYes" Then
+
+            ' The start time is taken as AM when ImgChk1 is showing and as PM otherwise. The end
+            ' time uses ImgChk3 the same way.
+            If ImgChk1.Visible = True Then
+                timeString = CDate(Text2.Text & ":" & Text7.Text & " AM")
+            Else
+                timeString = CDate(Text2.Text & ":" & Text7.Text & " PM")
+            End If
+
+            If ImgChk3.Visible = True Then
+                timeString2 = CDate(Text9.Text & ":" & Text8.Text & " AM")
+            Else
+                timeString2 = CDate(Text9.Text & ":" & Text8.Text & " PM")
+            End If
+
+            If Not IsDate(Text1.Text) Then
+                MsgBox("Please enter a date here", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text1.Text = ""
+                Text1.Focus()
+            ElseIf Trim(Text2.Text) = "" Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text2.Focus()
+            ElseIf CDbl(Strings.Left(Text2.Text, 2)) < 6 And ImgChk1.Visible = True Then
+                MsgBox("The earliest time needs to be 6am.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text2.Text = ""
+                Text2.Focus()
+            ElseIf Len(Text2.Text) > 2 Or Not IsNumeric(Text2.Text) Or Text2.Text > 24 Or Text2.Text < 0 Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text2.Text = ""
+                Text2.Focus()
+            ElseIf Trim(Text7.Text) = "" Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text7.Focus()
+            ElseIf Len(Text7.Text) > 2 Or Not IsNumeric(Text7.Text) Or Text7.Text > 59 Or Text7.Text < 0 Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text7.Text = ""
+                Text7.Focus()
+            ElseIf ImgChk1.Visible = ImgChk2.Visible Then
+                MsgBox("Please select AM or PM for the appointment starting time", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            ElseIf Trim(Text9.Text) = "" Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text9.Focus()
+            ElseIf CDbl(Strings.Left(Text9.Text, 2)) < 6 And ImgChk3.Visible = True Then
+                MsgBox("The latest time needs to be 12am.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text9.Text = ""
+                Text9.Focus()
+            ElseIf Len(Text9.Text) > 2 Or Not IsNumeric(Text9.Text) Or Text9.Text > 24 Or Text9.Text < 0 Then
+                MsgBox("Please put a proper time here", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text9.Text = ""
+                Text9.Focus()
+            ElseIf Trim(Text8.Text) = "" Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text8.Focus()
+            ElseIf Len(Text8.Text) > 2 Or Not IsNumeric(Text8.Text) Or Text8.Text > 59 Or Text8.Text < 0 Then
+                MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text8.Text = ""
+                Text8.Focus()
+            ElseIf ImgChk3.Visible = ImgChk4.Visible Then
+                MsgBox("Please select AM or PM for the appointment starting time", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            ElseIf Trim(Text4.Text) = "" Then
+                MsgBox("Please put a name here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text4.Text = ""
+                Text4.Focus()
+            ElseIf Trim(Text6.Text) = "" Then
+                MsgBox("Please put a phone number here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text6.Text = ""
+                Text6.Focus()
+            ElseIf Trim(Text5.Text) = "" Then
+                MsgBox("Please put a comment here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Text5.Text = ""
+                Text5.Focus()
+            Else
+
+                ' The command text below reads TableString, so this call must come first.
+                OpenEmployee()
+
+                Dim conn As New SQLiteConnection(SQLConnectionString)
+
+                ' SQLite lets WHERE use the FullName alias. The name is first and last name joined
+                ' by one space and must equal the trimmed combo text.
+                Dim command As New SQLiteCommand( _
+                "SELECT (empfn || ' ' || empln) AS FullName, empnumber FROM " & TableString & " WHERE FullName = @empname", conn)
+                command.Parameters.AddWithValue("@empname", Trim(Combo1.Text))
+
+                conn.Open()
+
+                Dim picturereader As SQLiteDataReader = command.ExecuteReader()
+
+                Do While picturereader.Read()
+
+                    employeenumberr = CStr(picturereader.Item("empnumber"))
+
+
+                Loop
+                picturereader.Close()
+                conn.Close()
+
+                dateString = CDate(Text1.Text)
+
+                ' An unassigned String is Nothing, and VB treats Nothing as equal to "", so an
+                ' employee name with no match leads to the error branch below. If several
+                ' employees share the same full name, the last row read wins.
+                If employeenumberr <> "" Then
+
+                    ' This call comes before TableString is read again for the delete.
+                    OpenAppointments()
+
+                    Dim conn4 As New SQLiteConnection(SQLConnectionString)
+
+                    Dim command4 As New SQLiteCommand( _
+                        SqlCommandString, conn4)
+
+
+                    conn4.Open()
+
+
+                    ' These four branches differ only in the AM or PM suffix added to the start
+                    ' and end times. ImgChk1 marks a morning start and ImgChk3 a morning end.
+                    If ImgChk1.Visible = True Then
+                        If ImgChk3.Visible = True Then
+                            ' Rows must match on every field. FromTime and ToTime are compared as
+                            ' text built from the boxes, so "9:05 AM" will not match a row saved
+                            ' as "09:05 AM". The hour and minute text must be exactly as it was
+                            ' stored.
+                            Dim command4a As New SQLiteCommand( _
+                           "DELETE FROM " & TableString & " WHERE [Date] = @date1 and Name = @Text4 and phone = @Text6 and Comments = @Text5 and employee = @Employee1 and FromTime = @FromTime and ToTime = @ToTime", conn4)
+
+
+                            command4a.Parameters.AddWithValue("@date1", dateString)
+                            command4a.Parameters.AddWithValue("@Text4", Trim(Text4.Text))
+                            command4a.Parameters.AddWithValue("@Text6", Trim(Text6.Text))
+                            command4a.Parameters.AddWithValue("@Text5", Trim(Text5.Text))
+                            command4a.Parameters.AddWithValue("@Employee1", employeenumberr)
+                            command4a.Parameters.AddWithValue("@FromTime", Text2.Text & ":" & Text7.Text & " AM")
+                            command4a.Parameters.AddWithValue("@ToTime", Text9.Text & ":" & Text8.Text & " AM")
+
+                            command4a.ExecuteNonQuery()
+
+
+                        Else
+                            Dim command4a As New SQLiteCommand( _
+                           "DELETE FROM " & TableString & " WHERE [Date] = @date1 and Name = @Text4 and phone = @Text6 and Comments = @Text5 and employee = @Employee1 and FromTime = @FromTime and ToTime = @ToTime", conn4)
+
+
+                            command4a.Parameters.AddWithValue("@date1", dateString)
+                            command4a.Parameters.AddWithValue("@Text4", Trim(Text4.Text))
+                            command4a.Parameters.AddWithValue("@Text6", Trim(Text6.Text))
+                            command4a.Parameters.AddWithValue("@Text5", Trim(Text5.Text))
+                            command4a.Parameters.AddWithValue("@Employee1", employeenumberr)
+                            command4a.Parameters.AddWithValue("@FromTime", Text2.Text & ":" & Text7.Text & " AM")
+                            command4a.Parameters.AddWithValue("@ToTime", Text9.Text & ":" & Text8.Text & " PM")
+
+                            command4a.ExecuteNonQuery()
+
+                        End If
+
+                    Else
+                        If ImgChk3.Visible = True Then
+                            Dim command4a As New SQLiteCommand( _
+                           "DELETE FROM " & TableString & " WHERE [Date] = @date1 and Name = @Text4 and phone = @Text6 and Comments = @Text5 and employee = @Employee1 and FromTime = @FromTime and ToTime = @ToTime", conn4)
+
+
+                            command4a.Parameters.AddWithValue("@date1", dateString)
+                            command4a.Parameters.AddWithValue("@Text4", Trim(Text4.Text))
+                            command4a.Parameters.AddWithValue("@Text6", Trim(Text6.Text))
+                            command4a.Parameters.AddWithValue("@Text5", Trim(Text5.Text))
+                            command4a.Parameters.AddWithValue("@Employee1", employeenumberr)
+                            command4a.Parameters.AddWithValue("@FromTime", Text2.Text & ":" & Text7.Text & " PM")
+                            command4a.Parameters.AddWithValue("@ToTime", Text9.Text & ":" & Text8.Text & " AM")
+
+                            command4a.ExecuteNonQuery()
+
+
+                        Else
+                            Dim command4a As New SQLiteCommand( _
+                           "DELETE FROM " & TableString & " WHERE [Date] = @date1 and Name = @Text4 and phone = @Text6 and Comments = @Text5 and employee = @Employee1 and FromTime = @FromTime and ToTime = @ToTime", conn4)
+
+
+                            command4a.Parameters.AddWithValue("@date1", dateString)
+                            command4a.Parameters.AddWithValue("@Text4", Trim(Text4.Text))
+                            command4a.Parameters.AddWithValue("@Text6", Trim(Text6.Text))
+                            command4a.Parameters.AddWithValue("@Text5", Trim(Text5.Text))
+                            command4a.Parameters.AddWithValue("@Employee1", employeenumberr)
+                            command4a.Parameters.AddWithValue("@FromTime", Text2.Text & ":" & Text7.Text & " PM")
+                            command4a.Parameters.AddWithValue("@ToTime", Text9.Text & ":" & Text8.Text & " PM")
+
+                            command4a.ExecuteNonQuery()
+
+                        End If
+                    End If
+
+                    conn4.Close()
+                ClearGrid()
+
+                ' After a delete, the form returns to its default option and AM/PM state, with
+                ' times at "00" and text fields empty.
+                ImgOpt1.Visible = True
+                ImgUnOpt1.Visible = False
+                ImgOpt2.Visible = False
+                ImgUnOpt2.Visible = True
+                ImgOpt3.Visible = False
+                ImgUnOpt3.Visible = True
+                ImgOpt4.Visible = True
+                ImgUnOpt4.Visible = False
+                ImgOpt5.Visible = False
+                ImgUnOpt5.Visible = True
+
+                Text2.Text = "00"
+                Combo1.Text = "Select Employee"
+                Text7.Text = "00"
+                Text9.Text = "00"
+                Text8.Text = "00"
+                ImgChk1.Visible = False
+                ImgUnChk1.Visible = True
+                ImgChk2.Visible = False
+                ImgUnChk2.Visible = True
+                ImgChk3.Visible = False
+                ImgUnChk3.Visible = True
+                ImgChk4.Visible = False
+                ImgUnChk4.Visible = True
+
+                Text4.Text = ""
+                Text5.Text = ""
+                Text6.Text = ""
+                Label8.Visible = False
+                Text3.Visible = False
+                Text3.Text = ""
+
+
+            Else
+                MsgBox("Please input a valid employee name here.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                Combo1.Text = "Select Employee"
+                Combo1.Focus()
+            End If
+
+            End If
+
+            ' This runs after every Yes answer, including when a validation message was shown and
+            ' nothing was deleted.
+            Button18_Click(Button18, New System.EventArgs())
+        End If
+
+    End Sub
+
+    Private Sub Button19_Click(sender As System.Object, e As System.EventArgs) Handles Button19.Click
+
+        Dim iTotalColumns As Integer
+        Dim col As DataGridViewColumn
+
+        Button19.Top = Button19.Top + 1
+        Pause(0.04)
+        Button19.Top = Button19.Top - 1
+
+        ReportsPrintSet()
+
+        With PrintDocument1
+            .PrinterSettings.PrinterName = SharePrinter.Printer.DeviceName
+        End With
+
+        Dim lTempFont As System.Drawing.Font = SharePrinter.Printer.Font
+
+        ' The printer font takes the grid's font name and size so that printed text matches the
+        ' screen.
+        SharePrinter.Printer.Font = VB6.FontChangeName(SharePrinter.Printer.Font, DataGridView1.Font.Name)
+        SharePrinter.Printer.Font = VB6.FontChangeSize(SharePrinter.Printer.Font, DataGridView1.Font.SizeInPoints)
+        lTempFont = Nothing
+
+        iTotalColumns = 0
+        For Each col In DataGridView1.Columns
+            If col.Visible Then
+                iTotalColumns += 1
+            End If
+        Next
+
+        ' ReDim takes the upper bound, so with 3 visible columns each array gets indices 0 to 3.
+        ' Hidden columns are not counted. ReDim without Preserve also discards earlier contents.
+        ReDim oColumnLefts(iTotalColumns)
+        ReDim oColumnWidths(iTotalColumns)
+        ReDim oColumnTypes(iTotalColumns)
+
+        PrintDocument1.Print()
+        SharePrinter.Printer.EndDoc()
+
+    End Sub
+
+    Private Sub InitialDayGrid()
+
+        Dim strName() As String
+        Dim employeatoms As String
+        ' When ImgOpt4 is showing or the form is loading, names come from the whole employee
+        ' table. Otherwise only the employee named in Combo1 is used.
+        NumEmployees = 0
+
+        'find out names of employees
+        If ImgOpt4.Visible = True Or Form22Loading = True Then
+
+
+            ' find out how many employees you get
+            OpenEmployee()
+
+            Dim conn As New SQLiteConnection(SQLConnectionString)
+
+
+            Dim command As New SQLiteCommand( _
+                SqlCommandString, conn)
+
+            Dim commandA As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString, conn)
+
+            conn.Open()
+
+            Dim reader As SQLiteDataReader = command.ExecuteReader()
+
+            ' COUNT(*) is converted to Int16, so the count must stay within 32767. strName is
+            ' sized from this count and filled in reader order.
+            NumEmployees = CShort(commandA.ExecuteScalar())
+
+            If NumEmployees > 0 Then
+
+                ReDim strName(NumEmployees - 1)
+                ' i is a form-level field shared with other methods. It starts at -1 so the first
+                ' increment gives index 0.
+                i = -1
+                Do While reader.Read()
+                    i += 1
+
+                    strName(i) = reader.Item("empfn") & " " & reader.Item("empln")
+
+                Loop
+
+            End If
+
+            reader.Close()
+            conn.Close()
+
+        Else
+
+            OpenEmployee()
+
+            Dim conn As New SQLiteConnection(SQLConnectionString)
+
+            Dim command As New SQLiteCommand( _
+            "SELECT (empfn || ' ' || empln) AS FullName, empnumber FROM " & TableString & " WHERE FullName = @empname", conn)
+            command.Parameters.AddWithValue("@empname", Trim(Combo1.Text))
+
+            conn.Open()
+
+            Dim picturereader As SQLiteDataReader = command.ExecuteReader()
+
+            ' A name that matches no row leaves NumEmployees at 0, so the grid is cleared and no
+            ' columns are built.
+            Do While picturereader.Read()
+                NumEmployees = 1
+
+                ReDim strName(NumEmployees - 1)
+                strName(0) = CStr(picturereader.Item("FullName"))
+
+            Loop
+            picturereader.Close()
+            conn.Close()
+
+        End If
+
+        ' The grid is cleared after the names are read and before ColumnCount is set, so old rows
+        ' do not carry over into the new layout.
+        ClearGrid()
+
+        If NumEmployees > 0 Then
+
+            With Me.DataGridView1
+                'IMPORTANT: Add the column count property here, rather at design time, so all is created same always '
+                Me.DataGridView1.ColumnCount = NumEmployees
+
+                For i = 0 To NumEmployees - 1
+                    Me.DataGridView1.Columns(i).HeaderText = strName(i)
+                Next
+
+                Dim StartTime As Date = CDate(GridStartTime)
+                Dim EndTime As Date = CDate(GridEndTime)
+
+                Dim employeetimesec As Int16
+
+                ' There is one row per 15 minutes, counting both ends. For example, 6:00 AM to
+                ' 12:00 PM is 360 minutes, or 24 steps, so the loop below adds 25 rows labelled
+                ' 6:00 AM through 12:00 PM. An end before the start gives a negative count and no
+                ' rows.
+                employeetimesec = CShort((EndTime - StartTime).TotalMinutes / 15)
+
+                For i = 0 To employeetimesec
+                    .Rows.Add()
+                Next
+
+                Dim timeString As Date = CDate(GridStartTime)
+
+                ' Update the header cell value.
+                For i = 0 To employeetimesec
+                    employeatoms = timeString.ToString("h:mm tt")
+                    .Rows(i).HeaderCell.Value = employeatoms
+                    timeString = timeString.AddMinutes(15)
+                Next
+
+                .AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+                .AutoResizeColumns()
+
+            End With
+        End If
+
+    End Sub
+
+    Private Sub InitialWeekGrid()
+
+        Dim strName() As String
+        Dim employeatoms As Short
+        ' Unlike the day grid, loading alone does not choose the whole table here; only ImgOpt4
+        ' does.
+        NumEmployees = 0
+
+        'find out names of employees
+        If ImgOpt4.Visible = True Then
+
+            ' find out how many employees you get
+            OpenEmployee()
+
+            Dim conn As New SQLiteConnection(SQLConnectionString)
+
+
+            Dim command As New SQLiteCommand( _
+                SqlCommandString, conn)
+
+            Dim commandA As New SQLiteCommand("SELECT COUNT(*) FROM " & TableString, conn)
+
+            conn.Open()
+
+            Dim reader As SQLiteDataReader = command.ExecuteReader()
+
+            NumEmployees = CShort(commandA.ExecuteScalar())
+
+            If NumEmployees > 0 Then
+
+                ReDim strName(NumEmployees - 1)
+                i = -1
+                Do While reader.Read()
+                    i += 1
+
+                    strName(i) = reader.Item("empfn") & " " & reader.Item("empln")
+
+                Loop
+            End If
+
+            reader.Close()
+            conn.Close()
+
+        Else
+
+            OpenEmployee()
+
+            Dim conn As New SQLiteConnection(SQLConnectionString)
+
+            Dim command As New SQLiteCommand( _
+            "SELECT (empfn || ' ' || empln) AS FullName, empnumber FROM " & TableString & " WHERE FullName = @empname", conn)
+            command.Parameters.AddWithValue("@empname", Trim(Combo1.Text))
+
+            conn.Open()
+
+            Dim picturereader As SQLiteDataReader = command.ExecuteReader()
+
+            Do While picturereader.Read()
+                NumEmployees = 1
+
+                ReDim strName(NumEmployees - 1)
+                strName(0) = CStr(picturereader.Item("FullName"))
+
+            Loop
+            picturereader.Close()
+            conn.Close()
+
+        End If
+
+        ClearGrid()
+
+        If NumEmployees > 0 Then
+
+            With Me.DataGridView1
+                'IMPORTANT: Add the column count property here, rather at design time, so all is created same always '
+                Me.DataGridView1.ColumnCount = NumEmployees
+
+                For i = 0 To (NumEmployees - 1)
+                    Me.DataGridView1.Columns(i).HeaderText = strName(i)
+                Next
+
+                Dim daysinweek As Int16
+
+                ' This counts whole days between d1 and d2, with both ends included. A Monday to
+                ' the following Sunday gives 6, so 7 rows. The difference is rounded to Short, so
+                ' the time of day in either date can shift the count.
+                daysinweek = CShort((d2.ToOADate - d1.ToOADate))
+
+                For employeatoms = 0 To daysinweek
+                    .Rows.Add()
+
+                    ' Adding n to the OLE date keeps d1's time of day. Assigning the Date to a
+                    ' String formats it with the current culture.
+                    Dim timeString As String = Date.FromOADate(d1.ToOADate + employeatoms)
+                    .Rows(employeatoms).HeaderCell.Value = timeString
+                Next
+
+
+                .AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
+                .AutoResizeColumns()
+
+            End With
+
+        End If
+
+    End Sub
+
+
+End Class

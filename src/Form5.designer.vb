@@ -1,0 +1,8 @@
+Partial Class Form5
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents ImgChk1 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnChk1 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnOpt1 As System.Windows.Forms.PictureBox
+    Public WithEvents ImgUnOpt2 As System.Windows.Forms.PictureBox
+End Class
