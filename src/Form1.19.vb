@@ -1,7 +1,6 @@
 Imports System.Data.SqlServerCe
 Imports System.Runtime.InteropServices
 Imports System.Security
-Imports Interop.DSIPDCXLib
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.Data.SQLite
 Partial Class Form1

@@ -3,7 +3,6 @@ Imports Microsoft.Office.Interop.Word
 Imports System.Data.SqlServerCe
 Imports System.Data.OleDb
 Imports SIM.SaftSIMh
-Imports Interop.DSIPDCXLib
 Imports System.Data.SQLite
 Imports System.Management
 Imports Newtonsoft.Json

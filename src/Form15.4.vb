@@ -8,7 +8,6 @@ Imports System.Windows.Forms
 Imports System.Data
 Imports System.Management
 Imports System.Data.SqlServerCe
-Imports Interop.DSIPDCXLib
 Imports System.Xml.Serialization
 Imports System.Xml.XPath
 Imports System.ServiceProcess

@@ -10,7 +10,7 @@ Imports System.Drawing.Color
 Imports System.Drawing.Printing
 Imports System.Data.SqlClient
 Imports Outlook = Microsoft.Office.Interop.Outlook
-Partial Public Class Form23
+Partial Friend Class Form23
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

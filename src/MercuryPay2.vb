@@ -8,25 +8,11 @@ Imports System.Data.SQLite
 Partial Public Class MercuryPay2
     Inherits System.Windows.Forms.Form
 
-    Private UserID As String
-    Private Amount As String
-    Private Invoice As String
-    Private Employee As String
     Private RefNum As String
     Private TerminalID As String
     Private ApiKey As String
     Private ApiPwd As String
     Private Status As String
-    Private ErrorMessage As String
-    Private ResultCode As String
-    Private AuthCode As String
-    Private Amount1 As String
-    Private CardType As String
-    Private Last4 As String
-    Private CashBack As String
-    Private CashBackString As String
-    Private Message As String
-    Private RefID As String
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' Nudges the button down one pixel and back around Pause; every button handler here does

@@ -1,5 +1,4 @@
 Imports PM
-Namespace Global.BRANODEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class BulkDeletion
     Inherits System.Windows.Forms.Form
 
@@ -637,4 +636,3 @@ Namespace Global.BRANODEX
     Public WithEvents Label4 As System.Windows.Forms.Label
 
 End Class
-End Namespace

@@ -4,7 +4,6 @@ Option Explicit On
 Imports PM
 Imports System.Data.SQLite
 Imports Microsoft.VisualBasic.Compatibility.VB6
-Namespace Global.BRANODEX
 Friend Class BulkDeletion
     Inherits System.Windows.Forms.Form
     ''' <summary>
@@ -398,4 +397,3 @@ Friend Class BulkDeletion
         End If
     End Sub
 End Class
-End Namespace

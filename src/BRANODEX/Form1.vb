@@ -1,64 +1,9 @@
 Imports PM
 Imports System.Data.SQLite
 Imports Newtonsoft
-Namespace Global.BRANODEX
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim k As Int16
-    ''' <summary>
-    ''' Quick-button paging reads only rows whose SubMenu equals this value.
-    ''' </summary>
-    Dim MainSubMenu As String
-    Dim q4 As String
-    Dim q2 As String
-    Dim q0 As String
-    Dim q1 As String
-    Dim q3 As String
-    Dim q5 As String
-    Dim t22 As Single
-    Dim t88 As Single
-    Dim t44 As Single
-
-    Public WithEvents ref As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents Text8 As System.Windows.Forms.TextBox
-    Public WithEvents Text4 As System.Windows.Forms.TextBox
-    Public WithEvents Text7 As System.Windows.Forms.TextBox
-    Public WithEvents Text6 As System.Windows.Forms.TextBox
-    Public WithEvents Text5 As System.Windows.Forms.TextBox
-    Public WithEvents Text3 As System.Windows.Forms.TextBox
-    Public WithEvents Text2 As System.Windows.Forms.TextBox
-    Public WithEvents Text1 As System.Windows.Forms.TextBox
-    Public WithEvents LblCom12 As System.Windows.Forms.Label
-    Public WithEvents LblCom5 As System.Windows.Forms.Label
-    Public WithEvents Image8 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgUnOpt2 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgUnOpt3 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgUnOpt4 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgOpt2 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgOpt3 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgOpt4 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgChk3 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgUnChk3 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgOpt1 As System.Windows.Forms.PictureBox
-    Public WithEvents ImgUnOpt1 As System.Windows.Forms.PictureBox
-    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents BindingSource1 As System.Windows.Forms.BindingSource
-    Friend WithEvents Button5 As System.Windows.Forms.Button
-    Friend WithEvents Button6 As System.Windows.Forms.Button
-    Friend WithEvents Button7 As System.Windows.Forms.Button
-    Friend WithEvents Button9 As System.Windows.Forms.Button
-    Friend WithEvents Button11 As System.Windows.Forms.Button
-    Friend WithEvents Button12 As System.Windows.Forms.Button
-    Friend WithEvents Button13 As System.Windows.Forms.Button
-    Friend WithEvents Button14 As System.Windows.Forms.Button
-    Friend WithEvents Button16 As System.Windows.Forms.Button
-    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Public WithEvents PictureBox2 As System.Windows.Forms.PictureBox
-    Friend WithEvents Button10 As System.Windows.Forms.Button
-    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
-    Friend WithEvents Button8 As System.Windows.Forms.Button
-    Friend WithEvents Button24 As System.Windows.Forms.Button
 
 
 #Region "Button Routines"
@@ -793,4 +738,3 @@ Partial Class Form1
 #End Region
 
 End Class
-End Namespace

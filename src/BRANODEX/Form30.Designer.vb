@@ -1,5 +1,4 @@
 Imports PM
-Namespace Global.BRANODEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form30
 #Region "Windows Form Designer generated code "
@@ -220,4 +219,3 @@ Partial Class Form30
 	Friend WithEvents Timer1 As System.Windows.Forms.Timer
 #End Region
 End Class
-End Namespace

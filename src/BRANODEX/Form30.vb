@@ -3,7 +3,6 @@ Option Explicit On
 Imports PM
 Imports System.Data.SQLite
 Imports Microsoft.VisualBasic.Compatibility.VB6
-Namespace Global.BRANODEX
 Friend Class Form30
 	Inherits System.Windows.Forms.Form
 
@@ -227,4 +226,3 @@ Friend Class Form30
 		
 	End Sub
 End Class
-End Namespace

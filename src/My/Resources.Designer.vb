@@ -4,25 +4,25 @@ Option Explicit On
 Imports System
 
 
+Namespace My.Resources
+
 '''<summary>
 '''  A strongly-typed resource class, for looking up localized strings, etc.
 '''</summary>
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-Friend Class Resources
+Friend Module Resources
     
-    Private Shared resourceMan As Global.System.Resources.ResourceManager
+    Private resourceMan As Global.System.Resources.ResourceManager
     
-    Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+    Private resourceCulture As Global.System.Globalization.CultureInfo
     
-    Friend Sub New()
-    End Sub
     
     '''<summary>
     '''  Returns the cached ResourceManager instance used by this class.
     '''</summary>
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+    Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
         Get
             If Object.ReferenceEquals(resourceMan, Nothing) Then
                 Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("PM.Resources", GetType(Resources).Assembly)
@@ -37,7 +37,7 @@ Friend Class Resources
     '''  resource lookups using this strongly typed resource class.
     '''</summary>
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Friend Shared Property Culture() As Global.System.Globalization.CultureInfo
+    Friend Property Culture() As Global.System.Globalization.CultureInfo
         Get
             Return resourceCulture
         End Get
@@ -49,7 +49,7 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property Button1() As System.Drawing.Bitmap
+    Friend ReadOnly Property Button1() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("Button1", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
@@ -59,7 +59,7 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property Button5() As System.Drawing.Bitmap
+    Friend ReadOnly Property Button5() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("Button5", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
@@ -69,7 +69,7 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property EMV_No() As System.Drawing.Bitmap
+    Friend ReadOnly Property EMV_No() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("EMV No", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
@@ -79,7 +79,7 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property EMV_Yes() As System.Drawing.Bitmap
+    Friend ReadOnly Property EMV_Yes() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("EMV Yes", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
@@ -89,7 +89,7 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property EMV_Yes1() As System.Drawing.Bitmap
+    Friend ReadOnly Property EMV_Yes1() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("EMV Yes1", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
@@ -99,7 +99,7 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property EMV_Yes2() As System.Drawing.Bitmap
+    Friend ReadOnly Property EMV_Yes2() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("EMV Yes2", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
@@ -109,10 +109,12 @@ Friend Class Resources
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Shared ReadOnly Property QuickButton() As System.Drawing.Bitmap
+    Friend ReadOnly Property QuickButton() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject("QuickButton", resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
         End Get
     End Property
-End Class
+End Module
+
+End Namespace

@@ -1,0 +1,5 @@
+' Stand-in for the ADODB COM library.
+Namespace ADODB
+    Public Class Connection
+    End Class
+End Namespace
