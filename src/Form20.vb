@@ -156,13 +156,13 @@ Friend Class Form20
                     ' or case folding.
                     If CStr(DBReader("empnumber").ToString()) = Text3.Text Then
                         month3 = CShort(Month(CDate(DBReader("Date").ToString())))
-                        day3 = CShort(Day(CDate(DBReader("Date").ToString())))
+                        day3 = CShort(DateAndTime.Day(CDate(DBReader("Date").ToString())))
                         year3 = CShort(Year(CDate(DBReader("Date").ToString())))
                         month1 = CShort(Month(mF1))
-                        day1 = CShort(Day(mF1))
+                        day1 = CShort(DateAndTime.Day(mF1))
                         year1 = CShort(Year(mF1))
                         month2 = CShort(Month(mF2))
-                        day2 = CShort(Day(mF2))
+                        day2 = CShort(DateAndTime.Day(mF2))
                         year2 = CShort(Year(mF2))
                         ' This is an inclusive range check on the calendar date only. DateFIter
                         ' means the record falls on or after the from date, and DateFIter2 means
