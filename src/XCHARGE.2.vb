@@ -28,6 +28,8 @@ Partial Class XCHARGE
         Dim ResultR, XCTransactionIDR, XCAccountTypeR, Last4DigitsR As String
         Dim ResultPOST, ApprovalPOST, Last4DigitsPOST, XCAccountTypePOST, XCTransactionTypePOST, XCTransactionIDPOST As String
         Dim cretVal As String = Application.StartupPath & "\XCResultFile.txt"
+        ' One line of the result file at a time, as the read loops below take it with LineInput.
+        Dim InputData As String
         ' The file is read only once it exists and IsFileInUse returns False. A file that is still
         ' held is left for a later tick.
         If FExists(cretVal) = True And IsFileInUse(Application.StartupPath & "\XCResultFile.txt") = False Then

@@ -105,7 +105,7 @@ Partial Friend Class XCHARGE
             Text2.Text = salesperson
             ' Only the prefix is compared. A split payment takes the amount for the active charge,
             ' and the third amount is used when neither charge1 nor charge2 is set.
-            If Left(payment, 8) = "Multiple" Then
+            If Strings.Left(payment, 8) = "Multiple" Then
                 If charge1 = True Then
                     TextAmount.Text = Form50Text1
                 ElseIf charge2 = True Then
@@ -288,6 +288,301 @@ Partial Friend Class XCHARGE
             End If
             m_LastAcceptedClick = DateTime.UtcNow
         End If
+    End Sub
+
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        Dim X As Object
+        Dim LogicString As String
+        If DateTime.UtcNow - m_LastAcceptedClick >= TimeSpan.FromSeconds(0.5) Then
+
+            Button17.Top = Button17.Top + 1
+            Pause(0.04)
+            Button17.Top = Button17.Top - 1
+            SaleType = "Credit Sale"
+            MerchantID = Trim(TextBox2.Text)
+            UserID = Trim(Combo1.Text)
+            Amount = Trim(TextAmount.Text)
+            Invoice = Trim(Text3.Text)
+            Employee = Trim(Text2.Text)
+
+            If FExists(Trim(Text1.Text)) Then
+
+                If FExists(Application.StartupPath & "\XCResultFile.txt") Then
+                    Kill(Application.StartupPath & "\XCResultFile.txt")
+                End If
+
+                ' PURCHASE is the credit counterpart of DEBITPURCHASE. The receipt comes back in the
+                ' result file so that a declined chip card can print its EMV receipt.
+                LogicString = "/TRANSACTIONTYPE:PURCHASE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text) & " /RECEIPTINRESULT /RECEIPTINRESULTFORMAT:FIELDVALUES"
+                X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
+                Timer1.Enabled = False
+                Timer1.Interval = 500
+                Timer1.Enabled = True
+
+            Else
+                MsgBox(Trim(Text1.Text) & " is not a valid path or file name!", , "Error:")
+            End If
+            m_LastAcceptedClick = DateTime.UtcNow
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Gift card sale: the gift card pays the amount, and Timer1 finishes the sale as for a credit
+    ''' sale.
+    ''' </summary>
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Dim X As Object
+        Dim LogicString As String
+        If DateTime.UtcNow - m_LastAcceptedClick >= TimeSpan.FromSeconds(0.5) Then
+
+            Button8.Top = Button8.Top + 1
+            Pause(0.04)
+            Button8.Top = Button8.Top - 1
+            SaleType = "Gift Card Sale"
+            MerchantID = Trim(TextBox2.Text)
+            UserID = Trim(Combo1.Text)
+            Amount = Trim(TextAmount.Text)
+            Invoice = Trim(Text3.Text)
+            Employee = Trim(Text2.Text)
+
+            If FExists(Trim(Text1.Text)) Then
+
+                If FExists(Application.StartupPath & "\XCResultFile.txt") Then
+                    Kill(Application.StartupPath & "\XCResultFile.txt")
+                End If
+
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDREDEEM /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
+                Timer1.Enabled = False
+                Timer1.Interval = 500
+                Timer1.Enabled = True
+
+            Else
+                MsgBox(Trim(Text1.Text) & " is not a valid path or file name!", , "Error:")
+            End If
+            m_LastAcceptedClick = DateTime.UtcNow
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Gift card balance: X-Charge shows the balance in its own window, so no result file is asked
+    ''' for and Timer1 is not started.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim X As Object
+        Dim LogicString As String
+        If DateTime.UtcNow - m_LastAcceptedClick >= TimeSpan.FromSeconds(0.5) Then
+
+            Button4.Top = Button4.Top + 1
+            Pause(0.04)
+            Button4.Top = Button4.Top - 1
+
+            If FExists(Trim(Text1.Text)) Then
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDBALANCEINQUIRY /LOCKTRANTYPE /MID:" & Trim(TextBox2.Text) & " /LOCKMID /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
+            Else
+                MsgBox(Trim(Text1.Text) & " is not a valid path or file name!", , "Error:")
+            End If
+            m_LastAcceptedClick = DateTime.UtcNow
+        End If
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Dim X As Object
+        Dim LogicString As String
+        If DateTime.UtcNow - m_LastAcceptedClick >= TimeSpan.FromSeconds(0.5) Then
+
+            Button6.Top = Button6.Top + 1
+            Pause(0.04)
+            Button6.Top = Button6.Top - 1
+            SaleType = "Gift Card Add Value"
+            MerchantID = Trim(TextBox2.Text)
+            UserID = Trim(Combo1.Text)
+            Amount = Trim(TextAmount.Text)
+            Invoice = Trim(Text3.Text)
+            Employee = Trim(Text2.Text)
+
+            If FExists(Trim(Text1.Text)) Then
+
+                If FExists(Application.StartupPath & "\XCResultFile.txt") Then
+                    Kill(Application.StartupPath & "\XCResultFile.txt")
+                End If
+
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDISSUE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
+                Timer1.Enabled = False
+                Timer1.Interval = 500
+                Timer1.Enabled = True
+
+            Else
+                MsgBox(Trim(Text1.Text) & " is not a valid path or file name!", , "Error:")
+            End If
+            m_LastAcceptedClick = DateTime.UtcNow
+        End If
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Dim X As Object
+        Dim LogicString As String
+        If DateTime.UtcNow - m_LastAcceptedClick >= TimeSpan.FromSeconds(0.5) Then
+
+            Button7.Top = Button7.Top + 1
+            Pause(0.04)
+            Button7.Top = Button7.Top - 1
+            SaleType = "Gift Card Refund"
+            MerchantID = Trim(TextBox2.Text)
+            UserID = Trim(Combo1.Text)
+            Amount = Trim(TextAmount.Text)
+            Invoice = Trim(Text3.Text)
+            Employee = Trim(Text2.Text)
+
+            If FExists(Trim(Text1.Text)) Then
+
+                If FExists(Application.StartupPath & "\XCResultFile.txt") Then
+                    Kill(Application.StartupPath & "\XCResultFile.txt")
+                End If
+
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDRETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
+                Timer1.Enabled = False
+                Timer1.Interval = 500
+                Timer1.Enabled = True
+
+            Else
+                MsgBox(Trim(Text1.Text) & " is not a valid path or file name!", , "Error:")
+            End If
+            m_LastAcceptedClick = DateTime.UtcNow
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Gift card void of the earlier transaction whose X-Charge transaction ID is in txtRefNum.
+    ''' </summary>
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Dim X As Object
+        Dim LogicString As String
+        If DateTime.UtcNow - m_LastAcceptedClick >= TimeSpan.FromSeconds(0.5) Then
+
+            Button5.Top = Button5.Top + 1
+            Pause(0.04)
+            Button5.Top = Button5.Top - 1
+            SaleType = "Gift Card VOID"
+            MerchantID = Trim(TextBox2.Text)
+            UserID = Trim(Combo1.Text)
+            Amount = Trim(TextAmount.Text)
+            Invoice = Trim(Text3.Text)
+            Employee = Trim(Text2.Text)
+
+            If FExists(Trim(Text1.Text)) Then
+
+                If FExists(Application.StartupPath & "\XCResultFile.txt") Then
+                    Kill(Application.StartupPath & "\XCResultFile.txt")
+                End If
+
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDVOID /LOCKTRANTYPE /XCTRANSACTIONID:" & Trim(txtRefNum.Text) & " /LOCKXCTRANSACTIONID /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
+                Timer1.Enabled = False
+                Timer1.Interval = 500
+                Timer1.Enabled = True
+
+            Else
+                MsgBox(Trim(Text1.Text) & " is not a valid path or file name!", , "Error:")
+            End If
+            m_LastAcceptedClick = DateTime.UtcNow
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves the account (UserID, password, merchant ID and the path of the X-Charge program) unless
+    ''' the UserID is already saved.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim Ex As Boolean
+        If Trim(Combo1.Text) <> "" And Trim(TextBox1.Text) <> "" And Trim(TextBox2.Text) <> "" And Trim(Text1.Text) <> "" Then
+            Module1.OpenXCharge()
+            Dim Conn As New SQLiteConnection(Module1.SQLConnectionString)
+            Dim Command2 As New SQLiteCommand(Module1.SqlCommandString, Conn)
+            Conn.Open()
+            Dim DR As SQLiteDataReader = Command2.ExecuteReader
+            Do While DR.Read
+                If UCase(Trim(Combo1.Text)) = UCase(Trim(DR("UserID").ToString)) Then
+                    Ex = True
+                End If
+            Loop
+            DR.Close()
+            If Ex = False Then
+                Command2 = New SQLiteCommand("INSERT INTO " & Module1.TableString & " (UserID, password, merchantID, xcpath) VALUES (@UserID, @password, @merchantID, @xcpath)", Conn)
+                Command2.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
+                Command2.Parameters.AddWithValue("@password", Trim(TextBox1.Text))
+                Command2.Parameters.AddWithValue("@merchantID", Trim(TextBox2.Text))
+                Command2.Parameters.AddWithValue("@xcpath", Trim(Text1.Text))
+                Command2.ExecuteNonQuery()
+                MsgBox("Operation Completed!", MsgBoxStyle.Information, "Done")
+                Combo1.Items.Add(Trim(Combo1.Text))
+            Else
+                MsgBox("This UserID is already saved!" & vbCrLf & "If you need to change its Password, MerchantID or path," & vbCrLf & "simply remove it and add it again with the correct values.", MsgBoxStyle.Information, "Already Exists")
+            End If
+            Conn.Close()
+        Else
+            MsgBox("Please enter a UserID, Password, MerchantID and the path of the X-Charge program first!", MsgBoxStyle.Critical, "Error")
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Combo1.Text = ""
+        TextBox1.Text = ""
+        TextBox2.Text = ""
+        Text1.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Removes the saved account whose UserID and password match the boxes, and takes its name off
+    ''' the list.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim i As Integer
+        Module1.OpenXCharge()
+        Dim Conn As New SQLiteConnection(Module1.SQLConnectionString)
+        Dim Command2 As New SQLiteCommand("DELETE FROM " & Module1.TableString & " WHERE UserID = @UserID And password = @password", Conn)
+        Command2.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
+        Command2.Parameters.AddWithValue("@password", Trim(TextBox1.Text))
+        Conn.Open()
+        Command2.ExecuteNonQuery()
+        Conn.Close()
+
+        If Trim(Combo1.Text) <> "" Then
+            For i = 0 To Combo1.Items.Count - 1
+                If VB6.GetItemString(Combo1, i) = Combo1.Text Then
+                    Combo1.Items.RemoveAt(i)
+                    i = Combo1.Items.Count
+                End If
+            Next i
+            Combo1.Text = ""
+        End If
+        TextBox1.Text = ""
+        TextBox2.Text = ""
+        Text1.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Fills in the password, merchant ID and path saved for the chosen UserID.
+    ''' </summary>
+    Private Sub Combo1_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo1.SelectedValueChanged
+        Module1.OpenXCharge()
+        Dim Conn As New SQLiteConnection(Module1.SQLConnectionString)
+        Dim Command2 As New SQLiteCommand(Module1.SqlCommandString, Conn)
+        Conn.Open()
+        Dim DR As SQLiteDataReader = Command2.ExecuteReader
+        Do While DR.Read
+            If UCase(Trim(Combo1.Text)) = UCase(Trim(DR("UserID").ToString)) Then
+                TextBox1.Text = DR("password").ToString
+                TextBox2.Text = DR("merchantID").ToString
+                Text1.Text = DR("xcpath").ToString
+            End If
+        Loop
+        DR.Close()
+        Conn.Close()
+        TextAmount.Focus()
     End Sub
 
 End Class
