@@ -18,7 +18,99 @@ Partial Public Class MerchantWARE
 #End Region
 
 #Region "timer"
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Polls for CayGen's answer to a PREAUTH (Button10). An approved pre-authorization pays the
+    ''' sale like a credit sale; the log row (AUTHORIZATION, the approval status, "Token: " and the
+    ''' reference) is what the card transaction log later offers for post-authorization.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If FExists(Application.StartupPath & "\CayGenOutput.txt") = True And Not (IsFileInUse(Application.StartupPath & "\CayGenOutput.txt")) Then
+            Timer1.Enabled = False
+            xmlString = ""
+            FileOpen(1, Application.StartupPath & "\CayGenOutput.txt", OpenMode.Input)
+            Do While Not EOF(1)
+                xmlString = xmlString & vbCrLf & LineInput(1)
+            Loop
+            FileClose(1)
+            KillOutputFile()
+
+            Dim ErrorMsg As String = GetStringBetween(xmlString, "<Error>", "</Error>")
+            If Not Trim(ErrorMsg) = "" Then
+                If Trim(ErrorMsg) = "5   Unable to connect to the remote server" Then
+                    MsgBox("Could not connect to the device. Check the IP address.", 16, "Error")
+                Else
+                    MsgBox(ErrorMsg, 16, "Error")
+                End If
+                Button18.Visible = True
+                Button18_Click(Button18, New System.EventArgs)
+                Exit Sub
+            End If
+
+            ' Read before the approved branch disposes the form.
+            Dim InvoiceNum As String = Trim(Text3.Text)
+
+            Status = GetStringBetween(xmlString, "<ApprovalStatus>", "</ApprovalStatus>")
+            AuthorizationCode = GetStringBetween(xmlString, "<AuthorizationCode>", "</AuthorizationCode>")
+            Dim RefID As String = GetStringBetween(xmlString, "<ReferenceID>", "</ReferenceID>")
+            PaymentType = GetStringBetween(xmlString, "<PaymentType>", "</PaymentType>")
+            AccountNumber = GetStringBetween(xmlString, "<AccountNumber>", "</AccountNumber>")
+
+            If Trim(UCase(Status)) = "APPROVED" Then
+                MsgBox("AuthCode: " & AuthorizationCode & vbCrLf & "ReferenceID: " & RefID, , Status)
+                If Not Microsoft.VisualBasic.Left(payment, 8) = "Multiple" Then
+                    payment = "CC:****" & Microsoft.VisualBasic.Right(AccountNumber, 4) & " AuthCode:" & AuthorizationCode & " RefNum:" & RefID
+                    Me.Dispose()
+                    CustomerInfo()
+                Else
+                    If Len(payment) > 11 Then
+                        payment = "Multiple: CC:" & Microsoft.VisualBasic.Right(AccountNumber, 4) & " AuthCode:" & AuthorizationCode & " " & Mid(payment, 11, Len(payment) - 10)
+                    Else
+                        payment = "Multiple: CC:" & Microsoft.VisualBasic.Right(AccountNumber, 4) & " AuthCode:" & AuthorizationCode & " "
+                    End If
+                    If charge1 = True Then
+                        charge1 = False
+                    ElseIf charge2 = True Then
+                        charge2 = False
+                    Else
+                        charge3 = False
+                    End If
+                    Me.Dispose()
+                    chargeit()
+                End If
+            Else
+                MsgBox("Result: " & Status, 16, "Declined")
+            End If
+
+            OpenCCTransactionLog()
+            Dim con1 As New SQLiteConnection(SQLConnectionString)
+            Dim cmd1 As New SQLiteCommand(SqlCommandString, con1)
+            con1.Open()
+            cmd1 = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, PaymentType, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @PaymentType, @TransactionType, @ErrorCode, @ErrorMessage)", con1)
+            cmd1.Parameters.AddWithValue("@DT", Date.Now)
+            cmd1.Parameters.AddWithValue("@Integration", "MerchantWare")
+            cmd1.Parameters.AddWithValue("@MerchantID", MerchantID)
+            cmd1.Parameters.AddWithValue("@UserID", UserID)
+            cmd1.Parameters.AddWithValue("@Amount", strAmount)
+            cmd1.Parameters.AddWithValue("@Invoice", InvoiceNum)
+            cmd1.Parameters.AddWithValue("@Employee", Trim(salesperson))
+            cmd1.Parameters.AddWithValue("@Last4Digits", Microsoft.VisualBasic.Right(AccountNumber, 4))
+            cmd1.Parameters.AddWithValue("@Approval", "AuthCode:" & AuthorizationCode)
+            cmd1.Parameters.AddWithValue("@PaymentType", PaymentType)
+            cmd1.Parameters.AddWithValue("@TransactionType", "AUTHORIZATION")
+            cmd1.Parameters.AddWithValue("@ErrorCode", "Token: " & RefID)
+            cmd1.Parameters.AddWithValue("@ErrorMessage", Status)
+            cmd1.ExecuteNonQuery()
+            con1.Close()
+            Button18.Visible = True
+        Else
+            If Ticks1 > 35 Then
+                Button18.Visible = True
+            End If
+        End If
+        Ticks1 += 1
+    End Sub
+
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Dim FILE_NAME As String = Application.StartupPath & "\" & "CayGenOutput.txt"
         ' Polling waits until the output file exists and is no longer held open, so a partly
         ' written result is never read.
@@ -117,7 +209,7 @@ Partial Public Class MerchantWARE
 #End Region
 
 #Region "buttons"
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         ' The one-pixel shift gives the button a pressed look.
         Button17.Top = Button17.Top + 1
         Pause(0.04)
@@ -128,7 +220,7 @@ Partial Public Class MerchantWARE
 
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Button18.Top = Button18.Top + 1
         Pause(0.04)
         Button18.Top = Button18.Top - 1
@@ -170,7 +262,7 @@ Partial Public Class MerchantWARE
     ''' This runs each time any page finishes loading. The form fields are captured on every load,
     ''' not only on the result page.
     ''' </summary>
-    Private Sub wb_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+    Private Sub wb_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles wb.DocumentCompleted
         MerchantID = Trim(TextBox1.Text)
         UserID = Trim(Combo1.Text)
         Amount = Trim(TextAmount.Text)
@@ -268,6 +360,27 @@ Partial Public Class MerchantWARE
         Dim tmpStr As String = temp
         TransArray = tmpStr.Split("=")
         label.Text = TransArray(1)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the request for CayGen.exe to StartupPath\CayGenInput.txt, replacing the previous
+    ''' one. CayGen is started without arguments and reads its request from this file; its answer
+    ''' comes back in StartupPath\CayGenOutput.txt.
+    ''' </summary>
+    Private Sub InputLog(ByVal DataToSend As String)
+        Dim FileNum As Integer = FreeFile()
+        FileOpen(FileNum, Application.StartupPath & "\CayGenInput.txt", OpenMode.Output)
+        PrintLine(FileNum, DataToSend)
+        FileClose(FileNum)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes CayGen's answer file, if there is one, so that polling only finds a new answer.
+    ''' </summary>
+    Private Sub KillOutputFile()
+        If FExists(Application.StartupPath & "\CayGenOutput.txt") Then
+            Kill(Application.StartupPath & "\CayGenOutput.txt")
+        End If
     End Sub
 
     Private Sub MerchantWARE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -383,7 +496,7 @@ Partial Public Class MerchantWARE
         Text3.Focus()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' An account can only be added with a name, SiteID and key.
         If Not Trim(TextBox1.Text) = "" And Not Trim(TextBox2.Text) = "" And Not Trim(Combo1.Text) = "" Then
             'does not exist so add this user
@@ -452,7 +565,7 @@ Partial Public Class MerchantWARE
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         CheckBox1.Checked = False
         CheckBox2.Checked = False
         Combo1.Text = ""
@@ -463,7 +576,7 @@ Partial Public Class MerchantWARE
 
     End Sub
 
-    Private Sub Command18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command18.Click
         OpenMerchantWare()
         Dim i As Integer
         Dim con1 As New SQLiteConnection(SQLConnectionString)
@@ -493,7 +606,7 @@ Partial Public Class MerchantWARE
         TextBox2.Text = ""
     End Sub
 
-    Private Sub Combo1_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Combo1_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo1.SelectedValueChanged
         OpenMerchantWare()
         Dim con1 As New SQLiteConnection(SQLConnectionString)
         Dim cmd1 As New SQLiteCommand(SqlCommandString, con1)

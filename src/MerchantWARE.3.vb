@@ -5,7 +5,7 @@ Imports System.Math
 Partial Public Class MerchantWARE
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
         Dim DataToSend As String
         Dim StrSiteId As String
@@ -78,7 +78,7 @@ Partial Public Class MerchantWARE
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         Dim DataToSend As String
         Dim StrSiteId As String
@@ -142,14 +142,14 @@ Partial Public Class MerchantWARE
     End Sub
 
 
-    Private Sub TextAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextAmount.TextChanged
         ' Removes thousands separators, so "1,250.00" becomes "1250.00". The second TextChanged
         ' this raises finds no comma, so the text is set to the same value and does not change
         ' again.
         TextAmount.Text = Replace(TextAmount.Text, ",", "", 1, -1, vbBinaryCompare)
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         Dim GCNumber As String
         Dim GCCode As String
@@ -215,7 +215,7 @@ Partial Public Class MerchantWARE
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         Dim GCNumber As String
 
@@ -275,7 +275,7 @@ Partial Public Class MerchantWARE
 
     End Sub
 
-    Private Sub CheckBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
 
         Dim MyAnswer As String
         Dim Question, Texta, textb As String
@@ -323,16 +323,16 @@ Partial Public Class MerchantWARE
 
     End Sub
 
-    Private Sub PrintDocument1_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
 
     End Sub
 
-    Private Sub PrintDocument1_EndPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_EndPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
 
 
     End Sub
 
-    Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
         Dim y As Single
         Dim x As Single
@@ -449,11 +449,11 @@ Partial Public Class MerchantWARE
     End Sub
 
 
-    Private Sub PrintDocument1_QueryPageSettings(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.QueryPageSettingsEventArgs)
+    Private Sub PrintDocument1_QueryPageSettings(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.QueryPageSettingsEventArgs) Handles PrintDocument1.QueryPageSettings
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
         Dim DataToSend As String
         Dim StrSiteId As String
@@ -575,7 +575,7 @@ Partial Public Class MerchantWARE
 
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
 
         Dim DataToSend As String
         Dim StrSiteId As String
@@ -703,6 +703,73 @@ Partial Public Class MerchantWARE
         Ticks1 = 0 : Timer2.Enabled = False
         Timer2.Interval = 2000
         Timer2.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Credit sale through the hosted TransportWeb page: CreateTransaction returns a transport key,
+    ''' the page for that key opens in wb in place of the account frame, and wb_DocumentCompleted
+    ''' takes the result from the Processed.aspx address the page goes to once the card is done.
+    ''' </summary>
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
+
+        Dim StrSiteId As String
+        Dim StrKey As String
+        Dim Transport As New net.merchantware.transport.TransportService
+        Dim TransRequest As New net.merchantware.transport.TransportRequest
+        Dim TransResponse As net.merchantware.transport.TransportResponse
+
+        Button19.Top = Button19.Top + 1
+
+        Pause(0.04)
+
+        Button19.Top = Button19.Top - 1
+
+        strName = Trim(Combo1.Text)
+        StrSiteId = Trim(TextBox1.Text)
+        StrKey = Trim(TextBox2.Text)
+        strAmount = Trim(TextAmount.Text)
+        StrTerminalID = Trim(TextBox3.Text)
+
+        lblResult.Text = ""
+        lblRefID.Text = ""
+        lblAuthCode.Text = ""
+        lblResultURL.Text = ""
+        lblLast4Digits.Text = ""
+
+        TransRequest.TransactionType = "SALE"
+        TransRequest.Amount = CDec(strAmount)
+        TransRequest.ClerkId = Trim(salesperson)
+        TransRequest.OrderNumber = Trim(Text3.Text)
+        TransRequest.Dba = Trim(Form1.label1.Text)
+        TransRequest.SoftwareName = "Pos Maid"
+        TransRequest.SoftwareVersion = Ver
+        TransRequest.ForceDuplicate = CheckBox1.Checked
+        TransRequest.TerminalId = StrTerminalID
+        TransRequest.RedirectLocation = "https://ps1.merchantware.net/TransPortWeb/Processed.aspx"
+
+        TransResponse = Transport.CreateTransaction(strName, StrSiteId, StrKey, TransRequest)
+        transportKey = TransResponse.TransportKey
+
+        ' Without a key the service names the fields it refused in Messages.
+        If Trim(transportKey) = "" Then
+            Dim Msg As String = ""
+            If Not TransResponse.Messages Is Nothing Then
+                For Each Message1 As net.merchantware.transport.Message In TransResponse.Messages
+                    Msg = Msg & Message1.Field & ": " & Message1.Information & vbCrLf
+                Next
+            End If
+            MsgBox(Msg, MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
+
+        ' Button18 puts the form back: height 207, wb hidden below, Frame1 shown.
+        sURL = "https://transport.merchantware.net/v4/transportweb.aspx?transportKey=" & transportKey
+        Frame1.Visible = False
+        Me.Height = 600
+        CenterForm(Me)
+        wb.Location = New System.Drawing.Point(12, 4)
+        wb.Visible = True
+        wb.Navigate(sURL)
     End Sub
 
 

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 Partial Public Class MerchantWARE
     Inherits System.Windows.Forms.Form
 
-    Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs) Handles Timer3.Tick
         If FExists(Application.StartupPath & "\CayGenOutput.txt") = True And IsFileInUse(Application.StartupPath & "\CayGenOutput.txt") = False Then
             Timer3.Enabled = False
             xmlString = ""
@@ -78,7 +78,7 @@ Partial Public Class MerchantWARE
         Ticks1 += 1
     End Sub
 
-    Private Sub Timer4_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer4_Tick(sender As System.Object, e As System.EventArgs) Handles Timer4.Tick
         If FExists(Application.StartupPath & "\CayGenOutput.txt") = True And IsFileInUse(Application.StartupPath & "\CayGenOutput.txt") = False Then
             Timer4.Enabled = False
             xmlString = ""
@@ -153,7 +153,7 @@ Partial Public Class MerchantWARE
         Ticks1 += 1
     End Sub
 
-    Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs) Handles Timer5.Tick
         If FExists(Application.StartupPath & "\CayGenOutput.txt") = True And IsFileInUse(Application.StartupPath & "\CayGenOutput.txt") = False Then
             Timer5.Enabled = False
             xmlString = ""
@@ -197,7 +197,7 @@ Partial Public Class MerchantWARE
         Ticks1 += 1
     End Sub
 
-    Private Sub Timer6_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer6_Tick(sender As System.Object, e As System.EventArgs) Handles Timer6.Tick
         If FExists(Application.StartupPath & "\CayGenOutput.txt") = True And IsFileInUse(Application.StartupPath & "\CayGenOutput.txt") = False Then
             Timer6.Enabled = False
             xmlString = ""
@@ -265,7 +265,7 @@ Partial Public Class MerchantWARE
         Ticks1 += 1
     End Sub
 
-    Private Sub Timer7_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer7_Tick(sender As System.Object, e As System.EventArgs) Handles Timer7.Tick
         If Label3.Visible = True Then
             Label3.Visible = False
             LinkLabel1.Visible = False
@@ -282,7 +282,7 @@ Partial Public Class MerchantWARE
         Ticks1 += 1
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         MsgBox("Please select a temporary destination for the file to be downloaded to!", MsgBoxStyle.OkOnly, "Select the Download Location")
 
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
@@ -301,26 +301,26 @@ Partial Public Class MerchantWARE
     End Sub
 
 
-    Private Sub PictureBox4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox4_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox4.Click
         TextBox1.PasswordChar = ""
         PictureBox4.Visible = False
         PictureBox6.Visible = True
     End Sub
 
-    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox3.Click
         TextBox2.PasswordChar = ""
         PictureBox3.Visible = False
         PictureBox2.Visible = True
     End Sub
 
 
-    Private Sub PictureBox6_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox6_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox6.Click
         TextBox1.PasswordChar = "*"
         PictureBox4.Visible = True
         PictureBox6.Visible = False
     End Sub
 
-    Private Sub PictureBox2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox2_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox2.Click
         TextBox2.PasswordChar = "*"
         PictureBox3.Visible = True
         PictureBox2.Visible = False
