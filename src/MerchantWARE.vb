@@ -88,6 +88,8 @@ Partial Public Class MerchantWARE
         Me.lblAuthCode = New System.Windows.Forms.Label()
         Me.lblLast4Digits = New System.Windows.Forms.Label()
         Me.lblResultURL = New System.Windows.Forms.Label()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox()
         Me.wb = New System.Windows.Forms.WebBrowser()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
@@ -103,6 +105,8 @@ Partial Public Class MerchantWARE
         CType(Me.PictureBox6, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Frame1
@@ -481,13 +485,27 @@ Partial Public Class MerchantWARE
         Me.lblResultURL.TabIndex = 41
         Me.lblResultURL.Visible = False
         '
+        'PictureBox1
+        '
+        Me.PictureBox1.Location = New System.Drawing.Point(730, 146)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox1.TabIndex = 42
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.Location = New System.Drawing.Point(754, 146)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox5.TabIndex = 43
+        '
         'wb
         '
         Me.wb.Location = New System.Drawing.Point(22, 237)
         Me.wb.Name = "wb"
         Me.wb.MinimumSize = New System.Drawing.Size(20, 20)
         Me.wb.Size = New System.Drawing.Size(420, 520)
-        Me.wb.TabIndex = 42
+        Me.wb.TabIndex = 44
         Me.wb.Visible = False
         '
         'Timer1
@@ -530,6 +548,8 @@ Partial Public Class MerchantWARE
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(782, 168)
         Me.Controls.Add(Me.wb)
+        Me.Controls.Add(Me.PictureBox5)
+        Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.lblResultURL)
         Me.Controls.Add(Me.lblLast4Digits)
         Me.Controls.Add(Me.lblAuthCode)
@@ -566,6 +586,8 @@ Partial Public Class MerchantWARE
         CType(Me.PictureBox6, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
