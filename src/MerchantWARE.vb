@@ -132,7 +132,7 @@ Partial Public Class MerchantWARE
         Me.Frame1.Controls.Add(Me.CheckBox2)
         Me.Frame1.Location = New System.Drawing.Point(12, 4)
         Me.Frame1.Name = "Frame1"
-        Me.Frame1.Size = New System.Drawing.Size(420, 140)
+        Me.Frame1.Size = New System.Drawing.Size(380, 140)
         Me.Frame1.TabIndex = 0
         Me.Frame1.Text = "Account"
         '
@@ -149,7 +149,7 @@ Partial Public Class MerchantWARE
         Me.Combo1.Location = New System.Drawing.Point(95, 16)
         Me.Combo1.Name = "Combo1"
         Me.Combo1.FormattingEnabled = True
-        Me.Combo1.Size = New System.Drawing.Size(200, 21)
+        Me.Combo1.Size = New System.Drawing.Size(165, 21)
         Me.Combo1.TabIndex = 2
         '
         'LabelSiteID
@@ -165,12 +165,12 @@ Partial Public Class MerchantWARE
         Me.TextBox1.Location = New System.Drawing.Point(95, 40)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.TextBox1.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(165, 20)
         Me.TextBox1.TabIndex = 4
         '
         'PictureBox4
         '
-        Me.PictureBox4.Location = New System.Drawing.Point(300, 40)
+        Me.PictureBox4.Location = New System.Drawing.Point(264, 40)
         Me.PictureBox4.Name = "PictureBox4"
         Me.PictureBox4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox4.Cursor = System.Windows.Forms.Cursors.Hand
@@ -179,7 +179,7 @@ Partial Public Class MerchantWARE
         '
         'PictureBox6
         '
-        Me.PictureBox6.Location = New System.Drawing.Point(300, 40)
+        Me.PictureBox6.Location = New System.Drawing.Point(264, 40)
         Me.PictureBox6.Name = "PictureBox6"
         Me.PictureBox6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox6.Cursor = System.Windows.Forms.Cursors.Hand
@@ -200,12 +200,12 @@ Partial Public Class MerchantWARE
         Me.TextBox2.Location = New System.Drawing.Point(95, 64)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.TextBox2.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(165, 20)
         Me.TextBox2.TabIndex = 8
         '
         'PictureBox3
         '
-        Me.PictureBox3.Location = New System.Drawing.Point(300, 64)
+        Me.PictureBox3.Location = New System.Drawing.Point(264, 64)
         Me.PictureBox3.Name = "PictureBox3"
         Me.PictureBox3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox3.Cursor = System.Windows.Forms.Cursors.Hand
@@ -214,7 +214,7 @@ Partial Public Class MerchantWARE
         '
         'PictureBox2
         '
-        Me.PictureBox2.Location = New System.Drawing.Point(300, 64)
+        Me.PictureBox2.Location = New System.Drawing.Point(264, 64)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox2.Cursor = System.Windows.Forms.Cursors.Hand
@@ -234,7 +234,7 @@ Partial Public Class MerchantWARE
         '
         Me.Text6.Location = New System.Drawing.Point(95, 88)
         Me.Text6.Name = "Text6"
-        Me.Text6.Size = New System.Drawing.Size(200, 20)
+        Me.Text6.Size = New System.Drawing.Size(165, 20)
         Me.Text6.TabIndex = 12
         '
         'Label2
@@ -249,50 +249,50 @@ Partial Public Class MerchantWARE
         '
         Me.TextBox3.Location = New System.Drawing.Point(95, 112)
         Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox3.Size = New System.Drawing.Size(165, 20)
         Me.TextBox3.TabIndex = 14
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(326, 14)
+        Me.Button1.Location = New System.Drawing.Point(290, 14)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(88, 23)
+        Me.Button1.Size = New System.Drawing.Size(84, 23)
         Me.Button1.TabIndex = 15
         Me.Button1.Text = "Save Account"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Command18
         '
-        Me.Command18.Location = New System.Drawing.Point(326, 40)
+        Me.Command18.Location = New System.Drawing.Point(290, 40)
         Me.Command18.Name = "Command18"
-        Me.Command18.Size = New System.Drawing.Size(88, 23)
+        Me.Command18.Size = New System.Drawing.Size(84, 23)
         Me.Command18.TabIndex = 16
         Me.Command18.Text = "Remove Account"
         Me.Command18.UseVisualStyleBackColor = True
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(326, 66)
+        Me.Button2.Location = New System.Drawing.Point(290, 66)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(88, 23)
+        Me.Button2.Size = New System.Drawing.Size(84, 23)
         Me.Button2.TabIndex = 17
         Me.Button2.Text = "Clear Fields"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'CheckBox1
         '
-        Me.CheckBox1.Location = New System.Drawing.Point(300, 92)
+        Me.CheckBox1.Location = New System.Drawing.Point(264, 92)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(115, 20)
+        Me.CheckBox1.Size = New System.Drawing.Size(110, 20)
         Me.CheckBox1.TabIndex = 18
         Me.CheckBox1.Text = "Force Duplicates"
         Me.CheckBox1.UseVisualStyleBackColor = True
         '
         'CheckBox2
         '
-        Me.CheckBox2.Location = New System.Drawing.Point(300, 114)
+        Me.CheckBox2.Location = New System.Drawing.Point(264, 114)
         Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(115, 20)
+        Me.CheckBox2.Size = New System.Drawing.Size(110, 20)
         Me.CheckBox2.TabIndex = 19
         Me.CheckBox2.Text = "Genius Device"
         Me.CheckBox2.UseVisualStyleBackColor = True
@@ -301,14 +301,14 @@ Partial Public Class MerchantWARE
         '
         Me.Label3.Location = New System.Drawing.Point(12, 148)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(300, 17)
+        Me.Label3.Size = New System.Drawing.Size(250, 17)
         Me.Label3.TabIndex = 20
         Me.Label3.Text = "CayGen.exe is missing from the program folder!"
         Me.Label3.Visible = False
         '
         'LinkLabel1
         '
-        Me.LinkLabel1.Location = New System.Drawing.Point(320, 148)
+        Me.LinkLabel1.Location = New System.Drawing.Point(265, 148)
         Me.LinkLabel1.Name = "LinkLabel1"
         Me.LinkLabel1.Size = New System.Drawing.Size(110, 17)
         Me.LinkLabel1.TabIndex = 21
@@ -317,75 +317,75 @@ Partial Public Class MerchantWARE
         '
         'LabelAmount
         '
-        Me.LabelAmount.Location = New System.Drawing.Point(440, 10)
+        Me.LabelAmount.Location = New System.Drawing.Point(398, 10)
         Me.LabelAmount.Name = "LabelAmount"
-        Me.LabelAmount.Size = New System.Drawing.Size(55, 17)
+        Me.LabelAmount.Size = New System.Drawing.Size(50, 17)
         Me.LabelAmount.TabIndex = 22
         Me.LabelAmount.Text = "Amount"
         '
         'TextAmount
         '
-        Me.TextAmount.Location = New System.Drawing.Point(500, 7)
+        Me.TextAmount.Location = New System.Drawing.Point(450, 7)
         Me.TextAmount.Name = "TextAmount"
         Me.TextAmount.ReadOnly = True
-        Me.TextAmount.Size = New System.Drawing.Size(90, 20)
+        Me.TextAmount.Size = New System.Drawing.Size(70, 20)
         Me.TextAmount.TabIndex = 23
         Me.TextAmount.Text = "0.00"
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(600, 10)
+        Me.Label5.Location = New System.Drawing.Point(528, 10)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(60, 17)
+        Me.Label5.Size = New System.Drawing.Size(55, 17)
         Me.Label5.TabIndex = 24
         Me.Label5.Text = "Invoice #"
         '
         'Text3
         '
-        Me.Text3.Location = New System.Drawing.Point(665, 7)
+        Me.Text3.Location = New System.Drawing.Point(585, 7)
         Me.Text3.Name = "Text3"
         Me.Text3.ReadOnly = True
-        Me.Text3.Size = New System.Drawing.Size(105, 20)
+        Me.Text3.Size = New System.Drawing.Size(75, 20)
         Me.Text3.TabIndex = 25
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(440, 36)
+        Me.Label6.Location = New System.Drawing.Point(398, 36)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(55, 17)
+        Me.Label6.Size = New System.Drawing.Size(50, 17)
         Me.Label6.TabIndex = 26
         Me.Label6.Text = "Ref #"
         '
         'txtRefNum
         '
-        Me.txtRefNum.Location = New System.Drawing.Point(500, 33)
+        Me.txtRefNum.Location = New System.Drawing.Point(450, 33)
         Me.txtRefNum.Name = "txtRefNum"
-        Me.txtRefNum.Size = New System.Drawing.Size(270, 20)
+        Me.txtRefNum.Size = New System.Drawing.Size(210, 20)
         Me.txtRefNum.TabIndex = 27
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(440, 62)
+        Me.Button19.Location = New System.Drawing.Point(398, 56)
         Me.Button19.Name = "Button19"
-        Me.Button19.Size = New System.Drawing.Size(106, 30)
+        Me.Button19.Size = New System.Drawing.Size(84, 33)
         Me.Button19.TabIndex = 28
         Me.Button19.Text = "Credit Sale"
         Me.Button19.UseVisualStyleBackColor = True
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(552, 62)
+        Me.Button10.Location = New System.Drawing.Point(486, 56)
         Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(106, 30)
+        Me.Button10.Size = New System.Drawing.Size(84, 33)
         Me.Button10.TabIndex = 29
         Me.Button10.Text = "Pre-Authorization"
         Me.Button10.UseVisualStyleBackColor = True
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(664, 62)
+        Me.Button9.Location = New System.Drawing.Point(574, 56)
         Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(106, 30)
+        Me.Button9.Size = New System.Drawing.Size(84, 33)
         Me.Button9.TabIndex = 30
         Me.Button9.Text = "Post-Authorization"
         Me.Button9.UseVisualStyleBackColor = True
@@ -393,61 +393,61 @@ Partial Public Class MerchantWARE
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(440, 96)
+        Me.Button3.Location = New System.Drawing.Point(398, 91)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(106, 30)
+        Me.Button3.Size = New System.Drawing.Size(84, 33)
         Me.Button3.TabIndex = 31
         Me.Button3.Text = "Refund"
         Me.Button3.UseVisualStyleBackColor = True
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(552, 96)
+        Me.Button5.Location = New System.Drawing.Point(486, 91)
         Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(106, 30)
+        Me.Button5.Size = New System.Drawing.Size(84, 33)
         Me.Button5.TabIndex = 32
         Me.Button5.Text = "Void"
         Me.Button5.UseVisualStyleBackColor = True
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(664, 96)
+        Me.Button6.Location = New System.Drawing.Point(574, 91)
         Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(106, 30)
+        Me.Button6.Size = New System.Drawing.Size(84, 33)
         Me.Button6.TabIndex = 33
         Me.Button6.Text = "Gift Card Add Value"
         Me.Button6.UseVisualStyleBackColor = True
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(440, 130)
+        Me.Button4.Location = New System.Drawing.Point(398, 126)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(106, 30)
+        Me.Button4.Size = New System.Drawing.Size(84, 33)
         Me.Button4.TabIndex = 34
         Me.Button4.Text = "Gift Card Balance"
         Me.Button4.UseVisualStyleBackColor = True
         '
         'Button17
         '
-        Me.Button17.Location = New System.Drawing.Point(552, 130)
+        Me.Button17.Location = New System.Drawing.Point(486, 126)
         Me.Button17.Name = "Button17"
-        Me.Button17.Size = New System.Drawing.Size(106, 30)
+        Me.Button17.Size = New System.Drawing.Size(84, 33)
         Me.Button17.TabIndex = 35
         Me.Button17.Text = "Change Processor"
         Me.Button17.UseVisualStyleBackColor = True
         '
         'Button18
         '
-        Me.Button18.Location = New System.Drawing.Point(664, 130)
+        Me.Button18.Location = New System.Drawing.Point(574, 126)
         Me.Button18.Name = "Button18"
-        Me.Button18.Size = New System.Drawing.Size(106, 30)
+        Me.Button18.Size = New System.Drawing.Size(84, 33)
         Me.Button18.TabIndex = 36
         Me.Button18.Text = "Cancel"
         Me.Button18.UseVisualStyleBackColor = True
         '
         'lblResult
         '
-        Me.lblResult.Location = New System.Drawing.Point(440, 170)
+        Me.lblResult.Location = New System.Drawing.Point(398, 170)
         Me.lblResult.Name = "lblResult"
         Me.lblResult.Size = New System.Drawing.Size(60, 17)
         Me.lblResult.TabIndex = 37
@@ -455,7 +455,7 @@ Partial Public Class MerchantWARE
         '
         'lblRefID
         '
-        Me.lblRefID.Location = New System.Drawing.Point(500, 170)
+        Me.lblRefID.Location = New System.Drawing.Point(458, 170)
         Me.lblRefID.Name = "lblRefID"
         Me.lblRefID.Size = New System.Drawing.Size(60, 17)
         Me.lblRefID.TabIndex = 38
@@ -463,7 +463,7 @@ Partial Public Class MerchantWARE
         '
         'lblAuthCode
         '
-        Me.lblAuthCode.Location = New System.Drawing.Point(560, 170)
+        Me.lblAuthCode.Location = New System.Drawing.Point(518, 170)
         Me.lblAuthCode.Name = "lblAuthCode"
         Me.lblAuthCode.Size = New System.Drawing.Size(60, 17)
         Me.lblAuthCode.TabIndex = 39
@@ -471,7 +471,7 @@ Partial Public Class MerchantWARE
         '
         'lblLast4Digits
         '
-        Me.lblLast4Digits.Location = New System.Drawing.Point(620, 170)
+        Me.lblLast4Digits.Location = New System.Drawing.Point(578, 170)
         Me.lblLast4Digits.Name = "lblLast4Digits"
         Me.lblLast4Digits.Size = New System.Drawing.Size(60, 17)
         Me.lblLast4Digits.TabIndex = 40
@@ -479,7 +479,7 @@ Partial Public Class MerchantWARE
         '
         'lblResultURL
         '
-        Me.lblResultURL.Location = New System.Drawing.Point(680, 170)
+        Me.lblResultURL.Location = New System.Drawing.Point(638, 170)
         Me.lblResultURL.Name = "lblResultURL"
         Me.lblResultURL.Size = New System.Drawing.Size(60, 17)
         Me.lblResultURL.TabIndex = 41
@@ -487,16 +487,16 @@ Partial Public Class MerchantWARE
         '
         'PictureBox1
         '
-        Me.PictureBox1.Location = New System.Drawing.Point(730, 146)
+        Me.PictureBox1.Location = New System.Drawing.Point(378, 148)
         Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox1.Size = New System.Drawing.Size(8, 8)
         Me.PictureBox1.TabIndex = 42
         '
         'PictureBox5
         '
-        Me.PictureBox5.Location = New System.Drawing.Point(754, 146)
+        Me.PictureBox5.Location = New System.Drawing.Point(388, 148)
         Me.PictureBox5.Name = "PictureBox5"
-        Me.PictureBox5.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox5.Size = New System.Drawing.Size(8, 8)
         Me.PictureBox5.TabIndex = 43
         '
         'wb
@@ -546,7 +546,7 @@ Partial Public Class MerchantWARE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(782, 168)
+        Me.ClientSize = New System.Drawing.Size(670, 168)
         Me.Controls.Add(Me.wb)
         Me.Controls.Add(Me.PictureBox5)
         Me.Controls.Add(Me.PictureBox1)

@@ -90,96 +90,96 @@ Partial Class MercuryPay2
         '
         Me.Label1.Location = New System.Drawing.Point(12, 15)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(100, 17)
+        Me.Label1.Size = New System.Drawing.Size(90, 17)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "TerminalID"
         '
         'Combo1
         '
-        Me.Combo1.Location = New System.Drawing.Point(115, 12)
+        Me.Combo1.Location = New System.Drawing.Point(105, 12)
         Me.Combo1.Name = "Combo1"
         Me.Combo1.FormattingEnabled = True
-        Me.Combo1.Size = New System.Drawing.Size(200, 21)
+        Me.Combo1.Size = New System.Drawing.Size(170, 21)
         Me.Combo1.TabIndex = 1
         '
         'Label14
         '
         Me.Label14.Location = New System.Drawing.Point(12, 42)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(100, 17)
+        Me.Label14.Size = New System.Drawing.Size(90, 17)
         Me.Label14.TabIndex = 2
         Me.Label14.Text = "TerminalSerial#"
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(115, 39)
+        Me.TextBox2.Location = New System.Drawing.Point(105, 39)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(170, 20)
         Me.TextBox2.TabIndex = 3
         '
         'LabelKey
         '
         Me.LabelKey.Location = New System.Drawing.Point(12, 69)
         Me.LabelKey.Name = "LabelKey"
-        Me.LabelKey.Size = New System.Drawing.Size(100, 17)
+        Me.LabelKey.Size = New System.Drawing.Size(90, 17)
         Me.LabelKey.TabIndex = 4
         Me.LabelKey.Text = "ApiKey"
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(115, 66)
+        Me.TextBox4.Location = New System.Drawing.Point(105, 66)
         Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox4.Size = New System.Drawing.Size(170, 20)
         Me.TextBox4.TabIndex = 5
         '
         'Label13
         '
         Me.Label13.Location = New System.Drawing.Point(12, 96)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(100, 17)
+        Me.Label13.Size = New System.Drawing.Size(90, 17)
         Me.Label13.TabIndex = 6
         Me.Label13.Text = "ApiPassword"
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(115, 93)
+        Me.TextBox3.Location = New System.Drawing.Point(105, 93)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.TextBox3.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox3.Size = New System.Drawing.Size(170, 20)
         Me.TextBox3.TabIndex = 7
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(330, 10)
+        Me.Button10.Location = New System.Drawing.Point(285, 10)
         Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(185, 23)
+        Me.Button10.Size = New System.Drawing.Size(155, 23)
         Me.Button10.TabIndex = 8
         Me.Button10.Text = "Add New Terminal"
         Me.Button10.UseVisualStyleBackColor = True
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(330, 37)
+        Me.Button5.Location = New System.Drawing.Point(285, 37)
         Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(185, 23)
+        Me.Button5.Size = New System.Drawing.Size(155, 23)
         Me.Button5.TabIndex = 9
         Me.Button5.Text = "Save Terminal"
         Me.Button5.UseVisualStyleBackColor = True
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(330, 64)
+        Me.Button11.Location = New System.Drawing.Point(285, 64)
         Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(185, 23)
+        Me.Button11.Size = New System.Drawing.Size(155, 23)
         Me.Button11.TabIndex = 10
         Me.Button11.Text = "Remove Terminal"
         Me.Button11.UseVisualStyleBackColor = True
         '
         'Button12
         '
-        Me.Button12.Location = New System.Drawing.Point(330, 91)
+        Me.Button12.Location = New System.Drawing.Point(285, 91)
         Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(185, 23)
+        Me.Button12.Size = New System.Drawing.Size(155, 23)
         Me.Button12.TabIndex = 11
         Me.Button12.Text = "Clear Fields"
         Me.Button12.UseVisualStyleBackColor = True
@@ -188,107 +188,107 @@ Partial Class MercuryPay2
         '
         Me.LabelAmount.Location = New System.Drawing.Point(12, 131)
         Me.LabelAmount.Name = "LabelAmount"
-        Me.LabelAmount.Size = New System.Drawing.Size(55, 17)
+        Me.LabelAmount.Size = New System.Drawing.Size(48, 17)
         Me.LabelAmount.TabIndex = 12
         Me.LabelAmount.Text = "Amount"
         '
         'TextAmount
         '
-        Me.TextAmount.Location = New System.Drawing.Point(70, 128)
+        Me.TextAmount.Location = New System.Drawing.Point(62, 128)
         Me.TextAmount.Name = "TextAmount"
         Me.TextAmount.ReadOnly = True
-        Me.TextAmount.Size = New System.Drawing.Size(75, 20)
+        Me.TextAmount.Size = New System.Drawing.Size(60, 20)
         Me.TextAmount.TabIndex = 13
         Me.TextAmount.Text = "0.00"
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(155, 131)
+        Me.Label5.Location = New System.Drawing.Point(130, 131)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(58, 17)
+        Me.Label5.Size = New System.Drawing.Size(55, 17)
         Me.Label5.TabIndex = 14
         Me.Label5.Text = "Invoice #"
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(215, 128)
+        Me.TextBox1.Location = New System.Drawing.Point(185, 128)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ReadOnly = True
-        Me.TextBox1.Size = New System.Drawing.Size(90, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(80, 20)
         Me.TextBox1.TabIndex = 15
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(315, 131)
+        Me.Label8.Location = New System.Drawing.Point(272, 131)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(58, 17)
+        Me.Label8.Size = New System.Drawing.Size(55, 17)
         Me.Label8.TabIndex = 16
         Me.Label8.Text = "Employee"
         '
         'Text2
         '
-        Me.Text2.Location = New System.Drawing.Point(377, 128)
+        Me.Text2.Location = New System.Drawing.Point(328, 128)
         Me.Text2.Name = "Text2"
         Me.Text2.ReadOnly = True
-        Me.Text2.Size = New System.Drawing.Size(138, 20)
+        Me.Text2.Size = New System.Drawing.Size(112, 20)
         Me.Text2.TabIndex = 17
         '
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(12, 157)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(55, 17)
+        Me.Label2.Size = New System.Drawing.Size(48, 17)
         Me.Label2.TabIndex = 18
         Me.Label2.Text = "Ref #"
         '
         'txtRefNum
         '
-        Me.txtRefNum.Location = New System.Drawing.Point(70, 154)
+        Me.txtRefNum.Location = New System.Drawing.Point(62, 154)
         Me.txtRefNum.Name = "txtRefNum"
-        Me.txtRefNum.Size = New System.Drawing.Size(235, 20)
+        Me.txtRefNum.Size = New System.Drawing.Size(213, 20)
         Me.txtRefNum.TabIndex = 19
         '
         'Button17
         '
         Me.Button17.Location = New System.Drawing.Point(12, 185)
         Me.Button17.Name = "Button17"
-        Me.Button17.Size = New System.Drawing.Size(80, 50)
+        Me.Button17.Size = New System.Drawing.Size(68, 50)
         Me.Button17.TabIndex = 20
         Me.Button17.Text = "Credit Sale"
         Me.Button17.UseVisualStyleBackColor = True
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(97, 185)
+        Me.Button13.Location = New System.Drawing.Point(84, 185)
         Me.Button13.Name = "Button13"
-        Me.Button13.Size = New System.Drawing.Size(80, 50)
+        Me.Button13.Size = New System.Drawing.Size(68, 50)
         Me.Button13.TabIndex = 21
-        Me.Button13.Text = "Pre-Authorization"
+        Me.Button13.Text = "Pre-Auth"
         Me.Button13.UseVisualStyleBackColor = True
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(182, 185)
+        Me.Button19.Location = New System.Drawing.Point(156, 185)
         Me.Button19.Name = "Button19"
-        Me.Button19.Size = New System.Drawing.Size(80, 50)
+        Me.Button19.Size = New System.Drawing.Size(68, 50)
         Me.Button19.TabIndex = 22
         Me.Button19.Text = "Credit Refund"
         Me.Button19.UseVisualStyleBackColor = True
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(267, 185)
+        Me.Button9.Location = New System.Drawing.Point(228, 185)
         Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(80, 50)
+        Me.Button9.Size = New System.Drawing.Size(68, 50)
         Me.Button9.TabIndex = 23
         Me.Button9.Text = "Credit Void"
         Me.Button9.UseVisualStyleBackColor = True
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(352, 185)
+        Me.Button2.Location = New System.Drawing.Point(300, 185)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(80, 50)
+        Me.Button2.Size = New System.Drawing.Size(68, 50)
         Me.Button2.TabIndex = 24
         Me.Button2.Text = "Tip Adjust"
         Me.Button2.UseVisualStyleBackColor = True
@@ -296,9 +296,9 @@ Partial Class MercuryPay2
         '
         'Button21
         '
-        Me.Button21.Location = New System.Drawing.Point(437, 185)
+        Me.Button21.Location = New System.Drawing.Point(372, 185)
         Me.Button21.Name = "Button21"
-        Me.Button21.Size = New System.Drawing.Size(80, 50)
+        Me.Button21.Size = New System.Drawing.Size(68, 50)
         Me.Button21.TabIndex = 25
         Me.Button21.Text = "Change Processor"
         Me.Button21.UseVisualStyleBackColor = True
@@ -307,52 +307,52 @@ Partial Class MercuryPay2
         '
         Me.Button8.Location = New System.Drawing.Point(12, 240)
         Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(80, 50)
+        Me.Button8.Size = New System.Drawing.Size(68, 50)
         Me.Button8.TabIndex = 26
         Me.Button8.Text = "Gift Card Sale"
         Me.Button8.UseVisualStyleBackColor = True
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(97, 240)
+        Me.Button4.Location = New System.Drawing.Point(84, 240)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(80, 50)
+        Me.Button4.Size = New System.Drawing.Size(68, 50)
         Me.Button4.TabIndex = 27
         Me.Button4.Text = "Gift Card Balance"
         Me.Button4.UseVisualStyleBackColor = True
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(182, 240)
+        Me.Button6.Location = New System.Drawing.Point(156, 240)
         Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(80, 50)
+        Me.Button6.Size = New System.Drawing.Size(68, 50)
         Me.Button6.TabIndex = 28
         Me.Button6.Text = "Gift Card Add Value"
         Me.Button6.UseVisualStyleBackColor = True
         '
         'Button7
         '
-        Me.Button7.Location = New System.Drawing.Point(267, 240)
+        Me.Button7.Location = New System.Drawing.Point(228, 240)
         Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(80, 50)
+        Me.Button7.Size = New System.Drawing.Size(68, 50)
         Me.Button7.TabIndex = 29
         Me.Button7.Text = "Gift Card Refund"
         Me.Button7.UseVisualStyleBackColor = True
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(352, 240)
+        Me.Button1.Location = New System.Drawing.Point(300, 240)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(80, 50)
+        Me.Button1.Size = New System.Drawing.Size(68, 50)
         Me.Button1.TabIndex = 30
         Me.Button1.Text = "Gift Card Issue"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Button22
         '
-        Me.Button22.Location = New System.Drawing.Point(437, 240)
+        Me.Button22.Location = New System.Drawing.Point(372, 240)
         Me.Button22.Name = "Button22"
-        Me.Button22.Size = New System.Drawing.Size(80, 50)
+        Me.Button22.Size = New System.Drawing.Size(68, 50)
         Me.Button22.TabIndex = 31
         Me.Button22.Text = "Cancel"
         Me.Button22.UseVisualStyleBackColor = True
@@ -367,9 +367,9 @@ Partial Class MercuryPay2
         '
         'PictureBox2
         '
-        Me.PictureBox2.Location = New System.Drawing.Point(437, 297)
+        Me.PictureBox2.Location = New System.Drawing.Point(372, 297)
         Me.PictureBox2.Name = "PictureBox2"
-        Me.PictureBox2.Size = New System.Drawing.Size(80, 17)
+        Me.PictureBox2.Size = New System.Drawing.Size(68, 17)
         Me.PictureBox2.TabIndex = 33
         '
         'grpDataUS
@@ -394,7 +394,7 @@ Partial Class MercuryPay2
         Me.grpDataUS.Controls.Add(Me.Label15)
         Me.grpDataUS.Controls.Add(Me.TextBox5)
         Me.grpDataUS.Controls.Add(Me.Button3)
-        Me.grpDataUS.Location = New System.Drawing.Point(545, 8)
+        Me.grpDataUS.Location = New System.Drawing.Point(460, 8)
         Me.grpDataUS.Name = "grpDataUS"
         Me.grpDataUS.Size = New System.Drawing.Size(330, 300)
         Me.grpDataUS.TabIndex = 34
@@ -556,7 +556,7 @@ Partial Class MercuryPay2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(887, 320)
+        Me.ClientSize = New System.Drawing.Size(802, 320)
         Me.Controls.Add(Me.grpDataUS)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.LinkLabel2)
