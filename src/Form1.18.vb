@@ -31,7 +31,7 @@ Partial Friend Class Form1
     Private Sub ExecuteUpgradeDB2341()
 
         Dim cn As SQLiteConnection
-        cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=pm321")
+        cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
 
         'upgrade Setup Table
 
@@ -97,7 +97,7 @@ Partial Friend Class Form1
     Private Sub ExecuteUpgradeDB2341Local()
 
         Dim cn As SQLiteConnection
-        cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
 
         'upgrade Setup Table
 
@@ -150,7 +150,7 @@ Partial Friend Class Form1
     ''' </summary>
     Private Sub ExecuteUpgradeDB2342()
         Dim cn As SQLiteConnection
-        cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=pm321")
+        cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
 
         ' ConnectTimeout, RepsonseTimeout and COMPort are text columns, so their defaults read
         ' back as strings such as '5' and '60'.
@@ -181,7 +181,7 @@ Partial Friend Class Form1
     ''' </summary>
     Private Sub ExecuteUpgradeDB2342Local()
         Dim cn As SQLiteConnection
-        cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        cn = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
 
         Dim cmd1 As New SQLiteCommand("CREATE TABLE MercuryPay (UserID text NOT NULL DEFAULT 'none', Password text NOT NULL DEFAULT 'none', MerchantID text NOT NULL DEFAULT 'none', SecureDevice text NOT NULL DEFAULT 'none', PADType text NOT NULL DEFAULT 'none', COMPort text NOT NULL DEFAULT '0', NETePayHost text NOT NULL DEFAULT 'none', GIFTePayHost text NOT NULL DEFAULT 'none', ConnectTimeout text NOT NULL DEFAULT '5', RepsonseTimeout text NOT NULL DEFAULT '60', ShowDialogs logical NOT NULL DEFAULT '0', KeyedTransaction logical NOT NULL DEFAULT '0')", cn)
 
@@ -211,7 +211,7 @@ Partial Friend Class Form1
     ''' </summary>
     Private Sub ExecuteUpgradeDB2344()
         Dim cn As SQLiteConnection
-        cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=pm321")
+        cn = New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
 
         ' The composite key allows one Qty row per item and pair of variations. Inserting the same
         ' ItemID, Variation1 and Variation2 twice violates it.

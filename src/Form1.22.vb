@@ -19,7 +19,7 @@ Partial Friend Class Form1
     ''' share one connection, and each one runs inside its own Try with an empty Catch.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2347()
-        Dim conn As New SQLiteConnection("Data Source=" & dbpath & ";Password=<db-password>")
+        Dim conn As New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
 
         ' Both quick-button tables start empty here and are filled from the old layout tables
         ' after the schema steps. IdentityColumn is AUTOINCREMENT, so its values follow insert

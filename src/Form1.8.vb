@@ -260,23 +260,23 @@ Partial Friend Class Form1
         Catch ex As Exception
             If Err.Number = 5 Then
 
-                ' On error number 5 the connection string is assumed to end in a 14-character
+                ' On error number 5 the connection string is assumed to end in a 25-character
                 ' password clause, the same length as the one appended below. It is cut off, the
                 ' file is opened without a password, the password is set, and the connection is
                 ' reopened with the clause restored. Any other error falls through, and CN stays
                 ' unopened.
-                SQLConnectionString = Strings.Left(SQLConnectionString, Len(SQLConnectionString) - 14)
+                SQLConnectionString = Strings.Left(SQLConnectionString, Len(SQLConnectionString) - 25)
 
                 CN = New SQLiteConnection(SQLConnectionString)
                 cmd = New SQLiteCommand(SqlCommandString, CN)
 
                 CN.Open()
 
-                CN.ChangePassword("XXXXX")
+                CN.ChangePassword("YOUR_DB_PASSWORD")
 
                 CN.Close()
 
-                SQLConnectionString = SQLConnectionString + "Password=XXXXX"
+                SQLConnectionString = SQLConnectionString + "Password=YOUR_DB_PASSWORD"
 
                 CN = New SQLiteConnection(SQLConnectionString)
                 cmd = New SQLiteCommand(SqlCommandString, CN)
@@ -565,18 +565,18 @@ Partial Friend Class Form1
 
                     ' This is the same password retry as in the first settings read. The shortened
                     ' SQLConnectionString is kept for every later connection in this routine.
-                    SQLConnectionString = Strings.Left(SQLConnectionString, Len(SQLConnectionString) - 14)
+                    SQLConnectionString = Strings.Left(SQLConnectionString, Len(SQLConnectionString) - 25)
 
                     CN4 = New SQLiteConnection(SQLConnectionString)
                     cmd = New SQLiteCommand(SqlCommandString, CN4)
 
                     CN4.Open()
 
-                    CN4.ChangePassword("XXXXX")
+                    CN4.ChangePassword("YOUR_DB_PASSWORD")
 
                     CN4.Close()
 
-                    SQLConnectionString = SQLConnectionString + "Password=XXXXX"
+                    SQLConnectionString = SQLConnectionString + "Password=YOUR_DB_PASSWORD"
 
                     CN4 = New SQLiteConnection(SQLConnectionString)
 

@@ -119,7 +119,7 @@ Partial Friend Class Form13
                         End If
                     Next anothercounter
 
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     Dim SQLConnection As New SQLiteConnection(SQLConnectionString)
                     Dim SQLCommand As SQLiteCommand
                     ' DateAndTime joins the first 10 characters of Date with Time from its 12th
@@ -241,7 +241,7 @@ Partial Friend Class Form13
                         nontaxtotals = 0
                         tax1 = 0
                         tax2 = 0
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                         Dim SQLConnection1 As New SQLiteConnection(SQLConnectionString)
                         Dim SQLCommand1 As SQLiteCommand
                         ' [cross] is bracketed because CROSS is an SQL keyword. The query returns
@@ -673,7 +673,7 @@ Partial Friend Class Form13
 
                     ' We will list all refunds in the table for which invoiceid's are not in this report
 
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     Dim SQLConnection12 As New SQLiteConnection(SQLConnectionString)
                     Dim SQLCommand12 As SQLiteCommand
                     ' Refunds are filtered by whole days from the date boxes only. The time

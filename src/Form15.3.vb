@@ -27,7 +27,7 @@ Partial Class Form15
             ' comparison, and when the test fails nothing is searched and no message appears.
             If Text1.Text <> "" And IsNumeric(Trim(Text1.Text)) Then
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 Dim dbConnection As New SQLite.SQLiteConnection(SQLConnectionString)
                 ' Joining all four tables gives one row per line item, so an invoice returns
                 ' nothing if its lines no longer join to inventory or customer. The header fields
@@ -111,7 +111,7 @@ Partial Class Form15
 
                 ' SQLConnectionString is a shared field. It is set again here so the line-item
                 ' query opens dbpath whatever it held after the refund check.
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 dbConnection = New SQLite.SQLiteConnection(SQLConnectionString)
                 dbCommand = New SQLite.SQLiteCommand("select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2,[cross].Serial as Serial from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @Text1 order by [cross].lineid ", dbConnection)
                 dbCommand.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
@@ -172,7 +172,7 @@ Partial Class Form15
 
             If Text1.Text <> "" And IsNumeric(Trim(Text1.Text)) Then
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 Dim dbConnection As New SQLite.SQLiteConnection(SQLConnectionString)
                 Dim dbCommand As New SQLite.SQLiteCommand("select customer.email as email, customer.home as home, customer.fname as fname, customer.lname as lname, customer.customerid as customerid, invoice.locationorsource as location,invoice.payment as Payment ,invoice.register as register, invoice.salesperson as salesperson, invoice.[Time] as time1, invoice.invoiceid as invoiceid,invoice.[Date] as Date1 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @Text1 order by [cross].lineid ", dbConnection)
                 dbCommand.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
@@ -269,7 +269,7 @@ Partial Class Form15
                 rdr.Close()
                 dbConnection.Close()
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 dbConnection = New SQLite.SQLiteConnection(SQLConnectionString)
                 dbCommand = New SQLite.SQLiteCommand("select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2,[cross].Serial as Serial from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @Text1 order by [cross].lineid ", dbConnection)
                 dbCommand.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
@@ -324,7 +324,7 @@ Partial Class Form15
             If Text1.Text <> "" Then
                 Dim CriteriaString As String = Text1.Text
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 Dim dbConnection As New SQLite.SQLiteConnection(SQLConnectionString)
                 ' This returns one row per line item across all of the customer's invoices,
                 ' ordered by invoice and line, and the header text boxes are not filled in this
@@ -387,7 +387,7 @@ Partial Class Form15
             If Text1.Text <> "" Then
 
 
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 Dim dbConnection As New SQLite.SQLiteConnection(SQLConnectionString)
                 Dim dbCommand As New SQLite.SQLiteCommand("select customer.email as email, customer.home as home, customer.fname as fname, customer.lname as lname, [cross].customerid as customerid, invoice.locationorsource as location,invoice.payment as Payment, invoice.register as register, invoice.salesperson as salesperson, invoice.[Time] as time1, [cross].invoiceid as invoiceid,invoice.[Date] as Date1, [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2,[cross].Serial as Serial FROM invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and customer.home = @Text1 order by invoice.invoiceid, [cross].lineid", dbConnection)
                 ' The phone text is neither trimmed nor reformatted, so it must match the stored
@@ -488,7 +488,7 @@ Partial Class Form15
                 dbConnection.Close()
 
                 If CustID <> 0 Then
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     dbConnection = New SQLite.SQLiteConnection(SQLConnectionString)
                     ' The customer comes from the id found above, applied to both customer and
                     ' [cross] rather than joining the two tables.
@@ -572,7 +572,7 @@ Partial Class Form15
                 ' flag is set only inside the read loop, so it stays False when no serial matched.
                 If flag = True Then
 
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     dbConnection = New SQLite.SQLiteConnection(SQLConnectionString)
                     dbCommand = New SQLite.SQLiteCommand("select customer.email as email, customer.home as home, customer.fname as fname, customer.lname as lname, customer.customerid as customerid, invoice.locationorsource as location,invoice.payment as Payment ,invoice.register as register, invoice.salesperson as salesperson, invoice.[Time] as time1, invoice.invoiceid as invoiceid,invoice.[Date] as Date1 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @Text1 order by [cross].lineid ", dbConnection)
                     dbCommand.Parameters.AddWithValue("@Text1", Trim(Text1.Text))
@@ -610,7 +610,7 @@ Partial Class Form15
                     rdr.Close()
                     dbConnection.Close()
 
-                    SQLConnectionString = "Data Source=" & dbpath & ";Password=pm321"
+                    SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     dbConnection = New SQLite.SQLiteConnection(SQLConnectionString)
                     dbCommand = New SQLite.SQLiteCommand("select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2,[cross].Serial as Serial from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @Text1 order by [cross].lineid ", dbConnection)
                     dbCommand.Parameters.AddWithValue("@Text1", Trim(Text1.Text))

@@ -69,7 +69,7 @@ Partial Friend Class Form15
                             .Image8.Visible = False
                         End If
                         .List1.BeginUpdate() : .List2.BeginUpdate() : .List3.BeginUpdate() : .List4.BeginUpdate() : .List5.BeginUpdate() : .List7.BeginUpdate() : .List8.BeginUpdate()
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                         SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
                         SQLcn1 = New SQLite.SQLiteConnection(SQLConnectionString) 'open database
                         SQLcm1 = New SQLite.SQLiteCommand(SqlCommandString, SQLcn1)
@@ -84,7 +84,7 @@ Partial Friend Class Form15
                         SQLDR1.Close()
                         SQLcn1.Close()
                         QtyTotal = 0
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                         SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
                         SQLcn1 = New SQLite.SQLiteConnection(SQLConnectionString) 'open database
                         SQLcm1 = New SQLite.SQLiteCommand(SqlCommandString, SQLcn1)

@@ -492,7 +492,7 @@ Friend Class Form20
 
             '********Populate arrays
 
-            SQLConnectionString = "Data Source=" & dbpath & ";Password=" & "<DB_PASSWORD>"
+            SQLConnectionString = "Data Source=" & dbpath & ";Password=" & "YOUR_DB_PASSWORD"
             ' This overwrites the shared SqlCommandString, so any later user of it has to set it
             ' again. The query joins invoices to their sold lines, inventory and salesperson,
             ' ordered by invoice date.

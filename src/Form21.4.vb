@@ -223,7 +223,7 @@ Partial Friend Class Form21
 			' call from running another lookup.
 			AutoComplete = False
 			If Not Trim(Text13.Text) = "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
 				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE State LIKE @Text13 ORDER BY State", acn)
 				' A prefix search: SQLite LIKE ignores case for ASCII letters, and ORDER BY makes
@@ -279,7 +279,7 @@ Partial Friend Class Form21
 		If AutoComplete = True Then
 			AutoComplete = False
 			If Not Trim(Text14.Text) = "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
 				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Same prefix suggestion as for the state, using the zip column.
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip", acn)
@@ -330,7 +330,7 @@ Partial Friend Class Form21
 		If AutoComplete = True Then
 			AutoComplete = False
 			If Not Trim(Text15.Text) = "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
 				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Same prefix suggestion as for the state, using the country column.
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country", acn)
@@ -378,7 +378,7 @@ Partial Friend Class Form21
 		If AutoComplete = True Then
 			AutoComplete = False
 			If Not Trim(Text2.Text) = "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
 				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Rows whose last name is "none" are never offered as a suggestion.
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname", acn)

@@ -270,7 +270,7 @@ Partial Friend Class Form21
             If Trim(Text3.Text) <> "" Then
 
                 SQLConnectionString = "Data Source=" & dbpath & _
-                                      ";Password=<DB_PASSWORD>"
+                                      ";Password=YOUR_DB_PASSWORD"
 
 
                 sqlConnection1 = New SQLiteConnection(SQLConnectionString)

@@ -88,7 +88,7 @@ Partial Friend Class Form21
 		If AutoComplete = True Then
 			AutoComplete = False
 			If Trim(Text8.Text) <> "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
 				Dim cn1 As New SQLite.SQLiteConnection(SQLConnectionString)
 				Dim Cmd1 = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE city LIKE @Text8 ORDER BY city", cn1)
 				' A prefix match, so every returned city begins with the typed text and MaxLength

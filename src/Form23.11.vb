@@ -24,7 +24,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         ' With an empty source table the loop runs zero times, but the delete, status text and
@@ -82,7 +82,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         Do While myreader.Read()
@@ -127,7 +127,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         ' This runs before the loop, so only the rows read from pm.pos remain afterwards. If the
@@ -189,7 +189,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         ' The target must be cleared before the inserts start. Clearing it afterwards would also
@@ -236,7 +236,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         Do While myreader.Read()
@@ -280,7 +280,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         Do While myreader.Read()
@@ -326,7 +326,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         Do While myreader.Read()
@@ -364,7 +364,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         Do While myreader.Read()
@@ -406,7 +406,7 @@ Partial Class Form23
         myreader = cmdselect.ExecuteReader()
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
-        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD_PLACEHOLDER")
+        Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connpos.Open()
 
         ' This clears the target, the same as for cashbalance and mainsubmenubuttons, so a second

@@ -25,7 +25,7 @@ Partial Friend Class Form23
         ContentReader = myCommand.ExecuteReader
         ' The target is PM.db3 in the same folder. Each step opens and closes its own SQLite
         ' connection.
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' setup3 is emptied in the new database before copying, so running this step again
         ' replaces its rows rather than adding to them.
@@ -77,7 +77,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         ' Unlike setup3, Coupons and AppointmentsSetup, this table is not emptied in the new
         ' database first. Copied rows are added to whatever ChargeItPro already holds there.
         cn.Open()
@@ -111,7 +111,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' No DELETE is run on the SQLite side before this loop, so rows are appended to any
         ' already present.
@@ -140,7 +140,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' Appends to CouponDate in the new database. A second run would add the same rows again
         ' unless the table was emptied some other way.
@@ -169,7 +169,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' Appends to CouponDay in the new database, with nothing cleared beforehand.
         While ContentReader.Read
@@ -197,7 +197,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' Appends to CouponItem in the new database, with nothing cleared beforehand.
         While ContentReader.Read
@@ -225,7 +225,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         While ContentReader.Read
             ' lineNo is bracketed so it is read as a column name. All ten columns are copied as
@@ -262,7 +262,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' Coupons is emptied in the new database before copying, so this table ends up holding
         ' only what the Access table holds.
@@ -297,7 +297,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' Appends to CouponTime in the new database, with nothing cleared beforehand.
         While ContentReader.Read
@@ -325,7 +325,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' Appends to Packages in the new database, with nothing cleared beforehand.
         While ContentReader.Read
@@ -357,7 +357,7 @@ Partial Friend Class Form23
         Dim ContentReader As System.Data.OleDb.OleDbDataReader
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
-        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=pm321")
+        Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         cn.Open()
         ' AppointmentsSetup is emptied in the new database first, so only the rows copied from
         ' Access remain there.

@@ -21,7 +21,7 @@ Partial Class Form23
         Dim t As ADODB.Recordset
         Dim dbver As String
 
-        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=<db-password>")
+        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Setup", connection)
         connection.Open()
         Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
@@ -122,7 +122,7 @@ Partial Class Form23
         Dim rs As New ADODB.Recordset
         Dim t As ADODB.Recordset
 
-        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=<db-password>")
+        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Supplier", connection)
         connection.Open()
         Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
@@ -187,7 +187,7 @@ Partial Class Form23
         Dim connection As System.Data.SQLite.SQLiteConnection
         Dim rs As New ADODB.Recordset
         Dim t As ADODB.Recordset
-        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=<db-password>")
+        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM setup3", connection)
         connection.Open()
         Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
@@ -247,7 +247,7 @@ Partial Class Form23
         Dim connection As System.Data.SQLite.SQLiteConnection
         Dim rs As New ADODB.Recordset
         Dim t As ADODB.Recordset
-        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=<db-password>")
+        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM setup2", connection)
         connection.Open()
         Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
@@ -300,7 +300,7 @@ Partial Class Form23
         Dim connection As System.Data.SQLite.SQLiteConnection
         Dim rs As New ADODB.Recordset
         Dim t As ADODB.Recordset
-        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=<db-password>")
+        connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM accounting", connection)
         connection.Open()
         Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()

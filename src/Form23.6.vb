@@ -18,7 +18,7 @@ Partial Friend Class Form23
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim sqliteselect As New SQLiteCommand("SELECT * FROM Setup", PMsqlite)
         Dim sqliteselectv As SQLiteDataReader
         Dim sqlitedelete As SQLiteCommand
@@ -107,7 +107,7 @@ Partial Friend Class Form23
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
 
         While pmsdfv.Read
@@ -143,7 +143,7 @@ Partial Friend Class Form23
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
 
         While pmsdfv.Read
@@ -191,7 +191,7 @@ Partial Friend Class Form23
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
 
         While pmsdfv.Read
@@ -220,7 +220,7 @@ Partial Friend Class Form23
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
         While pmsdfv.Read
             ' Rows are added to the existing Markup table without clearing it first.
@@ -248,7 +248,7 @@ Partial Friend Class Form23
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         ' The new Customer table is cleared before copying, so after this step it holds only
         ' customers from the old file.
         Dim sqlitedelete As New SQLiteCommand("DELETE FROM Customer", PMsqlite)

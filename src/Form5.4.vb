@@ -281,7 +281,7 @@ Partial Friend Class Form5
             ' the flag off that nested call does no lookup.
             AutoComplete = False
             If Not Trim(Text1.Text) = "" Then
-                SQLconnectionstring = "Data Source=" & dbpath & ";Password=<password>"
+                SQLconnectionstring = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 SQLcnn = New SQLiteConnection(SQLconnectionstring)
                 ' Rows whose first name is BUSINESS or none are left out, so those marker values
                 ' are never suggested.

@@ -251,7 +251,7 @@ Partial Friend Class Form5
             ' TextChanged again, and that nested call must skip the lookup.
             AutoComplete = False
             If Trim(Text3.Text) <> "" Then
-                SQLConnectionString = "Data Source=" & dbpath & ";Password=" & "DB_PASSWORD_PLACEHOLDER"
+                SQLConnectionString = "Data Source=" & dbpath & ";Password=" & "YOUR_DB_PASSWORD"
                 Dim SQLConnect As New SQLiteConnection(SQLConnectionString)
                 ' The prefix match is sorted, so the suggestion is always the lowest-sorting home
                 ' number that starts with the typed text.

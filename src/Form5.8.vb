@@ -104,7 +104,7 @@ Partial Friend Class Form5
             AutoComplete = False
             Cont = (Trim(Text8.Text) <> "")
             If Cont = True Then
-                SQLConnectionString = "Data Source=" + dbpath + ";Password=YOUR_DATABASE_PASSWORD"
+                SQLConnectionString = "Data Source=" + dbpath + ";Password=YOUR_DB_PASSWORD"
                 Dim sqlconn As New SQLiteConnection(SQLConnectionString)
                 Dim cmd As SQLiteCommand = New SQLiteCommand("SELECT * FROM Customer WHERE city LIKE @Text8 ORDER BY city", sqlconn)
                 ' Prefix match; with ORDER BY city the first alphabetical city wins.
