@@ -250,6 +250,7 @@ Partial Friend Class Form1
         Text7.Text = "1"
         itemno = 0
 
+        CreateDatabase(Application.StartupPath & "\PM.db3")
         OpenSetup()
 
         CN = New SQLiteConnection(SQLConnectionString)
@@ -364,6 +365,8 @@ Partial Friend Class Form1
             End If
 
         End If
+
+        CreateDatabase(dbpath)
 
         Hpm = drv.Row.Item("horizontalreceiptmargin")
 

@@ -321,6 +321,21 @@ Err:
 
 
     End Sub
+
+    ''' <summary>
+    ''' Makes a new database file when DatabaseFile does not exist: it runs PM.sql, which ships
+    ''' beside PM.exe and holds every table and the first rows, with the password of the Open*
+    ''' routines.
+    ''' </summary>
+    Public Sub CreateDatabase(ByVal DatabaseFile As String)
+        If FExists(DatabaseFile) = False Then
+            Dim conn As New SQLite.SQLiteConnection("Data Source=" & DatabaseFile & ";Password=YOUR_DB_PASSWORD")
+            Dim command As New SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(Application.StartupPath, "PM.sql")), conn)
+            conn.Open()
+            command.ExecuteNonQuery()
+            conn.Close()
+        End If
+    End Sub
     Public Sub OpenSetup2()
         SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
         SqlCommandString = "SELECT * FROM Setup2"
