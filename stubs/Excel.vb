@@ -241,9 +241,9 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
 
         Friend Function GetFormula(ByVal row As Integer, ByVal column As Integer) As String
-            Dim formula As String = ""
-            Formulas.TryGetValue(New Point(column, row), formula)
-            Return formula
+            Dim formula As String = Nothing
+            If Formulas.TryGetValue(New Point(column, row), formula) Then Return formula
+            Return ""
         End Function
 
         ' Widest text of the column, in characters, never below the standard width.
@@ -264,8 +264,8 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Function LeftOf(ByVal column As Integer) As Double
             Dim total As Double = 0
             For c As Integer = 1 To column - 1
-                Dim width As Double = StandardWidth
-                widths.TryGetValue(c, width)
+                Dim width As Double
+                If Not widths.TryGetValue(c, width) Then width = StandardWidth
                 total += width * PointsPerCharacter
             Next
             Return total

@@ -70,7 +70,7 @@ Namespace SIM
                 resultCode = "0"
                 authCode = StandIn.TestCard.NextAuthCode()
                 reference = StandIn.TestCard.NextReference()
-                troutDResult = If(Action = Command.CreditVoid, TroutD, reference)
+                troutDResult = If(Action = Command.CreditVoid, TroutD, StandIn.TestCard.NextReference())
                 responseText = "APPROVED " & authCode
             Else
                 result = "NOT CAPTURED"

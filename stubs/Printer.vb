@@ -112,13 +112,16 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             End Get
         End Property
 
-        ' PrintableArea is in hundredths of an inch; a twip is 1/1440 inch.
+        ' PrintableArea is in hundredths of an inch; a twip is 1/1440 inch. Mono reports no
+        ' printable area and no hard margins, so there the whole paper is printable.
         Private ReadOnly Property Area As RectangleF
             Get
                 If printableArea.IsEmpty Then
                     Dim settings As New PrinterSettings()
                     If printerName <> "" Then settings.PrinterName = printerName
-                    printableArea = settings.DefaultPageSettings.PrintableArea
+                    Dim page As PageSettings = settings.DefaultPageSettings
+                    printableArea = page.PrintableArea
+                    If printableArea.IsEmpty Then printableArea = New RectangleF(0, 0, page.PaperSize.Width, page.PaperSize.Height)
                 End If
                 Return printableArea
             End Get
@@ -199,8 +202,10 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             End Get
         End Property
 
+        ' An index past the end is "subscript out of range" (Err.Number 9), as callers expect.
         Default Public ReadOnly Property Item(ByVal index As Integer) As Printer
             Get
+                If index < 0 OrElse index >= Count Then Throw New IndexOutOfRangeException()
                 Return New Printer(PrinterSettings.InstalledPrinters(index))
             End Get
         End Property
