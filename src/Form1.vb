@@ -70,7 +70,7 @@ Partial Class Form1
     ''' Short holds -32768 to 32767. Overflow is checked by default, so going past that range raises
     ''' OverflowException rather than wrapping.
     ''' </summary>
-    Private k As Short
+    Friend k As Short
     Private mainMenuNum As Short
     Private MainSubMenu As String
     ''' <summary>
