@@ -134,7 +134,7 @@ Partial Friend Class Form21
 		If Trim(Text8.Text) <> "" Then
 			' Delete, Backspace or Escape stop the next completion, otherwise the removed
 			' suggestion would come straight back. TextChanged turns it on again afterwards.
-			If (KeyAscii = 127) Or (KeyAscii = vbKeyBack) Or (KeyAscii = vbKeyEscape) Then AutoComplete = False
+			If (KeyAscii = 127) Or (KeyAscii = Keys.Back) Or (KeyAscii = Keys.Escape) Then AutoComplete = False
 		Else
 		End If
 		eventArgs.KeyChar = Chr(KeyAscii)
