@@ -133,7 +133,7 @@ Partial Friend Class Form13
 
         End If
     End Sub
-    Private Sub Form13_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Form13_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' The form is shown before loading data, so it appears while the queries run.
         Me.Show()
         Activate()
@@ -227,15 +227,15 @@ Partial Friend Class Form13
             current_index = new_index
         End If
     End Sub
-    Private Sub List1_Click(sender As Object, e As EventArgs)
+    Private Sub List1_Click(sender As Object, e As EventArgs) Handles List1.Click
         List2.SelectedIndex() = List1.SelectedIndex()
         List3.SelectedIndex() = List1.SelectedIndex()
     End Sub
-    Private Sub List2_Click(sender As Object, e As EventArgs)
+    Private Sub List2_Click(sender As Object, e As EventArgs) Handles List2.Click
         List1.SelectedIndex() = List2.SelectedIndex()
         List3.SelectedIndex() = List2.SelectedIndex()
     End Sub
-    Private Sub List3_Click(sender As Object, e As EventArgs)
+    Private Sub List3_Click(sender As Object, e As EventArgs) Handles List3.Click
         List2.SelectedIndex() = List3.SelectedIndex()
         List1.SelectedIndex() = List3.SelectedIndex()
     End Sub
