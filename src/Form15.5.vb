@@ -25,14 +25,14 @@ Flight = 0.04
 		Form1.Show()
 		Form1.Activate()
 End Sub
-Private Sub DataGrid1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub DataGrid1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DataGridView1.Enter
 		DataGrid1SetFocus = True
 End Sub
 ''' <summary>
 ''' The form is centred and shown before Text1.Focus, because Focus does nothing on a control that
 ''' is not yet visible.
 ''' </summary>
-Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		CenterForm(Me)
 
 		Me.Show()
@@ -45,7 +45,7 @@ Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As S
 	''' the other four, so only one option ever looks chosen. A new option must be added to every
 	''' handler.
 	''' </summary>
-	Private Sub ImgUnOpt1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt1.Click
 	
 		ImgOpt1.Visible = True
 		ImgUnOpt1.Visible = False
@@ -59,7 +59,7 @@ Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As S
 		ImgUnOpt5.Visible = True
 	End Sub
 	
-	Private Sub ImgUnOpt2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt2.Click
 	
 		ImgOpt2.Visible = True
 		ImgUnOpt2.Visible = False
@@ -75,7 +75,7 @@ Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As S
 		ImgUnOpt5.Visible = True
 	End Sub
 	
-	Private Sub ImgUnOpt3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt3.Click
 	
 		ImgOpt3.Visible = True
 		ImgUnOpt3.Visible = False
@@ -91,7 +91,7 @@ Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As S
 		ImgUnOpt5.Visible = True
 	End Sub
 	
-	Private Sub ImgUnOpt4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt4.Click
 	
 		ImgOpt4.Visible = True
 		ImgUnOpt4.Visible = False
@@ -122,7 +122,7 @@ Private Sub Form15_Load(ByVal eventSender As System.Object, ByVal eventArgs As S
 		
 	End Sub
 	
-	Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		' Enter (13) submits only when the trimmed text is not blank, so whitespace alone does
 		' nothing.

@@ -19,6 +19,20 @@ Partial Class Form15
 	Private warranty As Single
 	Private specialorder As String
 	Private a As Short
+	' Receipt printing state shared by Button19_Click and PrintDocument1_PrintPage: the line being
+	' printed, the tax-rate groups (rate, rate 2, summed price per row of TaxArray) and loop counters.
+	Private line As Integer
+	Private l As Short
+	Private m As Short
+	Private foundtax As Boolean
+	Private endoffile As Boolean
+	Private TaxArray(,) As String
+	Private itemdescription As String
+	Private salesperson1 As String
+	Private countx As Short
+	Private no As Short
+	' The rows found by the last search.
+	Private tbl As DataTable
 	Public WithEvents Text4 As System.Windows.Forms.TextBox
 
 	Private Sub PrintDocument1_QueryPageSettings(sender As Object, e As System.Drawing.Printing.QueryPageSettingsEventArgs) Handles PrintDocument1.QueryPageSettings

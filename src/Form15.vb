@@ -255,7 +255,7 @@ Partial Friend Class Form15
                     ' A numeric setting is an index into the installed printers list, and an index
                     ' outside that list throws. Any other value keeps the document's current
                     ' printer.
-                    If IsNumeric(ReceiptPrinterData) = True Then PrintDocument1.PrinterSettings.PrinterName = Printing.PrinterSettings.InstalledPrinters(CInt(Val(ReceiptPrinterData)))
+                    If IsNumeric(ReceiptPrinterData) = True Then PrintDocument1.PrinterSettings.PrinterName = System.Drawing.Printing.PrinterSettings.InstalledPrinters(CInt(Val(ReceiptPrinterData)))
                     Dim pmgs2 As New Printing.PageSettings
                     With pmgs2
                         .Margins.Left = 0 : .Margins.Right = 0 : .Margins.Top = 0 : .Margins.Bottom = 0 : .Landscape = False
