@@ -19,6 +19,12 @@ Partial Friend Class Form22
     Dim oColumnLefts() As Integer
     Dim oColumnWidths() As Integer
     Dim oColumnTypes() As Object
+    ' Page state of the grid print (BeginPrint, PrintPage, DrawFooter), as in Form18.
+    Dim NewPage As Boolean
+    Dim nPageNo As Short
+    Dim ToPage As String
+    Dim nTotalWidth As Short
+    Private oStringFormat As StringFormat
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
 
@@ -326,6 +332,138 @@ Partial Friend Class Form22
         PrintDocument1.Print()
         SharePrinter.Printer.EndDoc()
 
+    End Sub
+
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        Dim oColumn As DataGridViewColumn
+        oStringFormat = New StringFormat
+        oStringFormat.Alignment = StringAlignment.Near
+        oStringFormat.LineAlignment = StringAlignment.Center
+        oStringFormat.Trimming = StringTrimming.EllipsisCharacter
+        ' The time (or date) labels are the row headers, so their width is the first printed
+        ' column; PrintPage scales every column by its share of this total.
+        nTotalWidth = DataGridView1.RowHeadersWidth
+        For Each oColumn In DataGridView1.Columns
+            If oColumn.Visible = True Then nTotalWidth = nTotalWidth + oColumn.Width
+        Next
+        nPageNo = 1
+        NewPage = True
+        nRowPos = 0
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim oColumn As DataGridViewColumn
+        Dim oRow As DataGridViewRow
+        Dim oCell As DataGridViewCell
+        Dim nTop As Integer = e.MarginBounds.Top
+        Dim nLeft As Integer = e.MarginBounds.Left
+        Dim c As Short
+        Dim nWidth As Integer
+        Dim nHeight As Integer
+        Dim sValue As String
+        ' Kept from page 1, like the column arrays that Button19_Click sized.
+        Static h As Short
+
+        If nPageNo = 1 Then
+            ' Slot 0 of the arrays is the row header column; the visible grid columns follow.
+            nWidth = CInt(Floor(DataGridView1.RowHeadersWidth * (e.MarginBounds.Width / nTotalWidth)))
+            oColumnLefts(0) = nLeft
+            oColumnWidths(0) = nWidth
+            oColumnTypes(0) = GetType(DataGridViewRowHeaderCell)
+            nLeft += nWidth
+            c = 1
+            h = 0
+            For Each oColumn In DataGridView1.Columns
+                If oColumn.Visible = True Then
+                    nWidth = CInt(Floor(oColumn.Width * (e.MarginBounds.Width / nTotalWidth)))
+                    ' The tallest header (an employee name may wrap) sets the header height.
+                    h = Max(h, CShort(e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height) + 11)
+                    oColumnLefts(c) = nLeft
+                    oColumnWidths(c) = nWidth
+                    oColumnTypes(c) = oColumn.GetType
+                    nLeft += nWidth
+                    c += 1
+                End If
+            Next
+        End If
+        ' The grid has no new-row placeholder, so every row is printed.
+        Do While nRowPos < DataGridView1.Rows.Count
+            oRow = DataGridView1.Rows(nRowPos)
+            ' A row keeps the height it has on screen when that is taller (appointments with
+            ' several lines of text).
+            nHeight = Max(CInt(h), oRow.Height)
+
+            ' The header row opens each page; a later row that would cross the bottom margin ends
+            ' the page and is printed first on the next one.
+            If NewPage Then
+                nTop = e.MarginBounds.Top
+                e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(0), nTop, oColumnWidths(0), h))
+                e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(0), nTop, oColumnWidths(0), h))
+                c = 1
+                For Each oColumn In DataGridView1.Columns
+                    If oColumn.Visible = True Then
+                        e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), h))
+                        e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), h))
+                        e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(c), nTop, oColumnWidths(c), h), oStringFormat)
+                        c += 1
+                    End If
+                Next
+                NewPage = False
+                nTop += h
+            ElseIf nTop + nHeight >= e.MarginBounds.Height + e.MarginBounds.Top Then
+                DrawFooter(e, nRowPos)
+                NewPage = True
+                nPageNo = nPageNo + 1
+                e.HasMorePages = True
+                Exit Sub
+            End If
+
+            ' Row header: the time of the slot, or the date in the week and month views.
+            If oRow.HeaderCell.Value Is Nothing Then sValue = "" Else sValue = oRow.HeaderCell.Value.ToString
+            e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(0), nTop, oColumnWidths(0), nHeight))
+            e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(0), nTop, oColumnWidths(0), nHeight))
+            e.Graphics.DrawString(sValue, DataGridView1.Font, Brushes.Black, New RectangleF(oColumnLefts(0), nTop, oColumnWidths(0), nHeight), oStringFormat)
+
+            c = 1
+            For Each oCell In oRow.Cells
+                If oCell.Visible = True Then
+                    If oCell.Value Is Nothing OrElse oCell.Value Is System.DBNull.Value Then
+                        sValue = ""
+                    Else
+                        sValue = oCell.Value.ToString
+                    End If
+                    ' Booked slots carry their own back colour; it is printed so an
+                    ' appointment's whole time span shows on paper.
+                    If Not oCell.Style.BackColor.IsEmpty Then e.Graphics.FillRectangle(New SolidBrush(oCell.Style.BackColor), New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), nHeight))
+                    If oColumnTypes(c) Is GetType(DataGridViewTextBoxColumn) Then
+                        e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, Brushes.Black, New RectangleF(oColumnLefts(c), nTop, oColumnWidths(c), nHeight), oStringFormat)
+                    End If
+                    e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), nHeight))
+                    c += 1
+                End If
+            Next
+            nTop += nHeight
+            nRowPos = nRowPos + 1
+        Loop
+
+        DrawFooter(e, nRowPos)
+
+        e.HasMorePages = False
+    End Sub
+
+    Private Sub DrawFooter(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal RowsPerPage As Integer)
+        Dim sPageNo As String
+
+        ' The page total is worked out on page 1 from the rows that fitted on it.
+        If nPageNo = 1 Then
+            ToPage = Ceiling(DataGridView1.Rows.Count / Max(RowsPerPage, 1)).ToString
+        End If
+
+        sPageNo = nPageNo.ToString & " of " & ToPage
+
+        ' The date and time go at the left under the margin, the page number centred below them.
+        e.Graphics.DrawString(Now.ToLongDateString & " " & Now.ToShortTimeString, DataGridView1.Font, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top + e.MarginBounds.Height + 7)
+        e.Graphics.DrawString(sPageNo, DataGridView1.Font, Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(sPageNo, DataGridView1.Font, e.MarginBounds.Width).Width) / 2, e.MarginBounds.Top + e.MarginBounds.Height + 31)
     End Sub
 
     Private Sub InitialDayGrid()

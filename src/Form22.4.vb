@@ -174,7 +174,7 @@ Partial Class Form22
         End If
     End Sub
 
-    Private Sub Form22_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form22_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' While this flag is set, ClearGrid leaves the rows alone.
         Form22Loading = True
         CenterForm(Me)

@@ -105,27 +105,27 @@ Partial Friend Class Form22
         DataGridView1.ClearSelection()
     End Sub
 
-    Private Sub ImgChk1_Click(sender As Object, e As EventArgs)
+    Private Sub ImgChk1_Click(sender As Object, e As EventArgs) Handles ImgChk1.Click
         ImgChk1.Visible = False
         ImgUnChk1.Visible = True
     End Sub
 
-    Private Sub ImgChk2_Click(sender As Object, e As EventArgs)
+    Private Sub ImgChk2_Click(sender As Object, e As EventArgs) Handles ImgChk2.Click
         ImgChk2.Visible = False
         ImgUnChk2.Visible = True
     End Sub
 
-    Private Sub ImgChk3_Click(sender As Object, e As EventArgs)
+    Private Sub ImgChk3_Click(sender As Object, e As EventArgs) Handles ImgChk3.Click
         ImgChk3.Visible = False
         ImgUnChk3.Visible = True
     End Sub
 
-    Private Sub ImgChk4_Click(sender As Object, e As EventArgs)
+    Private Sub ImgChk4_Click(sender As Object, e As EventArgs) Handles ImgChk4.Click
         ImgChk4.Visible = False
         ImgUnChk4.Visible = True
     End Sub
 
-    Private Sub ImgUnChk1_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnChk1_Click(sender As Object, e As EventArgs) Handles ImgUnChk1.Click
         ImgUnChk1.Visible = False
         ImgChk1.Visible = True
         ' Checking box 1 clears box 2, and the handler below does the reverse, so the pair acts as
@@ -134,25 +134,25 @@ Partial Friend Class Form22
         ImgChk2_Click(ImgChk2, New System.EventArgs())
     End Sub
 
-    Private Sub ImgUnChk2_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnChk2_Click(sender As Object, e As EventArgs) Handles ImgUnChk2.Click
         ImgUnChk2.Visible = False
         ImgChk2.Visible = True
         ImgChk1_Click(ImgChk1, New System.EventArgs())
     End Sub
 
-    Private Sub ImgUnChk3_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnChk3_Click(sender As Object, e As EventArgs) Handles ImgUnChk3.Click
         ImgUnChk3.Visible = False
         ImgChk3.Visible = True
         ImgChk4_Click(ImgChk4, New System.EventArgs())
     End Sub
 
-    Private Sub ImgUnChk4_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnChk4_Click(sender As Object, e As EventArgs) Handles ImgUnChk4.Click
         ImgUnChk4.Visible = False
         ImgChk4.Visible = True
         ImgChk3_Click(ImgChk3, New System.EventArgs())
     End Sub
 
-    Private Sub Label2_Click(sender As Object, e As EventArgs)
+    Private Sub Label2_Click(sender As Object, e As EventArgs) Handles Label2.Click
         ' This sets the start-date field to today; nothing is refreshed here.
         Text1.Text = Today
     End Sub
@@ -417,7 +417,7 @@ Partial Friend Class Form22
         End If
     End Sub
 
-    Private Sub ImgUnOpt1_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnOpt1_Click(sender As Object, e As EventArgs) Handles ImgUnOpt1.Click
         ImgOpt1.Visible = True
         ImgUnOpt1.Visible = False
         ImgOpt2.Visible = False
@@ -435,7 +435,7 @@ Partial Friend Class Form22
         End If
     End Sub
 
-    Private Sub ImgUnOpt2_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnOpt2_Click(sender As Object, e As EventArgs) Handles ImgUnOpt2.Click
         ImgOpt2.Visible = True
         ImgUnOpt2.Visible = False
         ImgOpt1.Visible = False
@@ -453,7 +453,7 @@ Partial Friend Class Form22
         End If
     End Sub
 
-    Private Sub ImgUnOpt3_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnOpt3_Click(sender As Object, e As EventArgs) Handles ImgUnOpt3.Click
         ImgOpt3.Visible = True
         ImgUnOpt3.Visible = False
         ImgOpt2.Visible = False
@@ -469,7 +469,7 @@ Partial Friend Class Form22
         End If
     End Sub
 
-    Private Sub ImgUnOpt4_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnOpt4_Click(sender As Object, e As EventArgs) Handles ImgUnOpt4.Click
         ImgOpt4.Visible = True
         ImgUnOpt4.Visible = False
         ImgOpt5.Visible = False
@@ -480,7 +480,7 @@ Partial Friend Class Form22
         End If
     End Sub
 
-    Private Sub ImgUnOpt5_Click(sender As Object, e As EventArgs)
+    Private Sub ImgUnOpt5_Click(sender As Object, e As EventArgs) Handles ImgUnOpt5.Click
         ImgOpt5.Visible = True
         ImgUnOpt5.Visible = False
         ImgOpt4.Visible = False

@@ -4,7 +4,7 @@ Partial Friend Class Form22
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub Text1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Text1_TextChanged(sender As Object, e As EventArgs) Handles Text1.TextChanged
         If AutoComplete Then
             ClearGrid()
 
@@ -50,7 +50,7 @@ Partial Friend Class Form22
     ''' Runs on leaving the "to date" box rather than on each keystroke, so a half-typed date is
     ''' checked once, when focus moves.
     ''' </summary>
-    Private Sub Text3_Leave(sender As Object, e As EventArgs)
+    Private Sub Text3_Leave(sender As Object, e As EventArgs) Handles Text3.Leave
         If AutoComplete Then
             ClearGrid()
 
@@ -86,7 +86,7 @@ Partial Friend Class Form22
     End Sub
 
 
-    Private Sub Text4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Text4_TextChanged(sender As Object, e As EventArgs) Handles Text4.TextChanged
         If AutoComplete Then
 
             ' Cleared before Text4.Text is changed below, so the nested TextChanged does not query
@@ -147,7 +147,7 @@ Partial Friend Class Form22
             If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
-    Private Sub Text4_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Text4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Text4.KeyPress
 
 
         Dim KeyAscii As Int16 = Asc(e.KeyChar)
@@ -170,7 +170,7 @@ Partial Friend Class Form22
     End Sub
 
 
-    Private Sub text4_Leave(sender As Object, e As EventArgs)
+    Private Sub text4_Leave(sender As Object, e As EventArgs) Handles Text4.Leave
         Dim DayCountResult As Int16
         Dim Day As String
         Dim NoteDays As Int16
@@ -262,7 +262,7 @@ Partial Friend Class Form22
     End Sub
 
 
-    Private Sub Text6_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Text6_TextChanged(sender As Object, e As EventArgs) Handles Text6.TextChanged
 
         If AutoComplete Then
 
@@ -321,7 +321,7 @@ Partial Friend Class Form22
         If AutoCompleteSetting Then AutoComplete = True
     End Sub
 
-    Private Sub Text6_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Text6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Text6.KeyPress
 
 
         Dim KeyAscii As Int16 = Asc(e.KeyChar)
@@ -343,7 +343,7 @@ Partial Friend Class Form22
     End Sub
 
 
-    Private Sub text6_Leave(sender As Object, e As EventArgs)
+    Private Sub text6_Leave(sender As Object, e As EventArgs) Handles Text6.Leave
         ' Kept off while Text4 is filled below, so the name lookup in its TextChanged does not
         ' run.
         AutoComplete = False

@@ -29,4 +29,13 @@ Partial Class Form22
         Form1.Activate()
     End Sub
 
+    ' Opens the on-screen keyboard, as Button2 does on the sales screen and the customer capture
+    ' dialog.
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Button2.Top = Button2.Top + 1
+        Pause(0.04)
+        Button2.Top = Button2.Top - 1
+        Process.Start(Application.StartupPath & "\KeyboardExecuter.exe")
+    End Sub
+
 End Class
