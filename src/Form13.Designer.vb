@@ -186,9 +186,9 @@ Partial Class Form13
         Me.Command4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Command4.ForeColor = System.Drawing.Color.White
         Me.Command4.UseVisualStyleBackColor = False
-        Me.Command4.Location = New System.Drawing.Point(426, 29)
+        Me.Command4.Location = New System.Drawing.Point(426, 27)
         Me.Command4.Name = "Command4"
-        Me.Command4.Size = New System.Drawing.Size(60, 23)
+        Me.Command4.Size = New System.Drawing.Size(60, 28)
         Me.Command4.TabIndex = 11
         Me.Command4.Text = "Add"
         '
@@ -201,9 +201,9 @@ Partial Class Form13
         Me.Command8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Command8.ForeColor = System.Drawing.Color.White
         Me.Command8.UseVisualStyleBackColor = False
-        Me.Command8.Location = New System.Drawing.Point(490, 29)
+        Me.Command8.Location = New System.Drawing.Point(490, 27)
         Me.Command8.Name = "Command8"
-        Me.Command8.Size = New System.Drawing.Size(60, 23)
+        Me.Command8.Size = New System.Drawing.Size(60, 28)
         Me.Command8.TabIndex = 12
         Me.Command8.Text = "Add All"
         '
@@ -216,9 +216,9 @@ Partial Class Form13
         Me.Command11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Command11.ForeColor = System.Drawing.Color.White
         Me.Command11.UseVisualStyleBackColor = False
-        Me.Command11.Location = New System.Drawing.Point(554, 29)
+        Me.Command11.Location = New System.Drawing.Point(554, 27)
         Me.Command11.Name = "Command11"
-        Me.Command11.Size = New System.Drawing.Size(60, 23)
+        Me.Command11.Size = New System.Drawing.Size(60, 28)
         Me.Command11.TabIndex = 13
         Me.Command11.Text = "Remove"
         '
@@ -226,9 +226,9 @@ Partial Class Form13
         '
         Me.ListBox1.FormattingEnabled = True
         Me.ListBox1.ItemHeight = 14
-        Me.ListBox1.Location = New System.Drawing.Point(300, 56)
+        Me.ListBox1.Location = New System.Drawing.Point(300, 58)
         Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(120, 56)
+        Me.ListBox1.Size = New System.Drawing.Size(120, 58)
         Me.ListBox1.TabIndex = 14
         '
         'Button3

@@ -103,7 +103,7 @@ Partial Class Form15
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label1.Location = New System.Drawing.Point(8, 6)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(280, 20)
+        Me.Label1.Size = New System.Drawing.Size(200, 20)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Input the invoice number here:"
         '
@@ -194,7 +194,7 @@ Partial Class Form15
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label2.Location = New System.Drawing.Point(28, 22)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(110, 20)
+        Me.Label2.Size = New System.Drawing.Size(100, 20)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Invoice #"
         '
@@ -203,7 +203,7 @@ Partial Class Form15
         Me.ImgOpt2.BackColor = System.Drawing.Color.SteelBlue
         Me.ImgOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ImgOpt2.Location = New System.Drawing.Point(130, 24)
+        Me.ImgOpt2.Location = New System.Drawing.Point(140, 24)
         Me.ImgOpt2.Name = "ImgOpt2"
         Me.ImgOpt2.Size = New System.Drawing.Size(16, 16)
         Me.ImgOpt2.TabIndex = 3
@@ -215,7 +215,7 @@ Partial Class Form15
         Me.ImgUnOpt2.BackColor = System.Drawing.Color.White
         Me.ImgUnOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ImgUnOpt2.Location = New System.Drawing.Point(130, 24)
+        Me.ImgUnOpt2.Location = New System.Drawing.Point(140, 24)
         Me.ImgUnOpt2.Name = "ImgUnOpt2"
         Me.ImgUnOpt2.Size = New System.Drawing.Size(16, 16)
         Me.ImgUnOpt2.TabIndex = 4
@@ -225,9 +225,9 @@ Partial Class Form15
         '
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Label3.Location = New System.Drawing.Point(150, 22)
+        Me.Label3.Location = New System.Drawing.Point(160, 22)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(110, 20)
+        Me.Label3.Size = New System.Drawing.Size(100, 20)
         Me.Label3.TabIndex = 5
         Me.Label3.Text = "Last Name"
         '
@@ -236,7 +236,7 @@ Partial Class Form15
         Me.ImgOpt3.BackColor = System.Drawing.Color.SteelBlue
         Me.ImgOpt3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt3.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ImgOpt3.Location = New System.Drawing.Point(270, 24)
+        Me.ImgOpt3.Location = New System.Drawing.Point(280, 24)
         Me.ImgOpt3.Name = "ImgOpt3"
         Me.ImgOpt3.Size = New System.Drawing.Size(16, 16)
         Me.ImgOpt3.TabIndex = 6
@@ -248,7 +248,7 @@ Partial Class Form15
         Me.ImgUnOpt3.BackColor = System.Drawing.Color.White
         Me.ImgUnOpt3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt3.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ImgUnOpt3.Location = New System.Drawing.Point(270, 24)
+        Me.ImgUnOpt3.Location = New System.Drawing.Point(280, 24)
         Me.ImgUnOpt3.Name = "ImgUnOpt3"
         Me.ImgUnOpt3.Size = New System.Drawing.Size(16, 16)
         Me.ImgUnOpt3.TabIndex = 7
@@ -258,9 +258,9 @@ Partial Class Form15
         '
         Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Label4.Location = New System.Drawing.Point(290, 22)
+        Me.Label4.Location = New System.Drawing.Point(300, 22)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(110, 20)
+        Me.Label4.Size = New System.Drawing.Size(100, 20)
         Me.Label4.TabIndex = 8
         Me.Label4.Text = "Home Phone"
         '
@@ -293,7 +293,7 @@ Partial Class Form15
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label5.Location = New System.Drawing.Point(28, 46)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(110, 20)
+        Me.Label5.Size = New System.Drawing.Size(100, 20)
         Me.Label5.TabIndex = 11
         Me.Label5.Text = "E-mail"
         '
@@ -302,7 +302,7 @@ Partial Class Form15
         Me.ImgOpt5.BackColor = System.Drawing.Color.SteelBlue
         Me.ImgOpt5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgOpt5.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ImgOpt5.Location = New System.Drawing.Point(130, 48)
+        Me.ImgOpt5.Location = New System.Drawing.Point(140, 48)
         Me.ImgOpt5.Name = "ImgOpt5"
         Me.ImgOpt5.Size = New System.Drawing.Size(16, 16)
         Me.ImgOpt5.TabIndex = 12
@@ -314,7 +314,7 @@ Partial Class Form15
         Me.ImgUnOpt5.BackColor = System.Drawing.Color.White
         Me.ImgUnOpt5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImgUnOpt5.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ImgUnOpt5.Location = New System.Drawing.Point(130, 48)
+        Me.ImgUnOpt5.Location = New System.Drawing.Point(140, 48)
         Me.ImgUnOpt5.Name = "ImgUnOpt5"
         Me.ImgUnOpt5.Size = New System.Drawing.Size(16, 16)
         Me.ImgUnOpt5.TabIndex = 13
@@ -324,9 +324,9 @@ Partial Class Form15
         '
         Me.Label18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Label18.Location = New System.Drawing.Point(150, 46)
+        Me.Label18.Location = New System.Drawing.Point(160, 46)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(110, 20)
+        Me.Label18.Size = New System.Drawing.Size(100, 20)
         Me.Label18.TabIndex = 14
         Me.Label18.Text = "Serial Number"
         '
@@ -370,9 +370,9 @@ Partial Class Form15
         '
         Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label9.Location = New System.Drawing.Point(490, 84)
+        Me.Label9.Location = New System.Drawing.Point(486, 84)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(80, 20)
+        Me.Label9.Size = New System.Drawing.Size(84, 20)
         Me.Label9.TabIndex = 9
         Me.Label9.Text = "Time:"
         '
@@ -424,9 +424,9 @@ Partial Class Form15
         '
         Me.Label15.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label15.Location = New System.Drawing.Point(490, 108)
+        Me.Label15.Location = New System.Drawing.Point(486, 108)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(80, 20)
+        Me.Label15.Size = New System.Drawing.Size(84, 20)
         Me.Label15.TabIndex = 15
         Me.Label15.Text = "Location:"
         '
@@ -478,9 +478,9 @@ Partial Class Form15
         '
         Me.Label21.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label21.Location = New System.Drawing.Point(490, 132)
+        Me.Label21.Location = New System.Drawing.Point(486, 132)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(80, 20)
+        Me.Label21.Size = New System.Drawing.Size(84, 20)
         Me.Label21.TabIndex = 21
         Me.Label21.Text = "Home Phone:"
         '
@@ -568,7 +568,7 @@ Partial Class Form15
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(71, 60)
         Me.Button17.TabIndex = 29
-        Me.Button17.Text = "Refund Selected Lines"
+        Me.Button17.Text = "Refund Lines"
         '
         'Button18
         '
@@ -583,7 +583,7 @@ Partial Class Form15
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(71, 60)
         Me.Button18.TabIndex = 30
-        Me.Button18.Text = "Refund Whole Invoice"
+        Me.Button18.Text = "Refund Invoice"
         '
         'Button1
         '

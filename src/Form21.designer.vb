@@ -452,9 +452,9 @@ Partial Class Form21
         Me.Button3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.ForeColor = System.Drawing.Color.White
         Me.Button3.UseVisualStyleBackColor = False
-        Me.Button3.Location = New System.Drawing.Point(352, 234)
+        Me.Button3.Location = New System.Drawing.Point(352, 232)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(96, 24)
+        Me.Button3.Size = New System.Drawing.Size(96, 28)
         Me.Button3.TabIndex = 38
         Me.Button3.Text = "Add"
         '
@@ -467,9 +467,9 @@ Partial Class Form21
         Me.Button4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button4.ForeColor = System.Drawing.Color.White
         Me.Button4.UseVisualStyleBackColor = False
-        Me.Button4.Location = New System.Drawing.Point(457, 234)
+        Me.Button4.Location = New System.Drawing.Point(457, 232)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(96, 24)
+        Me.Button4.Size = New System.Drawing.Size(96, 28)
         Me.Button4.TabIndex = 39
         Me.Button4.Text = "Delete"
         '
@@ -530,9 +530,9 @@ Partial Class Form21
         Me.Button7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button7.ForeColor = System.Drawing.Color.White
         Me.Button7.UseVisualStyleBackColor = False
-        Me.Button7.Location = New System.Drawing.Point(479, 362)
+        Me.Button7.Location = New System.Drawing.Point(479, 360)
         Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(74, 24)
+        Me.Button7.Size = New System.Drawing.Size(74, 28)
         Me.Button7.TabIndex = 46
         Me.Button7.Text = "Browse..."
         '
@@ -669,7 +669,7 @@ Partial Class Form21
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(71, 60)
         Me.Button2.TabIndex = 56
-        Me.Button2.Text = "Merge Customers"
+        Me.Button2.Text = "Merge Profiles"
         '
         'Button1
         '

@@ -620,7 +620,7 @@ Partial Class Form22
         Me.Button17.UseVisualStyleBackColor = False
         Me.Button17.Location = New System.Drawing.Point(8, 606)
         Me.Button17.Name = "Button17"
-        Me.Button17.Size = New System.Drawing.Size(71, 60)
+        Me.Button17.Size = New System.Drawing.Size(90, 60)
         Me.Button17.TabIndex = 49
         Me.Button17.Text = "Add Appointment"
         '
@@ -633,9 +633,9 @@ Partial Class Form22
         Me.Button21.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button21.ForeColor = System.Drawing.Color.White
         Me.Button21.UseVisualStyleBackColor = False
-        Me.Button21.Location = New System.Drawing.Point(85, 606)
+        Me.Button21.Location = New System.Drawing.Point(105, 606)
         Me.Button21.Name = "Button21"
-        Me.Button21.Size = New System.Drawing.Size(71, 60)
+        Me.Button21.Size = New System.Drawing.Size(90, 60)
         Me.Button21.TabIndex = 50
         Me.Button21.Text = "Delete Appointment"
         '
@@ -648,9 +648,9 @@ Partial Class Form22
         Me.Button20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button20.ForeColor = System.Drawing.Color.White
         Me.Button20.UseVisualStyleBackColor = False
-        Me.Button20.Location = New System.Drawing.Point(162, 606)
+        Me.Button20.Location = New System.Drawing.Point(202, 606)
         Me.Button20.Name = "Button20"
-        Me.Button20.Size = New System.Drawing.Size(71, 60)
+        Me.Button20.Size = New System.Drawing.Size(90, 60)
         Me.Button20.TabIndex = 51
         Me.Button20.Text = "Clear"
         '
@@ -663,9 +663,9 @@ Partial Class Form22
         Me.Button18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button18.ForeColor = System.Drawing.Color.White
         Me.Button18.UseVisualStyleBackColor = False
-        Me.Button18.Location = New System.Drawing.Point(239, 606)
+        Me.Button18.Location = New System.Drawing.Point(299, 606)
         Me.Button18.Name = "Button18"
-        Me.Button18.Size = New System.Drawing.Size(71, 60)
+        Me.Button18.Size = New System.Drawing.Size(90, 60)
         Me.Button18.TabIndex = 52
         Me.Button18.Text = "Refresh"
         '
@@ -678,9 +678,9 @@ Partial Class Form22
         Me.Button22.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button22.ForeColor = System.Drawing.Color.White
         Me.Button22.UseVisualStyleBackColor = False
-        Me.Button22.Location = New System.Drawing.Point(316, 606)
+        Me.Button22.Location = New System.Drawing.Point(396, 606)
         Me.Button22.Name = "Button22"
-        Me.Button22.Size = New System.Drawing.Size(71, 60)
+        Me.Button22.Size = New System.Drawing.Size(90, 60)
         Me.Button22.TabIndex = 53
         Me.Button22.Text = "Customer Info"
         '
@@ -693,9 +693,9 @@ Partial Class Form22
         Me.Button19.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button19.ForeColor = System.Drawing.Color.White
         Me.Button19.UseVisualStyleBackColor = False
-        Me.Button19.Location = New System.Drawing.Point(393, 606)
+        Me.Button19.Location = New System.Drawing.Point(493, 606)
         Me.Button19.Name = "Button19"
-        Me.Button19.Size = New System.Drawing.Size(71, 60)
+        Me.Button19.Size = New System.Drawing.Size(90, 60)
         Me.Button19.TabIndex = 54
         Me.Button19.Text = "Print"
         '
@@ -708,9 +708,9 @@ Partial Class Form22
         Me.Button3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.ForeColor = System.Drawing.Color.White
         Me.Button3.UseVisualStyleBackColor = False
-        Me.Button3.Location = New System.Drawing.Point(470, 606)
+        Me.Button3.Location = New System.Drawing.Point(590, 606)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(71, 60)
+        Me.Button3.Size = New System.Drawing.Size(90, 60)
         Me.Button3.TabIndex = 55
         Me.Button3.Text = "Export to Excel"
         '
@@ -723,9 +723,9 @@ Partial Class Form22
         Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button1.ForeColor = System.Drawing.Color.White
         Me.Button1.UseVisualStyleBackColor = False
-        Me.Button1.Location = New System.Drawing.Point(547, 606)
+        Me.Button1.Location = New System.Drawing.Point(687, 606)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(71, 60)
+        Me.Button1.Size = New System.Drawing.Size(90, 60)
         Me.Button1.TabIndex = 56
         Me.Button1.Text = "Appointment Hours"
         '
@@ -738,9 +738,9 @@ Partial Class Form22
         Me.Button2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button2.ForeColor = System.Drawing.Color.White
         Me.Button2.UseVisualStyleBackColor = False
-        Me.Button2.Location = New System.Drawing.Point(624, 606)
+        Me.Button2.Location = New System.Drawing.Point(784, 606)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(71, 60)
+        Me.Button2.Size = New System.Drawing.Size(90, 60)
         Me.Button2.TabIndex = 57
         Me.Button2.Text = "Keyboard"
         '
@@ -753,9 +753,9 @@ Partial Class Form22
         Me.Button23.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button23.ForeColor = System.Drawing.Color.White
         Me.Button23.UseVisualStyleBackColor = False
-        Me.Button23.Location = New System.Drawing.Point(701, 606)
+        Me.Button23.Location = New System.Drawing.Point(881, 606)
         Me.Button23.Name = "Button23"
-        Me.Button23.Size = New System.Drawing.Size(71, 60)
+        Me.Button23.Size = New System.Drawing.Size(90, 60)
         Me.Button23.TabIndex = 58
         Me.Button23.Text = "Main Menu"
         '

@@ -428,9 +428,9 @@ Partial Class Form5
         Me.Frame7.Controls.Add(Me.Button3)
         Me.Frame7.Controls.Add(Me.Button4)
         Me.Frame7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Frame7.Location = New System.Drawing.Point(8, 226)
+        Me.Frame7.Location = New System.Drawing.Point(8, 224)
         Me.Frame7.Name = "Frame7"
-        Me.Frame7.Size = New System.Drawing.Size(545, 52)
+        Me.Frame7.Size = New System.Drawing.Size(545, 56)
         Me.Frame7.TabIndex = 36
         Me.Frame7.Text = "E-mail Address(es)"
         '
@@ -462,9 +462,9 @@ Partial Class Form5
         Me.Button3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button3.ForeColor = System.Drawing.Color.White
         Me.Button3.UseVisualStyleBackColor = False
-        Me.Button3.Location = New System.Drawing.Point(344, 18)
+        Me.Button3.Location = New System.Drawing.Point(344, 16)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(90, 24)
+        Me.Button3.Size = New System.Drawing.Size(90, 28)
         Me.Button3.TabIndex = 2
         Me.Button3.Text = "Add"
         '
@@ -477,9 +477,9 @@ Partial Class Form5
         Me.Button4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button4.ForeColor = System.Drawing.Color.White
         Me.Button4.UseVisualStyleBackColor = False
-        Me.Button4.Location = New System.Drawing.Point(440, 18)
+        Me.Button4.Location = New System.Drawing.Point(440, 16)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(90, 24)
+        Me.Button4.Size = New System.Drawing.Size(90, 28)
         Me.Button4.TabIndex = 3
         Me.Button4.Text = "Delete"
         '
