@@ -361,7 +361,8 @@ Partial Friend Class Form22
         Dim nWidth As Integer
         Dim nHeight As Integer
         Dim sValue As String
-        ' Kept from page 1, like the column arrays that Button19_Click sized.
+        ' Kept from page 1, like the column arrays that Button19_Click sized. All text is drawn in
+        ' the grid's font, which Button19_Click also gives the printer.
         Static h As Short
 
         If nPageNo = 1 Then
@@ -377,7 +378,7 @@ Partial Friend Class Form22
                 If oColumn.Visible = True Then
                     nWidth = CInt(Floor(oColumn.Width * (e.MarginBounds.Width / nTotalWidth)))
                     ' The tallest header (an employee name may wrap) sets the header height.
-                    h = Max(h, CShort(e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height) + 11)
+                    h = Max(h, CShort(e.Graphics.MeasureString(oColumn.HeaderText, DataGridView1.Font, nWidth).Height) + 11)
                     oColumnLefts(c) = nLeft
                     oColumnWidths(c) = nWidth
                     oColumnTypes(c) = oColumn.GetType
@@ -404,7 +405,7 @@ Partial Friend Class Form22
                     If oColumn.Visible = True Then
                         e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), h))
                         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), h))
-                        e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(c), nTop, oColumnWidths(c), h), oStringFormat)
+                        e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.Font, Brushes.Black, New RectangleF(oColumnLefts(c), nTop, oColumnWidths(c), h), oStringFormat)
                         c += 1
                     End If
                 Next
@@ -436,7 +437,7 @@ Partial Friend Class Form22
                     ' appointment's whole time span shows on paper.
                     If Not oCell.Style.BackColor.IsEmpty Then e.Graphics.FillRectangle(New SolidBrush(oCell.Style.BackColor), New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), nHeight))
                     If oColumnTypes(c) Is GetType(DataGridViewTextBoxColumn) Then
-                        e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, Brushes.Black, New RectangleF(oColumnLefts(c), nTop, oColumnWidths(c), nHeight), oStringFormat)
+                        e.Graphics.DrawString(sValue, DataGridView1.Font, Brushes.Black, New RectangleF(oColumnLefts(c), nTop, oColumnWidths(c), nHeight), oStringFormat)
                     End If
                     e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(c), nTop, oColumnWidths(c), nHeight))
                     c += 1
