@@ -24,7 +24,7 @@ Partial Friend Class Form37
     ''' Moves the sub-menu captioned on Button21 one place down by swapping its ButtonOrder with the
     ''' next row's.
     ''' </summary>
-    Private Sub PictureBox48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox48.Click
 
         ' Nudges the image one pixel down and back as press feedback before any database work.
         PictureBox48.Top = PictureBox48.Top + 1
@@ -87,13 +87,13 @@ Partial Friend Class Form37
         QuickreaderTask.Close()
         sqlconnection1.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same three-step swap as PictureBox48_Click, for the sub-menu captioned on Button22.
     ''' </summary>
-    Private Sub PictureBox52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox52.Click
 
         PictureBox52.Top = PictureBox52.Top + 1
         Pause(0.04)
@@ -143,13 +143,13 @@ Partial Friend Class Form37
         QuickreaderTask.Close()
         sqlconnection1.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same three-step swap as PictureBox48_Click, for the sub-menu captioned on Button23.
     ''' </summary>
-    Private Sub PictureBox56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox56.Click
 
         PictureBox56.Top = PictureBox56.Top + 1
         Pause(0.04)
@@ -197,7 +197,7 @@ Partial Friend Class Form37
         QuickreaderTask.Close()
         sqlconnection1.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
@@ -205,7 +205,7 @@ Partial Friend Class Form37
     ''' that caption names the last sub-menu, the parking update matches nothing and the order is
     ''' unchanged.
     ''' </summary>
-    Private Sub PictureBox60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox60.Click
 
         PictureBox60.Top = PictureBox60.Top + 1
         Pause(0.04)
@@ -252,14 +252,14 @@ Partial Friend Class Form37
         QuickreaderTask.Close()
         sqlconnection1.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Deletes the sub-menu captioned on Button17 and its QuickButtons rows after a Yes answer. It
     ''' then shifts every later sub-menu up one place.
     ''' </summary>
-    Private Sub PictureBox34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox34.Click
 
         PictureBox34.Top = PictureBox34.Top + 1
         Pause(0.04)
@@ -312,7 +312,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
 
@@ -321,7 +321,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button18.
     ''' </summary>
-    Private Sub PictureBox38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox38.Click
 
         PictureBox38.Top = PictureBox38.Top + 1
         Pause(0.04)
@@ -368,7 +368,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
     End Sub
@@ -376,7 +376,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button19.
     ''' </summary>
-    Private Sub PictureBox42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox42.Click
 
         PictureBox42.Top = PictureBox42.Top + 1
         Pause(0.04)
@@ -422,7 +422,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
     End Sub
@@ -430,7 +430,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button20.
     ''' </summary>
-    Private Sub PictureBox46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox46.Click
 
         PictureBox46.Top = PictureBox46.Top + 1
         Pause(0.04)
@@ -476,7 +476,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
     End Sub
@@ -485,7 +485,7 @@ Partial Friend Class Form37
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button21,
     ''' which PictureBox48 also moves down.
     ''' </summary>
-    Private Sub PictureBox50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox50.Click
 
         PictureBox50.Top = PictureBox50.Top + 1
         Pause(0.04)
@@ -531,7 +531,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
     End Sub
@@ -540,7 +540,7 @@ Partial Friend Class Form37
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button22,
     ''' which PictureBox52 also moves down.
     ''' </summary>
-    Private Sub PictureBox54_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox54_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox54.Click
 
         PictureBox54.Top = PictureBox54.Top + 1
         Pause(0.04)
@@ -586,7 +586,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
     End Sub
@@ -595,7 +595,7 @@ Partial Friend Class Form37
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button23,
     ''' which PictureBox56 also moves down.
     ''' </summary>
-    Private Sub PictureBox58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox58.Click
 
         PictureBox58.Top = PictureBox58.Top + 1
         Pause(0.04)
@@ -641,7 +641,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
 
@@ -651,7 +651,7 @@ Partial Friend Class Form37
     ''' Same delete-and-renumber as PictureBox34_Click, for the sub-menu captioned on Button24,
     ''' which PictureBox60 also moves down.
     ''' </summary>
-    Private Sub PictureBox62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox62.Click
 
         PictureBox62.Top = PictureBox62.Top + 1
         Pause(0.04)
@@ -699,7 +699,7 @@ Partial Friend Class Form37
             QuickreaderTask.Close()
             sqlconnection1.Close()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
 
         End If
     End Sub

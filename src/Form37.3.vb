@@ -23,7 +23,7 @@ Partial Friend Class Form37
     ''' Renames the sub-menu button shown on Button17. PictureBox35 through PictureBox59 repeat this
     ''' flow for Button18 through Button24, so a change here has to be copied to all eight.
     ''' </summary>
-    Private Sub PictureBox31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox31.Click
         ' Nudges the picture down one pixel for Pause(0.04) and then back, which gives a pressed
         ' look. Both steps must change Top by the same amount or the picture drifts a pixel on
         ' every click.
@@ -85,7 +85,7 @@ Partial Friend Class Form37
 
             ' Redraws the buttons so the captions show the new name. The next rename reads its old
             ' name from those captions.
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -97,7 +97,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button18.
     ''' </summary>
-    Private Sub PictureBox35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox35.Click
         PictureBox35.Top = PictureBox35.Top + 1
         Pause(0.04)
         PictureBox35.Top = PictureBox35.Top - 1
@@ -132,7 +132,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -143,7 +143,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button19.
     ''' </summary>
-    Private Sub PictureBox39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox39.Click
         PictureBox39.Top = PictureBox39.Top + 1
         Pause(0.04)
         PictureBox39.Top = PictureBox39.Top - 1
@@ -178,7 +178,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -189,7 +189,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button20.
     ''' </summary>
-    Private Sub PictureBox43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox43.Click
         PictureBox43.Top = PictureBox43.Top + 1
         Pause(0.04)
         PictureBox43.Top = PictureBox43.Top - 1
@@ -224,7 +224,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -235,7 +235,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button21.
     ''' </summary>
-    Private Sub PictureBox47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox47.Click
         PictureBox47.Top = PictureBox47.Top + 1
         Pause(0.04)
         PictureBox47.Top = PictureBox47.Top - 1
@@ -270,7 +270,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -281,7 +281,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button22.
     ''' </summary>
-    Private Sub PictureBox51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox51.Click
         PictureBox51.Top = PictureBox51.Top + 1
         Pause(0.04)
         PictureBox51.Top = PictureBox51.Top - 1
@@ -316,7 +316,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -327,7 +327,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button23.
     ''' </summary>
-    Private Sub PictureBox55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox55.Click
         PictureBox55.Top = PictureBox55.Top + 1
         Pause(0.04)
         PictureBox55.Top = PictureBox55.Top - 1
@@ -362,7 +362,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -373,7 +373,7 @@ Partial Friend Class Form37
     ''' <summary>
     ''' Same rename flow as PictureBox31_Click, for Button24.
     ''' </summary>
-    Private Sub PictureBox59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox59.Click
         PictureBox59.Top = PictureBox59.Top + 1
         Pause(0.04)
         PictureBox59.Top = PictureBox59.Top - 1
@@ -408,7 +408,7 @@ Partial Friend Class Form37
             myCommand1.ExecuteReader()
             myCommand12.ExecuteReader()
 
-            RefreshSubMenuButtons()
+            Form1.RefreshSubMenuButtons() : RefreshEditor()
         Else
             MsgBox("This sub-menu button name was already used." & vbNewLine & "A sub-menu button already exists with this name." & vbNewLine & "In order to avoid duplicate errors and problems arising from duplicates, another button with the same name cannot be created.", MsgBoxStyle.Critical, "Error")
         End If
@@ -420,7 +420,7 @@ Partial Friend Class Form37
     ''' Moves the button named by LblCom1 one place earlier within MainSubMenu by swapping its
     ''' ButtonOrder with the nearest lower one. PictureBox13_Click does the same for LblCom3.
     ''' </summary>
-    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         PictureBox4.Top = PictureBox4.Top + 1
         Pause(0.04)
         PictureBox4.Top = PictureBox4.Top - 1
@@ -506,13 +506,13 @@ Partial Friend Class Form37
         newConnection3.Close()
 
         ' Redraws the buttons after the connection is closed so they appear in the new order.
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same move-earlier flow as PictureBox4_Click, using LblCom3 for the button name.
     ''' </summary>
-    Private Sub PictureBox13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox13.Click
         PictureBox13.Top = PictureBox13.Top + 1
         Pause(0.04)
         PictureBox13.Top = PictureBox13.Top - 1
@@ -573,7 +573,7 @@ Partial Friend Class Form37
         myReader1.Close()
         newConnection3.Close()
 
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
 End Class

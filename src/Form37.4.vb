@@ -28,7 +28,7 @@ Partial Friend Class Form37
     ''' nearest lower value in the same submenu. The first button, or a name with no row, is left as
     ''' it is.
     ''' </summary>
-    Private Sub PictureBox9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
         ' The image drops one pixel for the length of Pause(0.04) and then returns, as press
         ' feedback before the database work starts.
         PictureBox9.Top = PictureBox9.Top + 1
@@ -98,14 +98,14 @@ Partial Friend Class Form37
         ' list is then refreshed from the stored order either way.
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
 
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox9_Click, but acts on the button named in LblCom4.
     ''' </summary>
-    Private Sub PictureBox17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox17.Click
         PictureBox17.Top = PictureBox17.Top + 1
         Pause(0.04)
         PictureBox17.Top = PictureBox17.Top - 1
@@ -159,13 +159,13 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox9_Click, but acts on the button named in LblCom5.
     ''' </summary>
-    Private Sub PictureBox21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox21.Click
         PictureBox21.Top = PictureBox21.Top + 1
         Pause(0.04)
         PictureBox21.Top = PictureBox21.Top - 1
@@ -216,13 +216,13 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox9_Click, but acts on the button named in LblCom6.
     ''' </summary>
-    Private Sub PictureBox25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox25.Click
         PictureBox25.Top = PictureBox25.Top + 1
         Pause(0.04)
         PictureBox25.Top = PictureBox25.Top - 1
@@ -273,13 +273,13 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox9_Click, but acts on the button named in LblCom7.
     ''' </summary>
-    Private Sub PictureBox29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox29.Click
         PictureBox29.Top = PictureBox29.Top + 1
         Pause(0.04)
         PictureBox29.Top = PictureBox29.Top - 1
@@ -330,14 +330,14 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Moves the button named in LblCom1 one place later by swapping its ButtonOrder with the
     ''' nearest higher value in the same submenu. The last button is left as it is.
     ''' </summary>
-    Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
         PictureBox5.Top = PictureBox5.Top + 1
         Pause(0.04)
         PictureBox5.Top = PictureBox5.Top - 1
@@ -393,14 +393,14 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox5_Click, but acts on the button named in LblCom2. The same label also
     ''' feeds PictureBox9_Click in the other direction.
     ''' </summary>
-    Private Sub PictureBox8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
         PictureBox8.Top = PictureBox8.Top + 1
         Pause(0.04)
         PictureBox8.Top = PictureBox8.Top - 1
@@ -451,13 +451,13 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox5_Click, but acts on the button named in LblCom3.
     ''' </summary>
-    Private Sub PictureBox12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
         PictureBox12.Top = PictureBox12.Top + 1
         Pause(0.04)
         PictureBox12.Top = PictureBox12.Top - 1
@@ -508,14 +508,14 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Same as PictureBox5_Click, but acts on the button named in LblCom4. The same label also
     ''' feeds PictureBox17_Click in the other direction.
     ''' </summary>
-    Private Sub PictureBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox16.Click
         PictureBox16.Top = PictureBox16.Top + 1
         Pause(0.04)
         PictureBox16.Top = PictureBox16.Top - 1
@@ -566,7 +566,7 @@ Partial Friend Class Form37
         End If
         Sqlite_adapter.Close()
         Sqlite_con.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
 End Class

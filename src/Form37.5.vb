@@ -27,7 +27,7 @@ Partial Class Form37
     ''' Moves the button in slot 5 (LblCom5) one place down within MainSubMenu by swapping its
     ''' ButtonOrder with the next higher one.
     ''' </summary>
-    Private Sub PictureBox20_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox20_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox20.Click
         ' Shifts the picture one pixel down and back as press feedback before any work starts.
         PictureBox20.Top = PictureBox20.Top + 1
         Pause(0.04)
@@ -93,14 +93,14 @@ Partial Class Form37
 
         reader.Close()
         connection.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Moves the button in slot 6 (LblCom6) one place down, with the same steps as the slot 5
     ''' handler.
     ''' </summary>
-    Private Sub PictureBox24_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox24_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox24.Click
         PictureBox24.Top = PictureBox24.Top + 1
         Pause(0.04)
         PictureBox24.Top = PictureBox24.Top - 1
@@ -152,14 +152,14 @@ Partial Class Form37
 
         reader.Close()
         connection.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Moves the button in slot 7 (LblCom7) one place down, with the same steps as the slot 5
     ''' handler.
     ''' </summary>
-    Private Sub PictureBox28_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox28_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox28.Click
         PictureBox28.Top = PictureBox28.Top + 1
         Pause(0.04)
         PictureBox28.Top = PictureBox28.Top - 1
@@ -211,14 +211,14 @@ Partial Class Form37
 
         reader.Close()
         connection.Close()
-        RefreshQuickButtons()
+        Form1.RefreshQuickButtons() : RefreshEditor()
     End Sub
 
     ''' <summary>
     ''' Renames the button in slot 1 (LblCom1) after asking for a new name, then updates its
     ''' picture.
     ''' </summary>
-    Private Sub PictureBox6_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox6_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox6.Click
         PictureBox6.Top = PictureBox6.Top + 1
         Pause(0.04)
         PictureBox6.Top = PictureBox6.Top - 1
@@ -247,7 +247,7 @@ Partial Class Form37
 
             ' Runs only after the table is updated and the connection is closed, followed by the
             ' picture change.
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -255,7 +255,7 @@ Partial Class Form37
     ''' <summary>
     ''' Rename for slot 2 (LblCom2), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox7_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox7_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox7.Click
         PictureBox7.Top = PictureBox7.Top + 1
         Pause(0.04)
         PictureBox7.Top = PictureBox7.Top - 1
@@ -280,7 +280,7 @@ Partial Class Form37
             command.ExecuteReader()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -288,7 +288,7 @@ Partial Class Form37
     ''' <summary>
     ''' Rename for slot 3 (LblCom3), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox11_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox11_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox11.Click
         PictureBox11.Top = PictureBox11.Top + 1
         Pause(0.04)
         PictureBox11.Top = PictureBox11.Top - 1
@@ -313,7 +313,7 @@ Partial Class Form37
             command.ExecuteReader()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -321,7 +321,7 @@ Partial Class Form37
     ''' <summary>
     ''' Rename for slot 4 (LblCom4), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox15_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox15_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox15.Click
         PictureBox15.Top = PictureBox15.Top + 1
         Pause(0.04)
         PictureBox15.Top = PictureBox15.Top - 1
@@ -346,7 +346,7 @@ Partial Class Form37
             command.ExecuteReader()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -354,7 +354,7 @@ Partial Class Form37
     ''' <summary>
     ''' Rename for slot 5 (LblCom5), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox19_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox19_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox19.Click
         PictureBox19.Top = PictureBox19.Top + 1
         Pause(0.04)
         PictureBox19.Top = PictureBox19.Top - 1
@@ -379,7 +379,7 @@ Partial Class Form37
             command.ExecuteReader()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -387,7 +387,7 @@ Partial Class Form37
     ''' <summary>
     ''' Rename for slot 6 (LblCom6), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox23_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox23_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox23.Click
         PictureBox23.Top = PictureBox23.Top + 1
         Pause(0.04)
         PictureBox23.Top = PictureBox23.Top - 1
@@ -412,7 +412,7 @@ Partial Class Form37
             command.ExecuteReader()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -420,7 +420,7 @@ Partial Class Form37
     ''' <summary>
     ''' Rename for slot 7 (LblCom7), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox27_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox27_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox27.Click
         PictureBox27.Top = PictureBox27.Top + 1
         Pause(0.04)
         PictureBox27.Top = PictureBox27.Top - 1
@@ -445,7 +445,7 @@ Partial Class Form37
             command.ExecuteReader()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
             ChangePicture(ButtonName)
         End If
     End Sub
@@ -454,7 +454,7 @@ Partial Class Form37
     ''' Deletes the button in slot 1 (LblCom1) after a Yes/No confirmation, then closes the gap in
     ''' the order.
     ''' </summary>
-    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox3.Click
         PictureBox3.Top = PictureBox3.Top + 1
         Pause(0.04)
         PictureBox3.Top = PictureBox3.Top - 1
@@ -495,14 +495,14 @@ Partial Class Form37
             reader.Close()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
         End If
     End Sub
 
     ''' <summary>
     ''' Delete for slot 2 (LblCom2), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox10_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox10_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox10.Click
         PictureBox10.Top = PictureBox10.Top + 1
         Pause(0.04)
         PictureBox10.Top = PictureBox10.Top - 1
@@ -537,14 +537,14 @@ Partial Class Form37
             reader.Close()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
         End If
     End Sub
 
     ''' <summary>
     ''' Delete for slot 3 (LblCom3), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox14_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox14_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox14.Click
         PictureBox14.Top = PictureBox14.Top + 1
         Pause(0.04)
         PictureBox14.Top = PictureBox14.Top - 1
@@ -579,14 +579,14 @@ Partial Class Form37
             reader.Close()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
         End If
     End Sub
 
     ''' <summary>
     ''' Delete for slot 4 (LblCom4), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox18_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox18_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox18.Click
         PictureBox18.Top = PictureBox18.Top + 1
         Pause(0.04)
         PictureBox18.Top = PictureBox18.Top - 1
@@ -621,14 +621,14 @@ Partial Class Form37
             reader.Close()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
         End If
     End Sub
 
     ''' <summary>
     ''' Delete for slot 5 (LblCom5), with the same steps as slot 1.
     ''' </summary>
-    Private Sub PictureBox22_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox22_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox22.Click
         PictureBox22.Top = PictureBox22.Top + 1
         Pause(0.04)
         PictureBox22.Top = PictureBox22.Top - 1
@@ -663,7 +663,7 @@ Partial Class Form37
             reader.Close()
             connection.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
         End If
     End Sub
 End Class

@@ -9,7 +9,7 @@ Friend Partial Class Form37
     ''' Asks to confirm, then deletes the button named in LblCom6 and moves every later button up
     ''' one place.
     ''' </summary>
-    Private Sub PictureBox26_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox26_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox26.Click
         ' Each +1 here must be undone by the -1 below, or the picture creeps down a pixel on every
         ' click.
         PictureBox26.Top = PictureBox26.Top + 1
@@ -67,7 +67,7 @@ Friend Partial Class Form37
             MYData15.Close()
             MyConnection15.Close()
             ' Runs after the connection is closed, so the screen is rebuilt from the updated rows.
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
 
 
 
@@ -77,7 +77,7 @@ Friend Partial Class Form37
     ''' <summary>
     ''' Same steps as PictureBox26_Click, but the name comes from LblCom7.
     ''' </summary>
-    Private Sub PictureBox30_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox30_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox30.Click
         PictureBox30.Top = PictureBox30.Top + 1
         Dim ButtonName1 As String
         'code so it looks like it has been clicked
@@ -124,7 +124,7 @@ Friend Partial Class Form37
             'UPDATE ControlArray
             MYData15.Close()
             MyConnection15.Close()
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
 
         End If
 
@@ -164,7 +164,7 @@ Friend Partial Class Form37
             MyCommandBtn16.ExecuteReader()
             MyConnectionBtn16.Close()
 
-            RefreshQuickButtons()
+            Form1.RefreshQuickButtons() : RefreshEditor()
 
 
         End If

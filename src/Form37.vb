@@ -38,7 +38,7 @@ Partial Friend Class Form37
 
 #Region " Movements "
 
-    Private Sub PictureBox33_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox33_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox33.Click
 
         ' Nudges the arrow down one pixel and back, with a short pause between, as press feedback
         ' before the table is touched.
@@ -98,11 +98,11 @@ Partial Friend Class Form37
         SQLConnection.Close()
 
         ' Runs whether or not anything moved.
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox37_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox37_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox37.Click
 
         PictureBox37.Top = PictureBox37.Top + 1 : Pause(0.04) : PictureBox37.Top = PictureBox37.Top - 1
 
@@ -146,11 +146,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox41_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox41_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox41.Click
 
         PictureBox41.Top = PictureBox41.Top + 1 : Pause(0.04) : PictureBox41.Top = PictureBox41.Top - 1
 
@@ -194,11 +194,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox45_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox45.Click
 
         PictureBox45.Top = PictureBox45.Top + 1 : Pause(0.04) : PictureBox45.Top = PictureBox45.Top - 1
 
@@ -244,11 +244,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox49_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox49_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox49.Click
 
         PictureBox49.Top = PictureBox49.Top + 1 : Pause(0.04) : PictureBox49.Top = PictureBox49.Top - 1
 
@@ -293,11 +293,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox53_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox53_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox53.Click
 
         PictureBox53.Top = PictureBox53.Top + 1 : Pause(0.04) : PictureBox53.Top = PictureBox53.Top - 1
 
@@ -342,11 +342,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox57_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox57_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox57.Click
 
         PictureBox57.Top = PictureBox57.Top + 1 : Pause(0.04) : PictureBox57.Top = PictureBox57.Top - 1
 
@@ -391,11 +391,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox61_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox61_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox61.Click
 
         PictureBox61.Top = PictureBox61.Top + 1 : Pause(0.04) : PictureBox61.Top = PictureBox61.Top - 1
 
@@ -440,11 +440,11 @@ Partial Friend Class Form37
         SQLReader.Close()
         SQLConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox32_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox32_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox32.Click
 
         PictureBox32.Top = PictureBox32.Top + 1 : Pause(0.04) : PictureBox32.Top = PictureBox32.Top - 1
 
@@ -496,11 +496,11 @@ Partial Friend Class Form37
         DBConnection.Close()
 
         ' Runs whether or not anything moved.
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox36_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox36_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox36.Click
 
         PictureBox36.Top = PictureBox36.Top + 1 : Pause(0.04) : PictureBox36.Top = PictureBox36.Top - 1
 
@@ -544,11 +544,11 @@ Partial Friend Class Form37
         DBReader.Close()
         DBConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox40_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox40_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox40.Click
 
         PictureBox40.Top = PictureBox40.Top + 1 : Pause(0.04) : PictureBox40.Top = PictureBox40.Top - 1
 
@@ -592,11 +592,11 @@ Partial Friend Class Form37
         DBReader.Close()
         DBConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
-    Private Sub PictureBox44_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox44_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox44.Click
 
         PictureBox44.Top = PictureBox44.Top + 1 : Pause(0.04) : PictureBox44.Top = PictureBox44.Top - 1
 
@@ -640,7 +640,7 @@ Partial Friend Class Form37
         DBReader.Close()
         DBConnection.Close()
 
-        RefreshSubMenuButtons()
+        Form1.RefreshSubMenuButtons() : RefreshEditor()
 
     End Sub
 
