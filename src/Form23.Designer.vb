@@ -50,7 +50,7 @@ Partial Friend Class Form23
 		Me.Label1.ForeColor = System.Drawing.Color.Black
 		Me.Label1.Location = New System.Drawing.Point(12, 9)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(496, 24)
+		Me.Label1.Size = New System.Drawing.Size(576, 24)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Upgrade Data From an Older Version"
 		'
@@ -69,7 +69,7 @@ Partial Friend Class Form23
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.Location = New System.Drawing.Point(32, 41)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(476, 18)
+		Me.Label2.Size = New System.Drawing.Size(556, 18)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "Every table of the old database is copied into this version's database, one after the other."
 		'
@@ -88,7 +88,7 @@ Partial Friend Class Form23
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.Location = New System.Drawing.Point(32, 65)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(476, 18)
+		Me.Label3.Size = New System.Drawing.Size(556, 18)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "A backup copy of the old database is made in the program folder before the copy starts."
 		'
@@ -107,7 +107,7 @@ Partial Friend Class Form23
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.Location = New System.Drawing.Point(32, 89)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(476, 18)
+		Me.Label4.Size = New System.Drawing.Size(556, 18)
 		Me.Label4.TabIndex = 6
 		Me.Label4.Text = "The sales screen closes while the upgrade runs; the software restarts when it is done."
 		'
@@ -126,7 +126,7 @@ Partial Friend Class Form23
 		Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label5.Location = New System.Drawing.Point(32, 113)
 		Me.Label5.Name = "Label5"
-		Me.Label5.Size = New System.Drawing.Size(476, 18)
+		Me.Label5.Size = New System.Drawing.Size(556, 18)
 		Me.Label5.TabIndex = 8
 		Me.Label5.Text = "The operation may last several minutes; do not shut the software down even if the PC looks frozen."
 		'
@@ -145,7 +145,7 @@ Partial Friend Class Form23
 		Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.Location = New System.Drawing.Point(32, 137)
 		Me.Label6.Name = "Label6"
-		Me.Label6.Size = New System.Drawing.Size(476, 18)
+		Me.Label6.Size = New System.Drawing.Size(556, 18)
 		Me.Label6.TabIndex = 10
 		Me.Label6.Text = "Old database read for each version:"
 		'
@@ -164,7 +164,7 @@ Partial Friend Class Form23
 		Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.Location = New System.Drawing.Point(48, 161)
 		Me.Label7.Name = "Label7"
-		Me.Label7.Size = New System.Drawing.Size(460, 18)
+		Me.Label7.Size = New System.Drawing.Size(540, 18)
 		Me.Label7.TabIndex = 12
 		Me.Label7.Text = "Versions 2.2997 to 2.29991: C:\POS\pm229.mdb"
 		'
@@ -183,7 +183,7 @@ Partial Friend Class Form23
 		Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label8.Location = New System.Drawing.Point(48, 185)
 		Me.Label8.Name = "Label8"
-		Me.Label8.Size = New System.Drawing.Size(460, 18)
+		Me.Label8.Size = New System.Drawing.Size(540, 18)
 		Me.Label8.TabIndex = 14
 		Me.Label8.Text = "Versions 2.314 to 2.318: pm.sdf in the program folder"
 		'
@@ -202,7 +202,7 @@ Partial Friend Class Form23
 		Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label9.Location = New System.Drawing.Point(48, 209)
 		Me.Label9.Name = "Label9"
-		Me.Label9.Size = New System.Drawing.Size(460, 18)
+		Me.Label9.Size = New System.Drawing.Size(540, 18)
 		Me.Label9.TabIndex = 16
 		Me.Label9.Text = "Versions 2.32 to 2.323: pm.pos in the program folder"
 		'
@@ -221,7 +221,7 @@ Partial Friend Class Form23
 		Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label10.Location = New System.Drawing.Point(32, 237)
 		Me.Label10.Name = "Label10"
-		Me.Label10.Size = New System.Drawing.Size(476, 18)
+		Me.Label10.Size = New System.Drawing.Size(556, 18)
 		Me.Label10.TabIndex = 18
 		Me.Label10.Text = "Click Upgrade to start, or Main Menu to go back."
 		'
@@ -232,14 +232,14 @@ Partial Friend Class Form23
 		Me.Label11.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label11.Location = New System.Drawing.Point(16, 265)
 		Me.Label11.Name = "Label11"
-		Me.Label11.Size = New System.Drawing.Size(492, 22)
+		Me.Label11.Size = New System.Drawing.Size(572, 28)
 		Me.Label11.TabIndex = 19
 		Me.Label11.Text = "Status:"
 		'
 		'Button7
 		'
 		Me.Button7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Button7.Location = New System.Drawing.Point(360, 297)
+		Me.Button7.Location = New System.Drawing.Point(440, 303)
 		Me.Button7.Name = "Button7"
 		Me.Button7.Size = New System.Drawing.Size(71, 60)
 		Me.Button7.TabIndex = 20
@@ -249,7 +249,7 @@ Partial Friend Class Form23
 		'Button24
 		'
 		Me.Button24.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Button24.Location = New System.Drawing.Point(437, 297)
+		Me.Button24.Location = New System.Drawing.Point(517, 303)
 		Me.Button24.Name = "Button24"
 		Me.Button24.Size = New System.Drawing.Size(71, 60)
 		Me.Button24.TabIndex = 21
@@ -261,7 +261,7 @@ Partial Friend Class Form23
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-		Me.ClientSize = New System.Drawing.Size(520, 366)
+		Me.ClientSize = New System.Drawing.Size(600, 400)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.Button24)
 		Me.Controls.Add(Me.Button7)

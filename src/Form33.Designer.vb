@@ -103,12 +103,12 @@ Partial Friend Class Form33
 		Me.ImgUnOpt1.BackColor = System.Drawing.Color.White
 		Me.ImgUnOpt1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.ImgUnOpt1.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.ImgUnOpt1.Visible = False
 		Me.ImgUnOpt1.Location = New System.Drawing.Point(115, 48)
 		Me.ImgUnOpt1.Name = "ImgUnOpt1"
 		Me.ImgUnOpt1.Size = New System.Drawing.Size(16, 16)
 		Me.ImgUnOpt1.TabIndex = 3
 		Me.ImgUnOpt1.TabStop = False
+		Me.ImgUnOpt1.Visible = False
 		'
 		'Label8
 		'
@@ -116,7 +116,7 @@ Partial Friend Class Form33
 		Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label8.Location = New System.Drawing.Point(135, 47)
 		Me.Label8.Name = "Label8"
-		Me.Label8.Size = New System.Drawing.Size(70, 18)
+		Me.Label8.Size = New System.Drawing.Size(80, 18)
 		Me.Label8.TabIndex = 4
 		Me.Label8.Text = "Withdrawal"
 		'
@@ -125,19 +125,19 @@ Partial Friend Class Form33
 		Me.ImgOpt2.BackColor = System.Drawing.Color.SteelBlue
 		Me.ImgOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.ImgOpt2.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.ImgOpt2.Visible = False
-		Me.ImgOpt2.Location = New System.Drawing.Point(207, 48)
+		Me.ImgOpt2.Location = New System.Drawing.Point(218, 48)
 		Me.ImgOpt2.Name = "ImgOpt2"
 		Me.ImgOpt2.Size = New System.Drawing.Size(16, 16)
 		Me.ImgOpt2.TabIndex = 5
 		Me.ImgOpt2.TabStop = False
+		Me.ImgOpt2.Visible = False
 		'
 		'ImgUnOpt2
 		'
 		Me.ImgUnOpt2.BackColor = System.Drawing.Color.White
 		Me.ImgUnOpt2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.ImgUnOpt2.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.ImgUnOpt2.Location = New System.Drawing.Point(207, 48)
+		Me.ImgUnOpt2.Location = New System.Drawing.Point(218, 48)
 		Me.ImgUnOpt2.Name = "ImgUnOpt2"
 		Me.ImgUnOpt2.Size = New System.Drawing.Size(16, 16)
 		Me.ImgUnOpt2.TabIndex = 6
@@ -147,9 +147,9 @@ Partial Friend Class Form33
 		'
 		Me.Label9.BackColor = System.Drawing.Color.Transparent
 		Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label9.Location = New System.Drawing.Point(227, 47)
+		Me.Label9.Location = New System.Drawing.Point(238, 47)
 		Me.Label9.Name = "Label9"
-		Me.Label9.Size = New System.Drawing.Size(55, 18)
+		Me.Label9.Size = New System.Drawing.Size(60, 18)
 		Me.Label9.TabIndex = 7
 		Me.Label9.Text = "Deposit"
 		'
@@ -158,19 +158,19 @@ Partial Friend Class Form33
 		Me.ImgOpt3.BackColor = System.Drawing.Color.SteelBlue
 		Me.ImgOpt3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.ImgOpt3.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.ImgOpt3.Visible = False
-		Me.ImgOpt3.Location = New System.Drawing.Point(283, 48)
+		Me.ImgOpt3.Location = New System.Drawing.Point(301, 48)
 		Me.ImgOpt3.Name = "ImgOpt3"
 		Me.ImgOpt3.Size = New System.Drawing.Size(16, 16)
 		Me.ImgOpt3.TabIndex = 8
 		Me.ImgOpt3.TabStop = False
+		Me.ImgOpt3.Visible = False
 		'
 		'ImgUnOpt3
 		'
 		Me.ImgUnOpt3.BackColor = System.Drawing.Color.White
 		Me.ImgUnOpt3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.ImgUnOpt3.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.ImgUnOpt3.Location = New System.Drawing.Point(283, 48)
+		Me.ImgUnOpt3.Location = New System.Drawing.Point(301, 48)
 		Me.ImgUnOpt3.Name = "ImgUnOpt3"
 		Me.ImgUnOpt3.Size = New System.Drawing.Size(16, 16)
 		Me.ImgUnOpt3.TabIndex = 9
@@ -180,9 +180,9 @@ Partial Friend Class Form33
 		'
 		Me.Label10.BackColor = System.Drawing.Color.Transparent
 		Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label10.Location = New System.Drawing.Point(303, 47)
+		Me.Label10.Location = New System.Drawing.Point(321, 47)
 		Me.Label10.Name = "Label10"
-		Me.Label10.Size = New System.Drawing.Size(60, 18)
+		Me.Label10.Size = New System.Drawing.Size(64, 18)
 		Me.Label10.TabIndex = 10
 		Me.Label10.Text = "Transfer"
 		'
@@ -345,12 +345,12 @@ Partial Friend Class Form33
 		Me.ImgChk1.BackColor = System.Drawing.Color.SteelBlue
 		Me.ImgChk1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.ImgChk1.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.ImgChk1.Visible = False
 		Me.ImgChk1.Location = New System.Drawing.Point(115, 319)
 		Me.ImgChk1.Name = "ImgChk1"
 		Me.ImgChk1.Size = New System.Drawing.Size(16, 16)
 		Me.ImgChk1.TabIndex = 28
 		Me.ImgChk1.TabStop = False
+		Me.ImgChk1.Visible = False
 		'
 		'ImgUnChk1
 		'
@@ -367,20 +367,20 @@ Partial Friend Class Form33
 		'
 		Me.Text5.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Text5.ReadOnly = True
-		Me.Text5.Visible = False
 		Me.Text5.Location = New System.Drawing.Point(115, 346)
 		Me.Text5.Name = "Text5"
 		Me.Text5.Size = New System.Drawing.Size(220, 23)
 		Me.Text5.TabIndex = 30
+		Me.Text5.Visible = False
 		'
 		'PictureBox5
 		'
-		Me.PictureBox5.Visible = False
 		Me.PictureBox5.Location = New System.Drawing.Point(12, 346)
 		Me.PictureBox5.Name = "PictureBox5"
 		Me.PictureBox5.Size = New System.Drawing.Size(16, 16)
 		Me.PictureBox5.TabIndex = 31
 		Me.PictureBox5.TabStop = False
+		Me.PictureBox5.Visible = False
 		'
 		'DataGridView1
 		'
@@ -391,9 +391,9 @@ Partial Friend Class Form33
 		Me.DataGridView1.MultiSelect = False
 		Me.DataGridView1.ReadOnly = True
 		Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-		Me.DataGridView1.Location = New System.Drawing.Point(350, 12)
+		Me.DataGridView1.Location = New System.Drawing.Point(390, 12)
 		Me.DataGridView1.Name = "DataGridView1"
-		Me.DataGridView1.Size = New System.Drawing.Size(598, 480)
+		Me.DataGridView1.Size = New System.Drawing.Size(558, 480)
 		Me.DataGridView1.TabIndex = 32
 		'
 		'DataGridView2
@@ -401,11 +401,11 @@ Partial Friend Class Form33
 		Me.DataGridView2.AllowUserToAddRows = False
 		Me.DataGridView2.AllowUserToDeleteRows = False
 		Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-		Me.DataGridView2.Visible = False
-		Me.DataGridView2.Location = New System.Drawing.Point(350, 12)
+		Me.DataGridView2.Location = New System.Drawing.Point(390, 12)
 		Me.DataGridView2.Name = "DataGridView2"
-		Me.DataGridView2.Size = New System.Drawing.Size(598, 480)
+		Me.DataGridView2.Size = New System.Drawing.Size(558, 480)
 		Me.DataGridView2.TabIndex = 33
+		Me.DataGridView2.Visible = False
 		'
 		'Button17
 		'
@@ -499,17 +499,17 @@ Partial Friend Class Form33
 		'
 		'MonthView1
 		'
-		Me.MonthView1.Visible = False
 		Me.MonthView1.Location = New System.Drawing.Point(115, 190)
 		Me.MonthView1.Name = "MonthView1"
 		Me.MonthView1.TabIndex = 50
+		Me.MonthView1.Visible = False
 		'
 		'Form33
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-		Me.ClientSize = New System.Drawing.Size(960, 572)
+		Me.ClientSize = New System.Drawing.Size(960, 600)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.MonthView1)
 		Me.Controls.Add(Me.Button22)

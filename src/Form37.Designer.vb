@@ -1061,7 +1061,7 @@ Partial Friend Class Form37
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-		Me.ClientSize = New System.Drawing.Size(590, 402)
+		Me.ClientSize = New System.Drawing.Size(590, 428)
 		Me.Controls.Add(Me.PictureBox30)
 		Me.Controls.Add(Me.PictureBox27)
 		Me.Controls.Add(Me.PictureBox28)
@@ -1144,7 +1144,7 @@ Partial Friend Class Form37
 		Me.MinimizeBox = False
 		Me.Name = "Form37"
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-		Me.Text = "Quick Menu Buttons: Sub-menus (left) and the Buttons of the Chosen Sub-menu (right)"
+		Me.Text = "Quick Menu Editor - sub-menus left, buttons of the chosen sub-menu right; green: up, yellow: down, blue: rename, red: delete"
 		CType(Me.PictureBox33, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.PictureBox32, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.PictureBox31, System.ComponentModel.ISupportInitialize).EndInit()

@@ -55,7 +55,7 @@ Partial Friend Class Form60
 	Public WithEvents Text15 As System.Windows.Forms.TextBox
 	Public WithEvents Text11 As System.Windows.Forms.TextBox
 	
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
 		
 		' The button moves down one pixel and back after a short pause, so it looks pressed.
 		Button18.Top = Button18.Top + 1
@@ -83,7 +83,7 @@ Partial Friend Class Form60
 	End Sub
 	
 	
-	Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
 		
 		Button19.Top = Button19.Top + 1
 		Pause((0.04))
@@ -125,7 +125,7 @@ Partial Friend Class Form60
 	End Sub
 	
 	
-	Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
 		
 		Button20.Top = Button20.Top + 1
 		Pause((0.04))
@@ -139,7 +139,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-    Private Sub Form60_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Form60_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 
         ' On the small screen, Text12 and the form both shrink by 112 and the four buttons below
@@ -178,72 +178,72 @@ Partial Friend Class Form60
 	''' Each check box is a pair of pictures with opposite visibility, and the visible one shows the
 	''' state. Clicking it swaps the pair, so the two must never be visible or hidden together.
 	''' </summary>
-	Private Sub ImgChk1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk1.Click
 		ImgChk1.Visible = False
 		ImgUnChk1.Visible = True
 	End Sub
 	
-	Private Sub ImgChk2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk2.Click
 		ImgChk2.Visible = False
 		ImgUnChk2.Visible = True
 	End Sub
 	
-	Private Sub ImgChk3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk3.Click
 		ImgChk3.Visible = False
 		ImgUnChk3.Visible = True
 	End Sub
 	
-	Private Sub ImgChk4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk4.Click
 		ImgChk4.Visible = False
 		ImgUnChk4.Visible = True
 	End Sub
 	
-	Private Sub ImgChk5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk5.Click
 		ImgChk5.Visible = False
 		ImgUnChk5.Visible = True
 	End Sub
 	
-	Private Sub ImgChk6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk6.Click
 		ImgChk6.Visible = False
 		ImgUnChk6.Visible = True
 	End Sub
 	
-	Private Sub ImgChk7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgChk7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgChk7.Click
 		ImgChk7.Visible = False
 		ImgUnChk7.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk1.Click
 		ImgUnChk1.Visible = False
 		ImgChk1.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk2.Click
 		ImgUnChk2.Visible = False
 		ImgChk2.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk3.Click
 		ImgUnChk3.Visible = False
 		ImgChk3.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk4.Click
 		ImgUnChk4.Visible = False
 		ImgChk4.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk5.Click
 		ImgUnChk5.Visible = False
 		ImgChk5.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk6.Click
 		ImgUnChk6.Visible = False
 		ImgChk6.Visible = True
 	End Sub
 	
-	Private Sub ImgUnChk7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnChk7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnChk7.Click
 		ImgUnChk7.Visible = False
 		ImgChk7.Visible = True
 	End Sub
@@ -253,7 +253,7 @@ Partial Friend Class Form60
 	''' its own and hides the other six, so a new option in the group must be added to every
 	''' handler.
 	''' </summary>
-	Private Sub ImgUnOpt1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt1.Click
 		ImgOpt1.Visible = True
 		ImgUnOpt1.Visible = False
 		ImgOpt2.Visible = False
@@ -271,7 +271,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-	Private Sub ImgUnOpt2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt2.Click
 		ImgOpt2.Visible = True
 		ImgUnOpt2.Visible = False
 		ImgOpt1.Visible = False
@@ -289,7 +289,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-	Private Sub ImgUnOpt3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt3.Click
 		ImgOpt3.Visible = True
 		ImgUnOpt3.Visible = False
 		ImgOpt2.Visible = False
@@ -307,7 +307,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-	Private Sub ImgUnOpt4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt4.Click
 		ImgOpt4.Visible = True
 		ImgUnOpt4.Visible = False
 		ImgOpt2.Visible = False
@@ -325,7 +325,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-	Private Sub ImgUnOpt5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt5.Click
 		ImgOpt5.Visible = True
 		ImgUnOpt5.Visible = False
 		ImgOpt2.Visible = False
@@ -343,7 +343,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-	Private Sub ImgUnOpt6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt6.Click
 		ImgOpt6.Visible = True
 		ImgUnOpt6.Visible = False
 		ImgOpt2.Visible = False
@@ -361,7 +361,7 @@ Partial Friend Class Form60
 		
 	End Sub
 	
-	Private Sub ImgUnOpt7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt7.Click
 		ImgOpt7.Visible = True
 		ImgUnOpt7.Visible = False
 		ImgOpt2.Visible = False
@@ -383,7 +383,7 @@ Partial Friend Class Form60
 	''' Options 8 and 9 form a separate pair, and choosing 8 clears 9 without touching options 1 to
 	''' 7.
 	''' </summary>
-	Private Sub ImgUnOpt8_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt8_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt8.Click
 		ImgOpt8.Visible = True
 		ImgUnOpt8.Visible = False
 		ImgOpt9.Visible = False

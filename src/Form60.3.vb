@@ -5,7 +5,7 @@ Partial Friend Class Form60
 	''' Selects option 9 and prepares the label-type input. Depending on the Word version, this is
 	''' either the filled drop-down or the free-text field.
 	''' </summary>
-	Private Sub ImgUnOpt9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ImgUnOpt9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImgUnOpt9.Click
 		
 		' The four image swaps act like a pair of radio buttons: option 9 is shown as selected and
 		' option 8 as unselected. This runs before Word is started, so the images change even if

@@ -11,7 +11,7 @@ Partial Class Form60
     ''' size or an unknown family raises an error that On Error Resume Next swallows, so the
     ''' previous font stays.
     ''' </summary>
-    Private Sub Combo6_SelectedValueChanged1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Combo6_SelectedValueChanged1(ByVal sender As Object, ByVal e As EventArgs) Handles Combo6.SelectedValueChanged
         On Error Resume Next
         Text12.Font = New Font(Combo6.Text, Text15.Text)
 
@@ -21,7 +21,7 @@ Partial Class Form60
     ''' Does the same rebuild as the combo handler, so a change in either control updates the
     ''' preview.
     ''' </summary>
-    Private Sub Text15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Text15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text15.TextChanged
         On Error Resume Next
         Text12.Font = New Font(Combo6.Text, Text15.Text)
     End Sub
@@ -29,7 +29,7 @@ Partial Class Form60
     ''' Sends the composed message by e-mail to every contact named in MMD.txt, using the first row
     ''' of the mail settings table.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         ' Moves the button down one pixel and back to show a press.
         Button1.Top = Button1.Top + 1
@@ -129,9 +129,9 @@ Partial Class Form60
                         Loop
                         reader1.Close()
 
-                        Dim sendmail As New Net.Mail.MailMessage
+                        Dim sendmail As New System.Net.Mail.MailMessage
 
-                        sendmail.From = New Net.Mail.MailAddress(SmtpMail1)
+                        sendmail.From = New System.Net.Mail.MailAddress(SmtpMail1)
 
                         sendmail.Subject = MsgSubject1
                         sendmail.Body = MsgBody1
@@ -139,7 +139,7 @@ Partial Class Form60
 
                         ' A new client is built for each contact. Val turns a non-numeric port
                         ' into 0.
-                        Dim smtpClient1 As New Net.Mail.SmtpClient(SMTPServer1)
+                        Dim smtpClient1 As New System.Net.Mail.SmtpClient(SMTPServer1)
                         smtpClient1.Host = Trim(SMTPServer1)
                         smtpClient1.Port = Val(port1)
                         If ssl1 = True Then
@@ -183,7 +183,7 @@ Partial Class Form60
     ''' Sends the composed message as SMS by mailing each contact's cell number at the carrier's
     ''' e-mail gateway, and counts successes and failures.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
 
         Button2.Top = Button2.Top + 1
@@ -276,8 +276,8 @@ Partial Class Form60
 
 
 
-                        Dim sendmail As New Net.Mail.MailMessage
-                        sendmail.From = New Net.Mail.MailAddress(SmtpMail1)
+                        Dim sendmail As New System.Net.Mail.MailMessage
+                        sendmail.From = New System.Net.Mail.MailAddress(SmtpMail1)
 
                         ' Keeps only the digits of the cell number, so "(555) 123-4567" becomes
                         ' "5551234567".
@@ -291,7 +291,7 @@ Partial Class Form60
                         sendmail.Body = MsgBody1
 
 
-                        Dim smtpClient1 As New Net.Mail.SmtpClient(SMTPServer1)
+                        Dim smtpClient1 As New System.Net.Mail.SmtpClient(SMTPServer1)
                         smtpClient1.Host = Trim(SMTPServer1)
                         smtpClient1.Port = Val(port1)
                         If ssl1 = True Then

@@ -9,7 +9,7 @@ Partial Friend Class Form60
 	''' every customer row. Rows that pass then go through the chosen include option and are written
 	''' to both Text12 and the file.
 	''' </summary>
-	Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 		Dim i, k As Short
 		Dim MC As Short
 		Dim ZA() As Integer
