@@ -110,6 +110,7 @@ Partial Friend Class Form33
         Conn.Close()
 
         BindingSource1.DataSource = Table
+        DataGridView1.Visible = True
         DataGridView1.DataSource = BindingSource1
 
         ' The ten columns are kept in a(0) to a(9) by DataGridView1_CellClick; IdentityColumn is
