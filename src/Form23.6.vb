@@ -12,7 +12,7 @@ Partial Friend Class Form23
     Private Sub SetupSDF()
         ' Each step builds this same connection string and opens and closes its own pair of
         ' connections, so no connection is shared between tables.
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Setup", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Setup", PMsdf)
         Dim pmsdfv As SqlCeDataReader
@@ -101,7 +101,7 @@ Partial Friend Class Form23
     End Sub
 
     Private Sub invoiceSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM invoice", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM invoice", PMsdf)
         Dim pmsdfv As SqlCeDataReader
@@ -137,7 +137,7 @@ Partial Friend Class Form23
     End Sub
 
     Private Sub inventorySDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM inventory", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM inventory", PMsdf)
         Dim pmsdfv As SqlCeDataReader
@@ -185,7 +185,7 @@ Partial Friend Class Form23
     End Sub
 
     Private Sub supplierSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM supplier", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM supplier", PMsdf)
         Dim pmsdfv As SqlCeDataReader
@@ -214,7 +214,7 @@ Partial Friend Class Form23
         markupSDF()
     End Sub
     Private Sub markupSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Markup", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Markup", PMsdf)
         Dim pmsdfv As SqlCeDataReader
@@ -242,7 +242,7 @@ Partial Friend Class Form23
         customerSDF()
     End Sub
     Private Sub customerSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Customer", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Customer", PMsdf)
         Dim pmsdfv As SqlCeDataReader
