@@ -42,12 +42,12 @@ Partial Class AccountingReports
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(70, 16)
+		Me.Label1.Size = New System.Drawing.Size(70, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Account:"
 		'
@@ -62,12 +62,12 @@ Partial Class AccountingReports
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(290, 12)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(45, 16)
+		Me.Label2.Size = New System.Drawing.Size(45, 20)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "From:"
 		'
@@ -81,12 +81,12 @@ Partial Class AccountingReports
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(454, 12)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(30, 16)
+		Me.Label3.Size = New System.Drawing.Size(30, 20)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "To:"
 		'
@@ -100,9 +100,9 @@ Partial Class AccountingReports
 		'
 		'RadioButton1
 		'
-		Me.RadioButton1.BackColor = System.Drawing.Color.Transparent
+		Me.RadioButton1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.RadioButton1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.RadioButton1.ForeColor = System.Drawing.Color.Black
+		Me.RadioButton1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.RadioButton1.Location = New System.Drawing.Point(80, 38)
 		Me.RadioButton1.Name = "RadioButton1"
 		Me.RadioButton1.Size = New System.Drawing.Size(160, 20)
@@ -112,9 +112,9 @@ Partial Class AccountingReports
 		'
 		'RadioButton2
 		'
-		Me.RadioButton2.BackColor = System.Drawing.Color.Transparent
+		Me.RadioButton2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.RadioButton2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.RadioButton2.ForeColor = System.Drawing.Color.Black
+		Me.RadioButton2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.RadioButton2.Location = New System.Drawing.Point(250, 38)
 		Me.RadioButton2.Name = "RadioButton2"
 		Me.RadioButton2.Size = New System.Drawing.Size(160, 20)
@@ -124,9 +124,9 @@ Partial Class AccountingReports
 		'
 		'RadioButton3
 		'
-		Me.RadioButton3.BackColor = System.Drawing.Color.Transparent
+		Me.RadioButton3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.RadioButton3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.RadioButton3.ForeColor = System.Drawing.Color.Black
+		Me.RadioButton3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.RadioButton3.Location = New System.Drawing.Point(420, 38)
 		Me.RadioButton3.Name = "RadioButton3"
 		Me.RadioButton3.Size = New System.Drawing.Size(160, 20)
@@ -147,9 +147,9 @@ Partial Class AccountingReports
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(8, 392)
 		Me.Label4.Name = "Label4"
 		Me.Label4.Size = New System.Drawing.Size(540, 40)

@@ -61,12 +61,12 @@ Partial Class CouponRules
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(80, 16)
+		Me.Label1.Size = New System.Drawing.Size(80, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Coupon:"
 		'
@@ -81,23 +81,23 @@ Partial Class CouponRules
 		'
 		'Label6
 		'
-		Me.Label6.BackColor = System.Drawing.Color.Transparent
+		Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label6.ForeColor = System.Drawing.Color.Black
-		Me.Label6.Location = New System.Drawing.Point(360, 8)
+		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label6.Location = New System.Drawing.Point(360, 6)
 		Me.Label6.Name = "Label6"
-		Me.Label6.Size = New System.Drawing.Size(330, 44)
+		Me.Label6.Size = New System.Drawing.Size(310, 44)
 		Me.Label6.TabIndex = 2
-		Me.Label6.Text = "A coupon is accepted only when every kind of rule it has is met. A kind with no entries is not checked."
+		Me.Label6.Text = "Each kind of rule with entries must be met; a kind left empty is not checked."
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(8, 60)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(200, 16)
+		Me.Label2.Size = New System.Drawing.Size(200, 20)
 		Me.Label2.TabIndex = 3
 		Me.Label2.Text = "Only with items of class:"
 		'
@@ -114,7 +114,7 @@ Partial Class CouponRules
 		Me.Command4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command4.Location = New System.Drawing.Point(184, 79)
 		Me.Command4.Name = "Command4"
-		Me.Command4.Size = New System.Drawing.Size(70, 25)
+		Me.Command4.Size = New System.Drawing.Size(70, 28)
 		Me.Command4.TabIndex = 5
 		Me.Command4.Text = "Add"
 		Me.Command4.UseVisualStyleBackColor = True
@@ -124,7 +124,7 @@ Partial Class CouponRules
 		Me.Command5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command5.Location = New System.Drawing.Point(258, 79)
 		Me.Command5.Name = "Command5"
-		Me.Command5.Size = New System.Drawing.Size(80, 25)
+		Me.Command5.Size = New System.Drawing.Size(80, 28)
 		Me.Command5.TabIndex = 6
 		Me.Command5.Text = "Remove"
 		Me.Command5.UseVisualStyleBackColor = True
@@ -140,12 +140,12 @@ Partial Class CouponRules
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(352, 60)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(200, 16)
+		Me.Label3.Size = New System.Drawing.Size(200, 20)
 		Me.Label3.TabIndex = 8
 		Me.Label3.Text = "Only with these items:"
 		'
@@ -162,7 +162,7 @@ Partial Class CouponRules
 		Me.Command6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command6.Location = New System.Drawing.Point(528, 79)
 		Me.Command6.Name = "Command6"
-		Me.Command6.Size = New System.Drawing.Size(70, 25)
+		Me.Command6.Size = New System.Drawing.Size(70, 28)
 		Me.Command6.TabIndex = 10
 		Me.Command6.Text = "Add"
 		Me.Command6.UseVisualStyleBackColor = True
@@ -172,7 +172,7 @@ Partial Class CouponRules
 		Me.Command7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command7.Location = New System.Drawing.Point(602, 79)
 		Me.Command7.Name = "Command7"
-		Me.Command7.Size = New System.Drawing.Size(80, 25)
+		Me.Command7.Size = New System.Drawing.Size(80, 28)
 		Me.Command7.TabIndex = 11
 		Me.Command7.Text = "Remove"
 		Me.Command7.UseVisualStyleBackColor = True
@@ -188,12 +188,12 @@ Partial Class CouponRules
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(8, 200)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(200, 16)
+		Me.Label4.Size = New System.Drawing.Size(200, 20)
 		Me.Label4.TabIndex = 13
 		Me.Label4.Text = "Only between dates:"
 		'
@@ -218,7 +218,7 @@ Partial Class CouponRules
 		Me.Command1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command1.Location = New System.Drawing.Point(216, 218)
 		Me.Command1.Name = "Command1"
-		Me.Command1.Size = New System.Drawing.Size(56, 25)
+		Me.Command1.Size = New System.Drawing.Size(56, 28)
 		Me.Command1.TabIndex = 16
 		Me.Command1.Text = "Add"
 		Me.Command1.UseVisualStyleBackColor = True
@@ -228,7 +228,7 @@ Partial Class CouponRules
 		Me.Command9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command9.Location = New System.Drawing.Point(276, 218)
 		Me.Command9.Name = "Command9"
-		Me.Command9.Size = New System.Drawing.Size(62, 25)
+		Me.Command9.Size = New System.Drawing.Size(62, 28)
 		Me.Command9.TabIndex = 17
 		Me.Command9.Text = "Remove"
 		Me.Command9.UseVisualStyleBackColor = True
@@ -244,12 +244,12 @@ Partial Class CouponRules
 		'
 		'Label5
 		'
-		Me.Label5.BackColor = System.Drawing.Color.Transparent
+		Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label5.ForeColor = System.Drawing.Color.Black
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label5.Location = New System.Drawing.Point(352, 200)
 		Me.Label5.Name = "Label5"
-		Me.Label5.Size = New System.Drawing.Size(200, 16)
+		Me.Label5.Size = New System.Drawing.Size(200, 20)
 		Me.Label5.TabIndex = 19
 		Me.Label5.Text = "Only between times:"
 		'
@@ -276,7 +276,7 @@ Partial Class CouponRules
 		Me.Command2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command2.Location = New System.Drawing.Point(560, 218)
 		Me.Command2.Name = "Command2"
-		Me.Command2.Size = New System.Drawing.Size(56, 25)
+		Me.Command2.Size = New System.Drawing.Size(56, 28)
 		Me.Command2.TabIndex = 22
 		Me.Command2.Text = "Add"
 		Me.Command2.UseVisualStyleBackColor = True
@@ -286,7 +286,7 @@ Partial Class CouponRules
 		Me.Command3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command3.Location = New System.Drawing.Point(620, 218)
 		Me.Command3.Name = "Command3"
-		Me.Command3.Size = New System.Drawing.Size(62, 25)
+		Me.Command3.Size = New System.Drawing.Size(62, 28)
 		Me.Command3.TabIndex = 23
 		Me.Command3.Text = "Remove"
 		Me.Command3.UseVisualStyleBackColor = True
@@ -302,20 +302,20 @@ Partial Class CouponRules
 		'
 		'Label7
 		'
-		Me.Label7.BackColor = System.Drawing.Color.Transparent
+		Me.Label7.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label7.ForeColor = System.Drawing.Color.Black
+		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label7.Location = New System.Drawing.Point(8, 340)
 		Me.Label7.Name = "Label7"
-		Me.Label7.Size = New System.Drawing.Size(200, 16)
+		Me.Label7.Size = New System.Drawing.Size(200, 20)
 		Me.Label7.TabIndex = 25
 		Me.Label7.Text = "Only on these days:"
 		'
 		'CheckBox1
 		'
-		Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox1.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox1.Location = New System.Drawing.Point(8, 360)
 		Me.CheckBox1.Name = "CheckBox1"
 		Me.CheckBox1.Size = New System.Drawing.Size(94, 20)
@@ -325,9 +325,9 @@ Partial Class CouponRules
 		'
 		'CheckBox2
 		'
-		Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox2.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox2.Location = New System.Drawing.Point(104, 360)
 		Me.CheckBox2.Name = "CheckBox2"
 		Me.CheckBox2.Size = New System.Drawing.Size(94, 20)
@@ -337,9 +337,9 @@ Partial Class CouponRules
 		'
 		'CheckBox3
 		'
-		Me.CheckBox3.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox3.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox3.Location = New System.Drawing.Point(200, 360)
 		Me.CheckBox3.Name = "CheckBox3"
 		Me.CheckBox3.Size = New System.Drawing.Size(94, 20)
@@ -349,9 +349,9 @@ Partial Class CouponRules
 		'
 		'CheckBox4
 		'
-		Me.CheckBox4.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox4.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox4.Location = New System.Drawing.Point(296, 360)
 		Me.CheckBox4.Name = "CheckBox4"
 		Me.CheckBox4.Size = New System.Drawing.Size(94, 20)
@@ -361,9 +361,9 @@ Partial Class CouponRules
 		'
 		'CheckBox5
 		'
-		Me.CheckBox5.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox5.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox5.Location = New System.Drawing.Point(392, 360)
 		Me.CheckBox5.Name = "CheckBox5"
 		Me.CheckBox5.Size = New System.Drawing.Size(94, 20)
@@ -373,9 +373,9 @@ Partial Class CouponRules
 		'
 		'CheckBox6
 		'
-		Me.CheckBox6.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox6.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox6.Location = New System.Drawing.Point(488, 360)
 		Me.CheckBox6.Name = "CheckBox6"
 		Me.CheckBox6.Size = New System.Drawing.Size(94, 20)
@@ -385,9 +385,9 @@ Partial Class CouponRules
 		'
 		'CheckBox7
 		'
-		Me.CheckBox7.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox7.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox7.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox7.Location = New System.Drawing.Point(584, 360)
 		Me.CheckBox7.Name = "CheckBox7"
 		Me.CheckBox7.Size = New System.Drawing.Size(94, 20)

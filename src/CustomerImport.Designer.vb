@@ -35,12 +35,12 @@ Partial Class CustomerImport
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(100, 16)
+		Me.Label1.Size = New System.Drawing.Size(100, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Excel file:"
 		'
@@ -57,16 +57,16 @@ Partial Class CustomerImport
 		Me.Command1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command1.Location = New System.Drawing.Point(446, 7)
 		Me.Command1.Name = "Command1"
-		Me.Command1.Size = New System.Drawing.Size(80, 25)
+		Me.Command1.Size = New System.Drawing.Size(80, 28)
 		Me.Command1.TabIndex = 2
 		Me.Command1.Text = "Browse..."
 		Me.Command1.UseVisualStyleBackColor = True
 		'
 		'CheckBox1
 		'
-		Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox1.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox1.Location = New System.Drawing.Point(110, 38)
 		Me.CheckBox1.Name = "CheckBox1"
 		Me.CheckBox1.Size = New System.Drawing.Size(330, 20)
@@ -76,9 +76,9 @@ Partial Class CustomerImport
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(8, 66)
 		Me.Label2.Name = "Label2"
 		Me.Label2.Size = New System.Drawing.Size(518, 34)
@@ -87,9 +87,9 @@ Partial Class CustomerImport
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(8, 106)
 		Me.Label3.Name = "Label3"
 		Me.Label3.Size = New System.Drawing.Size(518, 34)

@@ -40,12 +40,12 @@ Partial Class Form10
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(200, 16)
+		Me.Label1.Size = New System.Drawing.Size(200, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Current manager password:"
 		'
@@ -60,12 +60,12 @@ Partial Class Form10
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(8, 40)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(200, 16)
+		Me.Label2.Size = New System.Drawing.Size(200, 20)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "New manager password:"
 		'
@@ -80,12 +80,12 @@ Partial Class Form10
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(8, 68)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(200, 16)
+		Me.Label3.Size = New System.Drawing.Size(200, 20)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "Confirm new password:"
 		'
@@ -100,12 +100,12 @@ Partial Class Form10
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(8, 104)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(200, 16)
+		Me.Label4.Size = New System.Drawing.Size(200, 20)
 		Me.Label4.TabIndex = 6
 		Me.Label4.Text = "Security question:"
 		'
@@ -119,12 +119,12 @@ Partial Class Form10
 		'
 		'Label5
 		'
-		Me.Label5.BackColor = System.Drawing.Color.Transparent
+		Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label5.ForeColor = System.Drawing.Color.Black
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label5.Location = New System.Drawing.Point(8, 132)
 		Me.Label5.Name = "Label5"
-		Me.Label5.Size = New System.Drawing.Size(200, 16)
+		Me.Label5.Size = New System.Drawing.Size(200, 20)
 		Me.Label5.TabIndex = 8
 		Me.Label5.Text = "Security answer:"
 		'
@@ -138,12 +138,12 @@ Partial Class Form10
 		'
 		'Label6
 		'
-		Me.Label6.BackColor = System.Drawing.Color.Transparent
+		Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label6.ForeColor = System.Drawing.Color.Black
+		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label6.Location = New System.Drawing.Point(8, 160)
 		Me.Label6.Name = "Label6"
-		Me.Label6.Size = New System.Drawing.Size(200, 16)
+		Me.Label6.Size = New System.Drawing.Size(200, 20)
 		Me.Label6.TabIndex = 10
 		Me.Label6.Text = "Manager e-mail:"
 		'

@@ -87,12 +87,12 @@ Partial Class Form17
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
-		Me.Label1.Location = New System.Drawing.Point(8, 12)
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.Location = New System.Drawing.Point(8, 10)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(130, 16)
+		Me.Label1.Size = New System.Drawing.Size(130, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Employee number:"
 		'
@@ -106,12 +106,12 @@ Partial Class Form17
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
-		Me.Label2.Location = New System.Drawing.Point(8, 38)
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label2.Location = New System.Drawing.Point(8, 36)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(130, 16)
+		Me.Label2.Size = New System.Drawing.Size(130, 20)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "First name:"
 		'
@@ -125,12 +125,12 @@ Partial Class Form17
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
-		Me.Label3.Location = New System.Drawing.Point(8, 64)
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label3.Location = New System.Drawing.Point(8, 62)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(130, 16)
+		Me.Label3.Size = New System.Drawing.Size(130, 20)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "Last name:"
 		'
@@ -144,12 +144,12 @@ Partial Class Form17
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
-		Me.Label4.Location = New System.Drawing.Point(8, 90)
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label4.Location = New System.Drawing.Point(8, 88)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(130, 16)
+		Me.Label4.Size = New System.Drawing.Size(130, 20)
 		Me.Label4.TabIndex = 6
 		Me.Label4.Text = "Password:"
 		'
@@ -163,12 +163,12 @@ Partial Class Form17
 		'
 		'Label5
 		'
-		Me.Label5.BackColor = System.Drawing.Color.Transparent
+		Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label5.ForeColor = System.Drawing.Color.Black
-		Me.Label5.Location = New System.Drawing.Point(8, 116)
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label5.Location = New System.Drawing.Point(8, 114)
 		Me.Label5.Name = "Label5"
-		Me.Label5.Size = New System.Drawing.Size(130, 16)
+		Me.Label5.Size = New System.Drawing.Size(130, 20)
 		Me.Label5.TabIndex = 8
 		Me.Label5.Text = "Pay rate:"
 		'
@@ -182,12 +182,12 @@ Partial Class Form17
 		'
 		'Label6
 		'
-		Me.Label6.BackColor = System.Drawing.Color.Transparent
+		Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label6.ForeColor = System.Drawing.Color.Black
-		Me.Label6.Location = New System.Drawing.Point(8, 142)
+		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label6.Location = New System.Drawing.Point(8, 140)
 		Me.Label6.Name = "Label6"
-		Me.Label6.Size = New System.Drawing.Size(130, 16)
+		Me.Label6.Size = New System.Drawing.Size(130, 20)
 		Me.Label6.TabIndex = 10
 		Me.Label6.Text = "Deduction 1:"
 		'
@@ -201,12 +201,12 @@ Partial Class Form17
 		'
 		'Label7
 		'
-		Me.Label7.BackColor = System.Drawing.Color.Transparent
+		Me.Label7.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label7.ForeColor = System.Drawing.Color.Black
-		Me.Label7.Location = New System.Drawing.Point(8, 168)
+		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label7.Location = New System.Drawing.Point(8, 166)
 		Me.Label7.Name = "Label7"
-		Me.Label7.Size = New System.Drawing.Size(130, 16)
+		Me.Label7.Size = New System.Drawing.Size(130, 20)
 		Me.Label7.TabIndex = 12
 		Me.Label7.Text = "Deduction 2:"
 		'
@@ -220,12 +220,12 @@ Partial Class Form17
 		'
 		'Label8
 		'
-		Me.Label8.BackColor = System.Drawing.Color.Transparent
+		Me.Label8.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label8.ForeColor = System.Drawing.Color.Black
-		Me.Label8.Location = New System.Drawing.Point(8, 194)
+		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label8.Location = New System.Drawing.Point(8, 192)
 		Me.Label8.Name = "Label8"
-		Me.Label8.Size = New System.Drawing.Size(130, 16)
+		Me.Label8.Size = New System.Drawing.Size(130, 20)
 		Me.Label8.TabIndex = 14
 		Me.Label8.Text = "Deduction 3:"
 		'
@@ -239,12 +239,12 @@ Partial Class Form17
 		'
 		'Label9
 		'
-		Me.Label9.BackColor = System.Drawing.Color.Transparent
+		Me.Label9.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label9.ForeColor = System.Drawing.Color.Black
-		Me.Label9.Location = New System.Drawing.Point(8, 220)
+		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label9.Location = New System.Drawing.Point(8, 218)
 		Me.Label9.Name = "Label9"
-		Me.Label9.Size = New System.Drawing.Size(130, 16)
+		Me.Label9.Size = New System.Drawing.Size(130, 20)
 		Me.Label9.TabIndex = 16
 		Me.Label9.Text = "Deduction notes:"
 		'
@@ -258,12 +258,12 @@ Partial Class Form17
 		'
 		'Label10
 		'
-		Me.Label10.BackColor = System.Drawing.Color.Transparent
+		Me.Label10.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label10.ForeColor = System.Drawing.Color.Black
-		Me.Label10.Location = New System.Drawing.Point(8, 246)
+		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label10.Location = New System.Drawing.Point(8, 244)
 		Me.Label10.Name = "Label10"
-		Me.Label10.Size = New System.Drawing.Size(130, 16)
+		Me.Label10.Size = New System.Drawing.Size(130, 20)
 		Me.Label10.TabIndex = 18
 		Me.Label10.Text = "Street:"
 		'
@@ -277,12 +277,12 @@ Partial Class Form17
 		'
 		'Label11
 		'
-		Me.Label11.BackColor = System.Drawing.Color.Transparent
+		Me.Label11.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label11.ForeColor = System.Drawing.Color.Black
-		Me.Label11.Location = New System.Drawing.Point(8, 272)
+		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label11.Location = New System.Drawing.Point(8, 270)
 		Me.Label11.Name = "Label11"
-		Me.Label11.Size = New System.Drawing.Size(130, 16)
+		Me.Label11.Size = New System.Drawing.Size(130, 20)
 		Me.Label11.TabIndex = 20
 		Me.Label11.Text = "City:"
 		'
@@ -296,12 +296,12 @@ Partial Class Form17
 		'
 		'Label12
 		'
-		Me.Label12.BackColor = System.Drawing.Color.Transparent
+		Me.Label12.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label12.ForeColor = System.Drawing.Color.Black
-		Me.Label12.Location = New System.Drawing.Point(8, 298)
+		Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label12.Location = New System.Drawing.Point(8, 296)
 		Me.Label12.Name = "Label12"
-		Me.Label12.Size = New System.Drawing.Size(130, 16)
+		Me.Label12.Size = New System.Drawing.Size(130, 20)
 		Me.Label12.TabIndex = 22
 		Me.Label12.Text = "State:"
 		'
@@ -315,12 +315,12 @@ Partial Class Form17
 		'
 		'Label13
 		'
-		Me.Label13.BackColor = System.Drawing.Color.Transparent
+		Me.Label13.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label13.ForeColor = System.Drawing.Color.Black
-		Me.Label13.Location = New System.Drawing.Point(8, 324)
+		Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label13.Location = New System.Drawing.Point(8, 322)
 		Me.Label13.Name = "Label13"
-		Me.Label13.Size = New System.Drawing.Size(130, 16)
+		Me.Label13.Size = New System.Drawing.Size(130, 20)
 		Me.Label13.TabIndex = 24
 		Me.Label13.Text = "Zip:"
 		'
@@ -334,12 +334,12 @@ Partial Class Form17
 		'
 		'Label14
 		'
-		Me.Label14.BackColor = System.Drawing.Color.Transparent
+		Me.Label14.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label14.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label14.ForeColor = System.Drawing.Color.Black
-		Me.Label14.Location = New System.Drawing.Point(8, 350)
+		Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label14.Location = New System.Drawing.Point(8, 348)
 		Me.Label14.Name = "Label14"
-		Me.Label14.Size = New System.Drawing.Size(130, 16)
+		Me.Label14.Size = New System.Drawing.Size(130, 20)
 		Me.Label14.TabIndex = 26
 		Me.Label14.Text = "Home phone:"
 		'
@@ -353,12 +353,12 @@ Partial Class Form17
 		'
 		'Label15
 		'
-		Me.Label15.BackColor = System.Drawing.Color.Transparent
+		Me.Label15.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label15.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label15.ForeColor = System.Drawing.Color.Black
-		Me.Label15.Location = New System.Drawing.Point(8, 376)
+		Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label15.Location = New System.Drawing.Point(8, 374)
 		Me.Label15.Name = "Label15"
-		Me.Label15.Size = New System.Drawing.Size(130, 16)
+		Me.Label15.Size = New System.Drawing.Size(130, 20)
 		Me.Label15.TabIndex = 28
 		Me.Label15.Text = "Cell phone:"
 		'
@@ -372,12 +372,12 @@ Partial Class Form17
 		'
 		'Label16
 		'
-		Me.Label16.BackColor = System.Drawing.Color.Transparent
+		Me.Label16.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label16.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label16.ForeColor = System.Drawing.Color.Black
-		Me.Label16.Location = New System.Drawing.Point(8, 402)
+		Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label16.Location = New System.Drawing.Point(8, 400)
 		Me.Label16.Name = "Label16"
-		Me.Label16.Size = New System.Drawing.Size(130, 16)
+		Me.Label16.Size = New System.Drawing.Size(130, 20)
 		Me.Label16.TabIndex = 30
 		Me.Label16.Text = "Hire date:"
 		'
@@ -391,12 +391,12 @@ Partial Class Form17
 		'
 		'Label17
 		'
-		Me.Label17.BackColor = System.Drawing.Color.Transparent
+		Me.Label17.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label17.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label17.ForeColor = System.Drawing.Color.Black
-		Me.Label17.Location = New System.Drawing.Point(8, 428)
+		Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label17.Location = New System.Drawing.Point(8, 426)
 		Me.Label17.Name = "Label17"
-		Me.Label17.Size = New System.Drawing.Size(130, 16)
+		Me.Label17.Size = New System.Drawing.Size(130, 20)
 		Me.Label17.TabIndex = 32
 		Me.Label17.Text = "Birth date:"
 		'
@@ -410,12 +410,12 @@ Partial Class Form17
 		'
 		'Label18
 		'
-		Me.Label18.BackColor = System.Drawing.Color.Transparent
+		Me.Label18.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label18.ForeColor = System.Drawing.Color.Black
-		Me.Label18.Location = New System.Drawing.Point(8, 454)
+		Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label18.Location = New System.Drawing.Point(8, 452)
 		Me.Label18.Name = "Label18"
-		Me.Label18.Size = New System.Drawing.Size(130, 16)
+		Me.Label18.Size = New System.Drawing.Size(130, 20)
 		Me.Label18.TabIndex = 34
 		Me.Label18.Text = "E-mail:"
 		'
@@ -429,12 +429,12 @@ Partial Class Form17
 		'
 		'Label19
 		'
-		Me.Label19.BackColor = System.Drawing.Color.Transparent
+		Me.Label19.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label19.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label19.ForeColor = System.Drawing.Color.Black
-		Me.Label19.Location = New System.Drawing.Point(8, 480)
+		Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label19.Location = New System.Drawing.Point(8, 478)
 		Me.Label19.Name = "Label19"
-		Me.Label19.Size = New System.Drawing.Size(130, 16)
+		Me.Label19.Size = New System.Drawing.Size(130, 20)
 		Me.Label19.TabIndex = 36
 		Me.Label19.Text = "Comments:"
 		'
@@ -448,9 +448,9 @@ Partial Class Form17
 		'
 		'CheckBox15
 		'
-		Me.CheckBox15.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox15.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox15.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox15.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox15.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox15.Location = New System.Drawing.Point(380, 8)
 		Me.CheckBox15.Name = "CheckBox15"
 		Me.CheckBox15.Size = New System.Drawing.Size(110, 20)
@@ -460,9 +460,9 @@ Partial Class Form17
 		'
 		'CheckBox16
 		'
-		Me.CheckBox16.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox16.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox16.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox16.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox16.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox16.Location = New System.Drawing.Point(500, 8)
 		Me.CheckBox16.Name = "CheckBox16"
 		Me.CheckBox16.Size = New System.Drawing.Size(130, 20)
@@ -472,20 +472,20 @@ Partial Class Form17
 		'
 		'Label20
 		'
-		Me.Label20.BackColor = System.Drawing.Color.Transparent
+		Me.Label20.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label20.ForeColor = System.Drawing.Color.Black
+		Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label20.Location = New System.Drawing.Point(380, 36)
 		Me.Label20.Name = "Label20"
-		Me.Label20.Size = New System.Drawing.Size(260, 16)
+		Me.Label20.Size = New System.Drawing.Size(260, 20)
 		Me.Label20.TabIndex = 40
 		Me.Label20.Text = "Permissions:"
 		'
 		'CheckBox1
 		'
-		Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox1.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox1.Location = New System.Drawing.Point(380, 58)
 		Me.CheckBox1.Name = "CheckBox1"
 		Me.CheckBox1.Size = New System.Drawing.Size(260, 20)
@@ -495,9 +495,9 @@ Partial Class Form17
 		'
 		'CheckBox2
 		'
-		Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox2.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox2.Location = New System.Drawing.Point(380, 82)
 		Me.CheckBox2.Name = "CheckBox2"
 		Me.CheckBox2.Size = New System.Drawing.Size(260, 20)
@@ -507,9 +507,9 @@ Partial Class Form17
 		'
 		'CheckBox3
 		'
-		Me.CheckBox3.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox3.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox3.Location = New System.Drawing.Point(380, 106)
 		Me.CheckBox3.Name = "CheckBox3"
 		Me.CheckBox3.Size = New System.Drawing.Size(260, 20)
@@ -519,9 +519,9 @@ Partial Class Form17
 		'
 		'CheckBox4
 		'
-		Me.CheckBox4.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox4.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox4.Location = New System.Drawing.Point(380, 130)
 		Me.CheckBox4.Name = "CheckBox4"
 		Me.CheckBox4.Size = New System.Drawing.Size(260, 20)
@@ -531,9 +531,9 @@ Partial Class Form17
 		'
 		'CheckBox5
 		'
-		Me.CheckBox5.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox5.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox5.Location = New System.Drawing.Point(380, 154)
 		Me.CheckBox5.Name = "CheckBox5"
 		Me.CheckBox5.Size = New System.Drawing.Size(260, 20)
@@ -543,9 +543,9 @@ Partial Class Form17
 		'
 		'CheckBox6
 		'
-		Me.CheckBox6.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox6.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox6.Location = New System.Drawing.Point(380, 178)
 		Me.CheckBox6.Name = "CheckBox6"
 		Me.CheckBox6.Size = New System.Drawing.Size(260, 20)
@@ -555,9 +555,9 @@ Partial Class Form17
 		'
 		'CheckBox7
 		'
-		Me.CheckBox7.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox7.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox7.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox7.Location = New System.Drawing.Point(380, 202)
 		Me.CheckBox7.Name = "CheckBox7"
 		Me.CheckBox7.Size = New System.Drawing.Size(260, 20)
@@ -567,9 +567,9 @@ Partial Class Form17
 		'
 		'CheckBox8
 		'
-		Me.CheckBox8.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox8.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox8.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox8.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox8.Location = New System.Drawing.Point(380, 226)
 		Me.CheckBox8.Name = "CheckBox8"
 		Me.CheckBox8.Size = New System.Drawing.Size(260, 20)
@@ -579,9 +579,9 @@ Partial Class Form17
 		'
 		'CheckBox9
 		'
-		Me.CheckBox9.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox9.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox9.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox9.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox9.Location = New System.Drawing.Point(380, 250)
 		Me.CheckBox9.Name = "CheckBox9"
 		Me.CheckBox9.Size = New System.Drawing.Size(260, 20)
@@ -591,9 +591,9 @@ Partial Class Form17
 		'
 		'CheckBox10
 		'
-		Me.CheckBox10.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox10.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox10.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox10.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox10.Location = New System.Drawing.Point(380, 274)
 		Me.CheckBox10.Name = "CheckBox10"
 		Me.CheckBox10.Size = New System.Drawing.Size(260, 20)
@@ -603,9 +603,9 @@ Partial Class Form17
 		'
 		'CheckBox11
 		'
-		Me.CheckBox11.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox11.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox11.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox11.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox11.Location = New System.Drawing.Point(380, 298)
 		Me.CheckBox11.Name = "CheckBox11"
 		Me.CheckBox11.Size = New System.Drawing.Size(260, 20)
@@ -615,9 +615,9 @@ Partial Class Form17
 		'
 		'CheckBox12
 		'
-		Me.CheckBox12.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox12.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox12.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox12.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox12.Location = New System.Drawing.Point(380, 322)
 		Me.CheckBox12.Name = "CheckBox12"
 		Me.CheckBox12.Size = New System.Drawing.Size(260, 20)
@@ -627,9 +627,9 @@ Partial Class Form17
 		'
 		'CheckBox13
 		'
-		Me.CheckBox13.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox13.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox13.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox13.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox13.Location = New System.Drawing.Point(380, 346)
 		Me.CheckBox13.Name = "CheckBox13"
 		Me.CheckBox13.Size = New System.Drawing.Size(260, 20)
@@ -639,9 +639,9 @@ Partial Class Form17
 		'
 		'CheckBox14
 		'
-		Me.CheckBox14.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox14.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox14.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox14.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox14.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox14.Location = New System.Drawing.Point(380, 370)
 		Me.CheckBox14.Name = "CheckBox14"
 		Me.CheckBox14.Size = New System.Drawing.Size(260, 20)

@@ -66,12 +66,12 @@ Partial Class Form2
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
-		Me.Label1.Location = New System.Drawing.Point(8, 14)
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(150, 16)
+		Me.Label1.Size = New System.Drawing.Size(150, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Item ID / barcode:"
 		'
@@ -85,12 +85,12 @@ Partial Class Form2
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
-		Me.Label2.Location = New System.Drawing.Point(8, 42)
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label2.Location = New System.Drawing.Point(8, 40)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(150, 16)
+		Me.Label2.Size = New System.Drawing.Size(150, 20)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "Description:"
 		'
@@ -104,12 +104,12 @@ Partial Class Form2
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
-		Me.Label3.Location = New System.Drawing.Point(8, 70)
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label3.Location = New System.Drawing.Point(8, 68)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(150, 16)
+		Me.Label3.Size = New System.Drawing.Size(150, 20)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "Class:"
 		'
@@ -123,12 +123,12 @@ Partial Class Form2
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
-		Me.Label4.Location = New System.Drawing.Point(8, 98)
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label4.Location = New System.Drawing.Point(8, 96)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(150, 16)
+		Me.Label4.Size = New System.Drawing.Size(150, 20)
 		Me.Label4.TabIndex = 6
 		Me.Label4.Text = "Supply price (cost):"
 		'
@@ -142,12 +142,12 @@ Partial Class Form2
 		'
 		'Label5
 		'
-		Me.Label5.BackColor = System.Drawing.Color.Transparent
+		Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label5.ForeColor = System.Drawing.Color.Black
-		Me.Label5.Location = New System.Drawing.Point(8, 126)
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label5.Location = New System.Drawing.Point(8, 124)
 		Me.Label5.Name = "Label5"
-		Me.Label5.Size = New System.Drawing.Size(150, 16)
+		Me.Label5.Size = New System.Drawing.Size(150, 20)
 		Me.Label5.TabIndex = 8
 		Me.Label5.Text = "Markup (%):"
 		'
@@ -161,12 +161,12 @@ Partial Class Form2
 		'
 		'Label6
 		'
-		Me.Label6.BackColor = System.Drawing.Color.Transparent
+		Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label6.ForeColor = System.Drawing.Color.Black
-		Me.Label6.Location = New System.Drawing.Point(8, 154)
+		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label6.Location = New System.Drawing.Point(8, 152)
 		Me.Label6.Name = "Label6"
-		Me.Label6.Size = New System.Drawing.Size(150, 16)
+		Me.Label6.Size = New System.Drawing.Size(150, 20)
 		Me.Label6.TabIndex = 10
 		Me.Label6.Text = "Stock quantity:"
 		'
@@ -180,12 +180,12 @@ Partial Class Form2
 		'
 		'Label7
 		'
-		Me.Label7.BackColor = System.Drawing.Color.Transparent
+		Me.Label7.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label7.ForeColor = System.Drawing.Color.Black
-		Me.Label7.Location = New System.Drawing.Point(8, 182)
+		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label7.Location = New System.Drawing.Point(8, 180)
 		Me.Label7.Name = "Label7"
-		Me.Label7.Size = New System.Drawing.Size(150, 16)
+		Me.Label7.Size = New System.Drawing.Size(150, 20)
 		Me.Label7.TabIndex = 12
 		Me.Label7.Text = "Estimated shipping:"
 		'
@@ -199,12 +199,12 @@ Partial Class Form2
 		'
 		'Label8
 		'
-		Me.Label8.BackColor = System.Drawing.Color.Transparent
+		Me.Label8.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label8.ForeColor = System.Drawing.Color.Black
-		Me.Label8.Location = New System.Drawing.Point(8, 210)
+		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label8.Location = New System.Drawing.Point(8, 208)
 		Me.Label8.Name = "Label8"
-		Me.Label8.Size = New System.Drawing.Size(150, 16)
+		Me.Label8.Size = New System.Drawing.Size(150, 20)
 		Me.Label8.TabIndex = 14
 		Me.Label8.Text = "Supplier ID:"
 		'
@@ -218,12 +218,12 @@ Partial Class Form2
 		'
 		'Label9
 		'
-		Me.Label9.BackColor = System.Drawing.Color.Transparent
+		Me.Label9.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label9.ForeColor = System.Drawing.Color.Black
-		Me.Label9.Location = New System.Drawing.Point(8, 238)
+		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label9.Location = New System.Drawing.Point(8, 236)
 		Me.Label9.Name = "Label9"
-		Me.Label9.Size = New System.Drawing.Size(150, 16)
+		Me.Label9.Size = New System.Drawing.Size(150, 20)
 		Me.Label9.TabIndex = 16
 		Me.Label9.Text = "Commission (%):"
 		'
@@ -237,12 +237,12 @@ Partial Class Form2
 		'
 		'Label10
 		'
-		Me.Label10.BackColor = System.Drawing.Color.Transparent
+		Me.Label10.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label10.ForeColor = System.Drawing.Color.Black
-		Me.Label10.Location = New System.Drawing.Point(8, 266)
+		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label10.Location = New System.Drawing.Point(8, 264)
 		Me.Label10.Name = "Label10"
-		Me.Label10.Size = New System.Drawing.Size(150, 16)
+		Me.Label10.Size = New System.Drawing.Size(150, 20)
 		Me.Label10.TabIndex = 18
 		Me.Label10.Text = "Item picture (file):"
 		'
@@ -256,12 +256,12 @@ Partial Class Form2
 		'
 		'Label11
 		'
-		Me.Label11.BackColor = System.Drawing.Color.Transparent
+		Me.Label11.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label11.ForeColor = System.Drawing.Color.Black
+		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label11.Location = New System.Drawing.Point(410, 14)
 		Me.Label11.Name = "Label11"
-		Me.Label11.Size = New System.Drawing.Size(130, 16)
+		Me.Label11.Size = New System.Drawing.Size(130, 20)
 		Me.Label11.TabIndex = 20
 		Me.Label11.Text = "Class tax (%):"
 		'
@@ -275,12 +275,12 @@ Partial Class Form2
 		'
 		'Label12
 		'
-		Me.Label12.BackColor = System.Drawing.Color.Transparent
+		Me.Label12.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label12.ForeColor = System.Drawing.Color.Black
+		Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label12.Location = New System.Drawing.Point(410, 42)
 		Me.Label12.Name = "Label12"
-		Me.Label12.Size = New System.Drawing.Size(130, 16)
+		Me.Label12.Size = New System.Drawing.Size(130, 20)
 		Me.Label12.TabIndex = 22
 		Me.Label12.Text = "Class tax 2 (%):"
 		'
@@ -294,12 +294,12 @@ Partial Class Form2
 		'
 		'Label13
 		'
-		Me.Label13.BackColor = System.Drawing.Color.Transparent
+		Me.Label13.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label13.ForeColor = System.Drawing.Color.Black
+		Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label13.Location = New System.Drawing.Point(410, 70)
 		Me.Label13.Name = "Label13"
-		Me.Label13.Size = New System.Drawing.Size(130, 16)
+		Me.Label13.Size = New System.Drawing.Size(130, 20)
 		Me.Label13.TabIndex = 24
 		Me.Label13.Text = "Class warranty (%):"
 		'
@@ -313,9 +313,9 @@ Partial Class Form2
 		'
 		'CheckBox1
 		'
-		Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox1.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox1.Location = New System.Drawing.Point(410, 100)
 		Me.CheckBox1.Name = "CheckBox1"
 		Me.CheckBox1.Size = New System.Drawing.Size(220, 20)
@@ -325,9 +325,9 @@ Partial Class Form2
 		'
 		'CheckBox2
 		'
-		Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox2.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox2.Location = New System.Drawing.Point(410, 124)
 		Me.CheckBox2.Name = "CheckBox2"
 		Me.CheckBox2.Size = New System.Drawing.Size(220, 20)
@@ -345,9 +345,9 @@ Partial Class Form2
 		'
 		'CheckBox3
 		'
-		Me.CheckBox3.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox3.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox3.Location = New System.Drawing.Point(410, 152)
 		Me.CheckBox3.Name = "CheckBox3"
 		Me.CheckBox3.Size = New System.Drawing.Size(220, 20)
@@ -357,9 +357,9 @@ Partial Class Form2
 		'
 		'CheckBox4
 		'
-		Me.CheckBox4.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox4.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox4.Location = New System.Drawing.Point(410, 176)
 		Me.CheckBox4.Name = "CheckBox4"
 		Me.CheckBox4.Size = New System.Drawing.Size(220, 20)
@@ -369,9 +369,9 @@ Partial Class Form2
 		'
 		'CheckBox5
 		'
-		Me.CheckBox5.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox5.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox5.Location = New System.Drawing.Point(410, 200)
 		Me.CheckBox5.Name = "CheckBox5"
 		Me.CheckBox5.Size = New System.Drawing.Size(220, 20)
@@ -381,9 +381,9 @@ Partial Class Form2
 		'
 		'CheckBox6
 		'
-		Me.CheckBox6.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox6.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox6.Location = New System.Drawing.Point(410, 224)
 		Me.CheckBox6.Name = "CheckBox6"
 		Me.CheckBox6.Size = New System.Drawing.Size(220, 20)
@@ -393,12 +393,12 @@ Partial Class Form2
 		'
 		'Label14
 		'
-		Me.Label14.BackColor = System.Drawing.Color.Transparent
+		Me.Label14.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label14.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label14.ForeColor = System.Drawing.Color.Black
+		Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label14.Location = New System.Drawing.Point(410, 252)
 		Me.Label14.Name = "Label14"
-		Me.Label14.Size = New System.Drawing.Size(130, 16)
+		Me.Label14.Size = New System.Drawing.Size(130, 20)
 		Me.Label14.TabIndex = 33
 		Me.Label14.Text = "Based on:"
 		'
@@ -412,12 +412,12 @@ Partial Class Form2
 		'
 		'Label15
 		'
-		Me.Label15.BackColor = System.Drawing.Color.Transparent
+		Me.Label15.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label15.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label15.ForeColor = System.Drawing.Color.Black
+		Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label15.Location = New System.Drawing.Point(410, 280)
 		Me.Label15.Name = "Label15"
-		Me.Label15.Size = New System.Drawing.Size(130, 16)
+		Me.Label15.Size = New System.Drawing.Size(130, 20)
 		Me.Label15.TabIndex = 35
 		Me.Label15.Text = "Expires:"
 		'

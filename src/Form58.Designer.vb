@@ -52,14 +52,23 @@ Partial Class Form58
 		Me.Command3 = New System.Windows.Forms.Button()
 		Me.Command1 = New System.Windows.Forms.Button()
 		Me.Command2 = New System.Windows.Forms.Button()
+		Me.Label15 = New System.Windows.Forms.Label()
 		Me.List5 = New System.Windows.Forms.ListBox()
+		Me.Label16 = New System.Windows.Forms.Label()
 		Me.List6 = New System.Windows.Forms.ListBox()
+		Me.Label17 = New System.Windows.Forms.Label()
 		Me.List7 = New System.Windows.Forms.ListBox()
+		Me.Label18 = New System.Windows.Forms.Label()
 		Me.List8 = New System.Windows.Forms.ListBox()
+		Me.Label19 = New System.Windows.Forms.Label()
 		Me.List9 = New System.Windows.Forms.ListBox()
+		Me.Label20 = New System.Windows.Forms.Label()
 		Me.List10 = New System.Windows.Forms.ListBox()
+		Me.Label21 = New System.Windows.Forms.Label()
 		Me.List11 = New System.Windows.Forms.ListBox()
+		Me.Label22 = New System.Windows.Forms.Label()
 		Me.List12 = New System.Windows.Forms.ListBox()
+		Me.Label23 = New System.Windows.Forms.Label()
 		Me.List13 = New System.Windows.Forms.ListBox()
 		Me.Button11 = New System.Windows.Forms.Button()
 		Me.Button17 = New System.Windows.Forms.Button()
@@ -69,12 +78,12 @@ Partial Class Form58
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(110, 16)
+		Me.Label1.Size = New System.Drawing.Size(110, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Coupon name:"
 		'
@@ -88,12 +97,12 @@ Partial Class Form58
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(8, 40)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(110, 16)
+		Me.Label2.Size = New System.Drawing.Size(110, 20)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "Coupon code:"
 		'
@@ -107,12 +116,12 @@ Partial Class Form58
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(280, 40)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(90, 16)
+		Me.Label3.Size = New System.Drawing.Size(90, 20)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "Barcode size:"
 		'
@@ -126,12 +135,12 @@ Partial Class Form58
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(430, 40)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(80, 16)
+		Me.Label4.Size = New System.Drawing.Size(80, 20)
 		Me.Label4.TabIndex = 6
 		Me.Label4.Text = "Alignment:"
 		'
@@ -146,12 +155,12 @@ Partial Class Form58
 		'
 		'Label5
 		'
-		Me.Label5.BackColor = System.Drawing.Color.Transparent
+		Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label5.ForeColor = System.Drawing.Color.Black
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label5.Location = New System.Drawing.Point(8, 68)
 		Me.Label5.Name = "Label5"
-		Me.Label5.Size = New System.Drawing.Size(110, 16)
+		Me.Label5.Size = New System.Drawing.Size(110, 20)
 		Me.Label5.TabIndex = 8
 		Me.Label5.Text = "Amount off:"
 		'
@@ -165,12 +174,12 @@ Partial Class Form58
 		'
 		'Label6
 		'
-		Me.Label6.BackColor = System.Drawing.Color.Transparent
+		Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label6.ForeColor = System.Drawing.Color.Black
+		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label6.Location = New System.Drawing.Point(210, 68)
 		Me.Label6.Name = "Label6"
-		Me.Label6.Size = New System.Drawing.Size(90, 16)
+		Me.Label6.Size = New System.Drawing.Size(90, 20)
 		Me.Label6.TabIndex = 10
 		Me.Label6.Text = "Percent off:"
 		'
@@ -184,12 +193,12 @@ Partial Class Form58
 		'
 		'Label7
 		'
-		Me.Label7.BackColor = System.Drawing.Color.Transparent
+		Me.Label7.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label7.ForeColor = System.Drawing.Color.Black
+		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label7.Location = New System.Drawing.Point(8, 104)
 		Me.Label7.Name = "Label7"
-		Me.Label7.Size = New System.Drawing.Size(110, 16)
+		Me.Label7.Size = New System.Drawing.Size(110, 20)
 		Me.Label7.TabIndex = 12
 		Me.Label7.Text = "Line text:"
 		'
@@ -203,12 +212,12 @@ Partial Class Form58
 		'
 		'Label8
 		'
-		Me.Label8.BackColor = System.Drawing.Color.Transparent
+		Me.Label8.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label8.ForeColor = System.Drawing.Color.Black
+		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label8.Location = New System.Drawing.Point(8, 132)
 		Me.Label8.Name = "Label8"
-		Me.Label8.Size = New System.Drawing.Size(110, 16)
+		Me.Label8.Size = New System.Drawing.Size(110, 20)
 		Me.Label8.TabIndex = 14
 		Me.Label8.Text = "Font:"
 		'
@@ -222,12 +231,12 @@ Partial Class Form58
 		'
 		'Label9
 		'
-		Me.Label9.BackColor = System.Drawing.Color.Transparent
+		Me.Label9.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label9.ForeColor = System.Drawing.Color.Black
+		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label9.Location = New System.Drawing.Point(306, 132)
 		Me.Label9.Name = "Label9"
-		Me.Label9.Size = New System.Drawing.Size(40, 16)
+		Me.Label9.Size = New System.Drawing.Size(40, 20)
 		Me.Label9.TabIndex = 16
 		Me.Label9.Text = "Size:"
 		'
@@ -241,12 +250,12 @@ Partial Class Form58
 		'
 		'Label10
 		'
-		Me.Label10.BackColor = System.Drawing.Color.Transparent
+		Me.Label10.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label10.ForeColor = System.Drawing.Color.Black
+		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label10.Location = New System.Drawing.Point(8, 160)
 		Me.Label10.Name = "Label10"
-		Me.Label10.Size = New System.Drawing.Size(110, 16)
+		Me.Label10.Size = New System.Drawing.Size(110, 20)
 		Me.Label10.TabIndex = 18
 		Me.Label10.Text = "Style:"
 		'
@@ -261,12 +270,12 @@ Partial Class Form58
 		'
 		'Label11
 		'
-		Me.Label11.BackColor = System.Drawing.Color.Transparent
+		Me.Label11.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label11.ForeColor = System.Drawing.Color.Black
+		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label11.Location = New System.Drawing.Point(236, 160)
 		Me.Label11.Name = "Label11"
-		Me.Label11.Size = New System.Drawing.Size(50, 16)
+		Me.Label11.Size = New System.Drawing.Size(50, 20)
 		Me.Label11.TabIndex = 20
 		Me.Label11.Text = "Effect:"
 		'
@@ -281,12 +290,12 @@ Partial Class Form58
 		'
 		'Label12
 		'
-		Me.Label12.BackColor = System.Drawing.Color.Transparent
+		Me.Label12.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label12.ForeColor = System.Drawing.Color.Black
+		Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label12.Location = New System.Drawing.Point(404, 160)
 		Me.Label12.Name = "Label12"
-		Me.Label12.Size = New System.Drawing.Size(70, 16)
+		Me.Label12.Size = New System.Drawing.Size(70, 20)
 		Me.Label12.TabIndex = 22
 		Me.Label12.Text = "Alignment:"
 		'
@@ -301,20 +310,20 @@ Partial Class Form58
 		'
 		'Label13
 		'
-		Me.Label13.BackColor = System.Drawing.Color.Transparent
+		Me.Label13.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label13.ForeColor = System.Drawing.Color.Black
+		Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label13.Location = New System.Drawing.Point(406, 132)
 		Me.Label13.Name = "Label13"
-		Me.Label13.Size = New System.Drawing.Size(44, 16)
+		Me.Label13.Size = New System.Drawing.Size(44, 20)
 		Me.Label13.TabIndex = 24
 		Me.Label13.Text = "Color:"
 		'
 		'Label14
 		'
-		Me.Label14.BackColor = System.Drawing.Color.Transparent
+		Me.Label14.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label14.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label14.ForeColor = System.Drawing.Color.Black
+		Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.Label14.Location = New System.Drawing.Point(452, 128)
 		Me.Label14.Name = "Label14"
@@ -327,7 +336,7 @@ Partial Class Form58
 		Me.Command3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command3.Location = New System.Drawing.Point(498, 127)
 		Me.Command3.Name = "Command3"
-		Me.Command3.Size = New System.Drawing.Size(78, 25)
+		Me.Command3.Size = New System.Drawing.Size(78, 28)
 		Me.Command3.TabIndex = 26
 		Me.Command3.Text = "Pick..."
 		Me.Command3.UseVisualStyleBackColor = True
@@ -337,7 +346,7 @@ Partial Class Form58
 		Me.Command1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command1.Location = New System.Drawing.Point(120, 186)
 		Me.Command1.Name = "Command1"
-		Me.Command1.Size = New System.Drawing.Size(110, 25)
+		Me.Command1.Size = New System.Drawing.Size(110, 28)
 		Me.Command1.TabIndex = 27
 		Me.Command1.Text = "Add line"
 		Me.Command1.UseVisualStyleBackColor = True
@@ -347,91 +356,190 @@ Partial Class Form58
 		Me.Command2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command2.Location = New System.Drawing.Point(236, 186)
 		Me.Command2.Name = "Command2"
-		Me.Command2.Size = New System.Drawing.Size(110, 25)
+		Me.Command2.Size = New System.Drawing.Size(110, 28)
 		Me.Command2.TabIndex = 28
 		Me.Command2.Text = "Remove line"
 		Me.Command2.UseVisualStyleBackColor = True
+		'
+		'Label15
+		'
+		Me.Label15.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label15.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label15.Location = New System.Drawing.Point(8, 218)
+		Me.Label15.Name = "Label15"
+		Me.Label15.Size = New System.Drawing.Size(30, 20)
+		Me.Label15.TabIndex = 29
+		Me.Label15.Text = "No."
 		'
 		'List5
 		'
 		Me.List5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List5.FormattingEnabled = True
-		Me.List5.Location = New System.Drawing.Point(8, 218)
+		Me.List5.Location = New System.Drawing.Point(8, 238)
 		Me.List5.Name = "List5"
-		Me.List5.Size = New System.Drawing.Size(30, 150)
-		Me.List5.TabIndex = 29
+		Me.List5.Size = New System.Drawing.Size(30, 132)
+		Me.List5.TabIndex = 30
+		'
+		'Label16
+		'
+		Me.Label16.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label16.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label16.Location = New System.Drawing.Point(40, 218)
+		Me.Label16.Name = "Label16"
+		Me.Label16.Size = New System.Drawing.Size(200, 20)
+		Me.Label16.TabIndex = 31
+		Me.Label16.Text = "Line text"
 		'
 		'List6
 		'
 		Me.List6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List6.FormattingEnabled = True
-		Me.List6.Location = New System.Drawing.Point(40, 218)
+		Me.List6.Location = New System.Drawing.Point(40, 238)
 		Me.List6.Name = "List6"
-		Me.List6.Size = New System.Drawing.Size(200, 150)
-		Me.List6.TabIndex = 30
+		Me.List6.Size = New System.Drawing.Size(200, 132)
+		Me.List6.TabIndex = 32
+		'
+		'Label17
+		'
+		Me.Label17.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label17.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label17.Location = New System.Drawing.Point(242, 218)
+		Me.Label17.Name = "Label17"
+		Me.Label17.Size = New System.Drawing.Size(90, 20)
+		Me.Label17.TabIndex = 33
+		Me.Label17.Text = "Font"
 		'
 		'List7
 		'
 		Me.List7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List7.FormattingEnabled = True
-		Me.List7.Location = New System.Drawing.Point(242, 218)
+		Me.List7.Location = New System.Drawing.Point(242, 238)
 		Me.List7.Name = "List7"
-		Me.List7.Size = New System.Drawing.Size(90, 150)
-		Me.List7.TabIndex = 31
+		Me.List7.Size = New System.Drawing.Size(90, 132)
+		Me.List7.TabIndex = 34
+		'
+		'Label18
+		'
+		Me.Label18.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label18.Location = New System.Drawing.Point(334, 218)
+		Me.Label18.Name = "Label18"
+		Me.Label18.Size = New System.Drawing.Size(36, 20)
+		Me.Label18.TabIndex = 35
+		Me.Label18.Text = "Size"
 		'
 		'List8
 		'
 		Me.List8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List8.FormattingEnabled = True
-		Me.List8.Location = New System.Drawing.Point(334, 218)
+		Me.List8.Location = New System.Drawing.Point(334, 238)
 		Me.List8.Name = "List8"
-		Me.List8.Size = New System.Drawing.Size(36, 150)
-		Me.List8.TabIndex = 32
+		Me.List8.Size = New System.Drawing.Size(36, 132)
+		Me.List8.TabIndex = 36
+		'
+		'Label19
+		'
+		Me.Label19.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label19.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label19.Location = New System.Drawing.Point(372, 218)
+		Me.Label19.Name = "Label19"
+		Me.Label19.Size = New System.Drawing.Size(70, 20)
+		Me.Label19.TabIndex = 37
+		Me.Label19.Text = "Color"
 		'
 		'List9
 		'
 		Me.List9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List9.FormattingEnabled = True
-		Me.List9.Location = New System.Drawing.Point(372, 218)
+		Me.List9.Location = New System.Drawing.Point(372, 238)
 		Me.List9.Name = "List9"
-		Me.List9.Size = New System.Drawing.Size(70, 150)
-		Me.List9.TabIndex = 33
+		Me.List9.Size = New System.Drawing.Size(70, 132)
+		Me.List9.TabIndex = 38
+		'
+		'Label20
+		'
+		Me.Label20.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label20.Location = New System.Drawing.Point(444, 218)
+		Me.Label20.Name = "Label20"
+		Me.Label20.Size = New System.Drawing.Size(60, 20)
+		Me.Label20.TabIndex = 39
+		Me.Label20.Text = "Style"
 		'
 		'List10
 		'
 		Me.List10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List10.FormattingEnabled = True
-		Me.List10.Location = New System.Drawing.Point(444, 218)
+		Me.List10.Location = New System.Drawing.Point(444, 238)
 		Me.List10.Name = "List10"
-		Me.List10.Size = New System.Drawing.Size(60, 150)
-		Me.List10.TabIndex = 34
+		Me.List10.Size = New System.Drawing.Size(60, 132)
+		Me.List10.TabIndex = 40
+		'
+		'Label21
+		'
+		Me.Label21.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label21.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label21.Location = New System.Drawing.Point(506, 218)
+		Me.Label21.Name = "Label21"
+		Me.Label21.Size = New System.Drawing.Size(60, 20)
+		Me.Label21.TabIndex = 41
+		Me.Label21.Text = "Effect"
 		'
 		'List11
 		'
 		Me.List11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List11.FormattingEnabled = True
-		Me.List11.Location = New System.Drawing.Point(506, 218)
+		Me.List11.Location = New System.Drawing.Point(506, 238)
 		Me.List11.Name = "List11"
-		Me.List11.Size = New System.Drawing.Size(60, 150)
-		Me.List11.TabIndex = 35
+		Me.List11.Size = New System.Drawing.Size(60, 132)
+		Me.List11.TabIndex = 42
+		'
+		'Label22
+		'
+		Me.Label22.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label22.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label22.Location = New System.Drawing.Point(568, 218)
+		Me.Label22.Name = "Label22"
+		Me.Label22.Size = New System.Drawing.Size(44, 20)
+		Me.Label22.TabIndex = 43
+		Me.Label22.Text = "Align"
 		'
 		'List12
 		'
 		Me.List12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List12.FormattingEnabled = True
-		Me.List12.Location = New System.Drawing.Point(568, 218)
+		Me.List12.Location = New System.Drawing.Point(568, 238)
 		Me.List12.Name = "List12"
-		Me.List12.Size = New System.Drawing.Size(44, 150)
-		Me.List12.TabIndex = 36
+		Me.List12.Size = New System.Drawing.Size(44, 132)
+		Me.List12.TabIndex = 44
+		'
+		'Label23
+		'
+		Me.Label23.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
+		Me.Label23.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label23.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label23.Location = New System.Drawing.Point(614, 218)
+		Me.Label23.Name = "Label23"
+		Me.Label23.Size = New System.Drawing.Size(30, 20)
+		Me.Label23.TabIndex = 45
+		Me.Label23.Text = "Sp."
 		'
 		'List13
 		'
 		Me.List13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.List13.FormattingEnabled = True
-		Me.List13.Location = New System.Drawing.Point(614, 218)
+		Me.List13.Location = New System.Drawing.Point(614, 238)
 		Me.List13.Name = "List13"
-		Me.List13.Size = New System.Drawing.Size(30, 150)
-		Me.List13.TabIndex = 37
+		Me.List13.Size = New System.Drawing.Size(30, 132)
+		Me.List13.TabIndex = 46
 		'
 		'Button11
 		'
@@ -444,7 +552,7 @@ Partial Class Form58
 		Me.Button11.Location = New System.Drawing.Point(8, 376)
 		Me.Button11.Name = "Button11"
 		Me.Button11.Size = New System.Drawing.Size(71, 60)
-		Me.Button11.TabIndex = 38
+		Me.Button11.TabIndex = 47
 		Me.Button11.Text = "New"
 		Me.Button11.UseVisualStyleBackColor = True
 		'
@@ -459,7 +567,7 @@ Partial Class Form58
 		Me.Button17.Location = New System.Drawing.Point(86, 376)
 		Me.Button17.Name = "Button17"
 		Me.Button17.Size = New System.Drawing.Size(71, 60)
-		Me.Button17.TabIndex = 39
+		Me.Button17.TabIndex = 48
 		Me.Button17.Text = "Save"
 		Me.Button17.UseVisualStyleBackColor = True
 		'
@@ -474,7 +582,7 @@ Partial Class Form58
 		Me.Button21.Location = New System.Drawing.Point(164, 376)
 		Me.Button21.Name = "Button21"
 		Me.Button21.Size = New System.Drawing.Size(71, 60)
-		Me.Button21.TabIndex = 40
+		Me.Button21.TabIndex = 49
 		Me.Button21.Text = "Delete"
 		Me.Button21.UseVisualStyleBackColor = True
 		'
@@ -489,7 +597,7 @@ Partial Class Form58
 		Me.Button12.Location = New System.Drawing.Point(573, 376)
 		Me.Button12.Name = "Button12"
 		Me.Button12.Size = New System.Drawing.Size(71, 60)
-		Me.Button12.TabIndex = 41
+		Me.Button12.TabIndex = 50
 		Me.Button12.Text = "Main Menu"
 		Me.Button12.UseVisualStyleBackColor = True
 		'
@@ -505,14 +613,23 @@ Partial Class Form58
 		Me.Controls.Add(Me.Button17)
 		Me.Controls.Add(Me.Button11)
 		Me.Controls.Add(Me.List13)
+		Me.Controls.Add(Me.Label23)
 		Me.Controls.Add(Me.List12)
+		Me.Controls.Add(Me.Label22)
 		Me.Controls.Add(Me.List11)
+		Me.Controls.Add(Me.Label21)
 		Me.Controls.Add(Me.List10)
+		Me.Controls.Add(Me.Label20)
 		Me.Controls.Add(Me.List9)
+		Me.Controls.Add(Me.Label19)
 		Me.Controls.Add(Me.List8)
+		Me.Controls.Add(Me.Label18)
 		Me.Controls.Add(Me.List7)
+		Me.Controls.Add(Me.Label17)
 		Me.Controls.Add(Me.List6)
+		Me.Controls.Add(Me.Label16)
 		Me.Controls.Add(Me.List5)
+		Me.Controls.Add(Me.Label15)
 		Me.Controls.Add(Me.Command2)
 		Me.Controls.Add(Me.Command1)
 		Me.Controls.Add(Me.Command3)
@@ -586,14 +703,23 @@ Partial Class Form58
 	Friend WithEvents Command3 As System.Windows.Forms.Button
 	Friend WithEvents Command1 As System.Windows.Forms.Button
 	Friend WithEvents Command2 As System.Windows.Forms.Button
+	Friend WithEvents Label15 As System.Windows.Forms.Label
 	Friend WithEvents List5 As System.Windows.Forms.ListBox
+	Friend WithEvents Label16 As System.Windows.Forms.Label
 	Friend WithEvents List6 As System.Windows.Forms.ListBox
+	Friend WithEvents Label17 As System.Windows.Forms.Label
 	Friend WithEvents List7 As System.Windows.Forms.ListBox
+	Friend WithEvents Label18 As System.Windows.Forms.Label
 	Friend WithEvents List8 As System.Windows.Forms.ListBox
+	Friend WithEvents Label19 As System.Windows.Forms.Label
 	Friend WithEvents List9 As System.Windows.Forms.ListBox
+	Friend WithEvents Label20 As System.Windows.Forms.Label
 	Friend WithEvents List10 As System.Windows.Forms.ListBox
+	Friend WithEvents Label21 As System.Windows.Forms.Label
 	Friend WithEvents List11 As System.Windows.Forms.ListBox
+	Friend WithEvents Label22 As System.Windows.Forms.Label
 	Friend WithEvents List12 As System.Windows.Forms.ListBox
+	Friend WithEvents Label23 As System.Windows.Forms.Label
 	Friend WithEvents List13 As System.Windows.Forms.ListBox
 	Friend WithEvents Button11 As System.Windows.Forms.Button
 	Friend WithEvents Button17 As System.Windows.Forms.Button

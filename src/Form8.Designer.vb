@@ -43,12 +43,12 @@ Partial Class Form8
 		'
 		'Label1
 		'
-		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label1.ForeColor = System.Drawing.Color.Black
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(8, 12)
 		Me.Label1.Name = "Label1"
-		Me.Label1.Size = New System.Drawing.Size(170, 16)
+		Me.Label1.Size = New System.Drawing.Size(170, 20)
 		Me.Label1.TabIndex = 0
 		Me.Label1.Text = "Receipt font:"
 		'
@@ -62,12 +62,12 @@ Partial Class Form8
 		'
 		'Label2
 		'
-		Me.Label2.BackColor = System.Drawing.Color.Transparent
+		Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label2.ForeColor = System.Drawing.Color.Black
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(8, 40)
 		Me.Label2.Name = "Label2"
-		Me.Label2.Size = New System.Drawing.Size(170, 16)
+		Me.Label2.Size = New System.Drawing.Size(170, 20)
 		Me.Label2.TabIndex = 2
 		Me.Label2.Text = "Receipt font size:"
 		'
@@ -81,12 +81,12 @@ Partial Class Form8
 		'
 		'Label3
 		'
-		Me.Label3.BackColor = System.Drawing.Color.Transparent
+		Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label3.ForeColor = System.Drawing.Color.Black
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(8, 68)
 		Me.Label3.Name = "Label3"
-		Me.Label3.Size = New System.Drawing.Size(170, 16)
+		Me.Label3.Size = New System.Drawing.Size(170, 20)
 		Me.Label3.TabIndex = 4
 		Me.Label3.Text = "Horizontal margin (%):"
 		'
@@ -100,12 +100,12 @@ Partial Class Form8
 		'
 		'Label4
 		'
-		Me.Label4.BackColor = System.Drawing.Color.Transparent
+		Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label4.ForeColor = System.Drawing.Color.Black
+		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(8, 96)
 		Me.Label4.Name = "Label4"
-		Me.Label4.Size = New System.Drawing.Size(170, 16)
+		Me.Label4.Size = New System.Drawing.Size(170, 20)
 		Me.Label4.TabIndex = 6
 		Me.Label4.Text = "Logo picture (file):"
 		'
@@ -122,16 +122,16 @@ Partial Class Form8
 		Me.Command1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Command1.Location = New System.Drawing.Point(406, 91)
 		Me.Command1.Name = "Command1"
-		Me.Command1.Size = New System.Drawing.Size(80, 25)
+		Me.Command1.Size = New System.Drawing.Size(80, 28)
 		Me.Command1.TabIndex = 8
 		Me.Command1.Text = "Browse..."
 		Me.Command1.UseVisualStyleBackColor = True
 		'
 		'CheckBox1
 		'
-		Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox1.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox1.Location = New System.Drawing.Point(180, 122)
 		Me.CheckBox1.Name = "CheckBox1"
 		Me.CheckBox1.Size = New System.Drawing.Size(300, 20)
@@ -141,9 +141,9 @@ Partial Class Form8
 		'
 		'CheckBox2
 		'
-		Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox2.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox2.Location = New System.Drawing.Point(180, 146)
 		Me.CheckBox2.Name = "CheckBox2"
 		Me.CheckBox2.Size = New System.Drawing.Size(300, 20)
@@ -153,9 +153,9 @@ Partial Class Form8
 		'
 		'CheckBox3
 		'
-		Me.CheckBox3.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox3.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox3.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox3.Location = New System.Drawing.Point(180, 170)
 		Me.CheckBox3.Name = "CheckBox3"
 		Me.CheckBox3.Size = New System.Drawing.Size(300, 20)
@@ -165,9 +165,9 @@ Partial Class Form8
 		'
 		'CheckBox4
 		'
-		Me.CheckBox4.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox4.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox4.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox4.Location = New System.Drawing.Point(180, 194)
 		Me.CheckBox4.Name = "CheckBox4"
 		Me.CheckBox4.Size = New System.Drawing.Size(300, 20)
@@ -177,9 +177,9 @@ Partial Class Form8
 		'
 		'CheckBox5
 		'
-		Me.CheckBox5.BackColor = System.Drawing.Color.Transparent
+		Me.CheckBox5.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
 		Me.CheckBox5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CheckBox5.ForeColor = System.Drawing.Color.Black
+		Me.CheckBox5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.CheckBox5.Location = New System.Drawing.Point(180, 218)
 		Me.CheckBox5.Name = "CheckBox5"
 		Me.CheckBox5.Size = New System.Drawing.Size(300, 20)
