@@ -63,7 +63,7 @@ Partial Public Class MercuryPay2
                                             ' Uri.EscapeDataString because it is placed in the
                                             ' query string; an unescaped "&" or "#" in a name or
                                             ' address would split or cut the parameters.
-                                            Dim URLString As String = "https://econduitapp.com/services/api.asmx/pairTerminal?BusinessName=" & Uri.EscapeDataString(Trim(Text1.Text)) & "&ContactName=" & Uri.EscapeDataString(Trim(Tex2.Text)) & "&Address=" & Uri.EscapeDataString(Trim(Text3.Text)) & "&City=" & Uri.EscapeDataString(Trim(Text4.Text)) & "&State=" & Uri.EscapeDataString(Trim(Text5.Text)) & "&ZipCode=" & Uri.EscapeDataString(Trim(Text6.Text)) & "&Email=" & Uri.EscapeDataString(Trim(Text7.Text)) & "&Phone=" & Uri.EscapeDataString(Trim(Text8.Text)) & "&ResellerName=" & "examplereseller" & "&ReferenceID=" & Uri.EscapeDataString(Trim(TextBox5.Text)) & "&TerminalSerialNumber=" & Uri.EscapeDataString(Trim(TextBox2.Text))
+                                            Dim URLString As String = My.Settings.PM_econduit_api & "/pairTerminal?BusinessName=" & Uri.EscapeDataString(Trim(Text1.Text)) & "&ContactName=" & Uri.EscapeDataString(Trim(Tex2.Text)) & "&Address=" & Uri.EscapeDataString(Trim(Text3.Text)) & "&City=" & Uri.EscapeDataString(Trim(Text4.Text)) & "&State=" & Uri.EscapeDataString(Trim(Text5.Text)) & "&ZipCode=" & Uri.EscapeDataString(Trim(Text6.Text)) & "&Email=" & Uri.EscapeDataString(Trim(Text7.Text)) & "&Phone=" & Uri.EscapeDataString(Trim(Text8.Text)) & "&ResellerName=" & "examplereseller" & "&ReferenceID=" & Uri.EscapeDataString(Trim(TextBox5.Text)) & "&TerminalSerialNumber=" & Uri.EscapeDataString(Trim(TextBox2.Text))
                                             Dim request As WebRequest = WebRequest.Create(URLString)
                                             request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
                                             Dim response As WebResponse = request.GetResponse()
@@ -297,7 +297,7 @@ Partial Public Class MercuryPay2
 
                         ' A sale sends the invoice as refid; a refund sends the reference number
                         ' instead.
-                        Dim URLString As String = "https://econduitapp.com/services/api.asmx/runTransaction?command=sale&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(Invoice) & "&terminalID=" & Uri.EscapeDataString(UserID)
+                        Dim URLString As String = My.Settings.PM_econduit_api & "/runTransaction?command=sale&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(Invoice) & "&terminalID=" & Uri.EscapeDataString(UserID)
                         Dim request As WebRequest = WebRequest.Create(URLString)
                         request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
                         Dim response As WebResponse = request.GetResponse()
@@ -459,7 +459,7 @@ Partial Public Class MercuryPay2
                         MsgBox("Please fillout the TerminalSerial# and go through ""Add New Terminal"" process first!", MsgBoxStyle.Critical, "Add Terminal First")
                     Else
 
-                        Dim URLString As String = "https://econduitapp.com/services/api.asmx/runTransaction?command=refund&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(RefNum) & "&terminalID=" & Uri.EscapeDataString(UserID)
+                        Dim URLString As String = My.Settings.PM_econduit_api & "/runTransaction?command=refund&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(RefNum) & "&terminalID=" & Uri.EscapeDataString(UserID)
                         Dim request As WebRequest = WebRequest.Create(URLString)
                         request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
                         Dim response As WebResponse = request.GetResponse()

@@ -72,6 +72,16 @@ Namespace My
                 Return CType(Me("PM_MWGift_Giftcard"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://econduitapp.com/services/api.asmx")>  _
+        Public ReadOnly Property PM_econduit_api() As String
+            Get
+                Return CType(Me("PM_econduit_api"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,144 @@
+' Stand-in for the card processors' web services the program reaches over HTTP: the eConduit API
+' that the MercuryPay2 form calls (services/api.asmx/pairTerminal and runTransaction, JSON
+' answers; see EConduit.vb) and the MerchantWARE transport service that the MerchantWARE sale
+' calls (v4/transportService.asmx CreateTransaction over SOAP, and its hosted card page
+' v4/transportweb.aspx; see Transport.vb). It answers on http://127.0.0.1:<port>/, port 8089
+' unless another is given as the first argument; PM.exe.config points the program here.
+Imports System.Globalization
+Imports System.IO
+Imports System.Net
+Imports System.Text
+Imports System.Text.RegularExpressions
+
+Module ProcessorHost
+
+    Private Rnd As New Random(Guid.NewGuid().GetHashCode())
+
+    Sub Main(ByVal args() As String)
+        Dim Port As Integer = 8089
+        If args.Length > 0 Then Port = CInt(args(0))
+        EConduit.Load()
+        Dim Listener As New HttpListener
+        Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+        Listener.Start()
+        Console.WriteLine("Processor stand-in listening on http://127.0.0.1:" & Port & "/")
+        Do
+            Dim Context As HttpListenerContext = Listener.GetContext()
+            Try
+                Handle(Context)
+            Catch ex As Exception
+                Console.WriteLine(ex.ToString())
+                Try
+                    Reply(Context, 500, "text/plain; charset=utf-8", ex.Message)
+                Catch
+                End Try
+            End Try
+        Loop
+    End Sub
+
+    Private Sub Handle(ByVal C As HttpListenerContext)
+        Console.WriteLine(DateTime.Now.ToString("HH:mm:ss", CultureInfo.InvariantCulture) & " " & C.Request.HttpMethod & " " & C.Request.Url.AbsolutePath & " " & C.Request.QueryString("command"))
+        Select Case LCase(C.Request.Url.AbsolutePath)
+            Case "/services/api.asmx/pairterminal"
+                Reply(C, 200, "application/json; charset=utf-8", EConduit.PairTerminal(C.Request.QueryString))
+            Case "/services/api.asmx/runtransaction"
+                Reply(C, 200, "application/json; charset=utf-8", EConduit.RunTransaction(C.Request.QueryString))
+            Case "/v4/transportservice.asmx"
+                Transport.Service(C)
+            Case "/v4/transportweb.aspx"
+                Transport.Page(C)
+            Case Else
+                Reply(C, 404, "text/plain; charset=utf-8", "Not found: " & C.Request.Url.AbsolutePath)
+        End Select
+    End Sub
+
+    Friend Sub Reply(ByVal C As HttpListenerContext, ByVal Status As Integer, ByVal ContentType As String, ByVal Body As String)
+        Dim Bytes() As Byte = New UTF8Encoding(False).GetBytes(Body)
+        C.Response.StatusCode = Status
+        C.Response.ContentType = ContentType
+        C.Response.ContentLength64 = Bytes.Length
+        C.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
+        C.Response.OutputStream.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A JSON object from name, value pairs: strings quoted, Decimal values as numbers.
+    ''' </summary>
+    Friend Function Json(ByVal ParamArray NameValues() As Object) As String
+        Dim Parts As New List(Of String)
+        For i As Integer = 0 To NameValues.Length - 2 Step 2
+            Dim Value As Object = NameValues(i + 1)
+            Dim Text As String
+            If TypeOf Value Is Decimal Then
+                Text = CDec(Value).ToString(CultureInfo.InvariantCulture)
+            Else
+                Text = """" & If(Value Is Nothing, "", CStr(Value)).Replace("\", "\\").Replace("""", "\""").Replace(vbCr, "\r").Replace(vbLf, "\n") & """"
+            End If
+            Parts.Add("""" & CStr(NameValues(i)) & """:" & Text)
+        Next
+        Return "{" & String.Join(",", Parts) & "}"
+    End Function
+
+    ''' <summary>
+    ''' The amount as the program sent it (for example "1,234.50"), in the culture it formats
+    ''' with; missing, non-numeric, zero and negative amounts are refused.
+    ''' </summary>
+    Friend Function ParseAmount(ByVal Text As String, ByRef Amount As Decimal) As Boolean
+        Return Decimal.TryParse(Trim(Text), NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
+    End Function
+
+    Friend Function Money(ByVal Amount As Decimal) As String
+        Return Amount.ToString("0.00##", CultureInfo.CurrentCulture)
+    End Function
+
+    ''' <summary>
+    ''' The card the terminal reads: STANDIN_CARD, or STANDIN_GIFTCARD for gift cards; test cards
+    ''' otherwise.
+    ''' </summary>
+    Friend Function CardNumber(ByVal Gift As Boolean) As String
+        Dim Card As String = Environment.GetEnvironmentVariable(If(Gift, "STANDIN_GIFTCARD", "STANDIN_CARD"))
+        If Trim(Card) = "" Then Card = If(Gift, "6050110000000001", "4111111111111111")
+        Return Replace(Trim(Card), " ", "")
+    End Function
+
+    Friend Function Last4(ByVal Card As String) As String
+        If Card.Length <= 4 Then Return Card
+        Return Card.Substring(Card.Length - 4)
+    End Function
+
+    Friend Function LuhnValid(ByVal Card As String) As Boolean
+        If Card.Length < 12 Or Not Regex.IsMatch(Card, "^[0-9]+$") Then Return False
+        Dim Sum As Integer = 0
+        For i As Integer = 0 To Card.Length - 1
+            Dim Digit As Integer = AscW(Card(Card.Length - 1 - i)) - 48
+            If i Mod 2 = 1 Then
+                Digit = Digit * 2
+                If Digit > 9 Then Digit = Digit - 9
+            End If
+            Sum = Sum + Digit
+        Next
+        Return Sum Mod 10 = 0
+    End Function
+
+    Friend Function CardBrand(ByVal Card As String) As String
+        Dim Two As Integer = CInt(Val(Left(Card, 2)))
+        Dim Four As Integer = CInt(Val(Left(Card, 4)))
+        If Card.StartsWith("4") Then Return "VISA"
+        If Two = 34 Or Two = 37 Then Return "AMEX"
+        If Four = 6011 Or Two = 65 Then Return "DISCOVER"
+        If (Two >= 51 And Two <= 55) Or (Four >= 2221 And Four <= 2720) Then Return "MASTERCARD"
+        Return "OTHER"
+    End Function
+
+    ''' <summary>
+    ''' A new approval code: six digits, no leading zero.
+    ''' </summary>
+    Friend Function NewAuthCode() As String
+        Return CStr(Rnd.Next(100000, 1000000))
+    End Function
+
+    Friend Function ProgramFile(ByVal Name As String) As String
+        Return Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), Name)
+    End Function
+
+End Module
