@@ -7,7 +7,6 @@ Imports System.Math
 Imports System.Convert
 
 
-Imports System.String
 Imports Microsoft.VisualBasic
 Imports System.Net.Mail.SmtpClient
 Imports System.Net.Mail

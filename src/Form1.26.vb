@@ -3,7 +3,6 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Imports Word = Microsoft.Office.Interop.Word
 Imports System.Text.RegularExpressions
 Imports System.Array
-Imports System.String
 Imports System.Text.Encoding
 Imports System.Math
 Imports System.DateTime

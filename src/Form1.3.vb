@@ -264,6 +264,31 @@ Partial Friend Class Form1
         origHeight = Me.Height
     End Sub
 
+    ''' <summary>
+    ''' Toggles between maximized and normal size. Image5 stands in for Image2 during the pause, as
+    ''' Image4 and Image6 do for Image1 and Image3. The controls are scaled by the ratio of the new
+    ''' form size to the size stored in origWidth and origHeight, which start as the first size.
+    ''' </summary>
+    Private Sub Image2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Image2.Click
+        Image2.Visible = False
+        Image5.Visible = True
+        Dim myTime As Single = 0.1
+        Pause(myTime)
+        Image2.Visible = True
+        Image5.Visible = False
+        If origWidth = 0 Or origHeight = 0 Then
+            origWidth = Me.Width
+            origHeight = Me.Height
+        End If
+        If WindowState = FormWindowState.Maximized Then
+            WindowState = FormWindowState.Normal
+        Else
+            WindowState = FormWindowState.Maximized
+        End If
+        fSize = New SizeF(Me.Width / origWidth, Me.Height / origHeight)
+        MaximizeScreenContent()
+    End Sub
+
     Private Sub Image3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Image3.Click
         ' Image6 stands in for Image3 during the pause to show the press before the exit runs.
         Image3.Visible = False

@@ -1088,4 +1088,21 @@ Partial Friend Class Form1
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' itemno of the last row of the sales grid table, read by Form1_Load.
+    ''' </summary>
+    Private itemno As Integer
+
+    ''' <summary>
+    ''' The sales grid table Form1_Load reads, the same table OpenSalesGrid opens.
+    ''' </summary>
+    Private SalesGridTable As String = "SalesGrid"
+
+    ''' <summary>
+    ''' Runs before the numbered upgrade steps in Form1_Load. Each known step, from 2.333 on, is
+    ''' run there against dbver and the shared dbver, so there is no further step to run here.
+    ''' </summary>
+    Private Sub DBUpgrade()
+    End Sub
 End Class

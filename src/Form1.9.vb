@@ -68,7 +68,7 @@ Partial Friend Class Form1
 	''' "Accepted". The table must hold at least one row: with none, rowv stays Nothing and reading
 	''' "pass" throws.
 	''' </summary>
-	Private Function CheckSerial() As Boolean
+	Friend Function CheckSerial() As Boolean
 		
 		Call OpenSetup()
 		
