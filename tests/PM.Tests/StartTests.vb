@@ -16,7 +16,8 @@ Public Class StartTests
                       Assert.True(f.MainMenu1.Items.Count > 0)
                       Return True
                   End Function)
-        Assert.Null(Run(steps))
+        Dim failure = Run(steps)
+        Assert.True(failure Is Nothing, failure)
         Assert.True(IO.File.Exists(IO.Path.Combine(ProgramFolder, "PM.db3")))
     End Sub
 
@@ -32,7 +33,8 @@ Public Class StartTests
                   End Function)
         steps.Add(Function() Login("1234"))
         steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso Global.PM.LogIn = "1234")
-        Assert.Null(Run(steps))
+        Dim failure = Run(steps)
+        Assert.True(failure Is Nothing, failure)
         Assert.Equal("Access Denied!", refused)
     End Sub
 
