@@ -208,7 +208,7 @@ Partial Class Form1
                 cmd2.Parameters.AddWithValue("@shipping", shipping)
                 cmd2.Parameters.AddWithValue("@specialorder", specialorder)
                 cmd2.Parameters.AddWithValue("@customerid", customerid)
-                cmd2.Parameters.AddWithValue("@Serial", Serial1)
+                cmd2.Parameters.AddWithValue("@serial", Serial1)
                 cmd2.ExecuteNonQuery()
                 ' QtyTotal adds up the quantities of all lines written for this ticket. For
                 ' example, lines of 2 and 1.5 give 3.5.

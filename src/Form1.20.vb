@@ -221,7 +221,7 @@ Partial Friend Class Form1
             acmd.Parameters.AddWithValue("@shipping", shp)
             acmd.Parameters.AddWithValue("@specialorder", specialordercmd)
             acmd.Parameters.AddWithValue("@customerid", customerid)
-            acmd.Parameters.AddWithValue("@Serial", sno)
+            acmd.Parameters.AddWithValue("@serial", sno)
 
             acmd.ExecuteNonQuery()
 
