@@ -69,7 +69,7 @@ Partial Friend Class Form15
                             .Image8.Visible = False
                         End If
                         .List1.BeginUpdate() : .List2.BeginUpdate() : .List3.BeginUpdate() : .List4.BeginUpdate() : .List5.BeginUpdate() : .List7.BeginUpdate() : .List8.BeginUpdate()
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                         SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
                         SQLcn1 = New SQLite.SQLiteConnection(SQLConnectionString) 'open database
                         SQLcm1 = New SQLite.SQLiteCommand(SqlCommandString, SQLcn1)
@@ -84,7 +84,7 @@ Partial Friend Class Form15
                         SQLDR1.Close()
                         SQLcn1.Close()
                         QtyTotal = 0
-                        SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD"
+                        SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                         SqlCommandString = "select [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2 from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
                         SQLcn1 = New SQLite.SQLiteConnection(SQLConnectionString) 'open database
                         SQLcm1 = New SQLite.SQLiteCommand(SqlCommandString, SQLcn1)
@@ -255,7 +255,7 @@ Partial Friend Class Form15
                     ' A numeric setting is an index into the installed printers list, and an index
                     ' outside that list throws. Any other value keeps the document's current
                     ' printer.
-                    If IsNumeric(ReceiptPrinterData) = True Then PrintDocument1.PrinterSettings.PrinterName = Printing.PrinterSettings.InstalledPrinters(CInt(Val(ReceiptPrinterData)))
+                    If IsNumeric(ReceiptPrinterData) = True Then PrintDocument1.PrinterSettings.PrinterName = System.Drawing.Printing.PrinterSettings.InstalledPrinters(CInt(Val(ReceiptPrinterData)))
                     Dim pmgs2 As New Printing.PageSettings
                     With pmgs2
                         .Margins.Left = 0 : .Margins.Right = 0 : .Margins.Top = 0 : .Margins.Bottom = 0 : .Landscape = False

@@ -88,7 +88,7 @@ Partial Friend Class Form21
 		If AutoComplete = True Then
 			AutoComplete = False
 			If Trim(Text8.Text) <> "" Then
-				SQLConnectionString = "Data Source=" & dbpath & ";Password=DB_PASSWORD_PLACEHOLDER"
+				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
 				Dim cn1 As New SQLite.SQLiteConnection(SQLConnectionString)
 				Dim Cmd1 = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE city LIKE @Text8 ORDER BY city", cn1)
 				' A prefix match, so every returned city begins with the typed text and MaxLength
@@ -134,7 +134,7 @@ Partial Friend Class Form21
 		If Trim(Text8.Text) <> "" Then
 			' Delete, Backspace or Escape stop the next completion, otherwise the removed
 			' suggestion would come straight back. TextChanged turns it on again afterwards.
-			If (KeyAscii = 127) Or (KeyAscii = vbKeyBack) Or (KeyAscii = vbKeyEscape) Then AutoComplete = False
+			If (KeyAscii = 127) Or (KeyAscii = Keys.Back) Or (KeyAscii = Keys.Escape) Then AutoComplete = False
 		Else
 		End If
 		eventArgs.KeyChar = Chr(KeyAscii)

@@ -12,13 +12,13 @@ Partial Friend Class Form23
     Private Sub SetupSDF()
         ' Each step builds this same connection string and opens and closes its own pair of
         ' connections, so no connection is shared between tables.
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Setup", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Setup", PMsdf)
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim sqliteselect As New SQLiteCommand("SELECT * FROM Setup", PMsqlite)
         Dim sqliteselectv As SQLiteDataReader
         Dim sqlitedelete As SQLiteCommand
@@ -101,13 +101,13 @@ Partial Friend Class Form23
     End Sub
 
     Private Sub invoiceSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM invoice", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM invoice", PMsdf)
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
 
         While pmsdfv.Read
@@ -137,13 +137,13 @@ Partial Friend Class Form23
     End Sub
 
     Private Sub inventorySDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM inventory", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM inventory", PMsdf)
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
 
         While pmsdfv.Read
@@ -185,13 +185,13 @@ Partial Friend Class Form23
     End Sub
 
     Private Sub supplierSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM supplier", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM supplier", PMsdf)
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
 
         While pmsdfv.Read
@@ -214,13 +214,13 @@ Partial Friend Class Form23
         markupSDF()
     End Sub
     Private Sub markupSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Markup", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Markup", PMsdf)
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
         While pmsdfv.Read
             ' Rows are added to the existing Markup table without clearing it first.
@@ -242,13 +242,13 @@ Partial Friend Class Form23
         customerSDF()
     End Sub
     Private Sub customerSDF()
-        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
+        Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Customer", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Customer", PMsdf)
         Dim pmsdfv As SqlCeDataReader
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=DB_PASSWORD")
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         ' The new Customer table is cleared before copying, so after this step it holds only
         ' customers from the old file.
         Dim sqlitedelete As New SQLiteCommand("DELETE FROM Customer", PMsqlite)
