@@ -59,7 +59,7 @@ Partial Friend Class Form5
         If CnclChck Then
             Text1.Text = ""
             Text2.Text = ""
-            Me.Dispose()
+            Me.Close()
             MsgBox("Transaction Canceled!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Transaction Canceled!")
             Form1.Show()
             Form1.Activate()
@@ -299,7 +299,7 @@ Partial Friend Class Form5
         ImgUnOpt1_Click(ImgUnOpt1, New System.EventArgs())
         ' Text4 is the one field not cleared above, so it still holds this customer's number.
         customerid = Text4.Text()
-        Me.Dispose()
+        Me.Close()
         FinishSale()
     End Sub
 
@@ -330,7 +330,7 @@ Partial Friend Class Form5
         If CnclChck Then
             Text1.Text = ""
             Text2.Text = ""
-            Me.Dispose()
+            Me.Close()
             MsgBox("Transaction Canceled!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Transaction Canceled!")
             Form1.Show()
             Form1.Activate()
@@ -554,7 +554,7 @@ Partial Friend Class Form5
         ' Puts the form back in add mode, with the add button shown and the update button hidden.
         Button19.Visible = True
         Button18.Visible = False
-        Me.Dispose()
+        Me.Close()
         FinishSale()
     End Sub
     ''' <summary>

@@ -173,8 +173,8 @@ Partial Friend Class Form5
         Cell = "none"
         Work = "none"
         customerid = "0"
-        ' The form is disposed before the sale is finished.
-        Me.Dispose()
+        ' The form is closed before the sale is finished; CustomerInfo disposes it.
+        Me.Close()
         FinishSale()
     End Sub
 

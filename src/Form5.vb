@@ -93,9 +93,9 @@ Partial Class Form5
         customerid = CInt(Text4.Text)
 
 
-        ' Every field is copied into the shared sale data before the form is disposed, and
+        ' Every field is copied into the shared sale data before the form is closed, and
         ' FinishSale runs only after the dialog is gone.
-        Me.Dispose()
+        Me.Close()
 
         FinishSale()
 

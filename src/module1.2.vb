@@ -982,6 +982,9 @@ Err:
         If emailx = True Then
             With Form5
                 .ShowDialog()
+                ' Form5 only closes itself: a form disposed inside its own ShowDialog leaves
+                ' Mono's modal loop waiting and its owner disabled.
+                .Dispose()
             End With
         Else
             OpenCustomer()
