@@ -494,6 +494,7 @@ SkipIt:
                             ReDim ValidItem(0 To 0)
                             ReDim ValidTime(0 To 0)
                             ReDim RungClass(0 To 0)
+                            Erase AffectedItem
                             'Then compile restrictions to be checked
                             GetCouponRestrictions(Cpnm)
                             'Next check all restrictions to match current time/environment.. If none activated then simply skip this step
@@ -680,7 +681,7 @@ SkipIt:
                                                             For f As Short = 0 To CType(UBound(AffectedItem), Short)      'add up all the individual prices of those items which where affected by this coupon percentual discount
                                                                 ' price holds a grid row index here, not an amount.
                                                                 price = AffectedItem(f)
-                                                                sction += DataGridView1.Item("Price", price).Value
+                                                                sction += DataGridView1.Item("price", price).Value
                                                             Next
                                                         End If
                                                         Dim cmd4 As New SQLiteCommand("UPDATE " & Module1.TableString & " SET supplyprice = @supplyprice, itemdescription = @itemdescription, datesupplied = @datesupplied WHERE itemid = @itemid", cn)
@@ -1206,6 +1207,7 @@ SkipIt:
                             ReDim ValidItem(0 To 0)
                             ReDim ValidTime(0 To 0)
                             ReDim RungClass(0 To 0)
+                            Erase AffectedItem
                             'Then compile restrictions to be checked
                             GetCouponRestrictions(Cpnm)
                             'Next check all restrictions to match current time/environment.. If none activated then simply skip this step
@@ -1353,7 +1355,7 @@ SkipIt:
                                                         Else
                                                             For f As Short = 0 To CType(UBound(AffectedItem), Short)      'add up all the individual prices of those items which where affected by this coupon percentual discount
                                                                 price = AffectedItem(f)
-                                                                sction += DataGridView1.Item("Price", price).Value
+                                                                sction += DataGridView1.Item("price", price).Value
                                                             Next
                                                         End If
                                                         Dim cmd4 As New SQLiteCommand("UPDATE " & Module1.TableString & " SET supplyprice = @supplyprice, itemdescription = @itemdescription, datesupplied = @datesupplied WHERE itemid = @itemid", cn)
