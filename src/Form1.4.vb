@@ -378,13 +378,13 @@ Partial Class Form1
         DataGridView1.Columns.Item("Description").DisplayIndex = 1
         DataGridView1.Columns.Item("Qty").DisplayIndex = 2
         DataGridView1.Columns.Item("SpecialOrder").DisplayIndex = 3
-        DataGridView1.Columns.Item("Warranty").DisplayIndex = 4
-        DataGridView1.Columns.Item("Shipping").DisplayIndex = 5
+        DataGridView1.Columns.Item("warranty").DisplayIndex = 4
+        DataGridView1.Columns.Item("shipping").DisplayIndex = 5
         DataGridView1.Columns.Item("ItemID").DisplayIndex = 6
-        DataGridView1.Columns.Item("Price").DisplayIndex = 7
-        DataGridView1.Columns.Item("Warranty").HeaderText = "Warranty"
-        DataGridView1.Columns.Item("Shipping").HeaderText = "Shipping"
-        DataGridView1.Columns.Item("Price").HeaderText = "Price"
+        DataGridView1.Columns.Item("price").DisplayIndex = 7
+        DataGridView1.Columns.Item("warranty").HeaderText = "Warranty"
+        DataGridView1.Columns.Item("shipping").HeaderText = "Shipping"
+        DataGridView1.Columns.Item("price").HeaderText = "Price"
 
         DataGridView1.Columns(0).Width = 55
         DataGridView1.Columns(1).Width = 382
@@ -399,21 +399,21 @@ Partial Class Form1
         DataGridView1.Columns(9).Visible = False
         DataGridView1.Columns(10).Visible = False
         DataGridView1.Columns("MatrixVariations").Visible = False
-        DataGridView1.Columns("Warranty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DataGridView1.Columns("Shipping").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DataGridView1.Columns("warranty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DataGridView1.Columns("shipping").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns("ItemNo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridView1.Columns("Qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         ' Only 2 or 3 decimals get a matching grid format. Any other Decimals1 leaves the grid's
         ' default format.
         If Decimals1 = 2 Then
-            DataGridView1.Columns("Warranty").DefaultCellStyle.Format = "N2"
-            DataGridView1.Columns("Shipping").DefaultCellStyle.Format = "N2"
-            DataGridView1.Columns("Price").DefaultCellStyle.Format = "N2"
+            DataGridView1.Columns("warranty").DefaultCellStyle.Format = "N2"
+            DataGridView1.Columns("shipping").DefaultCellStyle.Format = "N2"
+            DataGridView1.Columns("price").DefaultCellStyle.Format = "N2"
         ElseIf Decimals1 = 3 Then
-            DataGridView1.Columns("Warranty").DefaultCellStyle.Format = "N3"
-            DataGridView1.Columns("Shipping").DefaultCellStyle.Format = "N3"
-            DataGridView1.Columns("Price").DefaultCellStyle.Format = "N3"
+            DataGridView1.Columns("warranty").DefaultCellStyle.Format = "N3"
+            DataGridView1.Columns("shipping").DefaultCellStyle.Format = "N3"
+            DataGridView1.Columns("price").DefaultCellStyle.Format = "N3"
         End If
     End Sub
 
