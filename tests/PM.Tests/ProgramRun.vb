@@ -59,7 +59,7 @@ Public Module ProgramRun
             Function()
                 Dim f = OpenForm("Form11")
                 If f Is Nothing Then Return False
-                CType(f.Controls.Find("Button2", True)(0), Button).PerformClick()
+                Click(f, "Button2")
                 Return True
             End Function,
             Function() Login(password)}
@@ -70,9 +70,16 @@ Public Module ProgramRun
         Dim f = OpenForm("Form39")
         If f Is Nothing Then Return False
         f.Controls.Find("Text1", True)(0).Text = password
-        CType(f.Controls.Find("Button1", True)(0), Button).PerformClick()
+        Click(f, "Button1")
         Return True
     End Function
+
+    ' Clicks a button of the form after the current timer tick: Mono fires no tick while one
+    ' runs, so a dialog that the click opens must not be opened inside it.
+    Public Sub Click(f As Form, button As String)
+        Dim b = CType(f.Controls.Find(button, True)(0), Button)
+        f.BeginInvoke(New Action(Sub() b.PerformClick()))
+    End Sub
 
     ''' <summary>
     ''' Runs Form1 with the steps; the run ends after the last step (Form1 is then closed) or at the
