@@ -442,6 +442,9 @@ Partial Friend Class Form15
                         ' RefundPrint is True only for the duration of the print call. The print
                         ' is skipped when printeroff was set.
                         RefundPrint = True
+                        ' The reads above rebound BindingSource1, the grid's source, to other tables;
+                        ' the invoice is found again so that the receipt print sees its lines.
+                        If NR = False Then Button8_Click(Nothing, New System.EventArgs())
                         If NR = False Then Button19_Click(Button19, New System.EventArgs())
                         RefundPrint = False
                         MsgBox("Transaction completed!", MsgBoxStyle.Information, "Information")

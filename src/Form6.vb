@@ -69,12 +69,14 @@ Friend Class Form6
 
     ''' <summary>
     ''' Draws the collected controls at their places on the form, a screen pixel (1/96 inch) to a
-    ''' pixel, with the page centred on the paper. Print units are 1/100 inch.
+    ''' pixel, with the page centred on the paper. Print units are points (1/72 inch): Mono places
+    ''' text in points whatever the page unit, so shapes and text are both given in points.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim f As Single = 100.0! / 96.0!
-        Dim ox As Single = Math.Max(0, (e.PageBounds.Width - ClientSize.Width * f) / 2)
-        Dim oy As Single = Math.Max(0, (e.PageBounds.Height - ClientSize.Height * f) / 2)
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim f As Single = 72.0! / 96.0!
+        Dim ox As Single = Math.Max(0, (e.PageBounds.Width * 0.72! - ClientSize.Width * f) / 2)
+        Dim oy As Single = Math.Max(0, (e.PageBounds.Height * 0.72! - ClientSize.Height * f) / 2)
 
         For Each c As Control In PageControls
             Dim r As New RectangleF(ox + c.Left * f, oy + c.Top * f, c.Width * f, c.Height * f)
@@ -87,7 +89,8 @@ Friend Class Form6
                 Dim y As Single = r.Y + 2
                 For Each item As Object In lb.Items
                     If y + rowHeight > r.Bottom Then Exit For
-                    e.Graphics.DrawString(CStr(item), lb.Font, Brushes.Black, New RectangleF(r.X + 2, y, r.Width - 4, rowHeight))
+                    ' Text is drawn at a point: Mono prints nothing for text given a layout rectangle.
+                    e.Graphics.DrawString(CStr(item), lb.Font, Brushes.Black, r.X + 2, y)
                     y = y + rowHeight
                 Next
             ElseIf TypeOf c Is PictureBox Then
@@ -102,16 +105,15 @@ Friend Class Form6
                 Dim caption As String = lbl.Text
                 ' The first page carries no number of its own.
                 If lbl Is Label7 And caption = "Page # " Then caption = "Page # 1"
-                Dim sf As New StringFormat
+                Dim x As Single = r.X
+                Dim w As Single = e.Graphics.MeasureString(caption, lbl.Font).Width
                 Select Case lbl.TextAlign
                     Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter
-                        sf.Alignment = StringAlignment.Center
+                        x = r.X + (r.Width - w) / 2
                     Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight
-                        sf.Alignment = StringAlignment.Far
-                    Case Else
-                        sf.Alignment = StringAlignment.Near
+                        x = r.Right - w
                 End Select
-                e.Graphics.DrawString(caption, lbl.Font, Brushes.Black, r, sf)
+                e.Graphics.DrawString(caption, lbl.Font, Brushes.Black, x, r.Y)
             End If
         Next
         e.HasMorePages = False

@@ -1,0 +1,462 @@
+Imports System.Windows.Forms
+Imports PM
+
+''' <summary>
+''' J4-J11: the jobs of the sales screen, played on one running program through Form1's own
+''' handlers and the dialogs they open, then the rules those jobs rest on.
+''' </summary>
+Public Class SalesTests
+    Implements IClassFixture(Of SalesProgram)
+
+    Private ReadOnly P As SalesProgram
+    Private ReadOnly Messages As New List(Of String)
+
+    ''' <summary>Each test starts from an empty ticket, prices before tax, and two items.</summary>
+    Public Sub New(program As SalesProgram)
+        P = program
+        Play(Act(Sub()
+                     PostTaxInsertion = True
+                     TaxCodependent = False
+                     F.Button5.PerformClick()
+                 End Sub))
+        For Each name In {"Inventory", "Markup", "Coupons", "CouponClass", "CouponDay", "CouponDate", "CouponItem", "AutomatedSales"}
+            Db("DELETE FROM " & name)
+        Next
+        Item("W1", "Widget", "GOODS", 10, 50, 20, 10, 5)
+        Item("B1", "Bread", "FOOD", 4, 0, 30, 0, 0)
+    End Sub
+
+    Private Shared ReadOnly Property F As Form1
+        Get
+            Return Global.PM.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    Private Shared Function Db(sql As String, ParamArray values() As Object) As Object
+        Return SalesProgram.Db(sql, values)
+    End Function
+
+    Private Shared Sub Item(code As String, description As String, cls As String, supply As Double, markup As Double, stock As Double, tax As Double, tax2 As Double)
+        Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, SupplyPrice, markup, Stock, EstimatedShipping, dtq) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 2, 0)", code, description, cls, supply, markup, stock)
+        Db("INSERT INTO Markup (Class, tax, tax2, Warranty) VALUES (@p0, @p1, @p2, 10)", cls, tax, tax2)
+    End Sub
+
+    ''' <summary>Plays the steps (single steps or arrays of them) on the running program.</summary>
+    Private Sub Play(ParamArray steps() As Object)
+        Dim all As New List(Of Func(Of Boolean))
+        For Each s In steps
+            If TypeOf s Is Func(Of Boolean) Then all.Add(s) Else all.AddRange(CType(s, IEnumerable(Of Func(Of Boolean))))
+        Next
+        Dim failure = P.Play(all)
+        Assert.True(failure Is Nothing, failure & " | messages: " & String.Join(" / ", Messages))
+    End Sub
+
+    ''' <summary>Pay (F1) in cash with the amount, no customer; the change message is answered.</summary>
+    Private Function PayCash(amount As String) As Func(Of Boolean)()
+        Return {Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", amount), Click("Form5", "Button1"), Ok()}
+    End Function
+
+    Private Shared Function LastInvoice() As Long
+        Return CLng(Db("SELECT MAX(InvoiceID) FROM Invoice"))
+    End Function
+
+    Private Shared Function Act(a As Action) As Func(Of Boolean)
+        Return Function()
+                   a()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Types the quantity and the code and presses Enter in the code box.</summary>
+    Private Shared Function Ring(qty As String, code As String) As Func(Of Boolean)
+        Return Act(Sub()
+                       F.Text7.Text = qty
+                       F.Text1.Text = code
+                       F.Text1_KeyPress(F.Text1, New KeyPressEventArgs(ChrW(13)))
+                   End Sub)
+    End Function
+
+    ''' <summary>Types the text into Text1 of the open dialog (unless Nothing) and presses the button.</summary>
+    Private Shared Function Answer(form As String, text As String, Optional button As String = "Button1") As Func(Of Boolean)
+        Return Function()
+                   If OpenForm(form) Is Nothing Then Return False
+                   If text IsNot Nothing Then Ctl(form, "Text1").Text = text
+                   Return Click(form, button)()
+               End Function
+    End Function
+
+    Private Shared Function Yes() As Func(Of Boolean)
+        Return Answer("Form44", Nothing, "Button3")
+    End Function
+
+    ''' <summary>Notes the text of the open message box and answers it.</summary>
+    Private Function Ok(Optional result As DialogResult = DialogResult.OK) As Func(Of Boolean)
+        Return Function()
+                   Dim m = MessageBoxText()
+                   If m Is Nothing Then Return False
+                   Messages.Add(m)
+                   Return AnswerMessageBox(result)
+               End Function
+    End Function
+
+    ''' <summary>Runs a handler the program joins to a control or form (OnClick, OnKeyDown).</summary>
+    Private Shared Sub Raise(target As Object, method As String, e As EventArgs)
+        Dim m = GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(target, New Object() {e})
+    End Sub
+
+    Private Shared Function Ctl(form As String, name As String) As Control
+        Return OpenForm(form).Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Function Click(form As String, name As String) As Func(Of Boolean)
+        Return Function()
+                   If OpenForm(form) Is Nothing Then Return False
+                   Dim c = Ctl(form, name)
+                   If TypeOf c Is Button Then CType(c, Button).PerformClick() Else Raise(c, "OnClick", EventArgs.Empty)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Non-taxable, taxable, tax, tax 2, total, as the sales screen shows them.</summary>
+    Private Shared Function Totals() As String
+        Return String.Join(" ", F.Text3.Text, F.Text4.Text, F.Text2.Text, F.Text8.Text, F.Text5.Text)
+    End Function
+
+    Private Shared Function Lines() As String
+        Dim s As New List(Of String)
+        For Each r As DataGridViewRow In F.DataGridView1.Rows
+            s.Add(r.Cells("ItemNo").Value & ":" & r.Cells("ItemID").Value & "x" & r.Cells("Qty").Value & "=" & CDbl(r.Cells("price").Value).ToString("0.00"))
+        Next
+        Return String.Join(" ", s)
+    End Function
+
+    ' ---- J4 ----
+
+    <Fact>
+    Public Sub J4_RingUpByCodeWithQuantity_PricesBeforeTax()
+        Dim shown As String = Nothing
+        Play(Ring("2", "W1"), Ring("3", "b1"), Act(Sub() shown = Totals() & " | " & Lines()))
+        ' Widget 2 x 10 + 50 % = 30.00, taxed at 10 % and 5 %; bread 3 x 4 = 12.00, untaxed.
+        Assert.Equal("12.00 30.00 3.00 1.50 46.50 | 1:W1x2=30.00 2:B1x3=12.00", shown)
+        Assert.Equal(18.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+        Assert.Equal(27.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'B1'"))
+    End Sub
+
+    <Fact>
+    Public Sub J4_QuickButtonsAndSubMenuPages()
+        Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
+        Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1), ('Tools', 2)")
+        For i = 1 To 7
+            Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', @p0, 'Bakery', @p1)", "Q" & i, i)
+        Next
+        Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'B1', 'Bakery', 8), ('none', 'W1', 'Tools', 1)")
+        Dim firstPage As String = Nothing, shown As String = Nothing
+        Play(Act(Sub()
+                     F.RefreshSubMenuButtons()
+                     firstPage = F.Button17.Text & "," & F.Button18.Text & ":" & F.LblCom5.Text & "-" & F.LblCom12.Text
+                     F.Button13.PerformClick()
+                     Raise(F.ImgCom5, "OnClick", EventArgs.Empty)
+                     F.Button18.PerformClick()
+                     Raise(F.ImgCom5, "OnClick", EventArgs.Empty)
+                     shown = Lines()
+                 End Sub))
+        Assert.Equal("Bakery,Tools:Q1-Q7", firstPage)
+        Assert.Equal("1:B1x1=4.00 2:W1x1=15.00", shown)
+    End Sub
+
+    ' ---- J5 ----
+
+    <Fact>
+    Public Sub J5_ChangeQuantityDeleteLineAndReprice()
+        Dim shown As New List(Of String)
+        Play(Ring("2", "W1"), Ring("3", "B1"),
+             Act(Sub()
+                     F.DataGridView1.CurrentCell = F.DataGridView1.Rows(1).Cells("Qty")
+                     Raise(F.DataGridView1, "OnClick", EventArgs.Empty)
+                 End Sub),
+             Answer("Form43", "5"),
+             Act(Sub() shown.Add(Lines())),
+             Act(Sub()
+                     F.Text6.Text = "1"
+                     F.Button3.PerformClick()
+                     shown.Add(Lines())
+                 End Sub),
+             Act(Sub()
+                     F.Text6.Text = "1"
+                     F.Button4.PerformClick()
+                 End Sub),
+             Answer("Form43", "9.99"),
+             Act(Sub() shown.Add(Totals())))
+        Assert.Equal({"1:W1x2=30.00 2:B1x5=20.00", "1:B1x5=20.00", "9.99 0.00 0.00 0.00 9.99"}, shown)
+        Assert.Equal(20.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+        Assert.Equal(25.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'B1'"))
+    End Sub
+
+    ' ---- J6 ----
+
+    <Fact>
+    Public Sub J6_DiscountsThroughTheDiscountOptions()
+        Dim shown As New List(Of String)
+        Play(Ring("2", "W1"), Ring("3", "B1"),
+             Act(Sub() F.Button8.PerformClick()), Answer("DiscountOptions", Nothing, "Button2"), Answer("Form43", "10"),
+             Act(Sub() shown.Add(Lines())),
+             Act(Sub() F.Button8.PerformClick()), Answer("DiscountOptions", Nothing, "Button3"), Answer("Form43", "5"),
+             Act(Sub() shown.Add((CDbl(F.Text3.Text) + CDbl(F.Text4.Text)).ToString("0.00"))),
+             Act(Sub() F.Text6.Text = "1"), Act(Sub() F.Button8.PerformClick()), Answer("DiscountOptions", Nothing, "Button1"), Answer("Form43", "50"),
+             Act(Sub() shown.Add(Lines())))
+        Assert.Equal("1:W1x2=27.00 2:B1x3=10.80", shown(0))
+        Assert.Equal("32.80", shown(1))
+        Assert.StartsWith("1:W1x2=11.", shown(2))
+    End Sub
+
+    <Fact>
+    Public Sub J6_TogglesTaxExemptWarrantyShipping()
+        Dim shown As New List(Of String)
+        Play(Act(Sub() Raise(F.ImgUnChk3, "OnClick", EventArgs.Empty)), Ring("1", "W1"),
+             Act(Sub() Raise(F.ImgChk3, "OnClick", EventArgs.Empty)),
+             Act(Sub() F.Button10.PerformClick()), Ring("1", "W1"),
+             Act(Sub() F.Button11.PerformClick()), Ring("2", "W1"),
+             Act(Sub() shown.Add(Totals())))
+        ' Exempt 15.00 untaxed; warranty 10 % of 15.00 = 1.50 and shipping 2 x 2.00 = 4.00 untaxed.
+        Assert.Equal("20.50 45.00 4.50 2.25 72.25", shown(0))
+        Assert.Equal(0.0, Db("SELECT tax + tax2 FROM SalesGrid WHERE ItemNo = 1"))
+        Assert.Equal(1.5, Db("SELECT warranty FROM SalesGrid WHERE ItemNo = 2"))
+        Assert.Equal(4.0, Db("SELECT shipping FROM SalesGrid WHERE ItemNo = 3"))
+    End Sub
+
+    <Fact>
+    Public Sub J6_CustomItemAndVoid()
+        Dim shown As New List(Of String)
+        Play(Ring("2", "W1"), Act(Sub() F.Button7.PerformClick()), Yes(),
+             Answer("Form43", "wrap"), Answer("Form43", "Gift wrap"), Answer("Form43", "3.5"), Answer("Form43", "10"),
+             Act(Sub() shown.Add(Lines() & " " & F.Text5.Text)),
+             Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F2))),
+             Act(Sub() shown.Add(Lines() & F.Text5.Text)))
+        Assert.Equal({"1:W1x2=30.00 2:WRAPx1=3.50 38.35", "0.00"}, shown)
+        Assert.Equal("CUSTOM", Db("SELECT Class FROM Inventory WHERE ItemID = 'WRAP'"))
+        Assert.Equal(20.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+    ' ---- J7 ----
+
+    <Fact>
+    Public Sub J7_CouponsRungUpByCode()
+        Db("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('SAVE5', 'Five off', 5, 0), ('TENPC', 'Ten percent', 0, 10)")
+        Dim shown As New List(Of String)
+        Play(Ring("2", "W1"), Ring("3", "B1"), Ring("1", "save5"), Act(Sub() shown.Add(Totals())),
+             Ring("1", "TENPC"), Act(Sub() shown.Add(Totals() & " " & Lines())))
+        Assert.Equal("7.00 30.00 3.00 1.50 41.50", shown(0))
+        ' 10 % of the ticket without its taxes (41.50 - 4.50 = 37.00).
+        Assert.Equal("3.30 30.00 3.00 1.50 37.80 1:W1x2=30.00 2:B1x3=12.00 3:COUPON DISCOUNTx1=-5.00 4:COUPON DISCOUNTx1=-3.70", shown(1))
+    End Sub
+
+    <Fact>
+    Public Sub J7_AutomaticSaleMadeInTheSalesForm()
+        Play(Act(Sub() F.SaleAutomatedDiscountToolStripMenuItem.PerformClick()),
+             Act(Sub()
+                     Ctl("Sales", "Combo2").Text = "Buy2"
+                     Raise(Ctl("Sales", "ImgUnOpt4"), "OnClick", EventArgs.Empty)
+                     Ctl("Sales", "TextBox3").Text = "2"
+                     Ctl("Sales", "Text10").Text = "50"
+                     Ctl("Sales", "Combo3").Text = "W1"
+                 End Sub),
+             Click("Sales", "Command6"), Click("Sales", "Button18"), Ok(), Click("Sales", "Button19"))
+        Dim shown As String = Nothing
+        Play(Ring("1", "W1"), Ring("1", "W1"), Ring("1", "W1"), Act(Sub() shown = Lines() & " " & F.DataGridView1.Rows(2).Cells("Description").Value))
+        Assert.Equal("1:W1x1=15.00 2:W1x1=15.00 3:W1x1=7.50 Widget | Buy 2 Get 1 50% Off", shown)
+    End Sub
+
+    ' ---- J8 ----
+
+    <Fact>
+    Public Sub J8_CashWithNewCustomer_SavesInvoiceAndShowsChange()
+        Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "50"),
+             Act(Sub()
+                     If OpenForm("Form5") Is Nothing Then Throw New Exception("no customer form")
+                     Ctl("Form5", "Text1").Text = "Ann"
+                     Ctl("Form5", "Text2").Text = "Lee"
+                 End Sub),
+             Click("Form5", "Button19"), Ok())
+        Dim invoice = Db("SELECT MAX(InvoiceID) FROM Invoice")
+        Assert.Equal("Transaction done! CHANGE: 3.50", Messages.Last())
+        Assert.Equal("Cash", Db("SELECT Payment FROM Invoice WHERE InvoiceID = @p0", invoice))
+        Assert.Equal("W1 2.0 30.0 10.0;B1 3.0 12.0 0.0", Db("SELECT group_concat(ItemID || ' ' || Qty || ' ' || Price || ' ' || Tax, ';') FROM (SELECT * FROM [Cross] WHERE InvoiceID = @p0 ORDER BY LineID)", invoice))
+        Assert.Equal("Lee", Db("SELECT c.LName FROM Customer c, [Cross] x WHERE x.InvoiceID = @p0 AND c.CustomerID = x.CustomerID LIMIT 1", invoice))
+        Assert.Equal(0L, Db("SELECT COUNT(*) FROM SalesGrid"))
+    End Sub
+
+    <Fact>
+    Public Sub J8_ChequeWithoutCustomer()
+        Play(Ring("1", "B1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F7))),
+             Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F1))), Answer("Form43", "1001"), Ok(), Click("Form5", "Button1"))
+        Assert.Equal("CHK: 1001", Db("SELECT Payment FROM Invoice ORDER BY InvoiceID DESC LIMIT 1"))
+        Assert.Equal(0L, Db("SELECT CustomerID FROM [Cross] ORDER BY InvoiceID DESC LIMIT 1"))
+    End Sub
+
+    <Fact>
+    Public Sub J8_SplitCashAndCheque()
+        Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F8))),
+             Act(Sub() F.Button9.PerformClick()),
+             Click("Form50", "ImgUnChk1"), Act(Sub() Ctl("Form50", "Text1").Text = "20"),
+             Click("Form50", "ImgUnChk3"), Act(Sub() Ctl("Form50", "Text3").Text = "26.50"),
+             Click("Form50", "Button19"), Ok(), Ok(), Answer("Form43", "77"), Ok(), Click("Form5", "Button1"))
+        Assert.Equal("Multiple: Cash Chk#: 77 |Cash=20.00;Chk=26.50", Db("SELECT Payment || '|' || MultiPayAmnts FROM Invoice ORDER BY InvoiceID DESC LIMIT 1"))
+        Assert.Equal(2L, Db("SELECT COUNT(*) FROM [Cross] WHERE InvoiceID = (SELECT MAX(InvoiceID) FROM Invoice)"))
+    End Sub
+
+    ''' <summary>Text of the PDFs the CUPS PDF printer (E2E.md) wrote since the count given.</summary>
+    Private Shared Function Printed(before As Integer) As String
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim text = ""
+        For i = 1 To 50
+            Dim files = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).ToList(), New List(Of String))
+            If files.Count > before Then
+                Threading.Thread.Sleep(500)
+                For Each pdf In files.Skip(before)
+                    Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    text &= p.StandardOutput.ReadToEnd()
+                Next
+                Return text
+            End If
+            Threading.Thread.Sleep(200)
+        Next
+        Return text
+    End Function
+
+    Private Shared Function PdfCount() As Integer
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").Length, 0)
+    End Function
+
+    <Fact>
+    Public Sub J8_ReceiptPrintsOnThePrinter()
+        Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
+        Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
+        Dim before = PdfCount()
+        Play(Act(Sub()
+                     printeroff = False
+                     ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
+                 End Sub),
+             Ring("2", "W1"), Ring("3", "B1"), PayCash("50"), Act(Sub() printeroff = True))
+        Dim text = Printed(before)
+        Assert.Contains("Widget", text)
+        Assert.Contains("46.50", text)
+    End Sub
+
+    ' ---- J9 ----
+
+    <Fact>
+    Public Sub J9_ParkATicketAndRecallIt()
+        Dim shown As New List(Of String)
+        Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() F.Stt.PerformClick()), Answer("Form43", "JD"), Ok(),
+             Act(Sub() shown.Add(Lines())),
+             Act(Sub() F.St.PerformClick()),
+             Act(Sub()
+                     CType(Ctl("SavedTickets", "List1"), ListBox).SelectedIndex = 0
+                 End Sub),
+             Click("SavedTickets", "Button1"), Ring("1", "B1"), Act(Sub() shown.Add(Lines())))
+        Assert.Equal({"", "1:W1x2=30.00 2:B1x3=12.00 3:B1x1=4.00"}, shown)
+        Assert.Equal(0L, Db("SELECT COUNT(*) FROM SavedTickets"))
+    End Sub
+
+    <Fact>
+    Public Sub J9_LayawayDepositThenBalance()
+        Dim shown As New List(Of String)
+        Play(Ring("2", "W1"), Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Text2").Text = "20"), Click("Form32", "Button17"),
+             Act(Sub() shown.Add(Lines() & " " & F.Text5.Text)), PayCash("6.90"))
+        Dim deposit = LastInvoice()
+        Play(Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Combo1").Text = CStr(deposit)), Click("Form32", "Button19"), Yes(), Ok(),
+             Act(Sub() shown.Add(Lines() & " " & F.Text5.Text)), PayCash("34.50"))
+        ' 20 % of 34.50 down; at pick-up the deposit is handed back and the goods are sold in full.
+        Assert.Equal({"1:W1x2=0.00 2:DEPOSITx1=6.90 6.90", "1:W1x2=30.00 2:+ APPLY DEPOSIT CREDITx1=0.00 34.50"}, shown)
+        Assert.Equal("Transaction done! CHANGE: 6.90", Messages(1))
+        Assert.Equal(True, Db("SELECT Refunded FROM Invoice WHERE InvoiceID = @p0", deposit))
+        Assert.Equal(18.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+    ' ---- J10 ----
+
+    <Fact>
+    Public Sub J10_RefundALineThenTheWholeInvoiceInCash()
+        Play(Ring("2", "W1"), Ring("3", "B1"), PayCash("50"))
+        Dim first = LastInvoice()
+        Play(Ring("1", "B1"), PayCash("4"))
+        Dim second = LastInvoice()
+        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(first), "Button8"),
+             Act(Sub()
+                     Dim g = CType(Ctl("Form15", "DataGridView1"), DataGridView)
+                     g.CurrentCell = g.Rows(0).Cells(0)
+                     g.Rows(0).Selected = True
+                     Raise(g, "OnClick", EventArgs.Empty)
+                 End Sub),
+             Click("Form15", "Button17"), Yes(), Ok(), Ok())
+        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(second), "Button8"), Click("Form15", "Button18"), Yes(), Ok())
+        Assert.Equal({"Transaction done! CHANGE: 34.50", "Transaction completed!", "Transaction done! CHANGE: 4.00"}, Messages.Skip(2))
+        Assert.Equal("W1 -30.0", Db("SELECT ItemID || ' ' || Price FROM [Cross] WHERE InvoiceID = @p0 AND LineID = 3", first))
+        Assert.Equal("34.5;4.0", Db("SELECT group_concat(Amount, ';') FROM Refunds WHERE InvoiceID IN (@p0, @p1)", first, second))
+        Assert.Equal("0,1", Db("SELECT group_concat(Refunded) FROM Invoice WHERE InvoiceID IN (@p0, @p1)", first, second))
+        Assert.Equal(20.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+        Assert.Equal(27.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'B1'"))
+    End Sub
+
+    ' ---- J11 ----
+
+    <Fact>
+    Public Sub J11_UnknownCodeAddedThroughForm2ThenSold()
+        Play(Ring("1", "NEW1"), Yes(),
+             Act(Sub()
+                     Ctl("Form2", "Text2").Text = "New thing"
+                     Ctl("Form2", "Combo1").Text = "misc"
+                     Ctl("Form2", "Text3").Text = "2.5"
+                     Ctl("Form2", "Text10").Text = "10"
+                 End Sub),
+             Click("Form2", "Button17"), Ok(), Click("Form2", "Button12"), Ring("2", "new1"), Act(Sub() Messages.Add(Totals())))
+        Assert.Equal("Item NEW1 saved successfully!", Messages(0))
+        Assert.Equal("0.00 5.00 0.50 0.00 5.50", Messages(1))
+    End Sub
+
+    <Fact>
+    Public Sub J11_ItemSearchAndSell()
+        Dim found As String = Nothing
+        Play(Act(Sub() F.ins.PerformClick()), Act(Sub() Ctl("Form30", "Text2").Text = "idg"), Click("Form30", "Button17"),
+             Act(Sub()
+                     Dim list = CType(Ctl("Form30", "List1"), ListBox)
+                     found = String.Join(",", list.Items.Cast(Of Object))
+                     list.SelectedIndex = 0
+                     Raise(list, "OnDoubleClick", EventArgs.Empty)
+                 End Sub),
+             Click("Form30", "Button19"), Act(Sub() found &= " " & Lines()))
+        Assert.Equal("W1 1:W1x1=15.00", found)
+    End Sub
+
+    <Fact>
+    Public Sub J11_OpenDrawerNeedsPermission()
+        Db("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Temp', 'Clerk', '7777')")
+        Play(Act(Sub() F.tor.PerformClick()), Act(Sub() Messages.Add(If(MessageBoxText(), "no message"))),
+             Act(Sub() Module1.LogIn = "7777"), Act(Sub() F.tor.PerformClick()), Ok(), Act(Sub() Module1.LogIn = "1234"))
+        Assert.Equal({"no message", "Access Denied!"}, Messages)
+    End Sub
+
+    ' ---- Harmless mistakes ----
+
+    <Fact>
+    Public Sub MistakesGiveTheirMessageAndNothingElse()
+        Play(Ring("1", ""), Act(Sub() Messages.Add(If(MessageBoxText(), "no message"))),
+             Act(Sub()
+                     F.Text7.Text = "-2"
+                     F.Text1.Text = "W1"
+                     F.Text1_KeyPress(F.Text1, New KeyPressEventArgs(ChrW(13)))
+                 End Sub), Ok(),
+             Act(Sub() F.Button9.PerformClick()), Ok(),
+             Act(Sub() Module1.LogIn = "7778"), Ring("1", "W1"), Act(Sub() F.Text6.Text = "1"), Act(Sub() F.Button4.PerformClick()), Ok(), Act(Sub() Module1.LogIn = "1234"),
+             Act(Sub() Messages.Add(Lines())))
+        Assert.Equal("no message", Messages(0))
+        Assert.StartsWith("Make sure the quantity field has a positive numeric value entered!", Messages(1))
+        Assert.Equal("The sales ticket is empty, there are no products/services entered!", Messages(2))
+        Assert.Equal("Access Denied!", Messages(3))
+        Assert.Equal("1:W1x1=15.00", Messages(4))
+        Assert.Equal(19.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+End Class
