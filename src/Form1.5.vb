@@ -292,9 +292,9 @@ Partial Friend Class Form1
                 Next
             End If
             Dim AutoBackup, pmdbname, dbtopath As String
-            pmdbname = "pm.db3"
-            ' The folder is found by dropping the last six characters, the length of "pm.db3",
-            ' from databasepath: "C:\PM\pm.db3" gives "C:\PM\". The copy always reads pm.db3 from
+            pmdbname = "PM.db3"
+            ' The folder is found by dropping the last six characters, the length of "PM.db3",
+            ' from databasepath: "C:\PM\PM.db3" gives "C:\PM\". The copy always reads PM.db3 from
             ' that folder.
             dbtopath = Microsoft.VisualBasic.Strings.Left(Diri, Len(Diri) - Len(pmdbname))
             AutoBackup = "PM_Backup_" & Date.Now.ToString("yyyyMMdd") & "_" & Date.Now.ToString("HHmmss") & ".db3"

@@ -400,6 +400,25 @@ Public Class SalesTests
         Assert.Equal(27.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'B1'"))
     End Sub
 
+    <Fact>
+    Public Sub J10_ReprintTheLastReceiptAndAFoundInvoice()
+        Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"), PayCash("40"))
+        Dim before = PdfCount()
+        Play(Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F3))))
+        Dim last = Printed(before)
+        before = PdfCount()
+        Dim found As String = Nothing
+        Play(Act(Sub() F.pi.PerformClick()), Answer("Form15", CStr(LastInvoice() - 1), "Button8"),
+             Act(Sub() found = Ctl("Form15", "Text12").Text & " " & Ctl("Form15", "Text6").Text), Click("Form15", "Button19"))
+        Dim again = Printed(before)
+        Assert.Contains("Invoice #: " & LastInvoice(), last)
+        Assert.Contains("Widget", last)
+        Assert.DoesNotContain("Bread", last)
+        Assert.Equal((LastInvoice() - 1) & " Cash", found)
+        Assert.Contains("Bread", again)
+        Assert.DoesNotContain("Widget", again)
+    End Sub
+
     ' ---- J11 ----
 
     <Fact>
@@ -457,6 +476,87 @@ Public Class SalesTests
         Assert.Equal("Access Denied!", Messages(3))
         Assert.Equal("1:W1x1=15.00", Messages(4))
         Assert.Equal(19.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+End Class
+
+''' <summary>J3: exit with the automatic backup, back up now, roll back to a restore point; each ends the program.</summary>
+Public Class ExitTests
+
+    Private Shared ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pm-restore-points")
+
+    Private Shared ReadOnly Property F As Form1
+        Get
+            Return Global.PM.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    ''' <summary>Runs the action after the current timer tick, so that the dialogs it opens can be answered.</summary>
+    Private Shared Function Later(a As Action) As Func(Of Boolean)
+        Return Function()
+                   F.BeginInvoke(a)
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function Answer(result As DialogResult, texts As List(Of String)) As Func(Of Boolean)
+        Return Function()
+                   If MessageBoxText() Is Nothing Then Return False
+                   texts.Add(MessageBoxText())
+                   Return AnswerMessageBox(result)
+               End Function
+    End Function
+
+    Private Shared Function Backups() As String()
+        Return IO.Directory.GetFiles(Folder, "PM_Backup_*.db3")
+    End Function
+
+    <Fact>
+    Public Sub J3_ExitBacksUpAndARestorePointRollsBack()
+        If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        IO.Directory.CreateDirectory(Folder)
+        FreshDatabase()
+        Dim texts As New List(Of String)
+        Dim steps = StartSteps("1234")
+        steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
+        steps.Add(Function()
+                      SalesProgram.Db("UPDATE Setup SET backup1 = @p0", Folder)
+                      SalesProgram.Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, SupplyPrice, Stock, dtq) VALUES ('W1', 'Widget', 'GOODS', 10, 5, 0)")
+                      SalesProgram.Db("INSERT INTO Markup (Class, tax, tax2) VALUES ('GOODS', 10, 0)")
+                      F.Text7.Text = "2"
+                      F.Text1.Text = "W1"
+                      F.Text1_KeyPress(F.Text1, New KeyPressEventArgs(ChrW(13)))
+                      Return True
+                  End Function)
+        steps.Add(Later(Sub() F.BackupNowDataRestorePointToolStripMenuItem.PerformClick()))
+        steps.Add(Answer(DialogResult.Cancel, texts))
+        steps.Add(Later(Sub() F.Image3.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Image3, {EventArgs.Empty})))
+        steps.Add(Function() False) ' the program ends by itself
+        Dim failure = Run(steps, 60)
+        Assert.True(failure Is Nothing, failure)
+        Assert.Equal(1, Backups().Length)
+        Assert.Equal(5.0, SalesProgram.Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+        Assert.Equal(0L, SalesProgram.Db("SELECT COUNT(*) FROM SalesGrid"))
+
+        ' A change made after the backup is undone by rolling back to it.
+        SalesProgram.Db("UPDATE Inventory SET Stock = 99 WHERE ItemID = 'W1'")
+        steps = StartSteps("1234")
+        steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
+        steps.Add(Later(Sub() F.DataRecoveryRollbackToolStripMenuItem.PerformClick()))
+        steps.Add(Function()
+                      If OpenForm("DataRestorePoints") Is Nothing Then Return False
+                      CType(OpenForm("DataRestorePoints").Controls.Find("List1", True)(0), ListBox).SelectedIndex = 0
+                      Return True
+                  End Function)
+        steps.Add(Later(Sub() CType(OpenForm("DataRestorePoints").Controls.Find("Button1", True)(0), Button).PerformClick()))
+        steps.Add(Answer(DialogResult.OK, texts))
+        steps.Add(Function() False)
+        failure = Run(steps, 60)
+        Assert.True(failure Is Nothing, failure)
+        Assert.Equal(2, Backups().Length)
+        Assert.Equal(5.0, SalesProgram.Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+        Assert.StartsWith("Given that the database needs to close completely", texts(0))
+        Assert.StartsWith("The software will now back up the current data", texts(1))
     End Sub
 
 End Class
