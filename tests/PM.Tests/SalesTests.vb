@@ -478,6 +478,113 @@ Public Class SalesTests
         Assert.Equal(19.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
     End Sub
 
+    ' ---- Rules the jobs rest on ----
+
+    ''' <summary>
+    ''' Taxes of a taxed 30.00 line (10 % and 5 %) next to an untaxed 12.00 one, with prices before
+    ''' tax and with prices that include tax (TaxCodependent: tax 2 charged on price plus tax).
+    ''' Ringing up and the recount after a change (RefreshPrices) must agree.
+    ''' </summary>
+    <Theory>
+    <InlineData(True, False, "12.00 30.00 3.00 1.50 46.50")>
+    <InlineData(True, True, "12.00 30.00 3.00 1.50 46.50")>
+    <InlineData(False, False, "12.00 30.00 2.61 1.30 42.00")>
+    <InlineData(False, True, "12.00 30.00 2.60 1.43 42.00")>
+    Public Sub TaxesBeforeOrIncludedInPrices(beforeTax As Boolean, codependent As Boolean, expected As String)
+        Dim rung As String = Nothing, recounted As String = Nothing
+        Play(Act(Sub()
+                     PostTaxInsertion = beforeTax
+                     TaxCodependent = codependent
+                 End Sub),
+             Ring("2", "W1"), Ring("3", "B1"), Act(Sub() rung = Totals()),
+             Act(Sub()
+                     F.RefreshPrices()
+                     recounted = Totals()
+                 End Sub))
+        Assert.Equal(expected, rung)
+        Assert.Equal(expected, recounted)
+    End Sub
+
+    <Fact>
+    Public Sub DiscountRules_AmountSharedWithoutRoundingLoss_PercentForItemsEnteredNext()
+        Item("C1", "Cup", "CUPS", 10, 0, 10, 0, 0)
+        Dim shown As New List(Of String)
+        Play(Ring("1", "C1"), Ring("1", "C1"), Ring("1", "C1"),
+             Act(Sub() F.Button8.PerformClick()), Answer("DiscountOptions", Nothing, "Button3"), Answer("Form43", "10"),
+             Act(Sub() shown.Add(Lines() & " " & F.Text5.Text)),
+             Act(Sub() F.Button5.PerformClick()),
+             Act(Sub() F.Button8.PerformClick()), Answer("DiscountOptions", Nothing, "Button1"), Answer("Form43", "10"),
+             Ring("1", "B1"), Act(Sub() F.Button8.PerformClick()), Ring("1", "B1"),
+             Act(Sub() shown.Add(Lines() & " " & F.DataGridView1.Rows(0).Cells("Description").Value)))
+        ' 10.00 off 30.00 is 33.33 % a line; the cent lost to rounding is taken off the last line.
+        Assert.Equal("1:C1x1=6.67 2:C1x1=6.67 3:C1x1=6.66 20.00", shown(0))
+        Assert.Equal("1:B1x1=3.60 2:B1x1=4.00 Bread | 10% Discount", shown(1))
+    End Sub
+
+    ''' <summary>A coupon whose restriction is not met gives its message and adds no line.</summary>
+    <Theory>
+    <InlineData("CouponClass", "Class", "GOODS", "B1", "certain class(es)")>
+    <InlineData("CouponItem", "Item", "W1", "B1", "requires certain item(s)")>
+    <InlineData("CouponDate", "CpnDate", "1/1/2001-1/2/2001", "W1", "date restrictions")>
+    <InlineData("CouponDay", "CpnDay", "Nosuchday", "W1", """day of week"" restrictions")>
+    <InlineData("CouponClass", "Class", "GOODS", "W1", Nothing)>
+    Public Sub CouponRestrictions(table As String, column As String, value As String, rung As String, message As String)
+        Db("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('R1', 'Rule coupon', 1, 0)")
+        Db("INSERT INTO " & table & " (cpncode, " & column & ") VALUES ('Rule coupon', @p0)", value)
+        Dim shown As String = Nothing
+        Play(Ring("1", rung), Ring("1", "R1"), Act(Sub() Messages.Add(If(MessageBoxText(), "none"))), Act(Sub() If MessageBoxText() IsNot Nothing Then AnswerMessageBox()),
+             Act(Sub() shown = Lines()))
+        If message Is Nothing Then
+            Assert.Equal("none", Messages(0))
+            Assert.EndsWith("2:COUPON DISCOUNTx1=-1.00", shown)
+        Else
+            Assert.Contains(message, Messages(0))
+            Assert.DoesNotContain("COUPON", shown)
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub PercentCouponForCertainItemsTakesTheirShareOnly_ALaterOneTheWholeTicket()
+        Db("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('W10', 'Widget ten', 0, 10), ('ALL10', 'All ten', 0, 10)")
+        Db("INSERT INTO CouponItem (cpncode, Item) VALUES ('Widget ten', 'W1')")
+        Dim shown As String = Nothing
+        Play(Ring("2", "W1"), Ring("3", "B1"), Ring("1", "W10"), Ring("1", "ALL10"), Act(Sub() shown = Lines()))
+        ' 10 % of the widget line (30.00), then 10 % of what is left before tax (42.00 - 3.00 = 39.00).
+        Assert.Equal("1:W1x2=30.00 2:B1x3=12.00 3:COUPON DISCOUNTx1=-3.00 4:COUPON DISCOUNTx1=-3.90", shown)
+    End Sub
+
+    <Fact>
+    Public Sub AutomaticSale_EveryThirdUnitAtHalfPrice_AndDeletingAUnitTakesItsDiscountBack()
+        Db("INSERT INTO AutomatedSales (SaleName, BuyQty, GetPercentageOff) VALUES ('Buy2', 2, 50)")
+        Db("UPDATE Inventory SET AutomatedSale = 'Buy2' WHERE ItemID = 'W1'")
+        Dim shown As New List(Of String)
+        Play(Ring("1", "W1"), Ring("1", "W1"), Ring("1", "W1"), Ring("1", "W1"), Ring("1", "W1"), Act(Sub() shown.Add(Lines())),
+             Act(Sub() F.Text6.Text = "1"), Act(Sub() F.Button3.PerformClick()), Act(Sub() shown.Add(Lines())),
+             Act(Sub() F.Text6.Text = "1"), Act(Sub() F.Button3.PerformClick()),
+             Act(Sub() F.Text6.Text = "1"), Act(Sub() F.Button3.PerformClick()), Act(Sub() shown.Add(Lines())))
+        Assert.Equal("1:W1x1=15.00 2:W1x1=15.00 3:W1x1=7.50 4:W1x1=15.00 5:W1x1=15.00", shown(0))
+        ' Four units still earn one at half price; two earn none.
+        Assert.Equal("1:W1x1=15.00 2:W1x1=15.00 3:W1x1=7.50 4:W1x1=15.00", shown(1))
+        Assert.Equal("1:W1x1=15.00 2:W1x1=15.00", shown(2))
+        Assert.Equal(18.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+    ''' <summary>Layaway balance = total - amount paid - total x percent paid / 100 (on a 46.50 ticket).</summary>
+    <Theory>
+    <InlineData("10", "0", "36.50", "10.00")>
+    <InlineData("0", "20", "37.20", "9.30")>
+    Public Sub LayawayBalance(amount As String, percent As String, balance As String, deposit As String)
+        Dim shown As String = Nothing
+        Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() F.lwy.PerformClick()),
+             Act(Sub()
+                     Ctl("Form32", "Text1").Text = amount
+                     Ctl("Form32", "Text2").Text = percent
+                     shown = Ctl("Form32", "Text4").Text
+                 End Sub),
+             Click("Form32", "Button17"), Act(Sub() shown &= " " & F.Text5.Text))
+        Assert.Equal(balance & " " & deposit, shown)
+    End Sub
+
 End Class
 
 ''' <summary>J3: exit with the automatic backup, back up now, roll back to a restore point; each ends the program.</summary>
