@@ -344,6 +344,23 @@ Public Class SalesTests
         Assert.Contains("46.50", text)
     End Sub
 
+    <Fact>
+    Public Sub J6_GiftReceiptPrintsWithoutPrices()
+        Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
+        Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
+        Dim before = PdfCount()
+        Play(Act(Sub()
+                     printeroff = False
+                     ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
+                 End Sub),
+             Ring("2", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F9))), PayCash("40"), Act(Sub() printeroff = True))
+        Dim text = Printed(before)
+        Assert.Contains("Widget", text)
+        Assert.Contains("Change Due: $ *****", text)
+        Assert.DoesNotContain("30.00", text)
+        Assert.DoesNotContain("34.50", text)
+    End Sub
+
     ' ---- J9 ----
 
     <Fact>
@@ -373,6 +390,16 @@ Public Class SalesTests
         Assert.Equal("Transaction done! CHANGE: 6.90", Messages(1))
         Assert.Equal(True, Db("SELECT Refunded FROM Invoice WHERE InvoiceID = @p0", deposit))
         Assert.Equal(18.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+    <Fact>
+    Public Sub J9_LayawayCancelled()
+        Play(Ring("2", "W1"), Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Text1").Text = "10"), Click("Form32", "Button17"), PayCash("10"))
+        Dim deposit = LastInvoice()
+        Play(Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Combo1").Text = CStr(deposit)), Click("Form32", "Button20"), Yes(), Ok())
+        Assert.Equal("Transaction done! CHANGE: 10.00", Messages.Last())
+        Assert.Equal(True, Db("SELECT Refunded FROM Invoice WHERE InvoiceID = @p0", deposit))
+        Assert.Equal(20.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
     End Sub
 
     ' ---- J10 ----
