@@ -83,9 +83,10 @@ Public Module ProgramRun
 
     ''' <summary>
     ''' Runs Form1 with the steps; the run ends after the last step (Form1 is then closed) or at the
-    ''' time limit. Returns what went wrong, or Nothing.
+    ''' time limit. Returns what went wrong, or Nothing. With a list of errors, an exception that
+    ''' the program leaves unhandled is added to it and the run goes on.
     ''' </summary>
-    Public Function Run(steps As List(Of Func(Of Boolean)), Optional seconds As Integer = 120) As String
+    Public Function Run(steps As List(Of Func(Of Boolean)), Optional seconds As Integer = 120, Optional errors As List(Of String) = Nothing) As String
         Dim failure As String = Nothing
         Dim ui As New Thread(
             Sub()
@@ -111,7 +112,10 @@ Public Module ProgramRun
                             Application.ExitThread()
                         End If
                     End Sub
-                AddHandler Application.ThreadException, Sub(s, e) failure = If(failure, e.Exception.ToString())
+                AddHandler Application.ThreadException,
+                    Sub(s, e)
+                        If errors Is Nothing Then failure = If(failure, e.Exception.ToString()) Else errors.Add(e.Exception.ToString())
+                    End Sub
                 timer.Start()
                 Try
                     Application.Run(Global.PM.My.MyProject.Forms.Form1)
