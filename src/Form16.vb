@@ -50,20 +50,20 @@ Partial Class Form16
         myreader.Close()
         connection.Close()
         ' The password columns are hidden only in the grid. They stay in the bound table.
-        DataGridView1.Columns.Item("pass1").Visible = False
-		DataGridView1.Columns.Item("pass2").Visible = False
-		DataGridView1.Columns.Item("pass3").Visible = False
-		DataGridView1.Columns.Item("pass4").Visible = False
-		DataGridView1.Columns.Item("pass5").Visible = False
-		DataGridView1.Columns.Item("pass6").Visible = False
-		DataGridView1.Columns.Item("pass7").Visible = False
-		DataGridView1.Columns.Item("pass8").Visible = False
-		DataGridView1.Columns.Item("pass9").Visible = False
-		DataGridView1.Columns.Item("pass10").Visible = False
-		DataGridView1.Columns.Item("pass11").Visible = False
-		DataGridView1.Columns.Item("pass12").Visible = False
-		DataGridView1.Columns.Item("pass13").Visible = False
-		DataGridView1.Columns.Item("pass14").Visible = False
+        DataGridView1.Columns.Item("Pass1").Visible = False
+		DataGridView1.Columns.Item("Pass2").Visible = False
+		DataGridView1.Columns.Item("Pass3").Visible = False
+		DataGridView1.Columns.Item("Pass4").Visible = False
+		DataGridView1.Columns.Item("Pass5").Visible = False
+		DataGridView1.Columns.Item("Pass6").Visible = False
+		DataGridView1.Columns.Item("Pass7").Visible = False
+		DataGridView1.Columns.Item("Pass8").Visible = False
+		DataGridView1.Columns.Item("Pass9").Visible = False
+		DataGridView1.Columns.Item("Pass10").Visible = False
+		DataGridView1.Columns.Item("Pass11").Visible = False
+		DataGridView1.Columns.Item("Pass12").Visible = False
+		DataGridView1.Columns.Item("Pass13").Visible = False
+		DataGridView1.Columns.Item("Pass14").Visible = False
 		' Leaves no row selected when the form opens.
 		DataGridView1.ClearSelection()
     End Sub

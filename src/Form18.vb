@@ -212,6 +212,9 @@ Partial Friend Class Form18
 
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono prints text in points whatever the page unit; points scaled to 1/100 inch keep text and lines together.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
 
         Dim oColumn As DataGridViewColumn
         Dim oRow As DataGridViewRow
@@ -242,7 +245,7 @@ Partial Friend Class Form18
                     nWidth = CShort(Math.Floor(oColumn.Width / nTotalWidth * nTotalWidth * (e.MarginBounds.Width / nTotalWidth)))
                     ' h is reassigned for every visible column, so the header height of the last
                     ' visible column, plus 11, sets the height of every printed row.
-                    h = CShort(e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height) + 11
+                    h = CShort(e.Graphics.MeasureString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, nWidth).Height) + 11
                     oColumnLefts(i) = nLeft
                     oColumnWidths(i) = nWidth
                     oColumnTypes(i) = oColumn.GetType
@@ -278,7 +281,7 @@ Partial Friend Class Form18
                             oStringFormat.Alignment = StringAlignment.Near
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(i), nTop, oColumnWidths(i), h))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(i), nTop, oColumnWidths(i), h))
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(i), nTop, oColumnWidths(i), h), oStringFormat)
+                            e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(oColumnLefts(i), nTop, oColumnWidths(i), h), oStringFormat)
                             i += 1
                         End If
 

@@ -198,9 +198,9 @@ Partial Class Form21
                         End If
                         Dim UpdateCustomerCommand10 As New SQLiteCommand("UPDATE " & TableString & " SET home = @home, cell = @cell, [Work] = @work, email = @email, Comments = @Comments, comment2 = @comment2, comment3 = @comment3 WHERE customerid = @customerid", SqlConnection)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@home", home)
-                        UpdateCustomerCommand10.Parameters.AddWithValue("@Cell", cell)
+                        UpdateCustomerCommand10.Parameters.AddWithValue("@cell", cell)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@work", work)
-                        UpdateCustomerCommand10.Parameters.AddWithValue("@Email", email)
+                        UpdateCustomerCommand10.Parameters.AddWithValue("@email", email)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@Comments", comments)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@comment2", comment2)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@comment3", comment3)

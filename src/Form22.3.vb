@@ -352,6 +352,9 @@ Partial Friend Class Form22
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono prints text in points whatever the page unit; points scaled to 1/100 inch keep text and lines together.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
         Dim oColumn As DataGridViewColumn
         Dim oRow As DataGridViewRow
         Dim oCell As DataGridViewCell

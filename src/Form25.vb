@@ -1445,6 +1445,9 @@ Partial Friend Class Form25
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono prints text in points whatever the page unit; points scaled to 1/100 inch keep text and lines together.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
 
         Dim oColumn As DataGridViewColumn
         Dim oRow As DataGridViewRow
@@ -1481,7 +1484,7 @@ Partial Friend Class Form25
                     ' becomes the height of every header and data row on every page. Later pages,
                     ' and later print jobs, reuse the stored value.
                     nRowHeight = CShort(e.Graphics.MeasureString(oColumn.HeaderText, _
-                             oColumn.InheritedStyle.Font, nColumnWidth).Height + 11)
+                             DataGridView1.DefaultCellStyle.Font, nColumnWidth).Height + 11)
                     ' Lefts, widths and types are indexed by visible-column position, not by
                     ' column index, and are filled only on page 1. Later pages reuse them, so the
                     ' set of visible columns must not change while a print job runs.
@@ -1521,8 +1524,8 @@ Partial Friend Class Form25
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(nColumnPos), nTopOffset, _
                              oColumnWidths(nColumnPos), nRowHeight))
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, _
-                            New SolidBrush(oColumn.InheritedStyle.ForeColor), _
+                            e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, _
+                            New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), _
                             New RectangleF(oColumnLefts(nColumnPos), nTopOffset, _
                             oColumnWidths(nColumnPos), nRowHeight), oStringFormat)
                             nColumnPos = nColumnPos + 1

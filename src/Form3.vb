@@ -140,15 +140,15 @@ Friend Class Form3
         DataGridView1.Columns("SupplierID").Visible = False
 
         DataGridView1.Columns("InvoicePath").Visible = False
-        DataGridView1.Columns("Markup").Visible = False
-        DataGridView1.Columns("Comm").Visible = False
+        DataGridView1.Columns("markup").Visible = False
+        DataGridView1.Columns("comm").Visible = False
         DataGridView1.Columns("ItemPicture").Visible = False
         DataGridView1.Columns("GenLocShippingInf").Visible = False
 
         DataGridView1.Columns("ExactLoc").Visible = False
         DataGridView1.Columns("Lsa").Visible = False
-        DataGridView1.Columns("Lsan").Visible = False
-        DataGridView1.Columns("Dtq").Visible = False
+        DataGridView1.Columns("lsan").Visible = False
+        DataGridView1.Columns("dtq").Visible = False
         DataGridView1.Columns("Expires").Visible = False
         ' Without this the first row appears selected after binding.
         DataGridView1.ClearSelection()
@@ -278,15 +278,15 @@ Friend Class Form3
         DataGridView1.Columns("SupplierID").Visible = False
 
         DataGridView1.Columns("InvoicePath").Visible = False
-        DataGridView1.Columns("Markup").Visible = False
-        DataGridView1.Columns("Comm").Visible = False
+        DataGridView1.Columns("markup").Visible = False
+        DataGridView1.Columns("comm").Visible = False
         DataGridView1.Columns("ItemPicture").Visible = False
         DataGridView1.Columns("GenLocShippingInf").Visible = False
 
         DataGridView1.Columns("ExactLoc").Visible = False
         DataGridView1.Columns("Lsa").Visible = False
-        DataGridView1.Columns("Lsan").Visible = False
-        DataGridView1.Columns("Dtq").Visible = False
+        DataGridView1.Columns("lsan").Visible = False
+        DataGridView1.Columns("dtq").Visible = False
         DataGridView1.Columns("Expires").Visible = False
         DataGridView1.ClearSelection()
     End Sub
@@ -336,15 +336,15 @@ Friend Class Form3
         DataGridView1.Columns("SupplierID").Visible = False
 
         DataGridView1.Columns("InvoicePath").Visible = False
-        DataGridView1.Columns("Markup").Visible = False
-        DataGridView1.Columns("Comm").Visible = False
+        DataGridView1.Columns("markup").Visible = False
+        DataGridView1.Columns("comm").Visible = False
         DataGridView1.Columns("ItemPicture").Visible = False
         DataGridView1.Columns("GenLocShippingInf").Visible = False
 
         DataGridView1.Columns("ExactLoc").Visible = False
         DataGridView1.Columns("Lsa").Visible = False
-        DataGridView1.Columns("Lsan").Visible = False
-        DataGridView1.Columns("Dtq").Visible = False
+        DataGridView1.Columns("lsan").Visible = False
+        DataGridView1.Columns("dtq").Visible = False
         DataGridView1.Columns("Expires").Visible = False
         DataGridView1.ClearSelection()
     End Sub
@@ -396,15 +396,15 @@ Friend Class Form3
         DataGridView1.Columns("SupplierID").Visible = False
 
         DataGridView1.Columns("InvoicePath").Visible = False
-        DataGridView1.Columns("Markup").Visible = False
-        DataGridView1.Columns("Comm").Visible = False
+        DataGridView1.Columns("markup").Visible = False
+        DataGridView1.Columns("comm").Visible = False
         DataGridView1.Columns("ItemPicture").Visible = False
         DataGridView1.Columns("GenLocShippingInf").Visible = False
 
         DataGridView1.Columns("ExactLoc").Visible = False
         DataGridView1.Columns("Lsa").Visible = False
-        DataGridView1.Columns("Lsan").Visible = False
-        DataGridView1.Columns("Dtq").Visible = False
+        DataGridView1.Columns("lsan").Visible = False
+        DataGridView1.Columns("dtq").Visible = False
         DataGridView1.Columns("Expires").Visible = False
         DataGridView1.ClearSelection()
     End Sub
@@ -449,6 +449,9 @@ Friend Class Form3
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono prints text in points whatever the page unit; points scaled to 1/100 inch keep text and lines together.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
 
         'Y position of the next row to print
         Dim nTop As Short = e.MarginBounds.Top
@@ -471,7 +474,7 @@ Friend Class Form3
                     'Calculate column width
                     Dim nWidth As Short = CShort((oColumn.Width * e.MarginBounds.Width / nTotalWidth))
                     'Calculate print height for text in a cell
-                    iRowSize = CShort(e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height + 11)
+                    iRowSize = CShort(e.Graphics.MeasureString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, nWidth).Height + 11)
                     'Assign column print positions
                     oColumnLefts(iCount) = nLeft
                     oColumnWidths(iCount) = nWidth
@@ -523,7 +526,7 @@ Friend Class Form3
                             oStringFormat.Alignment = StringAlignment.Near
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(iCount), nTop, oColumnWidths(iCount), iRowSize))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(iCount), nTop, oColumnWidths(iCount), iRowSize))
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(iCount), nTop, oColumnWidths(iCount), iRowSize), oStringFormat)
+                            e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(oColumnLefts(iCount), nTop, oColumnWidths(iCount), iRowSize), oStringFormat)
                             iCount += 1
                         End If
                     Next

@@ -73,7 +73,7 @@ Partial Friend Class Form31
         ' Resizing comes after the formats are set, so the widths fit the formatted text.
         DataGridView1.AutoResizeColumns()
         DataGridView1.Columns("markup").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DataGridView1.Columns("stock").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DataGridView1.Columns("Stock").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns("SupplyPrice").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns("RetailValue").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns("CostValue").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -141,6 +141,9 @@ Partial Friend Class Form31
         nRowPos = 0
     End Sub
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono prints text in points whatever the page unit; points scaled to 1/100 inch keep text and lines together.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
         ' Static keeps the row height from page 1 for every later page. It is measured only when
         ' nPageNo = 1.
         Static nRowHeight As Int16
@@ -161,7 +164,7 @@ Partial Friend Class Form31
                     ' Calculate the width of the current cell
                     nWidth = CShort(Math.Round(oColumn.Width / nTotalWidth * nTotalWidth * (e.MarginBounds.Width / nTotalWidth)))
                     ' Calculate the height of the current cells
-                    nHeight = CShort(e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, nWidth).Height) + 11
+                    nHeight = CShort(e.Graphics.MeasureString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, nWidth).Height) + 11
                     ' Each visible column overwrites this value, so the last visible column's
                     ' header height becomes the height of every row.
                     nRowHeight = nHeight
@@ -201,7 +204,7 @@ Partial Friend Class Form31
                             oStringFormat.Alignment = StringAlignment.Near
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight))
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight), oStringFormat)
+                            e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight), oStringFormat)
                             nColumnPos += 1
                         End If
                     Next
@@ -433,7 +436,7 @@ Partial Friend Class Form31
         End If
         DataGridView1.AutoResizeColumns()
         DataGridView1.Columns("markup").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DataGridView1.Columns("stock").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight   'Control format in cell
+        DataGridView1.Columns("Stock").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight   'Control format in cell
         DataGridView1.Columns("SupplyPrice").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns("RetailValue").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns("CostValue").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

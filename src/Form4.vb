@@ -116,13 +116,13 @@ Friend Class Form4
             DataGridView1.Columns("SalePrice").DefaultCellStyle.Format = "N3"
         End If
 
-        DataGridView1.Columns("Comm").HeaderText = "Commission" 'changes the column header from comm to commission
+        DataGridView1.Columns("comm").HeaderText = "Commission" 'changes the column header from comm to commission
         DataGridView1.Columns("ItemPicture").Visible = False 'makes the link picture column invisible
         DataGridView1.Columns("GenLocShippingInf").Visible = False 'makes the general location and shipping information column invisible
         DataGridView1.Columns("ExactLoc").Visible = False 'makes the exact location column invisible
         DataGridView1.Columns("Lsa").Visible = False 'makes the lowest shipping amount column invisible
-        DataGridView1.Columns("Lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
-        DataGridView1.Columns("Dtq").Visible = False 'makes the date to question column invisible
+        DataGridView1.Columns("lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
+        DataGridView1.Columns("dtq").Visible = False 'makes the date to question column invisible
         DataGridView1.Columns("Expires").Visible = False 'makes the expires column invisible
         ' ClearSelection is called last, after all column changes.
         DataGridView1.ClearSelection() 'ensures nothing is selected by default
@@ -167,13 +167,13 @@ Friend Class Form4
             DataGridView1.Columns("SupplyPrice").DefaultCellStyle.Format = "N3"
             DataGridView1.Columns("SalePrice").DefaultCellStyle.Format = "N3"
         End If
-        DataGridView1.Columns("Comm").HeaderText = "Commission" 'changes the column header from comm to commission
+        DataGridView1.Columns("comm").HeaderText = "Commission" 'changes the column header from comm to commission
         DataGridView1.Columns("ItemPicture").Visible = False 'makes the link picture column invisible
         DataGridView1.Columns("GenLocShippingInf").Visible = False 'makes the general location and shipping information column invisible
         DataGridView1.Columns("ExactLoc").Visible = False 'makes the exact location column invisible
         DataGridView1.Columns("Lsa").Visible = False 'makes the lowest shipping amount column invisible
-        DataGridView1.Columns("Lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
-        DataGridView1.Columns("Dtq").Visible = False 'makes the date to question column invisible
+        DataGridView1.Columns("lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
+        DataGridView1.Columns("dtq").Visible = False 'makes the date to question column invisible
         DataGridView1.Columns("Expires").Visible = False 'makes the expires column invisible
         DataGridView1.ClearSelection() 'ensures nothing is selected by default
         '==========================================================================================================================================
@@ -214,13 +214,13 @@ Friend Class Form4
             DataGridView1.Columns("SalePrice").DefaultCellStyle.Format = "N3"
         End If
 
-        DataGridView1.Columns("Comm").HeaderText = "Commission" 'changes the column header from comm to commission
+        DataGridView1.Columns("comm").HeaderText = "Commission" 'changes the column header from comm to commission
         DataGridView1.Columns("ItemPicture").Visible = False 'makes the link picture column invisible
         DataGridView1.Columns("GenLocShippingInf").Visible = False 'makes the general location and shipping information column invisible
         DataGridView1.Columns("ExactLoc").Visible = False 'makes the exact location column invisible
         DataGridView1.Columns("Lsa").Visible = False 'makes the lowest shipping amount column invisible
-        DataGridView1.Columns("Lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
-        DataGridView1.Columns("Dtq").Visible = False 'makes the date to question column invisible
+        DataGridView1.Columns("lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
+        DataGridView1.Columns("dtq").Visible = False 'makes the date to question column invisible
         DataGridView1.Columns("Expires").Visible = False 'makes the expires column invisible
         DataGridView1.ClearSelection() 'ensures nothing is selected by default
         ''=========================================================================================================================================
@@ -261,13 +261,13 @@ Friend Class Form4
             DataGridView1.Columns("SalePrice").DefaultCellStyle.Format = "N3"
         End If
 
-        DataGridView1.Columns("Comm").HeaderText = "Commission" 'changes the column header from comm to commission
+        DataGridView1.Columns("comm").HeaderText = "Commission" 'changes the column header from comm to commission
         DataGridView1.Columns("ItemPicture").Visible = False 'makes the link picture column invisible
         DataGridView1.Columns("GenLocShippingInf").Visible = False 'makes the general location and shipping information column invisible
         DataGridView1.Columns("ExactLoc").Visible = False 'makes the exact location column invisible
         DataGridView1.Columns("Lsa").Visible = False 'makes the lowest shipping amount column invisible
-        DataGridView1.Columns("Lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
-        DataGridView1.Columns("Dtq").Visible = False 'makes the date to question column invisible
+        DataGridView1.Columns("lsan").Visible = False 'makes the lowest shipping amount for notlips column invisible
+        DataGridView1.Columns("dtq").Visible = False 'makes the date to question column invisible
         DataGridView1.Columns("Expires").Visible = False 'makes the expires column invisible
         DataGridView1.ClearSelection() 'ensures nothing is selected by default
         '''=========================================================================================================================================
@@ -302,6 +302,9 @@ Friend Class Form4
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono prints text in points whatever the page unit; points scaled to 1/100 inch keep text and lines together.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
         Dim oColumnTotalWidth As Short 'set up column total width variable
         Dim nRowsPerPage As Short 'set up the number of rows per page variable
         Dim nTopMargin As Short = e.MarginBounds.Top 'set the variable for the margin bounds top to e.margin bounds top
@@ -319,7 +322,7 @@ Friend Class Form4
                     ' s is overwritten for every visible column, so the height of the last visible
                     ' column's header, plus 11, becomes the height of the header row and of every
                     ' data row on every page.
-                    s = e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, oColumnTotalWidth).Height + 11 'the document height is found to be the actual height +11
+                    s = e.Graphics.MeasureString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, oColumnTotalWidth).Height + 11 'the document height is found to be the actual height +11
                     oColumnLefts(iCount) = nLeftMargin 'new column lefts is column lefts (icount) = nleftmargin
                     oColumnWidths(iCount) = oColumnTotalWidth 'new column widths is column widths (icount) = ColumnTotalWidths
                     oColumnTypes(iCount) = oColumn.GetType() 'new column types is column types (icount) = column type
@@ -356,7 +359,7 @@ Friend Class Form4
                             oStringFormat.Alignment = StringAlignment.Near 'align the text near in the cell
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s)) 'fill the rectangle drawn with light gray colour
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s)) 'create the rectangle with black lines
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s), oStringFormat) 'draw the string of the items from each appropriate column into the rectangle
+                            e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s), oStringFormat) 'draw the string of the items from each appropriate column into the rectangle
                             'text, font, brush colour, rectangle to print into, format to print it under
                             iCount += 1 'increase the icount to add another column
                         End If
