@@ -115,7 +115,7 @@ Partial Class Form3
         Me.Label18.Location = New System.Drawing.Point(231, 390)
         Me.Label18.Name = "Label18"
         Me.Label18.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label18.Size = New System.Drawing.Size(72, 29)
+        Me.Label18.Size = New System.Drawing.Size(72, 34)
         Me.Label18.TabIndex = 181
         Me.Label18.Text = "Show out of stock"
         '
@@ -128,7 +128,7 @@ Partial Class Form3
         Me.Label17.Location = New System.Drawing.Point(132, 390)
         Me.Label17.Name = "Label17"
         Me.Label17.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label17.Size = New System.Drawing.Size(58, 29)
+        Me.Label17.Size = New System.Drawing.Size(58, 34)
         Me.Label17.TabIndex = 180
         Me.Label17.Text = "Show in stock"
         '
@@ -141,7 +141,7 @@ Partial Class Form3
         Me.Label16.Location = New System.Drawing.Point(44, 390)
         Me.Label16.Name = "Label16"
         Me.Label16.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label16.Size = New System.Drawing.Size(49, 29)
+        Me.Label16.Size = New System.Drawing.Size(49, 34)
         Me.Label16.TabIndex = 179
         Me.Label16.Text = "Show all"
         '

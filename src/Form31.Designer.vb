@@ -114,7 +114,7 @@ Partial Class Form31
         Me.Label4.Location = New System.Drawing.Point(447, 554)
         Me.Label4.Name = "Label4"
         Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label4.Size = New System.Drawing.Size(167, 17)
+        Me.Label4.Size = New System.Drawing.Size(167, 20)
         Me.Label4.TabIndex = 186
         Me.Label4.Text = "Break down by Category"
         '
@@ -148,7 +148,7 @@ Partial Class Form31
         Me.Label3.Location = New System.Drawing.Point(248, 554)
         Me.Label3.Name = "Label3"
         Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label3.Size = New System.Drawing.Size(167, 17)
+        Me.Label3.Size = New System.Drawing.Size(167, 20)
         Me.Label3.TabIndex = 185
         Me.Label3.Text = "Break down Item-by-Item"
         '
@@ -182,7 +182,7 @@ Partial Class Form31
         Me.Label12.Location = New System.Drawing.Point(647, 554)
         Me.Label12.Name = "Label12"
         Me.Label12.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label12.Size = New System.Drawing.Size(167, 17)
+        Me.Label12.Size = New System.Drawing.Size(167, 20)
         Me.Label12.TabIndex = 192
         Me.Label12.Text = "Show Grand Totals"
         '

@@ -382,6 +382,8 @@ Partial Friend Class Form31
         Dim reader As System.Data.SQLite.SQLiteDataReader = cmd.ExecuteReader()
         Dim table As New DataTable(TableString)
         table.Load(reader)
+        ' Mono keeps the old columns when the bound table changes shape, so the grid is unbound first.
+        DataGridView1.DataSource = Nothing
         BindingSource1.DataSource = table
         DataGridView1.DataSource = BindingSource1
         reader.Close()
@@ -421,6 +423,8 @@ Partial Friend Class Form31
         Dim reader As System.Data.SQLite.SQLiteDataReader = cmd.ExecuteReader()
         Dim table As New DataTable(TableString)
         table.Load(reader)
+        ' Mono keeps the old columns when the bound table changes shape, so the grid is unbound first.
+        DataGridView1.DataSource = Nothing
         BindingSource1.DataSource = table
         DataGridView1.DataSource = BindingSource1
         reader.Close()
@@ -465,6 +469,8 @@ Partial Friend Class Form31
         Dim reader As System.Data.SQLite.SQLiteDataReader = cmd.ExecuteReader()
         Dim table As New DataTable(TableString)
         table.Load(reader)
+        ' Mono keeps the old columns when the bound table changes shape, so the grid is unbound first.
+        DataGridView1.DataSource = Nothing
         BindingSource1.DataSource = table
         DataGridView1.DataSource = BindingSource1
         reader.Close()

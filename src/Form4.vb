@@ -419,10 +419,10 @@ Friend Class Form4
                             e.Graphics.DrawImage(oCell.Value, New Rectangle(oColumnLefts(iCount) + CInt(((oCellSize.Width - oImageSize.Width) / 2)), nTopMargin + CInt(((oCellSize.Height - oImageSize.Height) / 2)), CType(oCell.Value, Image).Width, CType(oCell.Value, Image).Height))
                             'draw the cell given the arguments
                         End If
+                        e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s))
+                        'draw the cell and give it black lines
+                        iCount += 1 'add another column to the next pass
                     End If
-                    e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s))
-                    'draw the cell and give it black lines
-                    iCount += 1 'add another column to the next pass
                 Next
 
             End If
