@@ -357,9 +357,9 @@ Partial Friend Class Form18
         Dim sPageNo As String
 
         If nPageNo = 1 Then
-            ' The page total is worked out once, on page 1, and reused afterwards. For example, 95
+            ' The page total is worked out once, on page 1, and reused afterwards, without the new-row line. For example, 95
             ' grid rows at 40 per page gives Ceiling(2.375) = 3.
-            ToPage = Ceiling(DataGridView1.Rows.Count / RowsPerPage).ToString
+            ToPage = Ceiling((DataGridView1.Rows.Count - 1) / RowsPerPage).ToString
         End If
 
         sPageNo = nPageNo.ToString & " of " & ToPage
