@@ -22,6 +22,18 @@ Public Module ProgramRun
         Next
     End Sub
 
+    ''' <summary>
+    ''' Disposes every default-instance form (My.Forms) on the UI thread: one left to the
+    ''' finalizer makes Mono's Form.Dispose throw on the finalizer thread and ends the process.
+    ''' </summary>
+    Private Sub DisposeDefaultForms()
+        Dim forms = Global.PM.My.MyProject.Forms
+        For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            Dim f = TryCast(field.GetValue(forms), Form)
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
     ''' <summary>The open form of the given name, or Nothing.</summary>
     Public Function OpenForm(name As String) As Form
         For Each f As Form In Application.OpenForms
@@ -109,6 +121,7 @@ Public Module ProgramRun
                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                 f.Dispose()
                             Next
+                            DisposeDefaultForms()
                             Application.ExitThread()
                         End If
                     End Sub
