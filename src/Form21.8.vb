@@ -82,8 +82,10 @@ Partial Class Form21
                 Next
                 ' lngEQ still holds the position after the newer row's last ";". It must start at
                 ' 1 again before the older row's list is split.
+                ' The rows are read from the loaded table: filling the fields above runs the name
+                ' look-ups, which bind BindingSource1 to their own results.
                 lngEQ = 1
-                For Each dr As DataRowView In BindingSource1
+                For Each dr As DataRowView In DataTable.DefaultView
                     If Trim(ctid) = Trim(dr.Row("customerid")) Then
                         ' "none" is the stored value for an empty column. Any field left unset
                         ' here is saved as "none".

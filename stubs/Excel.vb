@@ -1,6 +1,7 @@
 ' Stand-in for Excel (Microsoft.Office.Interop.Excel), reached through CreateObject("Excel.Application"):
 ' a workbook that keeps the cells' formulas and the chart settings the program sends, and writes
-' them as a tab-separated text file (Book1.txt, ...) beside the program while Excel is visible.
+' them as a tab-separated text file (Book1.txt, ...) beside the program while Excel is visible;
+' Workbooks.Open reads such a file back (a plain tab-separated text is one sheet).
 Imports System.Globalization
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -57,6 +58,11 @@ Namespace Microsoft.Office.Interop.Excel
                 If value Then WriteChanges(Me, EventArgs.Empty)
             End Set
         End Property
+
+        ' Excel closes: nothing more is written.
+        Public Sub Quit()
+            Visible = False
+        End Sub
 
         Private Sub WriteChanges(ByVal sender As Object, ByVal e As EventArgs)
             For Each book As Workbook In Workbooks.Items
@@ -133,6 +139,35 @@ Namespace Microsoft.Office.Interop.Excel
             app.ActiveWorkbook = book
             Return book
         End Function
+
+        ' Opens a sheet file as Save writes it: tab-separated rows, a "[name]" line starting each
+        ' sheet (rows before any such line belong to Sheet1). It becomes the active workbook.
+        Public Function Open(ByVal Filename As String) As Workbook
+            Dim book As New Workbook(Path.GetFileNameWithoutExtension(Filename))
+            Dim sheet As Worksheet = book.Sheets(0)
+            Dim fresh As Boolean = True
+            Dim row As Integer = 0
+            For Each line As String In File.ReadAllLines(Filename)
+                If line.StartsWith("[") AndAlso line.EndsWith("]") Then
+                    If fresh Then book.Sheets.Clear()
+                    sheet = New Worksheet(book, line.Substring(1, line.Length - 2))
+                    book.Sheets.Add(sheet)
+                    row = 0
+                Else
+                    row += 1
+                    Dim values() As String = line.Split(ControlChars.Tab)
+                    For column As Integer = 1 To values.Length
+                        If values(column - 1) <> "" Then sheet.SetFormula(row, column, values(column - 1))
+                    Next
+                End If
+                fresh = False
+            Next
+            book.Changed = False
+            book.Owner = Me
+            Items.Add(book)
+            app.ActiveWorkbook = book
+            Return book
+        End Function
     End Class
 
     Public Class Workbook
@@ -141,10 +176,24 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Charts As New Charts(Me)
         Friend ActiveChart As Chart
         Friend Changed As Boolean
+        Friend Owner As Workbooks
 
         Friend Sub New(ByVal bookName As String)
             Name = bookName
             Sheets.Add(New Worksheet(Me, "Sheet1"))
+        End Sub
+
+        ' A sheet by its number, counted from 1, or by its name.
+        Public ReadOnly Property Worksheets(ByVal Index As Object) As Worksheet
+            Get
+                If TypeOf Index Is String Then Return Sheets.Find(Function(s) s.Name.Equals(CStr(Index), StringComparison.OrdinalIgnoreCase))
+                Return Sheets(CInt(Index) - 1)
+            End Get
+        End Property
+
+        ' Closed without writing anything.
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
+            If Owner IsNot Nothing Then Owner.Items.Remove(Me)
         End Sub
 
         ' Each sheet as tab-separated rows, then a line per chart, into <Name>.txt beside the program.
@@ -201,6 +250,14 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Columns() As Range
             Get
                 Return New Range(Me, 1, 1, LastRow, LastColumn)
+            End Get
+        End Property
+
+        ' From A1 to the last row and column holding anything.
+        Public ReadOnly Property UsedRange As Range
+            Get
+                If Formulas.Count = 0 Then Return New Range(Me, 1, 1, 1, 1)
+                Return New Range(Me, 1, 1, Formulas.Keys.Max(Function(p) p.Y), Formulas.Keys.Max(Function(p) p.X))
             End Get
         End Property
 
@@ -293,6 +350,7 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Range
         Private ReadOnly sheet As Worksheet
         Private ReadOnly row1, column1, row2, column2 As Integer
+        Private countsRows As Boolean
         Public ReadOnly Borders As New Borders
         Public ReadOnly Interior As New Interior
         Public ReadOnly Style As New Style
@@ -314,6 +372,31 @@ Namespace Microsoft.Office.Interop.Excel
                     Next
                 Next
             End Set
+        End Property
+
+        ' The first cell's content, or Nothing when it is empty.
+        Public ReadOnly Property Value As Object
+            Get
+                Dim text As String = sheet.GetFormula(row1, column1)
+                If text = "" Then Return Nothing
+                Return text
+            End Get
+        End Property
+
+        ' The same cells, counted by rows.
+        Public ReadOnly Property Rows As Range
+            Get
+                Dim result As New Range(sheet, row1, column1, row2, column2)
+                result.countsRows = True
+                Return result
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                If countsRows Then Return row2 - row1 + 1
+                Return (row2 - row1 + 1) * (column2 - column1 + 1)
+            End Get
         End Property
 
         Public ReadOnly Property EntireColumn As Range
