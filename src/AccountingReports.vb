@@ -82,6 +82,8 @@ Partial Class AccountingReports
         reader.Close()
         connection.Close()
 
+        ' Mono keeps the old columns when the bound table changes shape, so the grid is unbound first.
+        DataGridView1.DataSource = Nothing
         BindingSource1.DataSource = table
         DataGridView1.DataSource = BindingSource1
         DataGridView1.ClearSelection()
