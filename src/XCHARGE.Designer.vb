@@ -10,6 +10,16 @@ Partial Class XCHARGE
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' Under Mono, disposing a form inside its own ShowDialog posts the quit message that ends
+        ' that dialog, and the next dialog opened (the customer, the next card) takes it instead,
+        ' leaving this dialog and the sales screen stuck. So a shown dialog only hides here, lets
+        ' the next XCHARGE be a new one, and is disposed once its dialog has ended.
+        If disposing AndAlso Modal AndAlso IsHandleCreated Then
+            Hide()
+            My.MyProject.Forms.m_XCHARGE = Nothing
+            AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
+            Return
+        End If
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
@@ -17,6 +27,11 @@ Partial Class XCHARGE
         Finally
             MyBase.Dispose(disposing)
         End Try
+    End Sub
+
+    Private Sub DisposeAfterDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveHandler HandleDestroyed, AddressOf DisposeAfterDialog
+        Dispose()
     End Sub
 
     'Required by the Windows Form Designer

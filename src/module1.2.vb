@@ -688,7 +688,7 @@ Err:
                         command9.Parameters.AddWithValue("@shipping", ps)
                         command9.Parameters.AddWithValue("@specialorder", df)
                         command9.Parameters.AddWithValue("@customerid", customerid)
-                        command9.Parameters.AddWithValue("@Serial", sn)
+                        command9.Parameters.AddWithValue("@serial", sn)
                         command9.ExecuteNonQuery()
                         ' Form6 holds 21 lines per page. The 22nd line prints the full page,
                         ' clears the lists and starts the next page with that line, so 45 lines
@@ -889,7 +889,7 @@ Err:
                 command9.Parameters.AddWithValue("@shipping", ps)
                 command9.Parameters.AddWithValue("@specialorder", df)
                 command9.Parameters.AddWithValue("@customerid", customerid)
-                command9.Parameters.AddWithValue("@Serial", sn)
+                command9.Parameters.AddWithValue("@serial", sn)
                 command9.ExecuteNonQuery()
 
             End While
