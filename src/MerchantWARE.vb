@@ -21,6 +21,14 @@ Partial Public Class MerchantWARE
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' A shown dialog that disposes itself only hides here, lets the next MerchantWARE be a new one,
+        ' and is disposed once its dialog has ended (see XCHARGE.Dispose).
+        If disposing AndAlso Modal AndAlso IsHandleCreated Then
+            Hide()
+            My.MyProject.Forms.m_MerchantWARE = Nothing
+            AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
+            Return
+        End If
         ' Try/Finally makes sure the base form is still disposed even if disposing the components
         ' throws.
         Try
@@ -35,6 +43,11 @@ Partial Public Class MerchantWARE
             ' gets to release its window handle and child controls.
             MyBase.Dispose(disposing)
         End Try
+    End Sub
+
+    Private Sub DisposeAfterDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveHandler HandleDestroyed, AddressOf DisposeAfterDialog
+        Dispose()
     End Sub
 
     'Required by the Windows Form Designer

@@ -5,6 +5,14 @@ Partial Class MercuryPay
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' A shown dialog that disposes itself only hides here, lets the next MercuryPay be a new one,
+        ' and is disposed once its dialog has ended (see XCHARGE.Dispose).
+        If disposing AndAlso Modal AndAlso IsHandleCreated Then
+            Hide()
+            My.MyProject.Forms.m_MercuryPay = Nothing
+            AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
+            Return
+        End If
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
@@ -12,6 +20,11 @@ Partial Class MercuryPay
         Finally
             MyBase.Dispose(disposing)
         End Try
+    End Sub
+
+    Private Sub DisposeAfterDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveHandler HandleDestroyed, AddressOf DisposeAfterDialog
+        Dispose()
     End Sub
 
     'Required by the Windows Form Designer

@@ -10,6 +10,14 @@ Partial Class MercuryPay2
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' A shown dialog that disposes itself only hides here, lets the next MercuryPay2 be a new one,
+        ' and is disposed once its dialog has ended (see XCHARGE.Dispose).
+        If disposing AndAlso Modal AndAlso IsHandleCreated Then
+            Hide()
+            My.MyProject.Forms.m_MercuryPay2 = Nothing
+            AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
+            Return
+        End If
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
@@ -17,6 +25,11 @@ Partial Class MercuryPay2
         Finally
             MyBase.Dispose(disposing)
         End Try
+    End Sub
+
+    Private Sub DisposeAfterDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveHandler HandleDestroyed, AddressOf DisposeAfterDialog
+        Dispose()
     End Sub
 
     'Required by the Windows Form Designer

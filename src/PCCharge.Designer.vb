@@ -9,12 +9,25 @@ Partial Class PCCharge
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		' A shown dialog that disposes itself only hides here, lets the next PCCharge be a new one,
+		' and is disposed once its dialog has ended (see XCHARGE.Dispose).
+		If Disposing AndAlso Modal AndAlso IsHandleCreated Then
+			Hide()
+			My.MyProject.Forms.m_PCCharge = Nothing
+			AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
+			Return
+		End If
 		If Disposing Then
 			If Not components Is Nothing Then
 				components.Dispose()
 			End If
 		End If
 		MyBase.Dispose(Disposing)
+	End Sub
+
+	Private Sub DisposeAfterDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+		RemoveHandler HandleDestroyed, AddressOf DisposeAfterDialog
+		Dispose()
 	End Sub
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
