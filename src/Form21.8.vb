@@ -82,8 +82,10 @@ Partial Class Form21
                 Next
                 ' lngEQ still holds the position after the newer row's last ";". It must start at
                 ' 1 again before the older row's list is split.
+                ' The rows are read from the loaded table: filling the fields above runs the name
+                ' look-ups, which bind BindingSource1 to their own results.
                 lngEQ = 1
-                For Each dr As DataRowView In BindingSource1
+                For Each dr As DataRowView In DataTable.DefaultView
                     If Trim(ctid) = Trim(dr.Row("customerid")) Then
                         ' "none" is the stored value for an empty column. Any field left unset
                         ' here is saved as "none".
@@ -198,9 +200,9 @@ Partial Class Form21
                         End If
                         Dim UpdateCustomerCommand10 As New SQLiteCommand("UPDATE " & TableString & " SET home = @home, cell = @cell, [Work] = @work, email = @email, Comments = @Comments, comment2 = @comment2, comment3 = @comment3 WHERE customerid = @customerid", SqlConnection)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@home", home)
-                        UpdateCustomerCommand10.Parameters.AddWithValue("@Cell", cell)
+                        UpdateCustomerCommand10.Parameters.AddWithValue("@cell", cell)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@work", work)
-                        UpdateCustomerCommand10.Parameters.AddWithValue("@Email", email)
+                        UpdateCustomerCommand10.Parameters.AddWithValue("@email", email)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@Comments", comments)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@comment2", comment2)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@comment3", comment3)

@@ -22,6 +22,18 @@ Public Module ProgramRun
         Next
     End Sub
 
+    ''' <summary>
+    ''' Disposes every default-instance form (My.Forms) on the UI thread: one left to the
+    ''' finalizer makes Mono's Form.Dispose throw on the finalizer thread and ends the process.
+    ''' </summary>
+    Private Sub DisposeDefaultForms()
+        Dim forms = Global.PM.My.MyProject.Forms
+        For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            Dim f = TryCast(field.GetValue(forms), Form)
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
     ''' <summary>The open form of the given name, or Nothing.</summary>
     Public Function OpenForm(name As String) As Form
         For Each f As Form In Application.OpenForms
@@ -83,9 +95,10 @@ Public Module ProgramRun
 
     ''' <summary>
     ''' Runs Form1 with the steps; the run ends after the last step (Form1 is then closed) or at the
-    ''' time limit. Returns what went wrong, or Nothing.
+    ''' time limit. Returns what went wrong, or Nothing. With a list of errors, an exception that
+    ''' the program leaves unhandled is added to it and the run goes on.
     ''' </summary>
-    Public Function Run(steps As List(Of Func(Of Boolean)), Optional seconds As Integer = 120) As String
+    Public Function Run(steps As List(Of Func(Of Boolean)), Optional seconds As Integer = 120, Optional errors As List(Of String) = Nothing) As String
         Dim failure As String = Nothing
         Dim ui As New Thread(
             Sub()
@@ -108,10 +121,14 @@ Public Module ProgramRun
                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                 f.Dispose()
                             Next
+                            DisposeDefaultForms()
                             Application.ExitThread()
                         End If
                     End Sub
-                AddHandler Application.ThreadException, Sub(s, e) failure = If(failure, e.Exception.ToString())
+                AddHandler Application.ThreadException,
+                    Sub(s, e)
+                        If errors Is Nothing Then failure = If(failure, e.Exception.ToString()) Else errors.Add(e.Exception.ToString())
+                    End Sub
                 timer.Start()
                 Try
                     Application.Run(Global.PM.My.MyProject.Forms.Form1)
