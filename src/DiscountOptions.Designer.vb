@@ -83,11 +83,10 @@
         '
         'DiscountOptions
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.CancelButton = Me.Button5
-        Me.ClientSize = New System.Drawing.Size(332, 112)
+        Me.ClientSize = New System.Drawing.Size(332, 136)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button5)
         Me.Controls.Add(Me.Button3)
