@@ -115,9 +115,9 @@ Partial Class Form60
                     For cnt1 = 0 To CInt(numLines - 2)
 
                         OpenCustomer()
-                        ' Matches "FName Lname", joined by one space, against the name from the
-                        ' file. Only the first matching row is read.
-                        Dim cus As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName, home, work, cell, carrier, email, FName  FROM " & TableString & " WHERE FullName=@name", connection1)
+                        ' Matches "FName Lname", or "FName mi Lname" as the list writes a middle initial,
+                        ' against the name from the file. Only the first matching row is read.
+                        Dim cus As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName, home, work, cell, carrier, email, FName  FROM " & TableString & " WHERE FullName=@name OR (FName || ' ' || mi || ' ' || Lname)=@name", connection1)
                         cus.Parameters.AddWithValue("@name", MMD(cnt1, 0))
 
                         Dim reader1 As SQLiteDataReader = cus.ExecuteReader()
@@ -259,7 +259,7 @@ Partial Class Form60
                     For cnt1 = 0 To CInt(numLines - 2)
 
                         OpenCustomer()
-                        Dim cus As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName, home, work, cell, carrier, email, FName  FROM " & TableString & " WHERE FullName=@name", connection1)
+                        Dim cus As New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName, home, work, cell, carrier, email, FName  FROM " & TableString & " WHERE FullName=@name OR (FName || ' ' || mi || ' ' || Lname)=@name", connection1)
                         cus.Parameters.AddWithValue("@name", MMD(cnt1, 0))
 
                         Dim reader1 As SQLiteDataReader = cus.ExecuteReader()

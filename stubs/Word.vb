@@ -1,5 +1,5 @@
 ' Stand-in for Word (Microsoft.Office.Interop.Word), reached through CreateObject("Word.Application"):
-' documents that keep the typed merge fields, a mail merge onto labels from a tab-separated data file,
+' documents that keep the typed text and merge fields, a mail merge onto labels from a tab-separated data file,
 ' and, when Word is made visible, each open document written as text (Document1.txt, ...) beside the
 ' program.
 Imports System.IO
@@ -198,6 +198,14 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Range(doc)
             End Get
         End Property
+
+        ' Text at the insertion point, in the Selection's current font.
+        Public Sub TypeText(ByVal Text As String)
+            Dim piece As New Piece
+            piece.Text = Text
+            piece.Font = Font.Copy()
+            doc.Current.Pieces.Add(piece)
+        End Sub
 
         ' A new paragraph with the alignment of the one before.
         Public Sub TypeParagraph()
