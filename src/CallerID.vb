@@ -9,6 +9,8 @@ Friend Class CallerID
     ''' </summary>
     Private index As Integer 'Data grid index
     Private WithEvents Modem As New SerialPort
+    ' Mono raises no DataReceived for a serial port, so the modem is also polled from the UI thread.
+    Private WithEvents ModemPoll As New System.Windows.Forms.Timer With {.Interval = 250, .Enabled = True}
     Private Buffer As String 'CID variables 
     Private i As Integer
 
@@ -64,6 +66,10 @@ Friend Class CallerID
         End Try
     End Sub
 
+
+    Private Sub ModemPoll_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModemPoll.Tick
+        If Modem.IsOpen AndAlso Modem.BytesToRead > 0 Then updateTextBox()
+    End Sub
 
     Public Sub updateTextBox()
 
