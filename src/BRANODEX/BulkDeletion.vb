@@ -296,7 +296,7 @@ Friend Class BulkDeletion
                     ' on inventory. After the class rows are deleted further down, their serials
                     ' could no longer be found.
                     Dim sqlCommand4 As New SQLiteCommand("DELETE FROM SerialNumbers WHERE Serial IN (SELECT serialnumbers.serial as Serial FROM serialnumbers,inventory WHERE serialnumbers.itemID = inventory.itemID and inventory.class=@class)", sqlConnection1)
-                    sqlCommand4.Parameters.AddWithValue("@Class", UCase(Trim(Combo1.Text)))
+                    sqlCommand4.Parameters.AddWithValue("@class", UCase(Trim(Combo1.Text)))
                     sqlCommand4.ExecuteNonQuery()
                     DeletedItemCount = sqlCommand1.ExecuteScalar
                     If DeletedItemCount = 0 Then
@@ -347,8 +347,9 @@ Friend Class BulkDeletion
                 Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)
                 ' This DELETE text is fixed now, while TableString still holds the customer table.
                 ' OpenCross changes it next, and the UPDATE below reads the new value. Keep the
-                ' commands in this order.
-                Dim sqlCommand1 As New SQLiteCommand("DELETE FROM " + TableString, sqlConnection1)
+                ' commands in this order. Customer 0 stays, as in range mode: the sales below point to it.
+                Dim sqlCommand1 As New SQLiteCommand("DELETE FROM " + TableString + " WHERE CustomerID <> @customerid", sqlConnection1)
+                sqlCommand1.Parameters.AddWithValue("@customerid", 0)
                 Call OpenCross()
                 ' Sales history is kept: Cross rows get customer "0" instead of being deleted.
                 Dim cmdToExecute1 As New SQLiteCommand("UPDATE " + TableString + " SET customerid = @customerid", sqlConnection1)

@@ -22,6 +22,7 @@ Public Class BackOfficeTests
         Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, SupplyPrice, markup, Stock, comm, EstimatedShipping, dtq) VALUES " &
            "('W1', 'Widget', 'GOODS', 10, 50, 4, 10, 0, 0), ('B1', 'Bread', 'FOOD', 2, 100, 10, 0, 0, 0)")
         Db("INSERT INTO Markup (Class, tax, tax2, Warranty) VALUES ('GOODS', 10, 0, 0), ('FOOD', 0, 0, 0)")
+        Db("INSERT OR IGNORE INTO Customer (CustomerID) VALUES (0)")
     End Sub
 
     Private Shared ReadOnly Property F As Form1
@@ -286,6 +287,151 @@ Public Class BackOfficeTests
                  End Sub))
         ' The transfer is a withdrawal from the bank and a deposit to the cash account.
         Assert.Equal({"50.00", "Deposits: 120.00    Withdrawals: 50.00    Net: 70.00", "Capital,100,0,100 | Rent,0,30,-30 | none,20,20,0"}, shown)
+    End Sub
+
+    ' ---- J21 ----
+
+    <Fact>
+    Public Sub J21_QuickMenuEditorReordersAndRenamesTheSalesScreenButtons()
+        Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
+        Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1), ('Tools', 2)")
+        Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'W1', 'Tools', 1)")
+        Dim shown As String = Nothing
+        Play(Menu("qmb"), Click("Form37", "PictureBox37"), Click("Form37", "PictureBox31"), Click("Form43", "Button1", "Text1", "Hardware"),
+             Click("Form37", "PictureBox35"), Click("Form43", "Button1", "Text1", "hardware"), Ok(),
+             Act(Sub() shown = F.Button17.Text & "," & F.Button18.Text))
+        Assert.Equal("Hardware,Bakery", shown)
+        Assert.Equal("Hardware", Db("SELECT SubMenu FROM QuickButtons"))
+        Assert.StartsWith("This sub-menu button name was already used.", Messages.Single())
+    End Sub
+
+    ' ---- J22 ----
+
+    <Fact>
+    Public Sub J22_CouponSheetThroughWord()
+        Db("DELETE FROM Coupons") : Db("DELETE FROM CouponLines")
+        Db("INSERT INTO Coupons (cpncode, cpnname, brcdfntsize, barcodeAlignment) VALUES ('SPR10', 'Spring', 24, 'Center')")
+        Db("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES " &
+           "('Spring', 1, '10% off', 14, '0', 'Bold', 'none', 'Arial', 'Center', 0), ('Spring', 2, 'until May', 10, '0', 'Regular', 'none', 'Arial', 'Left', 0)")
+        Play(Menu("CPrnt"), Click("PrintCoupons", "Command2", "Combo1", "Spring", "Text10", "2"), Click("PrintCoupons", "ImgUnOpt9"),
+             Click("PrintCoupons", "Button17", "Text8", "1", "Text9", "2"))
+        ' The first label is left empty (start at label 2), then two coupons with their barcode.
+        Dim sheet = Written("Document*.txt").Split(ChrW(10))
+        Assert.EndsWith("merged from CMM.txt: 3 records", sheet(0))
+        Assert.Equal({"", " ", " ", " ", "", "10% off", "until May", "*SPR10*", "", "10% off", "until May", "*SPR10*", ""}, sheet.Skip(1))
+    End Sub
+
+    ' ---- J23 ----
+
+    <Fact>
+    Public Sub J23_EmailBlastReachesTheListedCustomers()
+        Db("INSERT INTO Customer (CustomerID, FName, MI, LName, email) VALUES (5, 'Ann', 'B', 'Old', 'ann@x.com;a2@x.com;'), (6, 'Cy', 'none', 'Clark', 'none')")
+        Dim received As New List(Of String)
+        Dim smtp = SmtpStandIn(received)
+        Try
+            Play(Menu("EmailAndSMSSetupToolStripMenuItem"),
+                 Click("emailSetup", "Button17", "Text1", "shop@x.com", "Text2", "127.0.0.1", "Text3", CType(smtp.LocalEndpoint, System.Net.IPEndPoint).Port.ToString()), Ok(),
+                 CloseAll, Menu("MLS"), Click("Form60", "Button17"), Click("Form60", "Button1"), Ok(),
+                 Click("ComposeMsg", "Button1", "Text1", "Sale", "Text2", "Half price"), Ok())
+        Finally
+            smtp.Stop()
+        End Try
+        Assert.Equal({"E-mail settings saved successfully!", "Only the contacts with a properly recorded email address from this list, will receive an email!", "Operation completed."}, Messages)
+        Assert.Equal({"ann@x.com", "a2@x.com"}, received)
+    End Sub
+
+    ''' <summary>A local mail server that takes every message and notes the recipients.</summary>
+    Private Shared Function SmtpStandIn(received As List(Of String)) As System.Net.Sockets.TcpListener
+        Dim listener As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim serve As New Threading.Thread(
+            Sub()
+                Try
+                    Do
+                        Using client = listener.AcceptTcpClient(), r As New StreamReader(client.GetStream()), w As New StreamWriter(client.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                            w.WriteLine("220 ready")
+                            Dim data = False
+                            Do
+                                Dim line = r.ReadLine()
+                                If line Is Nothing OrElse (Not data AndAlso line.StartsWith("QUIT")) Then Exit Do
+                                If line.StartsWith("RCPT TO:") Then SyncLock received : received.Add(line.Substring(8).Trim("<"c, ">"c, " "c)) : End SyncLock
+                                If data Then
+                                    If line = "." Then data = False : w.WriteLine("250 sent")
+                                ElseIf line = "DATA" Then
+                                    data = True : w.WriteLine("354 go on")
+                                Else
+                                    w.WriteLine("250 OK")
+                                End If
+                            Loop
+                            w.WriteLine("221 bye")
+                        End Using
+                    Loop
+                Catch
+                End Try
+            End Sub) With {.IsBackground = True}
+        serve.Start()
+        Return listener
+    End Function
+
+    ' ---- J24 ----
+
+    <Theory>
+    <InlineData("SMITH JOHN", "5550000")>
+    <InlineData("DOE JANE", "5551234")>
+    Public Sub J24_CallerIdOpensTheCallersCustomer(name As String, number As String)
+        Db("INSERT INTO Customer (CustomerID, FName, LName, Home) VALUES (5, 'John', 'Smith', '5551234')")
+        Dim modem As CallerID = Nothing
+        Dim opened As String = Nothing
+        Dim announce = Sub(method As String, value As String) GetType(CallerID).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(modem, {value})
+        ' The modem's NMBR= and NAME= lines, as updateTextBox hands them on (the port itself is not opened).
+        Play(Act(Sub()
+                     modem = New CallerID()
+                     modem.DataGridView1.ColumnCount = 5
+                     announce("AddCIDNumber", number)
+                 End Sub),
+             Act(Sub() announce("AddCIDName", name)), Yes(),
+             Act(Sub()
+                     opened = Global.PM.My.MyProject.Forms.Form21.Text4.Text
+                     modem.Dispose()
+                 End Sub))
+        Assert.Equal("5", opened)
+    End Sub
+
+    ' ---- J25 ----
+
+    <Theory>
+    <InlineData("ImgUnOpt1", "Button2", "", "||B1,W1|0,5,6")>
+    <InlineData("ImgUnOpt2", "Button2", "Text6=2;Text1=3", "1|1W15|B1,W1|0,5,6")>
+    <InlineData("ImgUnOpt3", "Button1", "", "1,2,3|1DELETED ITEM5,2DELETED ITEM6,3DELETED ITEM5|DELETED ITEM|0,5,6")>
+    <InlineData("ImgUnOpt4", "Button1", "Combo1=food", "1,2,3|1W15,2DELETED ITEM6,3W15|DELETED ITEM,W1|0,5,6")>
+    <InlineData("ImgUnOpt5", "Button18", "", "1,2,3|1W10,2B10,3W10|B1,W1|0")>
+    <InlineData("ImgUnOpt6", "Button18", "Text2=0;Text3=5", "1,2,3|1W10,2B16,3W10|B1,W1|0,6")>
+    Public Sub J25_BulkDeletionInAllAndRangeModes(mode As String, button As String, texts As String, expected As String)
+        Db("INSERT INTO Customer (CustomerID, FName, LName) VALUES (5, 'Ann', 'Old'), (6, 'Cy', 'Clark')")
+        Db("INSERT INTO Invoice (InvoiceID) VALUES (1), (2), (3)")
+        Db("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID) VALUES (1, 1, 'W1', 5), (2, 1, 'B1', 6), (3, 1, 'W1', 5)")
+        Dim typed = texts.Split({";"c}, StringSplitOptions.RemoveEmptyEntries).SelectMany(Function(t) t.Split("="c)).ToArray()
+        Play(Menu("BulkSalesDeletionToolStripMenuItem"), Click("BulkDeletion", mode), Click("BulkDeletion", button, typed), Yes(), Ok())
+        Assert.Equal("Operation completed!", Messages.Single())
+        Assert.Equal(expected, Db("SELECT ifnull((SELECT group_concat(InvoiceID) FROM Invoice), '') || '|' || ifnull((SELECT group_concat(InvoiceID || ItemID || CustomerID) FROM [Cross]), '') || '|' || " &
+                                  "(SELECT group_concat(ItemID) FROM (SELECT ItemID FROM Inventory ORDER BY ItemID)) || '|' || (SELECT group_concat(CustomerID) FROM Customer)"))
+    End Sub
+
+    <Theory>
+    <InlineData("5555", 0, "Access Denied!")>
+    <InlineData("5555", 1, Nothing)>
+    Public Sub J25_BulkDeletionNeedsItsRight(password As String, pass14 As Integer, message As String)
+        Db("DELETE FROM Employee WHERE EmpNumber = '2'")
+        Db("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass, Pass14) VALUES ('2', 'Jane', 'Doe', @p0, @p1)", password, pass14)
+        Dim opened As Boolean
+        Try
+            Module1.LogIn = password
+            Play(Menu("BulkSalesDeletionToolStripMenuItem"), If(message Is Nothing, Act(Sub() opened = OpenForm("BulkDeletion") IsNot Nothing), Ok()))
+        Finally
+            Module1.LogIn = "1234"
+        End Try
+        Assert.Equal(message, Messages.SingleOrDefault())
+        Assert.Equal(message Is Nothing, opened)
     End Sub
 
 End Class
