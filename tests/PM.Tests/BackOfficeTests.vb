@@ -16,7 +16,7 @@ Public Class BackOfficeTests
     Public Sub New(program As SalesProgram)
         P = program
         Play(CloseAll)
-        For Each name In {"Inventory", "Markup", "Invoice", "[Cross]", "TimeClock", "Customer WHERE CustomerID <> 0"}
+        For Each name In {"Inventory", "Markup", "Invoice", "[Cross]", "TimeClock", "Customer WHERE CustomerID <> 0", "Employee WHERE EmpNumber <> '1'"}
             Db("DELETE FROM " & name)
         Next
         Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, SupplyPrice, markup, Stock, comm, EstimatedShipping, dtq) VALUES " &
@@ -432,6 +432,72 @@ Public Class BackOfficeTests
         End Try
         Assert.Equal(message, Messages.SingleOrDefault())
         Assert.Equal(message Is Nothing, opened)
+    End Sub
+
+    ' ---- J26 ----
+
+    <Fact>
+    Public Sub J26_UpgradeFromSqlServerCompactCopiesTheTablesAndEmptiesTheOldFile()
+        Dim db3 = Path.Combine(ProgramFolder, "PM.db3"), sdf = Path.Combine(ProgramFolder, "pm.sdf")
+        File.Copy(db3, db3 & ".kept", True)
+        File.Delete(sdf)
+        ' An old 2.314 file: the program's schema with one row per table; no MerchantWare table,
+        ' so the chain stops at table 14 (its end restarts the program).
+        Using cn As New Global.System.Data.SQLite.SQLiteConnection("Data Source=" & sdf & ";Password=YOUR_DB_PASSWORD")
+            cn.Open()
+            Using cmd As New Global.System.Data.SQLite.SQLiteCommand(File.ReadAllText(Path.Combine(ProgramFolder, "PM.sql")) &
+                "; UPDATE Setup SET CompanyName = 'Old Shop', DBver = '2.314'; DELETE FROM Employee; DROP TABLE MerchantWARE;" &
+                "INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Otto', 'Old', '7777');" &
+                "INSERT INTO Customer (CustomerID, FName, LName) VALUES (9, 'Olga', 'Old'); INSERT INTO Invoice (InvoiceID, Payment) VALUES (41, 'Cash');" &
+                "INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID, Price, Qty) VALUES (41, 1, 'W1', 9, 15, 1);" &
+                "INSERT INTO TimeClock (EmpNumber, in1) VALUES ('7', '09:00:00 AM')", cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim stopped As Exception = Nothing, copied As String, left As Object
+        Dim version = Db("SELECT DBver FROM Setup")
+        Try
+            Play(Menu("FromVer23ToolStripMenuItem"),
+                 Act(Sub()
+                         Try
+                             GetType(Form23).GetMethod("SetupSDF", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.PM.My.MyProject.Forms.Form23, Nothing)
+                         Catch ex As Reflection.TargetInvocationException
+                             stopped = ex.InnerException
+                         End Try
+                     End Sub),
+                 Enumerable.Range(1, 13).Select(Function(i) Ok()).ToList())
+            copied = CStr(Db("SELECT CompanyName || ' ' || DBver || ' ' || (SELECT group_concat(EmpNumber) FROM Employee) || ' ' || (SELECT FName FROM Customer WHERE CustomerID = 9) || ' ' || " &
+                             "(SELECT group_concat(InvoiceID) FROM Invoice) || ' ' || (SELECT CustomerID FROM [Cross]) || ' ' || (SELECT in1 FROM TimeClock) FROM Setup"))
+            Using cn As New Global.System.Data.SQLite.SQLiteConnection("Data Source=" & sdf & ";Password=YOUR_DB_PASSWORD"), cmd As New Global.System.Data.SQLite.SQLiteCommand("SELECT (SELECT COUNT(*) FROM Setup) + (SELECT COUNT(*) FROM Invoice) + (SELECT COUNT(*) FROM Employee) + (SELECT COUNT(*) FROM [Cross])", cn)
+                cn.Open()
+                left = cmd.ExecuteScalar()
+            End Using
+        Finally
+            File.Copy(db3 & ".kept", db3, True)
+            File.Delete(db3 & ".kept")
+            File.Delete(sdf)
+        End Try
+        ' The settings come over with the new file's version; employees are added to the first manager.
+        Assert.Equal("Old Shop " & version & " 1,7 Olga 41 9 09:00:00 AM", copied)
+        Assert.Equal(CLng(0), left)
+        Assert.Equal("Table 13 of 29 was copied succesfully, moving on to the next table now.", Messages.Last())
+        Assert.Contains("MerchantWare", stopped.Message)
+    End Sub
+
+    ' ---- J27 ----
+
+    <Theory>
+    <InlineData("0", "This copy is not registered. It runs in demo mode.")>
+    <InlineData("Accepted", "This copy is registered.")>
+    Public Sub J27_AboutShowsTheRegistrationAsChecked(pass As String, expected As String)
+        Dim shown As String = Nothing
+        Db("UPDATE Setup SET Pass = @p0", pass)
+        Try
+            Play(Menu("abt"), Act(Sub() shown = Ctl("Form11", "Label2").Text), Click("Form11", "Button8"))
+        Finally
+            Db("UPDATE Setup SET Pass = '0'")
+        End Try
+        Assert.Equal(expected, shown)
     End Sub
 
 End Class
