@@ -1055,6 +1055,8 @@ Partial Friend Class Form1
         End If
 
         RefreshPrices()
+        ' Lines left on the ticket by an unclean stop keep their numbers; the next line follows them.
+        k = DataGridView1.RowCount
         RefreshSubMenuButtons()
 
         ' The pole display is switched to Epson mode and then both lines are cleared and centred,

@@ -641,6 +641,37 @@ Public Class ExitTests
                End Function
     End Function
 
+    Private Shared Function Ring(code As String) As Func(Of Boolean)
+        Return Function()
+                   F.Text7.Text = "1"
+                   F.Text1.Text = code
+                   F.Text1_KeyPress(F.Text1, New KeyPressEventArgs(ChrW(13)))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>J4: lines left on the ticket when the program was stopped without Exit are numbered on from.</summary>
+    <Fact>
+    Public Sub J4_LinesLeftByAnUncleanStopAreNumberedOnFrom()
+        FreshDatabase()
+        Dim steps = StartSteps("1234")
+        steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
+        steps.Add(Function()
+                      SalesProgram.Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, SupplyPrice, Stock, dtq) VALUES ('W1', 'Widget', 'GOODS', 10, 5, 0)")
+                      SalesProgram.Db("INSERT INTO Markup (Class, tax, tax2) VALUES ('GOODS', 10, 0)")
+                      Return True
+                  End Function)
+        steps.Add(Ring("W1"))
+        Dim failure = Run(steps, 60)
+        Assert.True(failure Is Nothing, failure)
+        steps = StartSteps("1234")
+        steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
+        steps.Add(Ring("W1"))
+        failure = Run(steps, 60)
+        Assert.True(failure Is Nothing, failure)
+        Assert.Equal("1,2", SalesProgram.Db("SELECT group_concat(ItemNo) FROM SalesGrid"))
+    End Sub
+
     Private Shared Function Backups() As String()
         Return IO.Directory.GetFiles(Folder, "PM_Backup_*.db3")
     End Function
