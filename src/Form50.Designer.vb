@@ -363,10 +363,9 @@ Partial Class Form50
         '
         'Form50
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(229, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(244, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(365, 246)
+        Me.ClientSize = New System.Drawing.Size(365, 270)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button19)
         Me.Controls.Add(Me.Button18)
