@@ -187,7 +187,7 @@ Partial Friend Class Form1
             rs.Close()
             For x2 = 0 To UBound(DuplicatesToDelete)
                 cmd = New SQLiteCommand("DELETE FROM inventory WHERE ItemID = @itemID", sqlcon)
-                cmd.Parameters.AddWithValue("@itemid", DuplicatesToDelete(x2, 0))
+                cmd.Parameters.AddWithValue("@itemID", DuplicatesToDelete(x2, 0))
                 ' This removes every row with exactly that spelling; rows identical to the
                 ' survivor are never deleted here.
                 cmd.ExecuteNonQuery()
