@@ -244,6 +244,23 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub J18_PackagesListTheMemberPackagesBought()
+        Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, memberpackage, basedon, Expires) VALUES ('PKG10', 'Ten visits', 'SERVICE', 1, 'visits', '10')")
+        Db("INSERT INTO Packages (package, serviceproduct) VALUES ('PKG10', 'Haircut'), ('PKG10', 'Wash')")
+        Db("INSERT INTO Customer (CustomerID, FName, LName) VALUES (5, 'Paula', 'Pass')")
+        Db("INSERT INTO Invoice (InvoiceID, [Date]) VALUES (7, '2026-01-02')")
+        Db("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID, Qty) VALUES (7, 1, 'PKG10', 5, 1), (7, 2, 'W1', 5, 1)")
+        Dim shown As String = Nothing
+        Play(Menu("ci"), Act(Sub()
+                                 Dim c = Global.PM.My.MyProject.Forms.Form21
+                                 c.Text1.Text = "Paula" : c.Text2.Text = "Pass"
+                                 Raise(c.Text1, "OnLeave")
+                             End Sub),
+             Click("Form21", "Button22"), Act(Sub() shown = Cells(Global.PM.My.MyProject.Forms.Form53.DataGridView1)))
+        Assert.Equal("2026-01-02,7,PKG10,Ten visits,1,visits,10,Haircut, Wash", shown)
+    End Sub
+
+    <Fact>
     Public Sub J18_ImportFromTabSeparatedSheet()
         Db("INSERT INTO Customer (CustomerID, FName, LName) VALUES (5, 'Ann', 'Old')")
         Dim sheet = Path.Combine(Path.GetTempPath(), "customers.txt")
