@@ -43,13 +43,23 @@ Public Class SalesTests
 
     ''' <summary>Plays the steps (single steps or arrays of them) on the running program.</summary>
     Private Sub Play(ParamArray steps() As Object)
-        Dim all As New List(Of Func(Of Boolean))
+        ' A dialog that an earlier play closed may still be ending its modal loop: wait for it.
+        Dim all As New List(Of Func(Of Boolean)) From {Function() Not ModalOpen()}
         For Each s In steps
             If TypeOf s Is Func(Of Boolean) Then all.Add(s) Else all.AddRange(CType(s, IEnumerable(Of Func(Of Boolean))))
         Next
         Dim failure = P.Play(all)
         Assert.True(failure Is Nothing, failure & " | messages: " & String.Join(" / ", Messages))
     End Sub
+
+    Private Shared Function ModalOpen() As Boolean
+        Dim forms = Global.PM.My.MyProject.Forms
+        For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+            Dim f = TryCast(field.GetValue(forms), Form)
+            If f IsNot Nothing AndAlso Not f.IsDisposed AndAlso f.Modal Then Return True
+        Next
+        Return False
+    End Function
 
     ''' <summary>Pay (F1) in cash with the amount, no customer; the change message is answered.</summary>
     Private Function PayCash(amount As String) As Func(Of Boolean)()
