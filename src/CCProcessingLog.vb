@@ -138,6 +138,8 @@ Public Class CCProcessingLog
         oStringFormat.Alignment = StringAlignment.Near
         oStringFormat.LineAlignment = StringAlignment.Center
         oStringFormat.Trimming = StringTrimming.EllipsisCharacter
+        ' Mono's printing clips text drawn into a rectangle away entirely; the cells are not clipped.
+        oStringFormat.FormatFlags = StringFormatFlags.NoClip
         oStringFormatComboBox = New StringFormat()
         oStringFormatComboBox.LineAlignment = StringAlignment.Center
         oStringFormatComboBox.FormatFlags = StringFormatFlags.NoWrap
@@ -172,6 +174,7 @@ Public Class CCProcessingLog
         ' Static, so the height measured on page 1 carries over to later pages, which skip the
         ' measuring loop. The value kept is the header height of the last visible column plus 11.
         Static cellHeight As Int16
+        ' Text is drawn in the grid's font: a column's InheritedStyle.Font is Nothing under Mono.
         If nPageNo = 1 Then
             For Each oColumn In DataGridView1.Columns
                 If oColumn.Visible Then
@@ -179,7 +182,7 @@ Public Class CCProcessingLog
                     ' out of 500 total, with MarginBounds width 900, gives 180 hundredths of an
                     ' inch.
                     cellWidth = oColumn.Width * e.MarginBounds.Width / nTotalWidth
-                    cellHeight = e.Graphics.MeasureString(oColumn.HeaderText, oColumn.InheritedStyle.Font, CInt(cellWidth)).Height + 11
+                    cellHeight = e.Graphics.MeasureString(oColumn.HeaderText, DataGridView1.Font, CInt(cellWidth)).Height + 11
                     oColumnLefts(oColumnNo) = oColumnLeft
                     oColumnWidths(oColumnNo) = cellWidth
                     oColumnTypes(oColumnNo) = oColumn.GetType()
@@ -208,7 +211,7 @@ Public Class CCProcessingLog
                             oStringFormat.Alignment = StringAlignment.Near
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(oColumnLefts(oColumnNo), nTop, oColumnWidths(oColumnNo), cellHeight))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(oColumnLefts(oColumnNo), nTop, oColumnWidths(oColumnNo), cellHeight))
-                            e.Graphics.DrawString(oColumn.HeaderText, oColumn.InheritedStyle.Font, New SolidBrush(oColumn.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(oColumnNo), nTop, oColumnWidths(oColumnNo), cellHeight), oStringFormat)
+                            e.Graphics.DrawString(oColumn.HeaderText, DataGridView1.Font, Brushes.Black, New RectangleF(oColumnLefts(oColumnNo), nTop, oColumnWidths(oColumnNo), cellHeight), oStringFormat)
                             oColumnNo += 1
                         End If
                     Next
@@ -225,7 +228,7 @@ Public Class CCProcessingLog
                         ' Column types are compared exactly. A column of a derived type matches no
                         ' branch and gets only its border drawn.
                         If oColumnTypes(oColumnNo) Is GetType(DataGridViewTextBoxColumn) OrElse oColumnTypes(oColumnNo) Is GetType(DataGridViewLinkColumn) Then
-                            e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(oColumnNo), nTop, oColumnWidths(oColumnNo), cellHeight), oStringFormat)
+                            e.Graphics.DrawString(sValue, DataGridView1.Font, Brushes.Black, New RectangleF(oColumnLefts(oColumnNo), nTop, oColumnWidths(oColumnNo), cellHeight), oStringFormat)
                         ElseIf oColumnTypes(oColumnNo) Is GetType(DataGridViewButtonColumn) Then
                             oButton.Text = oCell.Value.ToString
                             oButton.Size = New Size(oColumnWidths(oColumnNo), cellHeight)
