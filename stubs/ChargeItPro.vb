@@ -112,6 +112,7 @@ Namespace cipeinet
         Private Function Charge(ByVal transactionType As String, ByVal cardType As String) As Boolean
             Dim amount As Decimal? = StandIn.TestCard.AmountAsked(transFields.AmountTotal)
             If Not amount.HasValue Then Return Declined(transactionType, "DECLINED: INVALID AMOUNT")
+            If Not StandIn.TestCard.Valid Then Return Declined(transactionType, "DECLINED: INVALID CARD NUMBER")
             Approved(transactionType, cardType)
             resultsFields.AmountProcessed = amount.Value.ToString("0.00")
             Return True

@@ -42,6 +42,8 @@ Namespace DSIPDCXLib
                 If Field(doc, "RecordNo") = "" Then reason = "RECORD NUMBER MISSING"
             ElseIf tranCode <> "Balance" AndAlso Not amount.HasValue Then
                 reason = "INVALID AMOUNT"
+            ElseIf Not StandIn.TestCard.Valid Then
+                reason = "INVALID CARD NUMBER"
             End If
             If reason <> "" Then
                 Return Reply(Status("Declined", reason) & "<TranResponse>" & Element("TranCode", tranCode) & "</TranResponse>")

@@ -61,6 +61,8 @@ Namespace SIM
                 If Trim(TroutD) = "" Then reason = "INVALID TROUTD"
             ElseIf Not StandIn.TestCard.AmountAsked(Amount).HasValue Then
                 reason = "INVALID AMOUNT"
+            ElseIf Not StandIn.TestCard.Valid Then
+                reason = "INVALID CARD NUMBER"
             End If
             card = StandIn.TestCard.Masked
             ErrorCode = 0

@@ -1,4 +1,5 @@
-' Shared by the card-processor stand-ins (ChargeItPro, PCCharge, Mercury): the card that is "swiped",
+' Shared by the card-processor stand-ins (ChargeItPro, PCCharge, Mercury): the card that is "swiped"
+' (declined when it fails the Luhn check),
 ' the gift balances, and the authorisation codes and references each answer hands out.
 Imports System.Globalization
 
@@ -18,6 +19,20 @@ Namespace StandIn
         Friend ReadOnly Property Masked As String
             Get
                 Return New String("X"c, Number.Length - 4) & Number.Substring(Number.Length - 4)
+            End Get
+        End Property
+
+        ' False for a number that fails the Luhn check: the processors decline it.
+        Friend ReadOnly Property Valid As Boolean
+            Get
+                Dim sum As Integer = 0
+                For i As Integer = 0 To Number.Length - 1
+                    Dim digit As Integer = AscW(Number(Number.Length - 1 - i)) - 48
+                    If digit < 0 Or digit > 9 Then Return False
+                    If i Mod 2 = 1 Then digit = If(digit * 2 > 9, digit * 2 - 9, digit * 2)
+                    sum += digit
+                Next
+                Return Number.Length >= 12 And sum Mod 10 = 0
             End Get
         End Property
 
