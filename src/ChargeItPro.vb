@@ -570,7 +570,7 @@ Friend Class ChargeItPro
 
     End Sub
     Private Sub TextAmount_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextAmount.TextChanged
-        TextAmount.Text = Replace(TextAmount.Text, ",", "")
+        If InStr(TextAmount.Text, ",") > 0 Then TextAmount.Text = Replace(TextAmount.Text, ",", "")
     End Sub
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim i, MerchantID As String

@@ -143,10 +143,10 @@ Partial Public Class MerchantWARE
 
 
     Private Sub TextAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextAmount.TextChanged
-        ' Removes thousands separators, so "1,250.00" becomes "1250.00". The second TextChanged
-        ' this raises finds no comma, so the text is set to the same value and does not change
-        ' again.
-        TextAmount.Text = Replace(TextAmount.Text, ",", "", 1, -1, vbBinaryCompare)
+        ' Removes thousands separators, so "1,250.00" becomes "1250.00". The text is set only when
+        ' it holds a comma: Mono raises TextChanged again even for the same text (an empty one),
+        ' which would call this without end.
+        If InStr(TextAmount.Text, ",") > 0 Then TextAmount.Text = Replace(TextAmount.Text, ",", "", 1, -1, vbBinaryCompare)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click

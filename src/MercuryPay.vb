@@ -1062,7 +1062,7 @@ Public Class MercuryPay
     End Sub
 
     Private Sub TextAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextAmount.TextChanged
-        TextAmount.Text = Replace(TextAmount.Text, ",", "")
+        If InStr(TextAmount.Text, ",") > 0 Then TextAmount.Text = Replace(TextAmount.Text, ",", "")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
