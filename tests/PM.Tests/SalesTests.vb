@@ -63,7 +63,7 @@ Public Class SalesTests
 
     ''' <summary>Pay (F1) in cash with the amount, no customer; the change message is answered.</summary>
     Private Function PayCash(amount As String) As Func(Of Boolean)()
-        Return {Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", amount), Click("Form5", "Button1"), Ok()}
+        Return {Function() Not ModalOpen(), Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", amount), Click("Form5", "Button1"), Ok()}
     End Function
 
     Private Shared Function LastInvoice() As Long
