@@ -22,4 +22,12 @@ Public Class CardTests
         Assert.Equal("ChargeItPro|12.50|1111|CreditSale|APPROVED", LastLog())
     End Sub
 
+    <Fact>
+    Public Sub J13_XChargeSale()
+        Play(XChargeAccount(), PayByCard(), Click("XCHARGE", "Button17"), Click("Form5", "Button1"))
+        Assert.Equal({"Operation Completed!"}, Messages)
+        Assert.Matches("^CC:\*{4}1111 Approval:\d+$", CStr(LastInvoice("Payment")))
+        Assert.Equal("X-Charge|12.50|1111|PURCHASE|SUCCESS", LastLog())
+    End Sub
+
 End Class

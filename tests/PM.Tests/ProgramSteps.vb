@@ -141,6 +141,11 @@ Public MustInherit Class ProgramSteps
         Return {Ring("1", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F6))), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F1)))}
     End Function
 
+    ''' <summary>Chooses X-Charge and saves its account, the stand-in program beside PM.exe as its path.</summary>
+    Protected Function XChargeAccount() As Func(Of Boolean)()
+        Return Choose(1).Concat({Click("XCHARGE", "Button1", "Combo1", "clerk", "TextBox1", "secret", "TextBox2", "MID9", "Text1", IO.Path.Combine(ProgramFolder, "XCharge.exe")), Ok(), Click("XCHARGE", "Button22")}).ToArray()
+    End Function
+
     Protected Shared Function LastInvoice(column As String) As Object
         Return Db("SELECT " & column & " FROM Invoice ORDER BY InvoiceID DESC LIMIT 1")
     End Function
