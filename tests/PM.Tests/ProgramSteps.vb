@@ -146,6 +146,20 @@ Public MustInherit Class ProgramSteps
         Return Choose(1).Concat({Click("XCHARGE", "Button1", "Combo1", "clerk", "TextBox1", "secret", "TextBox2", "MID9", "Text1", IO.Path.Combine(ProgramFolder, "XCharge.exe")), Ok(), Click("XCHARGE", "Button22")}).ToArray()
     End Function
 
+    ''' <summary>Chooses the processor (1 X-Charge, 5 ChargeItPro) and saves its account in its form.</summary>
+    Protected Function Account(box As Integer) As Func(Of Boolean)()
+        If box = 1 Then Return XChargeAccount()
+        Return Choose(5).Concat({Click("ChargeItPro", "Button4", "Combo1", "clerk", "TextBox1", "secret", "TextBox_Setup", "keyed"), Ok(), Click("ChargeItPro", "Button22")}).ToArray()
+    End Function
+
+    ''' <summary>Notes and answers message boxes until the log has the rows and the form (if named) is open.</summary>
+    Protected Function Logged(rows As Integer, Optional form As String = Nothing) As Func(Of Boolean)
+        Return Function()
+                   If MessageBoxText() IsNot Nothing Then Return Ok()() AndAlso False
+                   Return CLng(Db("SELECT COUNT(*) FROM CCTransactionLog")) >= rows AndAlso (form Is Nothing OrElse OpenForm(form) IsNot Nothing)
+               End Function
+    End Function
+
     Protected Shared Function LastInvoice(column As String) As Object
         Return Db("SELECT " & column & " FROM Invoice ORDER BY InvoiceID DESC LIMIT 1")
     End Function
