@@ -21,10 +21,11 @@ Partial Public Class MerchantWARE
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' A shown dialog that disposes itself only hides here, lets the next MerchantWARE be a new one,
-        ' and is disposed once its dialog has ended (see XCHARGE.Dispose).
+        ' A shown dialog that disposes itself only closes here (closing, unlike hiding, enables
+        ' again the forms its dialog disabled), lets the next MerchantWARE be a new one, and is disposed
+        ' once its dialog has ended (see XCHARGE.Dispose).
         If disposing AndAlso Modal AndAlso IsHandleCreated Then
-            Hide()
+            Close()
             My.MyProject.Forms.m_MerchantWARE = Nothing
             AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
             Return

@@ -9,14 +9,36 @@ Imports System.IO
 Public Class MercuryAndMerchantWareTests
     Inherits ProgramSteps
     Implements IClassFixture(Of SalesProgram)
+    Implements IDisposable
+
+    Private host As Process
 
     Public Sub New(program As SalesProgram)
         MyBase.New(program)
         CardSale()
     End Sub
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill()
+    End Sub
+
     Private Shared Function Yes() As Func(Of Boolean)
         Return Click("Form44", "Button3")
+    End Function
+
+    ''' <summary>The processor's account saved, then one widget sold through its sale button.</summary>
+    Private Sub Sale(form As String)
+        Select Case form
+            Case "MercuryPay" : MercuryAccount()
+            Case "MercuryPay2" : Mercury2Account()
+            Case "MerchantWARE" : MerchantWareAccount()
+        End Select
+        Play(PayByCard(), Click(form, If(form = "MerchantWARE", "Button10", "Button17")), Ok(), Click("Form5", "Button1"))
+    End Sub
+
+    ''' <summary>The last log row's integration, amount, type and result.</summary>
+    Private Shared Function Logged() As String
+        Return CStr(Db("SELECT Integration || '|' || Amount || '|' || TransactionType || '|' || ErrorMessage FROM CCTransactionLog ORDER BY rowid DESC LIMIT 1"))
     End Function
 
     ''' <summary>Form15 (menu ref) finds the last invoice and refunds it whole back to the card.</summary>
@@ -31,14 +53,9 @@ Public Class MercuryAndMerchantWareTests
                               "cmbPadTypes", "none", "txtNETePayHostList", "127.0.0.1", "txtGIFTePayHostList", "127.0.0.1"), Ok(), Click("MercuryPay", "Button22"))
     End Sub
 
-    Private Sub MercurySale()
-        MercuryAccount()
-        Play(PayByCard(), Click("MercuryPay", "Button17"), Ok(), Click("Form5", "Button1"))
-    End Sub
-
     <Fact>
     Public Sub J13_MercurySale()
-        MercurySale()
+        Sale("MercuryPay")
         Assert.Equal("Operation Completed!", Messages(0))
         Assert.StartsWith("CmdStatus: Approved", Messages(1))
         Assert.Matches("^CC:\*{4}1111 Auth:\d{6} Ref#:\d+ Rec#:R\d+$", CStr(LastInvoice("Payment")))
@@ -51,21 +68,17 @@ Public Class MercuryAndMerchantWareTests
     ''' Starts ProcessorHost beside PM.exe (a leftover run may already hold its port; that one then
     ''' answers) and points the settings where PM.exe.config points the program.
     ''' </summary>
-    Private Shared Function Host() As Process
+    Private Sub StartHost()
         For Each s In XDocument.Load(Path.Combine(ProgramFolder, "PM.exe.config")).Descendants("setting")
             Global.PM.My.MySettings.Default(s.@name) = s.<value>.Value
         Next
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(ProgramFolder, "ProcessorHost.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        p.StandardOutput.ReadLine()
-        Return p
-    End Function
-
-    Private Shared Sub StopHost(host As Process)
-        If Not host.HasExited Then host.Kill()
+        host = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(ProgramFolder, "ProcessorHost.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        host.StandardOutput.ReadLine()
     End Sub
 
     ''' <summary>Setup mode: Add New Terminal, the pairing data, Pair Terminal, Save Terminal.</summary>
     Private Sub Mercury2Account()
+        StartHost()
         Play(Choose(7), Click("MercuryPay2", "Button10"),
              Click("MercuryPay2", "Button3", "TextBox2", "SN1", "Text1", "Shop", "Tex2", "Ann", "Text3", "1 Main St", "Text4", "Town", "Text5", "NY", "Text6", "10001", "Text7", "a@b.c", "Text8", "555"),
              Ok(), Click("MercuryPay2", "Button5"), Ok(), Click("MercuryPay2", "Button22"))
@@ -73,13 +86,7 @@ Public Class MercuryAndMerchantWareTests
 
     <Fact>
     Public Sub J13_Mercury2Sale()
-        Dim h = Host()
-        Try
-            Mercury2Account()
-            Play(PayByCard(), Click("MercuryPay2", "Button17"), Ok(), Click("Form5", "Button1"))
-        Finally
-            StopHost(h)
-        End Try
+        Sale("MercuryPay2")
         Assert.StartsWith("Pairing completed!", Messages(0))
         Assert.Equal({"Operation Completed!", "APPROVED" & vbCrLf & "AuthCode: " & CStr(Db("SELECT Approval FROM CCTransactionLog"))}, Messages.Skip(1))
         Assert.Equal(1L, Db("SELECT COUNT(*) FROM MercuryPay2 WHERE TerminalSerial = 'SN1'"))
@@ -96,12 +103,26 @@ Public Class MercuryAndMerchantWareTests
 
     <Fact>
     Public Sub J13_MerchantWarePreAuthorizedSale()
-        MerchantWareAccount()
-        Play(PayByCard(), Click("MerchantWARE", "Button10"), Ok(), Click("Form5", "Button1"))
+        Sale("MerchantWARE")
         Assert.Equal("Operation Completed!", Messages(1))
         Assert.StartsWith("AuthCode: ", Messages(2))
         Assert.Matches("^CC:\*{4}1111 AuthCode:\d{6} RefNum:\d+$", CStr(LastInvoice("Payment")))
         Assert.Equal("MerchantWare|12.50|1111|AUTHORIZATION|APPROVED", LastLog())
+    End Sub
+
+    ' ---- refund and void from Form15 ----
+
+    <Theory>
+    <InlineData("MercuryPay", "Button19", "MercuryPay|12.50|Return|APPROVED")>
+    <InlineData("MercuryPay", "Button9", "MercuryPay|12.50|VoidSaleByRecordNo|APPROVED")>
+    <InlineData("MercuryPay2", "Button19", "MercuryPay2|12.5|Refund|APPROVED")>
+    <InlineData("MercuryPay2", "Button9", "MercuryPay2|12.5|Void|APPROVED")>
+    <InlineData("MerchantWARE", "Button3", "MerchantWare|12.5|REFUND|APPROVED")>
+    <InlineData("MerchantWARE", "Button5", "MerchantWare|12.50|VOID|APPROVED")>
+    Public Sub J13_RefundAndVoidFromForm15(form As String, button As String, expected As String)
+        Sale(form)
+        Play(RefundToCard(), Click(form, button), Ok())
+        Assert.Equal(expected, Logged())
     End Sub
 
 End Class
