@@ -125,4 +125,30 @@ Public Class MercuryAndMerchantWareTests
         Assert.Equal(expected, Logged())
     End Sub
 
+    ' ---- gift cards ----
+
+    ''' <summary>The gift menu opens the processor's form for issue, add value and balance.</summary>
+    <Theory>
+    <InlineData("MercuryPay", "Button1", Nothing, "CmdStatus: Approved", "MercuryPay|20.00|Issue|APPROVED")>
+    <InlineData("MercuryPay", "Button6", Nothing, "CmdStatus: Approved", "MercuryPay|20.00|Reload|APPROVED")>
+    <InlineData("MercuryPay", "Button4", Nothing, "CmdStatus: Approved", Nothing)>
+    <InlineData("MercuryPay2", "Button1", Nothing, "APPROVED", "MercuryPay2|20|Gift Issue|APPROVED")>
+    <InlineData("MercuryPay2", "Button6", Nothing, "APPROVED", "MercuryPay2|20|Gift Add Value|APPROVED")>
+    <InlineData("MercuryPay2", "Button4", Nothing, "Current Balance: $", Nothing)>
+    <InlineData("MerchantWARE", "Button6", "6050110000000001", "ApprovalStatus: APPROVED", "MerchantWare|20.00|GIFT ADD VALUE|APPROVED ")>
+    <InlineData("MerchantWARE", "Button4", "6050110000000001", "ApprovalStatus: APPROVED", Nothing)>
+    Public Sub J13_GiftMenuJobs(form As String, button As String, card As String, said As String, expected As String)
+        Select Case form
+            Case "MercuryPay" : MercuryAccount()
+            Case "MercuryPay2" : Mercury2Account()
+            Case "MerchantWARE" : MerchantWareAccount()
+        End Select
+        Messages.Clear()
+        Dim steps As New List(Of Func(Of Boolean)) From {Menu("GiftCardsToolStripMenuItem"), Click(form, button, "TextAmount", "20.00", If(form = "MercuryPay2", "TextBox1", "Text3"), "1")}
+        If card IsNot Nothing Then steps.Add(Click("Form43", "Button1", "Text1", card))
+        Play(steps, Ok(), Click(form, If(form = "MerchantWARE", "Button18", "Button22")))
+        Assert.StartsWith(said, Messages.Single())
+        Assert.Equal(expected, Logged())
+    End Sub
+
 End Class
