@@ -151,4 +151,42 @@ Public Class MercuryAndMerchantWareTests
         Assert.Equal(expected, Logged())
     End Sub
 
+    ''' <summary>A gift card issued from the gift menu pays the sale (Gift Card Sale), and Form15 refunds it to the card.</summary>
+    <Theory>
+    <InlineData("MercuryPay", "^CC:\*{4}1111 Auth:\d+$", "MercuryPay|12.50|Return|APPROVED")>
+    <InlineData("MercuryPay2", "^CC:\*{4}0001 Auth:\d{6} Ref#:\d+$", "MercuryPay2|12.5|Gift Refund|APPROVED")>
+    Public Sub J13_GiftCardSaleThenRefund(form As String, paid As String, expected As String)
+        Sale(form)
+        Play(Menu("GiftCardsToolStripMenuItem"), Click(form, "Button1", "TextAmount", "20.00"), Ok(), Click(form, "Button22"),
+             PayByCard(), Click(form, "Button8"), Ok(), Click("Form5", "Button1"))
+        Assert.Matches(paid, CStr(LastInvoice("Payment")))
+        Play(RefundToCard(), Click(form, "Button7"), Ok())
+        Assert.Equal(expected, Logged())
+    End Sub
+
+    ''' <summary>A card the stand-in declines ends in the form's decline message; nothing is paid.</summary>
+    <Theory>
+    <InlineData("MercuryPay", "CmdStatus: Declined", "INVALID CARD NUMBER")>
+    <InlineData("MercuryPay2", "DECLINED: invalid card number", "DECLINED: invalid card number")>
+    <InlineData("MerchantWARE", "Result: DECLINED;Invalid card number", "DECLINED;Invalid card number")>
+    Public Sub J13_ADeclinedCardIsNotPaid(form As String, said As String, logged As String)
+        Environment.SetEnvironmentVariable("PM_TEST_CARD", "4111111111111112")
+        Environment.SetEnvironmentVariable("STANDIN_CARD", "4111111111111112")
+        Try
+            Select Case form
+                Case "MercuryPay" : MercuryAccount()
+                Case "MercuryPay2" : Mercury2Account()
+                Case "MerchantWARE" : MerchantWareAccount()
+            End Select
+            Messages.Clear()
+            Play(PayByCard(), Click(form, If(form = "MerchantWARE", "Button10", "Button17")), Ok(), Click(form, If(form = "MerchantWARE", "Button18", "Button22")))
+        Finally
+            Environment.SetEnvironmentVariable("PM_TEST_CARD", Nothing)
+            Environment.SetEnvironmentVariable("STANDIN_CARD", Nothing)
+        End Try
+        Assert.StartsWith(said, Messages.Single())
+        Assert.Equal(logged, Db("SELECT ErrorMessage FROM CCTransactionLog"))
+        Assert.Equal(0L, Db("SELECT COUNT(*) FROM Invoice"))
+    End Sub
+
 End Class
