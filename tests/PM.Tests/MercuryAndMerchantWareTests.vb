@@ -16,6 +16,14 @@ Public Class MercuryAndMerchantWareTests
     Public Sub New(program As SalesProgram)
         MyBase.New(program)
         CardSale()
+        ' A processor form closed by a cancelled sale is kept, with its state, by My.Forms; each
+        ' test starts with new ones, as after a start of the program.
+        Play(Act(Sub()
+                     For Each name In {"m_MercuryPay", "m_MercuryPay2", "m_MerchantWARE"}
+                         Dim f = CType(Global.PM.My.MyProject.Forms.GetType().GetField(name).GetValue(Global.PM.My.MyProject.Forms), Form)
+                         If f IsNot Nothing Then f.Dispose()
+                     Next
+                 End Sub))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
