@@ -197,4 +197,40 @@ Public Class MercuryAndMerchantWareTests
         Assert.Equal(0L, Db("SELECT COUNT(*) FROM Invoice"))
     End Sub
 
+    ' ---- what the forms read and write ----
+
+    ''' <summary>Mercury's requests nest their elements and write numbers with a dot whatever the culture.</summary>
+    <Theory>
+    <InlineData("en-US")>
+    <InlineData("de-DE")>
+    Public Sub MercuryRequestsNestElementsAndWriteNumbersWithADot(culture As String)
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+        Try
+            Dim amount As New Dictionary(Of String, Object) From {{"Purchase", 12.5D}, {"Gratuity", 0.0}}
+            Dim request = Global.PM.XMLHelper.BuildXMLRequest(New Dictionary(Of String, Object) From {{"TranType", "Credit"}, {"Amount", amount}}, "Transaction").ToString()
+            Assert.Equal("<TStream><Transaction><TranType>Credit</TranType><Amount><Purchase>12.5</Purchase><Gratuity>0</Gratuity></Amount></Transaction></TStream>", request)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MercuryRepliesAreReadAsOneFlatList()
+        Dim reply = Global.PM.XMLHelper.ParseXMLResponse("<RStream><CmdResponse><CmdStatus>Approved</CmdStatus><TextResponse/></CmdResponse><TranResponse><AcctNo>XXXX1111</AcctNo><Amount><Purchase>12.50</Purchase></Amount></TranResponse></RStream>")
+        Assert.Equal({"CmdStatus=Approved", "TextResponse=", "AcctNo=XXXX1111", "Purchase=12.50"}, reply.Select(Function(kv) kv.Key & "=" & kv.Value))
+    End Sub
+
+    ''' <summary>The tags MerchantWARE reads from CayGen's answer: trimmed, empty when missing (AmountApproved 0.00).</summary>
+    <Theory>
+    <InlineData("ApprovalStatus", "APPROVED")>
+    <InlineData("ReferenceID", "3000000007")>
+    <InlineData("Error", "")>
+    <InlineData("Token", "")>
+    <InlineData("AmountApproved", "0.00")>
+    Public Sub MerchantWareReadsCayGenTags(tag As String, value As String)
+        Dim answer = "<CayGenOutput>" & vbCrLf & "<Error></Error>" & vbCrLf & "<ApprovalStatus> APPROVED </ApprovalStatus>" & vbCrLf & "<ReferenceID>3000000007</ReferenceID>" & vbCrLf & "</CayGenOutput>"
+        Assert.Equal(value, Global.PM.GetStringBetween(answer, "<" & tag & ">", "</" & tag & ">"))
+    End Sub
+
 End Class
