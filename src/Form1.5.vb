@@ -20,7 +20,7 @@ Partial Friend Class Form1
 	Inherits System.Windows.Forms.Form
 	
     ''' <summary>
-    ''' Opens Form14 only for an employee whose EmpPass matches LogIn and whose pass2 flag is set,
+    ''' Opens Form24 (barcode labels) only for an employee whose EmpPass matches LogIn and whose pass2 flag is set,
     ''' or when LogIn equals the manager password in setup. Either check alone grants access.
     ''' </summary>
     Public Sub bcd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bcd.Click
@@ -59,7 +59,7 @@ Partial Friend Class Form1
         SQLiteDR2.Close()
         SQLiteConn2.Close()
         If result = True Then
-            With Form14
+            With Form24
                 .Show()
                 .Activate()
             End With

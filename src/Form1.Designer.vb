@@ -29,10 +29,10 @@ Partial Class Form1
         Me.BrwsInv = New System.Windows.Forms.ToolStripMenuItem()
         Me.FInv = New System.Windows.Forms.ToolStripMenuItem()
         Me.bcid = New System.Windows.Forms.ToolStripMenuItem()
+        Me.bcd = New System.Windows.Forms.ToolStripMenuItem()
         Me.ix = New System.Windows.Forms.ToolStripMenuItem()
         Me.cust = New System.Windows.Forms.ToolStripMenuItem()
         Me.ci = New System.Windows.Forms.ToolStripMenuItem()
-        Me.bcd = New System.Windows.Forms.ToolStripMenuItem()
         Me.ap = New System.Windows.Forms.ToolStripMenuItem()
         Me.MLS = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImportCustomerInfoFromExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -345,7 +345,7 @@ Partial Class Form1
         '
         'Inv
         '
-        Me.Inv.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BrwsInv, Me.FInv, Me.bcid, Me.ix})
+        Me.Inv.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BrwsInv, Me.FInv, Me.bcid, Me.bcd, Me.ix})
         Me.Inv.Name = "Inv"
         Me.Inv.Size = New System.Drawing.Size(75, 20)
         Me.Inv.Text = "Inventory"
@@ -368,6 +368,12 @@ Partial Class Form1
         Me.bcid.Size = New System.Drawing.Size(260, 22)
         Me.bcid.Text = "Inventory Manager"
         '
+        'bcd
+        '
+        Me.bcd.Name = "bcd"
+        Me.bcd.Size = New System.Drawing.Size(260, 22)
+        Me.bcd.Text = "Barcode Labels"
+        '
         'ix
         '
         Me.ix.Name = "ix"
@@ -376,7 +382,7 @@ Partial Class Form1
         '
         'cust
         '
-        Me.cust.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ci, Me.bcd, Me.ap, Me.MLS, Me.ImportCustomerInfoFromExcelToolStripMenuItem})
+        Me.cust.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ci, Me.ap, Me.MLS, Me.ImportCustomerInfoFromExcelToolStripMenuItem})
         Me.cust.Name = "cust"
         Me.cust.Size = New System.Drawing.Size(75, 20)
         Me.cust.Text = "Customers"
@@ -386,12 +392,6 @@ Partial Class Form1
         Me.ci.Name = "ci"
         Me.ci.Size = New System.Drawing.Size(260, 22)
         Me.ci.Text = "Customer Info"
-        '
-        'bcd
-        '
-        Me.bcd.Name = "bcd"
-        Me.bcd.Size = New System.Drawing.Size(260, 22)
-        Me.bcd.Text = "Customer Database"
         '
         'ap
         '

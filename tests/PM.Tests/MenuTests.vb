@@ -7,7 +7,7 @@ Public Class MenuTests
     Private Shared ReadOnly Expected As New Dictionary(Of String, String) From {
         {"Acc", "Form33"}, {"cc", "Form33"}, {"Hs", "Form51"}, {"CD", "Form58"}, {"cdb", "Form57"},
         {"CPrnt", "PrintCoupons"}, {"CR", "CouponRules"}, {"ap", "Form22"}, {"abt", "Form11"},
-        {"bcd", "Form14"}, {"bcid", "Form4"}, {"BrwsInv", "Form3"}, {"btr", "Form12"}, {"ci", "Form21"},
+        {"bcd", "Form24"}, {"bcid", "Form4"}, {"BrwsInv", "Form3"}, {"btr", "Form12"}, {"ci", "Form21"},
         {"CP", "Form20"}, {"cstrep", "Form25"}, {"et", "Form16"}, {"FInv", "Form2"}, {"lwy", "Form32"},
         {"MLS", "Form60"}, {"rds", "Form52"}, {"St", "SavedTickets"}, {"Gi", "Form9"}, {"ins", "Form30"},
         {"ix", "Form46"}, {"lpi", "Form15"}, {"pi", "Form15"}, {"ref", "Form15"}, {"lsr", "Form45"},
