@@ -128,7 +128,10 @@ Partial Friend Class Form23
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connection2.Open()
-
+        ' The new Employee table is cleared before copying, as Customer is, so after this step it
+        ' holds only the old file's employees (the new file's first manager is employee 1 too).
+        Dim sqlitedelete As New SQLite.SQLiteCommand("DELETE FROM Employee", connection2)
+        sqlitedelete.ExecuteNonQuery()
 
         While reader5.Read
 

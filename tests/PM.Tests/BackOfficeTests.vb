@@ -338,6 +338,17 @@ Public Class BackOfficeTests
         Assert.Equal({"", " ", " ", " ", "", "10% off", "until May", "*SPR10*", "", "10% off", "until May", "*SPR10*", ""}, sheet.Skip(1))
     End Sub
 
+    <Fact>
+    Public Sub J22_BarcodeLabelsThroughWord()
+        ' The barcode font is missing here (a notice), the list of items is shown, W1 added twice.
+        Play(Menu("bcd"), Ok(), Click("Form24", "ImgUnChk4"), Click("Form24", "Command1", "Combo1", "W1", "Text10", "2"),
+             Click("Form24", "ImgUnOpt9"), Click("Form24", "Button17", "Text9", "2"))
+        ' Avery 5160 from label 2 on: barcode, description and price without tax (PostTaxInsertion).
+        Dim sheet = Written("Document*.txt").Split(ChrW(10))
+        Assert.Equal("Labels 1359804671 merged from BCMM.txt: 3 records", sheet(0))
+        Assert.Equal({"", " ", " ", " ", "", "*W1*", "Widget", "$ 15.00", "", "*W1*", "Widget", "$ 15.00", ""}, sheet.Skip(1))
+    End Sub
+
     ' ---- J23 ----
 
     <Fact>
@@ -458,12 +469,13 @@ Public Class BackOfficeTests
         Dim db3 = Path.Combine(ProgramFolder, "PM.db3"), sdf = Path.Combine(ProgramFolder, "pm.sdf")
         File.Copy(db3, db3 & ".kept", True)
         File.Delete(sdf)
-        ' An old 2.314 file: the program's schema with one row per table; no MerchantWare table,
-        ' so the chain stops at table 14 (its end restarts the program).
+        ' An old 2.314 file: the program's schema with one row per table (two employees, one of
+        ' them employee 1 as in the new file); no MerchantWare table, so the chain stops at table 14
+        ' (its end restarts the program).
         Using cn As New Global.System.Data.SQLite.SQLiteConnection("Data Source=" & sdf & ";Password=YOUR_DB_PASSWORD")
             cn.Open()
             Using cmd As New Global.System.Data.SQLite.SQLiteCommand(File.ReadAllText(Path.Combine(ProgramFolder, "PM.sql")) &
-                "; UPDATE Setup SET CompanyName = 'Old Shop', DBver = '2.314'; DELETE FROM Employee; DROP TABLE MerchantWARE;" &
+                "; UPDATE Setup SET CompanyName = 'Old Shop', DBver = '2.314'; UPDATE Employee SET EmpFN = 'Olaf'; DROP TABLE MerchantWARE;" &
                 "INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Otto', 'Old', '7777');" &
                 "INSERT INTO Customer (CustomerID, FName, LName) VALUES (9, 'Olga', 'Old'); INSERT INTO Invoice (InvoiceID, Payment) VALUES (41, 'Cash');" &
                 "INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID, Price, Qty) VALUES (41, 1, 'W1', 9, 15, 1);" &
@@ -483,7 +495,7 @@ Public Class BackOfficeTests
                          End Try
                      End Sub),
                  Enumerable.Range(1, 13).Select(Function(i) Ok()).ToList())
-            copied = CStr(Db("SELECT CompanyName || ' ' || DBver || ' ' || (SELECT group_concat(EmpNumber) FROM Employee) || ' ' || (SELECT FName FROM Customer WHERE CustomerID = 9) || ' ' || " &
+            copied = CStr(Db("SELECT CompanyName || ' ' || DBver || ' ' || (SELECT group_concat(EmpNumber || EmpFN) FROM Employee) || ' ' || (SELECT FName FROM Customer WHERE CustomerID = 9) || ' ' || " &
                              "(SELECT group_concat(InvoiceID) FROM Invoice) || ' ' || (SELECT CustomerID FROM [Cross]) || ' ' || (SELECT in1 FROM TimeClock) FROM Setup"))
             Using cn As New Global.System.Data.SQLite.SQLiteConnection("Data Source=" & sdf & ";Password=YOUR_DB_PASSWORD"), cmd As New Global.System.Data.SQLite.SQLiteCommand("SELECT (SELECT COUNT(*) FROM Setup) + (SELECT COUNT(*) FROM Invoice) + (SELECT COUNT(*) FROM Employee) + (SELECT COUNT(*) FROM [Cross])", cn)
                 cn.Open()
@@ -494,8 +506,8 @@ Public Class BackOfficeTests
             File.Delete(db3 & ".kept")
             File.Delete(sdf)
         End Try
-        ' The settings come over with the new file's version; employees are added to the first manager.
-        Assert.Equal("Old Shop " & version & " 1,7 Olga 41 9 09:00:00 AM", copied)
+        ' The settings come over with the new file's version; the employees replace the first manager.
+        Assert.Equal("Old Shop " & version & " 1Olaf,7Otto Olga 41 9 09:00:00 AM", copied)
         Assert.Equal(CLng(0), left)
         Assert.Equal("Table 13 of 29 was copied succesfully, moving on to the next table now.", Messages.Last())
         Assert.Contains("MerchantWare", stopped.Message)
