@@ -5,10 +5,11 @@ Partial Class ChargeItPro
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
-        ' A shown dialog that disposes itself only hides here, lets the next ChargeItPro be a new one,
+        ' A shown dialog that disposes itself only closes here (closing, unlike hiding, enables
+        ' again the forms its dialog disabled), lets the next ChargeItPro be a new one,
         ' and is disposed once its dialog has ended (see XCHARGE.Dispose).
         If Disposing AndAlso Modal AndAlso IsHandleCreated Then
-            Hide()
+            Close()
             My.MyProject.Forms.m_ChargeItPro = Nothing
             AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
             Return

@@ -9,10 +9,11 @@ Partial Class PCCharge
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
-		' A shown dialog that disposes itself only hides here, lets the next PCCharge be a new one,
+		' A shown dialog that disposes itself only closes here (closing, unlike hiding, enables
+		' again the forms its dialog disabled), lets the next PCCharge be a new one,
 		' and is disposed once its dialog has ended (see XCHARGE.Dispose).
 		If Disposing AndAlso Modal AndAlso IsHandleCreated Then
-			Hide()
+			Close()
 			My.MyProject.Forms.m_PCCharge = Nothing
 			AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
 			Return

@@ -12,12 +12,11 @@ Partial Class XCHARGE
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' Under Mono, disposing a form inside its own ShowDialog posts the quit message that ends
         ' that dialog, and the next dialog opened (the customer, the next card) takes it instead,
-        ' leaving this dialog and the sales screen stuck. So a shown dialog only ends (a dialog
-        ' that is merely hidden leaves the screens behind it disabled) and hides here, lets the
-        ' next XCHARGE be a new one, and is disposed once its dialog has ended.
+        ' leaving this dialog and the sales screen stuck. So a shown dialog only closes here
+        ' (closing, unlike hiding, enables again the forms its dialog disabled), lets the next
+        ' XCHARGE be a new one, and is disposed once its dialog has ended.
         If disposing AndAlso Modal AndAlso IsHandleCreated Then
-            DialogResult = DialogResult.Cancel
-            Hide()
+            Close()
             My.MyProject.Forms.m_XCHARGE = Nothing
             AddHandler HandleDestroyed, AddressOf DisposeAfterDialog
             Return

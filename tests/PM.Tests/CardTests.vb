@@ -136,17 +136,18 @@ Public Class CardTests
     ''' line leaves the rest to pay.
     ''' </summary>
     <Theory>
-    <InlineData("12.50", "CC:****9876 Approval:12345", "", "X-Charge|12.50|9876|PURCHASE|success")>
+    <InlineData("12.50", "CC:****9876 Approval:12345", "", "X-Charge|12.50|9876|PURCHASE|SUCCESS")>
     <InlineData("15.00", "CC:****9876 Approval:12345", "TIP", "X-Charge|12.50|9876|PURCHASE|SUCCESS")>
     <InlineData("10.00", Nothing, "PARTIAL APPROVAL", "X-Charge|10.0|9876|PURCHASE|SUCCESS")>
     Public Sub J13_XChargeResultFilePaysAddsATipOrAPartialApproval(approved As String, paid As String, line As String, row As String)
         Dim result = {"RESULT=success", "APPROVALCODE=012345", "ACCOUNT=XXXXXXXXXXXX9876", "ACCOUNTTYPE=VISA", "TYPE=PURCHASE", "XCTRANSACTIONID=77", "RECEIPT_ENTRYMETHOD=SWIPED", "APPROVEDAMOUNT=" & approved}
         Play(Choose(1), Click("XCHARGE", "Button1", "Combo1", "clerk", "TextBox1", "secret", "TextBox2", "MID9", "Text1", "/bin/true"), Ok(), Click("XCHARGE", "Button22"),
-             PayByCard(), Click("XCHARGE", "Button17"), Act(Sub() IO.File.WriteAllLines(IO.Path.Combine(ProgramFolder, "XCResultFile.txt"), result)), Logged(1))
-        If paid IsNot Nothing Then Play(Click("Form5", "Button1"))
+             PayByCard(), Click("XCHARGE", "Button17"), Act(Sub() IO.File.WriteAllLines(IO.Path.Combine(ProgramFolder, "XCResultFile.txt"), result)),
+             If(paid Is Nothing, {Logged(1)}, {Logged(0, "Form5"), Click("Form5", "Button1")}))
         Assert.Equal(paid, LastInvoice("Payment"))
         Assert.Equal(row, LastLog())
-        If line <> "" Then Assert.Equal(1L, Db("SELECT COUNT(*) FROM SalesGrid WHERE ItemID = @p0", line))
+        ' A paid sale has moved its lines from the ticket (SalesGrid) to the invoice ([Cross]).
+        If line <> "" Then Assert.Equal(1L, Db("SELECT (SELECT COUNT(*) FROM SalesGrid WHERE ItemID = @p0) + (SELECT COUNT(*) FROM [Cross] WHERE ItemID = @p0)", line))
     End Sub
 
     Private Shared Function Grid() As DataGridView
