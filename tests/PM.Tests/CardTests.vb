@@ -92,6 +92,19 @@ Public Class CardTests
         Assert.Equal("True", Db("SELECT Refunded FROM Invoice WHERE InvoiceID = @p0", invoice))
     End Sub
 
+    ''' <summary>A ChargeItPro sale credited back (Credit Refund) or voided from Form15.</summary>
+    <Theory>
+    <InlineData("Button19", "ChargeItPro|12.50|1111|CreditReturn|APPROVED")>
+    <InlineData("Button5", "ChargeItPro|12.50|1111|GenericVoid|APPROVED")>
+    Public Sub J13_ChargeItProRefundAndVoidFromForm15(button As String, row As String)
+        Play(Account(5), PayByCard(), Click("ChargeItPro", "Button17"), Click("Form5", "Button1"))
+        Dim invoice = CStr(LastInvoice("InvoiceID"))
+        Play(Act(Sub() F.ref.PerformClick()), Click("Form15", "Button8", "Text1", invoice), Click("Form15", "Button18"), Click("Form44", "Button3"), Click("Form44", "Button3"),
+             Click("ChargeItPro", button), Logged(2), New Func(Of Boolean)(Function() OpenForm("Form15") Is Nothing))
+        Assert.Equal(row, LastLog())
+        Assert.Equal(invoice, Db("SELECT Invoice FROM CCTransactionLog ORDER BY rowid DESC LIMIT 1"))
+    End Sub
+
     ''' <summary>Gift cards from the gift menu (add value, balance), then a sale paid by the gift card.</summary>
     <Theory>
     <InlineData(1, "XCHARGE", "Button6", "", "Button8", "X-Charge|20.00|0001|GIFT ADD VALUE|SUCCESS", "^CC:\*{4}0001 Approval:\d+$")>

@@ -118,6 +118,32 @@ Public Class MercuryAndMerchantWareTests
         Assert.Equal("MerchantWare|12.50|1111|AUTHORIZATION|APPROVED", LastLog())
     End Sub
 
+    ''' <summary>
+    ''' J14: the log's post-authorisation list (menu) holds the sale waiting for its final total; the
+    ''' chosen row's Mercury2 tip adjust or MerchantWARE post-authorisation for a new total adds the
+    ''' difference to the invoice as a tip line.
+    ''' </summary>
+    <Theory>
+    <InlineData("MercuryPay2", "Button2", "MercuryPay2|15|TIP ADJUST|SUCCESS")>
+    <InlineData("MerchantWARE", "Button9", "MerchantWare|15|POST-AUTHORIZATION|APPROVED")>
+    Public Sub J14_TipAdjustOrPostAuthorizationFromTheLog(form As String, button As String, expected As String)
+        Sale(form)
+        Dim invoice = CStr(LastInvoice("InvoiceID"))
+        Dim listed = ""
+        Play(Menu("PostAuthorizationToolStripMenuItem"), Act(Sub()
+                                                               Dim grid = CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView)
+                                                               listed = CStr(grid.Rows.Count)
+                                                               grid.CurrentCell = grid.Rows(0).Cells(1)
+                                                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)})
+                                                           End Sub),
+             Click("CCProcessingLog", "Button9"), Click(form, button), Click("Form43", "Button1", "Text1", "15.00"), MyBase.Logged(2),
+             Menu("PostAuthorizationToolStripMenuItem"), Act(Sub() listed &= " " & CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView).Rows.Count), Click("CCProcessingLog", "Button21"))
+        ' The completed sale leaves the log's list of sales waiting for their final total.
+        Assert.Equal("1 0", listed)
+        Assert.Equal(expected, Logged())
+        Assert.Equal(2.5, Db("SELECT Price FROM [Cross] WHERE InvoiceID = @p0 AND ItemID = 'TIP'", invoice))
+    End Sub
+
     ' ---- refund and void from Form15 ----
 
     <Theory>
