@@ -103,6 +103,7 @@ Public Class CardTests
              Click("ChargeItPro", button), Logged(2), New Func(Of Boolean)(Function() OpenForm("Form15") Is Nothing))
         Assert.Equal(row, LastLog())
         Assert.Equal(invoice, Db("SELECT Invoice FROM CCTransactionLog ORDER BY rowid DESC LIMIT 1"))
+        Assert.Equal("True", Db("SELECT Refunded FROM Invoice WHERE InvoiceID = @p0", invoice))
     End Sub
 
     ''' <summary>Gift cards from the gift menu (add value, balance), then a sale paid by the gift card.</summary>
