@@ -125,7 +125,9 @@ Public Class CardTests
              Click("CCProcessingLog", "Button9"), Click("XCHARGE", "Button9"), Click("Form43", "Button1", "Text1", "15.00"), Logged(2))
         Assert.Equal("1 PRE-AUTHORIZATION", shown)
         Assert.Matches("X-Charge +MID9 +clerk +12.50", Printed(before))
-        Assert.Contains(vbTab & "PRE-AUTHORIZATION" & vbTab, IO.File.ReadAllText(IO.Path.Combine(ProgramFolder, "Book1.txt")))
+        ' The Excel stand-in numbers its workbooks (Book1.txt, Book2.txt, ...): the export is the newest.
+        Dim book = New IO.DirectoryInfo(ProgramFolder).GetFiles("Book*.txt").OrderBy(Function(x) x.LastWriteTime).Last()
+        Assert.Contains(vbTab & "PRE-AUTHORIZATION" & vbTab, IO.File.ReadAllText(book.FullName))
         Assert.Equal("X-Charge|15.0|1111|POST-AUTHORIZATION|SUCCESS", LastLog())
         Assert.Equal(2.5, Db("SELECT Price FROM [Cross] WHERE InvoiceID = @p0 AND ItemID = 'TIP'", invoice))
     End Sub
