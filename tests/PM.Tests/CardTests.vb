@@ -95,11 +95,18 @@ Public Class CardTests
     ''' <summary>Gift cards from the gift menu (add value, balance), then a sale paid by the gift card.</summary>
     <Theory>
     <InlineData(1, "XCHARGE", "Button6", "", "Button8", "X-Charge|20.00|0001|GIFT ADD VALUE|SUCCESS", "^CC:\*{4}0001 Approval:\d+$")>
-    <InlineData(5, "ChargeItPro", "Button10", "Button9", "Button8", "ChargeItPro|20.00|1111|GiftAddValue|APPROVED", "^CC:\*{4}1111 Approval:\d+ UniqueTransID:\d+$")>
+    <InlineData(5, "ChargeItPro", "Button10", "Button9", "Button8", "ChargeItPro|20.00|0201|GiftAddValue|APPROVED", "^CC:\*{4}0201 Approval:\d+ UniqueTransID:\d+$")>
     Public Sub J13_GiftCardAddValueBalanceAndSale(box As Integer, form As String, addValue As String, balance As String, sale As String, row As String, paid As String)
         Dim added = ""
-        Play(Account(box), Menu("GiftCardsToolStripMenuItem"), Click(form, addValue, "TextAmount", "20.00"), Logged(1), Act(Sub() added = LastLog()),
-             If(balance = "", New Func(Of Boolean)(Function() True), Click(form, balance)), Logged(1), Click(form, "Button22"), PayByCard(), Click(form, sale), Logged(1, "Form5"), Click("Form5", "Button1"))
+        ' A gift card of its own, whose balance no other test has changed (in-process stand-ins keep
+        ' a balance per card for the whole run).
+        Environment.SetEnvironmentVariable("PM_TEST_CARD", "6050110000000201")
+        Try
+            Play(Account(box), Menu("GiftCardsToolStripMenuItem"), Click(form, addValue, "TextAmount", "20.00"), Logged(1), Act(Sub() added = LastLog()),
+                 If(balance = "", New Func(Of Boolean)(Function() True), Click(form, balance)), Logged(1), Click(form, "Button22"), PayByCard(), Click(form, sale), Logged(1, "Form5"), Click("Form5", "Button1"))
+        Finally
+            Environment.SetEnvironmentVariable("PM_TEST_CARD", Nothing)
+        End Try
         Assert.Equal(row, added)
         Assert.Matches(paid, CStr(LastInvoice("Payment")))
         If balance <> "" Then Assert.StartsWith("Current Balance: $20.00", Messages(2))
