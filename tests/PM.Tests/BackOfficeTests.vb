@@ -6,15 +6,15 @@ Imports PM
 ''' through the menu items and the screens' own handlers, then the rules those jobs rest on.
 ''' </summary>
 Public Class BackOfficeTests
+    Inherits ProgramSteps
     Implements IClassFixture(Of SalesProgram)
 
-    Private ReadOnly P As SalesProgram
-    Private ReadOnly Messages As New List(Of String)
     Private ReadOnly Started As DateTime = DateTime.Now.AddSeconds(-1)
 
     ''' <summary>Each test starts on the sales screen alone, with two items and no sales.</summary>
     Public Sub New(program As SalesProgram)
-        P = program
+        MyBase.New(program)
+        Limit = 40
         Play(CloseAll)
         For Each name In {"Inventory", "Markup", "Invoice", "[Cross]", "TimeClock", "Customer WHERE CustomerID <> 0", "Employee WHERE EmpNumber <> '1'"}
             Db("DELETE FROM " & name)
@@ -25,118 +25,10 @@ Public Class BackOfficeTests
         Db("INSERT OR IGNORE INTO Customer (CustomerID) VALUES (0)")
     End Sub
 
-    Private Shared ReadOnly Property F As Form1
-        Get
-            Return Global.PM.My.MyProject.Forms.Form1
-        End Get
-    End Property
-
-    Private Shared Function Db(sql As String, ParamArray values() As Object) As Object
-        Return SalesProgram.Db(sql, values)
-    End Function
-
-    Private Sub Play(ParamArray steps() As Object)
-        Dim all As New List(Of Func(Of Boolean))
-        For Each s In steps
-            If TypeOf s Is Func(Of Boolean) Then all.Add(s) Else all.AddRange(CType(s, IEnumerable(Of Func(Of Boolean))))
-        Next
-        all = all.Select(AddressOf Guarded).ToList()
-        Dim failure = P.Play(all)
-        Assert.True(failure Is Nothing, failure & " | messages: " & String.Join(" / ", Messages))
-    End Sub
-
-    Private Shared Busy As Integer
-
-    ''' <summary>
-    ''' A step waits while an earlier one is still running, unless that one waits in a dialog: the
-    ''' program's Pause lets later steps run inside a handler otherwise.
-    ''' </summary>
-    Private Shared Function Guarded(s As Func(Of Boolean)) As Func(Of Boolean)
-        Return Function()
-                   If Busy > 0 AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Visible AndAlso x.Modal) Then Return False
-                   Busy += 1
-                   Try
-                       Return s()
-                   Finally
-                       Busy -= 1
-                   End Try
-               End Function
-    End Function
-
-    Private Shared Function Act(a As Action) As Func(Of Boolean)
-        Return Function()
-                   a()
-                   Return True
-               End Function
-    End Function
-
     Private Shared ReadOnly CloseAll As Func(Of Boolean) = AddressOf CloseOthers
-
-    ''' <summary>Closes every screen but the sales screen, answering what closing them asks.</summary>
-    Private Shared Function CloseOthers() As Boolean
-        If AnswerMessageBox() Then Return False
-        Dim others = (From x In Application.OpenForms.Cast(Of Form)() Where x.Visible AndAlso x.Name <> "Form1").ToList()
-        If others.Count = 0 Then Return True
-        others.Last().BeginInvoke(New Action(Sub() others.Last().Close()))
-        Return False
-    End Function
-
-    ''' <summary>Clicks the item of the sales screen's menu.</summary>
-    Private Shared Function Menu(name As String) As Func(Of Boolean)
-        Return Act(Sub() FindItem(F.MainMenu1.Items, name).PerformClick())
-    End Function
-
-    Private Shared Function FindItem(items As ToolStripItemCollection, name As String) As ToolStripMenuItem
-        For Each item In items.OfType(Of ToolStripMenuItem)()
-            If item.Name = name Then Return item
-            Dim inner = FindItem(item.DropDownItems, name)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
-    Private Shared Function Ctl(form As String, name As String) As Control
-        Return OpenForm(form).Controls.Find(name, True)(0)
-    End Function
-
-    ''' <summary>Once the form is open: types the texts (name, text, ...), then clicks the control.</summary>
-    Private Shared Function Click(form As String, name As String, ParamArray texts() As String) As Func(Of Boolean)
-        Return Function()
-                   If OpenForm(form) Is Nothing Then Return False
-                   For i = 0 To texts.Length - 2 Step 2
-                       Ctl(form, texts(i)).Text = texts(i + 1)
-                   Next
-                   Dim c = Ctl(form, name)
-                   If TypeOf c Is Button Then CType(c, Button).PerformClick() Else Raise(c, "OnClick")
-                   Return True
-               End Function
-    End Function
-
-    Private Shared Sub Raise(target As Object, method As String)
-        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
-    End Sub
 
     Private Shared Function Yes() As Func(Of Boolean)
         Return Click("Form44", "Button3")
-    End Function
-
-    ''' <summary>Notes the text of the open message box and answers it.</summary>
-    Private Function Ok(Optional result As DialogResult = DialogResult.OK) As Func(Of Boolean)
-        Return Function()
-                   Dim m = MessageBoxText()
-                   If m Is Nothing Then Return False
-                   Messages.Add(m)
-                   Return AnswerMessageBox(result)
-               End Function
-    End Function
-
-    ''' <summary>Rings the code up with the quantity on the sales screen.</summary>
-    Private Shared Function Ring(qty As String, code As String) As Func(Of Boolean)
-        Return Act(Sub()
-                       F.Text7.Text = qty
-                       F.Text1.Text = code
-                       F.Text1_KeyPress(F.Text1, New KeyPressEventArgs(ChrW(13)))
-                   End Sub)
     End Function
 
     ''' <summary>Pays (F1) in cash with the amount, no customer; the change message is answered.</summary>

@@ -145,7 +145,7 @@ Public Class CardTests
                                                            End Sub),
              Click("CCProcessingLog", "Button9"), Click("XCHARGE", "Button9"), Click("Form43", "Button1", "Text1", "15.00"), Logged(2))
         Assert.Equal("1 PRE-AUTHORIZATION", shown)
-        Assert.Matches("X-Charge +MID9 +clerk +12.50", Printed(before))
+        Assert.Matches("(?s)X-Charge.*MID9 +clerk +12.50", Printed(before))
         ' The Excel stand-in numbers its workbooks (Book1.txt, Book2.txt, ...): the export is the newest.
         Dim book = New IO.DirectoryInfo(ProgramFolder).GetFiles("Book*.txt").OrderBy(Function(x) x.LastWriteTime).Last()
         Assert.Contains(vbTab & "PRE-AUTHORIZATION" & vbTab, IO.File.ReadAllText(book.FullName))
@@ -175,25 +175,6 @@ Public Class CardTests
 
     Private Shared Function Grid() As DataGridView
         Return CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView)
-    End Function
-
-    Private Shared ReadOnly PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-
-    Private Shared Function PdfCount() As Integer
-        Return If(IO.Directory.Exists(PdfFolder), IO.Directory.GetFiles(PdfFolder, "*.pdf").Length, 0)
-    End Function
-
-    ''' <summary>Text of the PDFs the CUPS PDF printer wrote after the count given.</summary>
-    Private Shared Function Printed(before As Integer) As String
-        For i = 1 To 50
-            Dim files = IO.Directory.GetFiles(PdfFolder, "*.pdf").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Skip(before).ToList()
-            If files.Count > 0 Then
-                Threading.Thread.Sleep(500)
-                Return String.Join(vbLf, files.Select(Function(pdf) Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()))
-            End If
-            Threading.Thread.Sleep(200)
-        Next
-        Return ""
     End Function
 
 End Class

@@ -6,6 +6,8 @@ Public MustInherit Class ProgramSteps
 
     Protected ReadOnly P As SalesProgram
     Protected ReadOnly Messages As New List(Of String)
+    ''' <summary>Seconds a Play may take.</summary>
+    Protected Limit As Integer = 60
 
     Protected Sub New(program As SalesProgram)
         P = program
@@ -27,7 +29,7 @@ Public MustInherit Class ProgramSteps
         For Each s In steps
             If TypeOf s Is Func(Of Boolean) Then all.Add(s) Else all.AddRange(CType(s, IEnumerable(Of Func(Of Boolean))))
         Next
-        Dim failure = P.Play(all.Select(AddressOf Guarded).ToList(), 60)
+        Dim failure = P.Play(all.Select(AddressOf Guarded).ToList(), Limit)
         Assert.True(failure Is Nothing, failure & " | messages: " & String.Join(" / ", Messages))
     End Sub
 
@@ -166,6 +168,30 @@ Public MustInherit Class ProgramSteps
 
     Protected Shared Function LastLog() As String
         Return CStr(Db("SELECT Integration || '|' || Amount || '|' || Last4Digits || '|' || TransactionType || '|' || ErrorMessage FROM CCTransactionLog ORDER BY rowid DESC LIMIT 1"))
+    End Function
+
+    Private Shared ReadOnly PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    ''' <summary>PDFs the CUPS PDF printer has written, once the jobs sent to it are done.</summary>
+    Friend Shared Function PdfCount() As Integer
+        For i = 1 To 100
+            Dim lpstat = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("lpstat", "-o PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            If lpstat.StandardOutput.ReadToEnd().Trim() = "" Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Return If(IO.Directory.Exists(PdfFolder), IO.Directory.GetFiles(PdfFolder, "*.pdf").Length, 0)
+    End Function
+
+    ''' <summary>Text of the PDFs the CUPS PDF printer wrote after the count given.</summary>
+    Friend Shared Function Printed(before As Integer) As String
+        For i = 1 To 50
+            If PdfCount() > before Then
+                Dim files = IO.Directory.GetFiles(PdfFolder, "*.pdf").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Skip(before)
+                Return String.Join(vbLf, files.Select(Function(pdf) Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()))
+            End If
+            Threading.Thread.Sleep(200)
+        Next
+        Return ""
     End Function
 
 End Class

@@ -316,40 +316,17 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>Text of the PDFs the CUPS PDF printer (E2E.md) wrote since the count given.</summary>
-    Private Shared Function Printed(before As Integer) As String
-        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim text = ""
-        For i = 1 To 50
-            Dim files = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).ToList(), New List(Of String))
-            If files.Count > before Then
-                Threading.Thread.Sleep(500)
-                For Each pdf In files.Skip(before)
-                    Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    text &= p.StandardOutput.ReadToEnd()
-                Next
-                Return text
-            End If
-            Threading.Thread.Sleep(200)
-        Next
-        Return text
-    End Function
-
-    Private Shared Function PdfCount() As Integer
-        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").Length, 0)
-    End Function
-
     <Fact>
     Public Sub J8_ReceiptPrintsOnThePrinter()
         Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
         Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
-        Dim before = PdfCount()
+        Dim before = ProgramSteps.PdfCount()
         Play(Act(Sub()
                      printeroff = False
                      ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
                  End Sub),
              Ring("2", "W1"), Ring("3", "B1"), PayCash("50"), Act(Sub() printeroff = True))
-        Dim text = Printed(before)
+        Dim text = ProgramSteps.Printed(before)
         Assert.Contains("Widget", text)
         Assert.Contains("46.50", text)
     End Sub
@@ -358,13 +335,13 @@ Public Class SalesTests
     Public Sub J6_GiftReceiptPrintsWithoutPrices()
         Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
         Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
-        Dim before = PdfCount()
+        Dim before = ProgramSteps.PdfCount()
         Play(Act(Sub()
                      printeroff = False
                      ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
                  End Sub),
              Ring("2", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F9))), PayCash("40"), Act(Sub() printeroff = True))
-        Dim text = Printed(before)
+        Dim text = ProgramSteps.Printed(before)
         Assert.Contains("Widget", text)
         Assert.Contains("Change Due: $ *****", text)
         Assert.DoesNotContain("30.00", text)
@@ -440,14 +417,14 @@ Public Class SalesTests
     <Fact>
     Public Sub J10_ReprintTheLastReceiptAndAFoundInvoice()
         Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"), PayCash("40"))
-        Dim before = PdfCount()
+        Dim before = ProgramSteps.PdfCount()
         Play(Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F3))))
-        Dim last = Printed(before)
-        before = PdfCount()
+        Dim last = ProgramSteps.Printed(before)
+        before = ProgramSteps.PdfCount()
         Dim found As String = Nothing
         Play(Act(Sub() F.pi.PerformClick()), Answer("Form15", CStr(LastInvoice() - 1), "Button8"),
              Act(Sub() found = Ctl("Form15", "Text12").Text & " " & Ctl("Form15", "Text6").Text), Click("Form15", "Button19"))
-        Dim again = Printed(before)
+        Dim again = ProgramSteps.Printed(before)
         Assert.Contains("Invoice #: " & LastInvoice(), last)
         Assert.Contains("Widget", last)
         Assert.DoesNotContain("Bread", last)
