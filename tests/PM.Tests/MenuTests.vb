@@ -35,7 +35,7 @@ Public Class MenuTests
             steps.Add(Function()
                           Dim main = Global.PM.My.MyProject.Forms.Form1
                           If OpenForm("Form39") IsNot Nothing OrElse Not main.Visible Then Return False
-                          Dim item = FindItem(main.MainMenu1.Items, name)
+                          Dim item = ProgramSteps.FindItem(main.MainMenu1.Items, name)
                           main.BeginInvoke(New Action(Sub() item.PerformClick()))
                           Return True
                       End Function)
@@ -60,15 +60,6 @@ Public Class MenuTests
                     Where got <> pair.Value Select pair.Key & " -> " & got
         Assert.True(errors.Count = 0 AndAlso Not wrong.Any(), String.Join(vbLf, wrong) & vbLf & String.Join(vbLf & vbLf, errors))
     End Sub
-
-    Private Shared Function FindItem(items As ToolStripItemCollection, name As String) As ToolStripMenuItem
-        For Each item In items.OfType(Of ToolStripMenuItem)()
-            If item.Name = name Then Return item
-            Dim inner = FindItem(item.DropDownItems, name)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
 
     ''' <summary>Closes what a menu item opened, answering the boxes that closing it may show.</summary>
     Private Shared Function CloseAllButTheSalesScreen() As Boolean

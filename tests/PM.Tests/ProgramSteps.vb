@@ -72,7 +72,7 @@ Public MustInherit Class ProgramSteps
         Return Act(Sub() FindItem(F.MainMenu1.Items, name).PerformClick())
     End Function
 
-    Private Shared Function FindItem(items As ToolStripItemCollection, name As String) As ToolStripMenuItem
+    Friend Shared Function FindItem(items As ToolStripItemCollection, name As String) As ToolStripMenuItem
         For Each item In items.OfType(Of ToolStripMenuItem)()
             If item.Name = name Then Return item
             Dim inner = FindItem(item.DropDownItems, name)

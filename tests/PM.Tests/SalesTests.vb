@@ -6,14 +6,12 @@ Imports PM
 ''' handlers and the dialogs they open, then the rules those jobs rest on.
 ''' </summary>
 Public Class SalesTests
+    Inherits ProgramSteps
     Implements IClassFixture(Of SalesProgram)
-
-    Private ReadOnly P As SalesProgram
-    Private ReadOnly Messages As New List(Of String)
 
     ''' <summary>Each test starts from an empty ticket, prices before tax, and two items.</summary>
     Public Sub New(program As SalesProgram)
-        P = program
+        MyBase.New(program)
         Play(Act(Sub()
                      PostTaxInsertion = True
                      TaxCodependent = False
@@ -26,23 +24,13 @@ Public Class SalesTests
         Item("B1", "Bread", "FOOD", 4, 0, 30, 0, 0)
     End Sub
 
-    Private Shared ReadOnly Property F As Form1
-        Get
-            Return Global.PM.My.MyProject.Forms.Form1
-        End Get
-    End Property
-
-    Private Shared Function Db(sql As String, ParamArray values() As Object) As Object
-        Return SalesProgram.Db(sql, values)
-    End Function
-
     Private Shared Sub Item(code As String, description As String, cls As String, supply As Double, markup As Double, stock As Double, tax As Double, tax2 As Double)
         Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, SupplyPrice, markup, Stock, EstimatedShipping, dtq) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 2, 0)", code, description, cls, supply, markup, stock)
         Db("INSERT INTO Markup (Class, tax, tax2, Warranty) VALUES (@p0, @p1, @p2, 10)", cls, tax, tax2)
     End Sub
 
     ''' <summary>Plays the steps (single steps or arrays of them) on the running program.</summary>
-    Private Sub Play(ParamArray steps() As Object)
+    Private Shadows Sub Play(ParamArray steps() As Object)
         ' A dialog that an earlier play closed may still be ending its modal loop: wait for it.
         Dim all As New List(Of Func(Of Boolean)) From {Function() Not ModalOpen()}
         For Each s In steps
@@ -66,24 +54,8 @@ Public Class SalesTests
         Return {Function() Not ModalOpen(), Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", amount), Click("Form5", "Button1"), Ok()}
     End Function
 
-    Private Shared Function LastInvoice() As Long
+    Private Overloads Shared Function LastInvoice() As Long
         Return CLng(Db("SELECT MAX(InvoiceID) FROM Invoice"))
-    End Function
-
-    Private Shared Function Act(a As Action) As Func(Of Boolean)
-        Return Function()
-                   a()
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>Types the quantity and the code and presses Enter in the code box.</summary>
-    Private Shared Function Ring(qty As String, code As String) As Func(Of Boolean)
-        Return Act(Sub()
-                       F.Text7.Text = qty
-                       F.Text1.Text = code
-                       F.Text1_KeyPress(F.Text1, New KeyPressEventArgs(ChrW(13)))
-                   End Sub)
     End Function
 
     ''' <summary>Types the text into Text1 of the open dialog (unless Nothing) and presses the button.</summary>
@@ -97,35 +69,6 @@ Public Class SalesTests
 
     Private Shared Function Yes() As Func(Of Boolean)
         Return Answer("Form44", Nothing, "Button3")
-    End Function
-
-    ''' <summary>Notes the text of the open message box and answers it.</summary>
-    Private Function Ok(Optional result As DialogResult = DialogResult.OK) As Func(Of Boolean)
-        Return Function()
-                   Dim m = MessageBoxText()
-                   If m Is Nothing Then Return False
-                   Messages.Add(m)
-                   Return AnswerMessageBox(result)
-               End Function
-    End Function
-
-    ''' <summary>Runs a handler the program joins to a control or form (OnClick, OnKeyDown).</summary>
-    Private Shared Sub Raise(target As Object, method As String, e As EventArgs)
-        Dim m = GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        m.Invoke(target, New Object() {e})
-    End Sub
-
-    Private Shared Function Ctl(form As String, name As String) As Control
-        Return OpenForm(form).Controls.Find(name, True)(0)
-    End Function
-
-    Private Shared Function Click(form As String, name As String) As Func(Of Boolean)
-        Return Function()
-                   If OpenForm(form) Is Nothing Then Return False
-                   Dim c = Ctl(form, name)
-                   If TypeOf c Is Button Then CType(c, Button).PerformClick() Else Raise(c, "OnClick", EventArgs.Empty)
-                   Return True
-               End Function
     End Function
 
     ''' <summary>Non-taxable, taxable, tax, tax 2, total, as the sales screen shows them.</summary>
@@ -320,13 +263,13 @@ Public Class SalesTests
     Public Sub J8_ReceiptPrintsOnThePrinter()
         Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
         Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
-        Dim before = ProgramSteps.PdfCount()
+        Dim before = PdfCount()
         Play(Act(Sub()
                      printeroff = False
                      ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
                  End Sub),
              Ring("2", "W1"), Ring("3", "B1"), PayCash("50"), Act(Sub() printeroff = True))
-        Dim text = ProgramSteps.Printed(before)
+        Dim text = Printed(before)
         Assert.Contains("Widget", text)
         Assert.Contains("46.50", text)
     End Sub
@@ -335,13 +278,13 @@ Public Class SalesTests
     Public Sub J6_GiftReceiptPrintsWithoutPrices()
         Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
         Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
-        Dim before = ProgramSteps.PdfCount()
+        Dim before = PdfCount()
         Play(Act(Sub()
                      printeroff = False
                      ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
                  End Sub),
              Ring("2", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F9))), PayCash("40"), Act(Sub() printeroff = True))
-        Dim text = ProgramSteps.Printed(before)
+        Dim text = Printed(before)
         Assert.Contains("Widget", text)
         Assert.Contains("Change Due: $ *****", text)
         Assert.DoesNotContain("30.00", text)
@@ -417,14 +360,14 @@ Public Class SalesTests
     <Fact>
     Public Sub J10_ReprintTheLastReceiptAndAFoundInvoice()
         Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"), PayCash("40"))
-        Dim before = ProgramSteps.PdfCount()
+        Dim before = PdfCount()
         Play(Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F3))))
-        Dim last = ProgramSteps.Printed(before)
-        before = ProgramSteps.PdfCount()
+        Dim last = Printed(before)
+        before = PdfCount()
         Dim found As String = Nothing
         Play(Act(Sub() F.pi.PerformClick()), Answer("Form15", CStr(LastInvoice() - 1), "Button8"),
              Act(Sub() found = Ctl("Form15", "Text12").Text & " " & Ctl("Form15", "Text6").Text), Click("Form15", "Button19"))
-        Dim again = ProgramSteps.Printed(before)
+        Dim again = Printed(before)
         Assert.Contains("Invoice #: " & LastInvoice(), last)
         Assert.Contains("Widget", last)
         Assert.DoesNotContain("Bread", last)
