@@ -29,14 +29,14 @@ Module CayGen
     Private Rnd As New Random(Guid.NewGuid().GetHashCode())
 
     Function Main() As Integer
-        If Not File.Exists(Path.Combine(ProgramFolder(), "CayGenInput.txt")) Then Return 1
-        For Each M As Match In Regex.Matches(File.ReadAllText(Path.Combine(ProgramFolder(), "CayGenInput.txt")), "<(\w+)>(.*?)</\1>")
+        If Not File.Exists(ProgramFile("CayGenInput.txt")) Then Return 1
+        For Each M As Match In Regex.Matches(File.ReadAllText(ProgramFile("CayGenInput.txt")), "<(\w+)>(.*?)</\1>")
             Request(M.Groups(1).Value) = Trim(M.Groups(2).Value)
         Next
         LoadJournal()
         Dim Answer As New List(Of String)
         Run(UCase(Tag("Command")), Answer)
-        Dim Output As String = Path.Combine(ProgramFolder(), "CayGenOutput.txt")
+        Dim Output As String = ProgramFile("CayGenOutput.txt")
         ' Written under another name and then renamed, so the form never reads a half-written file.
         File.WriteAllText(Output & ".tmp", "<CayGenOutput>" & vbCrLf & String.Join(vbCrLf, Answer) & vbCrLf & "</CayGenOutput>" & vbCrLf, New UTF8Encoding(False))
         If File.Exists(Output) Then File.Delete(Output)
@@ -74,7 +74,7 @@ Module CayGen
                     Exit Sub
                 End If
                 If Command = "PREAUTH" Then
-                    Dim Card As String = CardNumber()
+                    Dim Card As String = CardNumber(False)
                     If Not LuhnValid(Card) Then
                         Add(A, "ApprovalStatus", "DECLINED;Invalid card number")
                         AddCard(A, Card)
@@ -152,7 +152,7 @@ Module CayGen
                 End If
                 Add(A, "ApprovalStatus", "APPROVED")
                 Add(A, "CardBalance", Money(GiftBalance(Card)))
-                Add(A, "GiftcardNumber", Mask(Card))
+                Add(A, "GiftcardNumber", Mask(Card, "*"c))
                 Add(A, "ErrorMessage", "")
 
             Case Else
@@ -171,7 +171,7 @@ Module CayGen
 
     Private Sub AddCard(ByVal A As List(Of String), ByVal Card As String)
         Add(A, "PaymentType", CardBrand(Card))
-        Add(A, "AccountNumber", Mask(Card))
+        Add(A, "AccountNumber", Mask(Card, "*"c))
     End Sub
 
     ''' <summary>
@@ -182,54 +182,10 @@ Module CayGen
         Return Decimal.TryParse(Text, NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
     End Function
 
-    Private Function Money(ByVal Amount As Decimal) As String
-        Return Amount.ToString("0.00##", CultureInfo.CurrentCulture)
-    End Function
-
-    Private Function CardNumber() As String
-        Dim Card As String = Environment.GetEnvironmentVariable("STANDIN_CARD")
-        If Trim(Card) = "" Then Card = "4111111111111111"
-        Return Replace(Trim(Card), " ", "")
-    End Function
-
-    Private Function Mask(ByVal Card As String) As String
-        If Card.Length <= 4 Then Return Card
-        Return New String("*"c, Card.Length - 4) & Card.Substring(Card.Length - 4)
-    End Function
-
-    Private Function LuhnValid(ByVal Card As String) As Boolean
-        If Card.Length < 12 Or Not Regex.IsMatch(Card, "^[0-9]+$") Then Return False
-        Dim Sum As Integer = 0
-        For i As Integer = 0 To Card.Length - 1
-            Dim Digit As Integer = AscW(Card(Card.Length - 1 - i)) - 48
-            If i Mod 2 = 1 Then
-                Digit = Digit * 2
-                If Digit > 9 Then Digit = Digit - 9
-            End If
-            Sum = Sum + Digit
-        Next
-        Return Sum Mod 10 = 0
-    End Function
-
-    Private Function CardBrand(ByVal Card As String) As String
-        Dim Two As Integer = CInt(Val(Left(Card, 2)))
-        Dim Four As Integer = CInt(Val(Left(Card, 4)))
-        If Card.StartsWith("4") Then Return "VISA"
-        If Two = 34 Or Two = 37 Then Return "AMEX"
-        If Four = 6011 Or Two = 65 Then Return "DISCOVER"
-        If (Two >= 51 And Two <= 55) Or (Four >= 2221 And Four <= 2720) Then Return "MASTERCARD"
-        Return "OTHER"
-    End Function
-
     ' ---- journal of approved transactions ----
 
-    Private Function ProgramFolder() As String
-        ' Started as "<folder>\CayGen.exe" on Mono, the location keeps the backslash.
-        Return Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, Path.DirectorySeparatorChar))
-    End Function
-
     Private Function JournalFile() As String
-        Return Path.Combine(ProgramFolder(), "CayGenJournal.txt")
+        Return ProgramFile("CayGenJournal.txt")
     End Function
 
     Private Sub LoadJournal()

@@ -87,58 +87,11 @@ Module ProcessorHost
         Return Decimal.TryParse(Trim(Text), NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
     End Function
 
-    Friend Function Money(ByVal Amount As Decimal) As String
-        Return Amount.ToString("0.00##", CultureInfo.CurrentCulture)
-    End Function
-
-    ''' <summary>
-    ''' The card the terminal reads: STANDIN_CARD, or STANDIN_GIFTCARD for gift cards; test cards
-    ''' otherwise.
-    ''' </summary>
-    Friend Function CardNumber(ByVal Gift As Boolean) As String
-        Dim Card As String = Environment.GetEnvironmentVariable(If(Gift, "STANDIN_GIFTCARD", "STANDIN_CARD"))
-        If Trim(Card) = "" Then Card = If(Gift, "6050110000000001", "4111111111111111")
-        Return Replace(Trim(Card), " ", "")
-    End Function
-
-    Friend Function Last4(ByVal Card As String) As String
-        If Card.Length <= 4 Then Return Card
-        Return Card.Substring(Card.Length - 4)
-    End Function
-
-    Friend Function LuhnValid(ByVal Card As String) As Boolean
-        If Card.Length < 12 Or Not Regex.IsMatch(Card, "^[0-9]+$") Then Return False
-        Dim Sum As Integer = 0
-        For i As Integer = 0 To Card.Length - 1
-            Dim Digit As Integer = AscW(Card(Card.Length - 1 - i)) - 48
-            If i Mod 2 = 1 Then
-                Digit = Digit * 2
-                If Digit > 9 Then Digit = Digit - 9
-            End If
-            Sum = Sum + Digit
-        Next
-        Return Sum Mod 10 = 0
-    End Function
-
-    Friend Function CardBrand(ByVal Card As String) As String
-        Dim Two As Integer = CInt(Val(Left(Card, 2)))
-        Dim Four As Integer = CInt(Val(Left(Card, 4)))
-        If Card.StartsWith("4") Then Return "VISA"
-        If Two = 34 Or Two = 37 Then Return "AMEX"
-        If Four = 6011 Or Two = 65 Then Return "DISCOVER"
-        If (Two >= 51 And Two <= 55) Or (Four >= 2221 And Four <= 2720) Then Return "MASTERCARD"
-        Return "OTHER"
-    End Function
-
     ''' <summary>
     ''' A new approval code: six digits, no leading zero.
     ''' </summary>
     Friend Function NewAuthCode() As String
         Return CStr(Rnd.Next(100000, 1000000))
-    End Function
-
-    Friend Function ProgramFile(ByVal Name As String) As String
-        Return Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), Name)
     End Function
 
 End Module

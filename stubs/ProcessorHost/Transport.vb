@@ -79,7 +79,7 @@ Module Transport
         Dim Card As String = Replace(Trim(Form("CardNumber")), " ", "")
         Transactions.Remove(Key)
         Dim Query As String
-        Dim Masked As String = New String("X"c, Math.Max(Card.Length - 4, 0)) & Last4(Card)
+        Dim Masked As String = Mask(Card, "X"c)
         If LuhnValid(Card) Then
             LastToken = LastToken + 1
             Query = "Status=APPROVED&Token=" & LastToken & "&AuthCode=" & NewAuthCode() & "&AmountApproved=" & T.Amount.ToString("0.00", CultureInfo.InvariantCulture) & "&CardNumber=" & Masked

@@ -36,7 +36,7 @@ Module XCharge
             If Switch("USERID") = "" Or Switch("PASSWORD") = "" Then
                 MessageBox.Show("Login failed: a user ID and a password are required.", "X-Charge")
             Else
-                MessageBox.Show("Gift card " & Mask(Card) & vbCrLf & "Balance: " & GiftBalance(Card).ToString("0.00", CultureInfo.CurrentCulture), "X-Charge")
+                MessageBox.Show("Gift card " & Mask(Card, "X"c) & vbCrLf & "Balance: " & GiftBalance(Card).ToString("0.00", CultureInfo.CurrentCulture), "X-Charge")
             End If
             Return 0
         End If
@@ -100,7 +100,7 @@ Module XCharge
                     R.Add("DESCRIPTION=INVALID CARD NUMBER")
                 End If
                 R.Add("TYPE=" & TypeName(TranType))
-                R.Add("ACCOUNT=" & Mask(Card))
+                R.Add("ACCOUNT=" & Mask(Card, "X"c))
                 R.Add("ACCOUNTTYPE=" & CardBrand(Card))
                 R.Add("AMOUNT=" & Money(Amount))
                 If Switches.ContainsKey("RECEIPTINRESULT") Then AddReceipt(R, TranType, Card, Amount, Entry)
@@ -122,7 +122,7 @@ Module XCharge
                 R.Add("TYPE=" & TypeName(TranType))
                 R.Add("APPROVALCODE=" & Entry.Approval)
                 R.Add("XCTRANSACTIONID=" & Entry.ID)
-                R.Add("ACCOUNT=" & Mask(Entry.Card))
+                R.Add("ACCOUNT=" & Mask(Entry.Card, "X"c))
                 R.Add("ACCOUNTTYPE=" & CardBrand(Entry.Card))
                 R.Add("APPROVEDAMOUNT=" & Money(Amount))
 
@@ -139,7 +139,7 @@ Module XCharge
                     If Balance <= 0 Then
                         Fail(R, "DECLINED", "INSUFFICIENT FUNDS")
                         R.Add("TYPE=" & TypeName(TranType))
-                        R.Add("ACCOUNT=" & Mask(Card))
+                        R.Add("ACCOUNT=" & Mask(Card, "X"c))
                         R.Add("BALANCE=" & Money(Balance))
                         Exit Sub
                     End If
@@ -151,7 +151,7 @@ Module XCharge
                 R.Add("TYPE=" & TypeName(TranType))
                 R.Add("APPROVALCODE=" & Entry.Approval)
                 R.Add("XCTRANSACTIONID=" & Entry.ID)
-                R.Add("ACCOUNT=" & Mask(Card))
+                R.Add("ACCOUNT=" & Mask(Card, "X"c))
                 R.Add("ACCOUNTTYPE=GIFT")
                 R.Add("APPROVEDAMOUNT=" & Money(Amount))
                 R.Add("BALANCE=" & Money(GiftBalance(Card)))
@@ -176,7 +176,7 @@ Module XCharge
                 R.Add("TYPE=" & TypeName(TranType))
                 R.Add("APPROVALCODE=" & VoidEntry.Approval)
                 R.Add("XCTRANSACTIONID=" & VoidEntry.ID)
-                R.Add("ACCOUNT=" & Mask(Entry.Card))
+                R.Add("ACCOUNT=" & Mask(Entry.Card, "X"c))
                 R.Add("ACCOUNTTYPE=GIFT")
                 R.Add("APPROVEDAMOUNT=" & Money(Entry.Amount))
                 R.Add("BALANCE=" & Money(GiftBalance(Entry.Card)))
@@ -201,7 +201,7 @@ Module XCharge
         R.Add("RECEIPT_TRANSACTIONTYPE=" & TypeName(TranType))
         R.Add("RECEIPT_TRANSACTIONDATETIME=" & DateTime.Now.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture))
         R.Add("RECEIPT_RECEIPTNUMBER=" & Switch("RECEIPT"))
-        R.Add("RECEIPT_CARDNUMBER=" & Mask(Card))
+        R.Add("RECEIPT_CARDNUMBER=" & Mask(Card, "X"c))
         R.Add("RECEIPT_CARDTYPE=" & CardBrand(Card))
         R.Add("RECEIPT_ENTRYMETHOD=" & EntryMethod)
         R.Add("RECEIPT_AMOUNT=" & Money(Amount))
@@ -253,45 +253,6 @@ Module XCharge
         Return Decimal.TryParse(Text, NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
     End Function
 
-    Private Function Money(ByVal Amount As Decimal) As String
-        Return Amount.ToString("0.00##", CultureInfo.CurrentCulture)
-    End Function
-
-    Private Function CardNumber(ByVal Gift As Boolean) As String
-        Dim Card As String = Environment.GetEnvironmentVariable(If(Gift, "STANDIN_GIFTCARD", "STANDIN_CARD"))
-        If Trim(Card) = "" Then Card = If(Gift, "6050110000000001", "4111111111111111")
-        Return Replace(Trim(Card), " ", "")
-    End Function
-
-    Private Function Mask(ByVal Card As String) As String
-        If Card.Length <= 4 Then Return Card
-        Return New String("X"c, Card.Length - 4) & Card.Substring(Card.Length - 4)
-    End Function
-
-    Private Function LuhnValid(ByVal Card As String) As Boolean
-        If Card.Length < 12 Or Not Regex.IsMatch(Card, "^[0-9]+$") Then Return False
-        Dim Sum As Integer = 0
-        For i As Integer = 0 To Card.Length - 1
-            Dim Digit As Integer = AscW(Card(Card.Length - 1 - i)) - 48
-            If i Mod 2 = 1 Then
-                Digit = Digit * 2
-                If Digit > 9 Then Digit = Digit - 9
-            End If
-            Sum = Sum + Digit
-        Next
-        Return Sum Mod 10 = 0
-    End Function
-
-    Private Function CardBrand(ByVal Card As String) As String
-        Dim Two As Integer = CInt(Val(Left(Card, 2)))
-        Dim Four As Integer = CInt(Val(Left(Card, 4)))
-        If Card.StartsWith("4") Then Return "VISA"
-        If Two = 34 Or Two = 37 Then Return "AMEX"
-        If Four = 6011 Or Two = 65 Then Return "DISCOVER"
-        If (Two >= 51 And Two <= 55) Or (Four >= 2221 And Four <= 2720) Then Return "MASTERCARD"
-        Return "OTHER"
-    End Function
-
     Private Function CardAID(ByVal Card As String) As String
         Select Case CardBrand(Card)
             Case "VISA" : Return "A0000000031010"
@@ -304,13 +265,8 @@ Module XCharge
 
     ' ---- journal of approved transactions ----
 
-    Private Function ProgramFolder() As String
-        ' Started as "<folder>\XCharge.exe" on Mono, the location keeps the backslash.
-        Return Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, Path.DirectorySeparatorChar))
-    End Function
-
     Private Function JournalFile() As String
-        Return Path.Combine(ProgramFolder(), "XChargeJournal.txt")
+        Return ProgramFile("XChargeJournal.txt")
     End Function
 
     Private Sub LoadJournal()
