@@ -1,26 +1,15 @@
 ''' <summary>
-''' Cash tender box shown by CashCollectionBox. Label1 holds the amount still to collect and Text1
-''' the amount handed over. OK returns Text1 through inputbox1Result; Cancel sets CnclChck, which
-''' ends the collection loop in Form1.MoneyCollection.
+''' Cash tender box shown by CashCollectionBox: the input box (Form43), whose Label1 holds the
+''' amount still to collect and Text1 the amount handed over. OK returns Text1 through
+''' inputbox1Result; Cancel sets CnclChck, which ends the collection loop in Form1.MoneyCollection.
 ''' </summary>
 Friend Class CashCollection
-    Inherits System.Windows.Forms.Form
+    Inherits Form43
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Button1.Top = Button1.Top + 1
-        Pause(0.04)
-        Button1.Top = Button1.Top - 1
-        inputbox1Result = Text1.Text
-        CnclChck = False
-        Me.Close()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Button2.Top = Button2.Top + 1
-        Pause(0.04)
-        Button2.Top = Button2.Top - 1
-        inputbox1Result = ""
-        CnclChck = True
-        Me.Close()
+    Public Sub New()
+        MyBase.New()
+        Name = "CashCollection"
+        Text = "Cash Collection"
+        Text1.TextAlign = HorizontalAlignment.Right
     End Sub
 End Class

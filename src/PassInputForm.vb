@@ -1,25 +1,14 @@
 ''' <summary>
-''' Password prompt shown by PassInputBox1. Label1 holds the prompt and Text1 masks what is typed.
-''' OK returns Text1 through inputbox1Result; Cancel sets CnclChck.
+''' Password prompt shown by PassInputBox1: the input box (Form43), whose Label1 holds the prompt
+''' and Text1 masks what is typed. OK returns Text1 through inputbox1Result; Cancel sets CnclChck.
 ''' </summary>
 Friend Class PassInputForm
-    Inherits System.Windows.Forms.Form
+    Inherits Form43
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Button1.Top = Button1.Top + 1
-        Pause(0.04)
-        Button1.Top = Button1.Top - 1
-        inputbox1Result = Text1.Text
-        CnclChck = False
-        Me.Close()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Button2.Top = Button2.Top + 1
-        Pause(0.04)
-        Button2.Top = Button2.Top - 1
-        inputbox1Result = ""
-        CnclChck = True
-        Me.Close()
+    Public Sub New()
+        MyBase.New()
+        Name = "PassInputForm"
+        Text = "Password"
+        Text1.PasswordChar = "*"c
     End Sub
 End Class
