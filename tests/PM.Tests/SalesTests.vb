@@ -258,17 +258,20 @@ Public Class SalesTests
         Assert.Equal(2L, Db("SELECT COUNT(*) FROM [Cross] WHERE InvoiceID = (SELECT MAX(InvoiceID) FROM Invoice)"))
     End Sub
 
-    ''' <summary>Text of the PDFs the CUPS PDF printer (E2E.md) wrote since the count given.</summary>
+    ''' <summary>Sends the receipts to the CUPS PDF printer of the README (until printeroff is set again).</summary>
+    Private Shared Function ReceiptsOnPdf() As Func(Of Boolean)
+        Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
+        Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of the README")
+        Return Act(Sub()
+                       printeroff = False
+                       ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
+                   End Sub)
+    End Function
+
     <Fact>
     Public Sub J8_ReceiptPrintsOnThePrinter()
-        Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
-        Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
         Dim before = PdfCount()
-        Play(Act(Sub()
-                     printeroff = False
-                     ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
-                 End Sub),
-             Ring("2", "W1"), Ring("3", "B1"), PayCash("50"), Act(Sub() printeroff = True))
+        Play(ReceiptsOnPdf(), Ring("2", "W1"), Ring("3", "B1"), PayCash("50"), Act(Sub() printeroff = True))
         Dim text = Printed(before)
         Assert.Contains("Widget", text)
         Assert.Contains("46.50", text)
@@ -276,14 +279,8 @@ Public Class SalesTests
 
     <Fact>
     Public Sub J6_GiftReceiptPrintsWithoutPrices()
-        Dim printers = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).ToList()
-        Assert.True(printers.Contains("PDF"), "needs the CUPS PDF printer of E2E.md")
         Dim before = PdfCount()
-        Play(Act(Sub()
-                     printeroff = False
-                     ReceiptPrinterData = CStr(printers.IndexOf("PDF"))
-                 End Sub),
-             Ring("2", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F9))), PayCash("40"), Act(Sub() printeroff = True))
+        Play(ReceiptsOnPdf(), Ring("2", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F9))), PayCash("40"), Act(Sub() printeroff = True))
         Dim text = Printed(before)
         Assert.Contains("Widget", text)
         Assert.Contains("Change Due: $ *****", text)
