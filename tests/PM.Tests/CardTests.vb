@@ -139,10 +139,7 @@ Public Class CardTests
         Dim invoice = CStr(LastInvoice("InvoiceID"))
         Play(Menu("CreditCardTransactionLogToolStripMenuItem"), Act(Sub() shown = Grid().Rows.Count & " " & Grid().Rows(0).Cells("TransactionType").Value),
              Click("CCProcessingLog", "Button17"), Click("CCProcessingLog", "Button20"), Click("CCProcessingLog", "Button21"),
-             Menu("PostAuthorizationToolStripMenuItem"), Act(Sub()
-                                                               Grid().CurrentCell = Grid().Rows(0).Cells(1)
-                                                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid(), {New DataGridViewCellEventArgs(1, 0)})
-                                                           End Sub),
+             Menu("PostAuthorizationToolStripMenuItem"), PickFirstLogRow(),
              Click("CCProcessingLog", "Button9"), Click("XCHARGE", "Button9"), Click("Form43", "Button1", "Text1", "15.00"), Logged(2))
         Assert.Equal("1 PRE-AUTHORIZATION", shown)
         Assert.Matches("(?s)X-Charge.*MID9 +clerk +12.50", Printed(before))

@@ -50,7 +50,7 @@ Public Class MenuTests
                           opened(name) = screen.Name
                           Return True
                       End Function)
-            steps.Add(AddressOf CloseAllButTheSalesScreen)
+            steps.Add(AddressOf ProgramSteps.CloseOthers)
         Next
         Dim errors As New List(Of String)
         Dim failure = Run(steps, 900, errors)
@@ -60,14 +60,5 @@ Public Class MenuTests
                     Where got <> pair.Value Select pair.Key & " -> " & got
         Assert.True(errors.Count = 0 AndAlso Not wrong.Any(), String.Join(vbLf, wrong) & vbLf & String.Join(vbLf & vbLf, errors))
     End Sub
-
-    ''' <summary>Closes what a menu item opened, answering the boxes that closing it may show.</summary>
-    Private Shared Function CloseAllButTheSalesScreen() As Boolean
-        If AnswerMessageBox() Then Return False
-        Dim others = (From f In Application.OpenForms.Cast(Of Form)() Where f.Visible AndAlso f.Name <> "Form1").ToList()
-        If others.Count = 0 Then Return True
-        others.Last().BeginInvoke(New Action(Sub() others.Last().Dispose()))
-        Return False
-    End Function
 
 End Class

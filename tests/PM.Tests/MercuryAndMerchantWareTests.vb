@@ -130,12 +130,7 @@ Public Class MercuryAndMerchantWareTests
         Sale(form)
         Dim invoice = CStr(LastInvoice("InvoiceID"))
         Dim listed = ""
-        Play(Menu("PostAuthorizationToolStripMenuItem"), Act(Sub()
-                                                               Dim grid = CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView)
-                                                               listed = CStr(grid.Rows.Count)
-                                                               grid.CurrentCell = grid.Rows(0).Cells(1)
-                                                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)})
-                                                           End Sub),
+        Play(Menu("PostAuthorizationToolStripMenuItem"), Act(Sub() listed = CStr(CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView).Rows.Count)), PickFirstLogRow(),
              Click("CCProcessingLog", "Button9"), Click(form, button), Click("Form43", "Button1", "Text1", "15.00"), MyBase.Logged(2),
              Menu("PostAuthorizationToolStripMenuItem"), Act(Sub() listed &= " " & CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView).Rows.Count), Click("CCProcessingLog", "Button21"))
         ' The completed sale leaves the log's list of sales waiting for their final total.

@@ -59,7 +59,7 @@ Public MustInherit Class ProgramSteps
     End Function
 
     ''' <summary>Closes every screen but the sales screen, answering what closing them asks.</summary>
-    Protected Shared Function CloseOthers() As Boolean
+    Friend Shared Function CloseOthers() As Boolean
         If AnswerMessageBox() Then Return False
         Dim others = (From x In Application.OpenForms.Cast(Of Form)() Where x.Visible AndAlso x.Name <> "Form1").ToList()
         If others.Count = 0 Then Return True
@@ -152,6 +152,15 @@ Public MustInherit Class ProgramSteps
     Protected Function Account(box As Integer) As Func(Of Boolean)()
         If box = 1 Then Return XChargeAccount()
         Return Choose(5).Concat({Click("ChargeItPro", "Button4", "Combo1", "clerk", "TextBox1", "secret", "TextBox_Setup", "keyed"), Ok(), Click("ChargeItPro", "Button22")}).ToArray()
+    End Function
+
+    ''' <summary>Picks the first transaction in the card transaction log's grid, as a click on it does.</summary>
+    Protected Shared Function PickFirstLogRow() As Func(Of Boolean)
+        Return Act(Sub()
+                       Dim grid = CType(Ctl("CCProcessingLog", "DataGridView1"), DataGridView)
+                       grid.CurrentCell = grid.Rows(0).Cells(1)
+                       GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, 0)})
+                   End Sub)
     End Function
 
     ''' <summary>Notes and answers message boxes until the log has the rows and the form (if named) is open.</summary>
