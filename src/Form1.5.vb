@@ -205,7 +205,6 @@ Partial Friend Class Form1
         SQLiteDR2.Close()
         SQLiteConn2.Close()
         Button5_Click(Button5, New System.EventArgs())
-        Me.Close()
         Dim finished As Boolean
         finished = False
         ' Each pass takes the current sales row, deletes the lines with its itemid and returns its
@@ -306,6 +305,8 @@ Partial Friend Class Form1
         Else
             MsgBox("Your assigned backup destination path is invalid!" & vbNewLine & "The backup was not performed!", vbCritical, "Backup Error")
         End If
+        ' Closed last: under Mono a message box shown after the main form has closed never shows and the program does not end.
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Runs the full exit sequence first, so the current database is backed up and the sales grid

@@ -411,6 +411,17 @@ Public Class SalesTests
         Assert.Equal({"no message", "Access Denied!"}, Messages)
     End Sub
 
+    <Fact>
+    Public Sub J11_KeyboardStartsTheOnScreenKeyboard()
+        Play(Act(Sub() F.Button2.PerformClick()))
+        Dim pgrep = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pgrep", "-f KeyboardExecuter.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim started = pgrep.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        For Each id In started
+            Diagnostics.Process.GetProcessById(CInt(id)).Kill()
+        Next
+        Assert.NotEmpty(started)
+    End Sub
+
     ' ---- Harmless mistakes ----
 
     <Fact>
@@ -609,7 +620,19 @@ Public Class ExitTests
         IO.Directory.CreateDirectory(Folder)
         FreshDatabase()
         Dim texts As New List(Of String)
+        Dim exitImage = Later(Sub() F.Image3.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Image3, {EventArgs.Empty}))
+        ' A new shop's backup folder (C:\) does not exist here: Exit says so and still ends the program.
         Dim steps = StartSteps("1234")
+        steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
+        steps.Add(exitImage)
+        steps.Add(Answer(DialogResult.OK, texts))
+        steps.Add(Function() False)
+        Dim failure = Run(steps, 60)
+        Assert.True(failure Is Nothing, failure)
+        Assert.Equal("Your assigned backup destination path is invalid!" & vbCrLf & "The backup was not performed!", texts(0))
+        texts.Clear()
+
+        steps = StartSteps("1234")
         steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
         steps.Add(Function()
                       SalesProgram.Db("UPDATE Setup SET backup1 = @p0", Folder)
@@ -622,9 +645,9 @@ Public Class ExitTests
                   End Function)
         steps.Add(Later(Sub() F.BackupNowDataRestorePointToolStripMenuItem.PerformClick()))
         steps.Add(Answer(DialogResult.Cancel, texts))
-        steps.Add(Later(Sub() F.Image3.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Image3, {EventArgs.Empty})))
+        steps.Add(exitImage)
         steps.Add(Function() False) ' the program ends by itself
-        Dim failure = Run(steps, 60)
+        failure = Run(steps, 60)
         Assert.True(failure Is Nothing, failure)
         Assert.Equal(1, Backups().Length)
         Assert.Equal(5.0, SalesProgram.Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
