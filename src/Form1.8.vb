@@ -1012,7 +1012,7 @@ Partial Friend Class Form1
 
         If DEMO = True Then
 
-            Dim channge As Byte
+            Dim channge As Long
 
             OpenInvoice()
 
