@@ -413,7 +413,7 @@ Partial Class Form1
         '
         'rpts
         '
-        Me.rpts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mr, Me.cstrep, Me.pr, Me.btr, Me.lsr, Me.InventoryValueReportToolStripMenuItem, Me.CP, Me.tct, Me.CreditCardTransactionLogToolStripMenuItem})
+        Me.rpts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mr, Me.cdb, Me.cstrep, Me.pr, Me.btr, Me.lsr, Me.InventoryValueReportToolStripMenuItem, Me.CP, Me.tct, Me.CreditCardTransactionLogToolStripMenuItem})
         Me.rpts.Name = "rpts"
         Me.rpts.Size = New System.Drawing.Size(61, 20)
         Me.rpts.Text = "Reports"
@@ -474,7 +474,7 @@ Partial Class Form1
         '
         'id
         '
-        Me.id.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CD, Me.cdb, Me.CPrnt, Me.CR, Me.GiftCardsToolStripMenuItem, Me.SaleAutomatedDiscountToolStripMenuItem})
+        Me.id.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CD, Me.CPrnt, Me.CR, Me.GiftCardsToolStripMenuItem, Me.SaleAutomatedDiscountToolStripMenuItem})
         Me.id.Name = "id"
         Me.id.Size = New System.Drawing.Size(61, 20)
         Me.id.Text = "Coupons"
@@ -489,7 +489,7 @@ Partial Class Form1
         '
         Me.cdb.Name = "cdb"
         Me.cdb.Size = New System.Drawing.Size(260, 22)
-        Me.cdb.Text = "Coupon Database"
+        Me.cdb.Text = "Cash Drawer Balance"
         '
         'CPrnt
         '

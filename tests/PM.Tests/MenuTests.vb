@@ -28,7 +28,13 @@ Public Class MenuTests
     Public Sub EveryMenuItemOpensItsScreen()
         FreshDatabase()
         Dim opened As New Dictionary(Of String, String)
+        Dim cashDrawerBalance As String = Nothing
         Dim steps = StartSteps("1234")
+        steps.Add(Function()
+                      Dim item = ProgramSteps.FindItem(Global.PM.My.MyProject.Forms.Form1.MainMenu1.Items, "cdb")
+                      cashDrawerBalance = item.OwnerItem.Name & " > " & item.Text
+                      Return True
+                  End Function)
         For Each pair In Expected
             Dim name = pair.Key
             Dim waited = 0
@@ -55,6 +61,7 @@ Public Class MenuTests
         Dim errors As New List(Of String)
         Dim failure = Run(steps, 900, errors)
         Assert.True(failure Is Nothing, failure)
+        Assert.Equal("rpts > Cash Drawer Balance", cashDrawerBalance)
         Dim wrong = From pair In Expected
                     Let got = If(opened.ContainsKey(pair.Key), opened(pair.Key), "nothing")
                     Where got <> pair.Value Select pair.Key & " -> " & got
