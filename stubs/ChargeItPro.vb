@@ -36,10 +36,10 @@ Namespace cipeinet
         Public resultsFields As New ResultFields
         Private setupText As String = ""
 
-        ' The real library opens its device setup here; the stand-in has nothing to set up and
-        ' hands the setup text back unchanged.
+        ' The real library lets the user set up the card device here and returns that setup as
+        ' text; the stand-in's device is its own reader, the one it reads the cards from.
         Public Function Setup(ByVal currentSetup As String) As String
-            Return currentSetup
+            Return "Reader=StandInCard"
         End Function
 
         Public Sub LoadSetup(ByVal setupString As String)

@@ -15,8 +15,7 @@ Public Class CardTests
 
     <Fact>
     Public Sub J13_ChargeItProSale()
-        Play(Choose(5), Click("ChargeItPro", "Button4", "Combo1", "clerk", "TextBox1", "secret", "TextBox_Setup", "keyed"), Ok(), Click("ChargeItPro", "Button22"),
-             PayByCard(), Click("ChargeItPro", "Button17"), Click("Form5", "Button1"))
+        Play(Account(5), PayByCard(), Click("ChargeItPro", "Button17"), Click("Form5", "Button1"))
         Assert.Equal({"Operation Completed!"}, Messages)
         Assert.Matches("^CC:\*{4}1111 Approval:\d+ UniqueTransID:\d+$", CStr(LastInvoice("Payment")))
         Assert.Equal("ChargeItPro|12.50|1111|CreditSale|APPROVED", LastLog())

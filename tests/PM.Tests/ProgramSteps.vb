@@ -151,7 +151,7 @@ Public MustInherit Class ProgramSteps
     ''' <summary>Chooses the processor (1 X-Charge, 5 ChargeItPro) and saves its account in its form.</summary>
     Protected Function Account(box As Integer) As Func(Of Boolean)()
         If box = 1 Then Return XChargeAccount()
-        Return Choose(5).Concat({Click("ChargeItPro", "Button4", "Combo1", "clerk", "TextBox1", "secret", "TextBox_Setup", "keyed"), Ok(), Click("ChargeItPro", "Button22")}).ToArray()
+        Return Choose(5).Concat({Click("ChargeItPro", "Button3", "Combo1", "clerk", "TextBox1", "secret"), Click("ChargeItPro", "Button4"), Ok(), Click("ChargeItPro", "Button22")}).ToArray()
     End Function
 
     ''' <summary>Picks the first transaction in the card transaction log's grid, as a click on it does.</summary>
