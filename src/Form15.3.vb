@@ -353,10 +353,10 @@ Partial Class Form15
                 ' DisplayIndex only moves columns on screen. Columns(n) below still indexes by
                 ' position in the select list, where 5, 6, 8 and 9 are location, Payment,
                 ' salesperson and time1.
-                DataGridView1.Columns("InvoiceID").DisplayIndex = 0
+                DataGridView1.Columns("invoiceid").DisplayIndex = 0
                 DataGridView1.Columns("LineID").DisplayIndex = 1
-                DataGridView1.Columns("FName").DisplayIndex = 2
-                DataGridView1.Columns("LName").DisplayIndex = 3
+                DataGridView1.Columns("fname").DisplayIndex = 2
+                DataGridView1.Columns("lname").DisplayIndex = 3
 
                 If Decimals1 = 3 Then
 
@@ -411,10 +411,10 @@ Partial Class Form15
                 End If
 
 
-                DataGridView1.Columns("InvoiceID").DisplayIndex = 0
+                DataGridView1.Columns("invoiceid").DisplayIndex = 0
                 DataGridView1.Columns("LineID").DisplayIndex = 1
-                DataGridView1.Columns("FName").DisplayIndex = 2
-                DataGridView1.Columns("LName").DisplayIndex = 3
+                DataGridView1.Columns("fname").DisplayIndex = 2
+                DataGridView1.Columns("lname").DisplayIndex = 3
 
 
                 If Decimals1 = 3 Then
@@ -513,10 +513,10 @@ Partial Class Form15
                     End If
 
 
-                    DataGridView1.Columns("InvoiceID").DisplayIndex = 0
+                    DataGridView1.Columns("invoiceid").DisplayIndex = 0
                     DataGridView1.Columns("LineID").DisplayIndex = 1
-                    DataGridView1.Columns("FName").DisplayIndex = 2
-                    DataGridView1.Columns("LName").DisplayIndex = 3
+                    DataGridView1.Columns("fname").DisplayIndex = 2
+                    DataGridView1.Columns("lname").DisplayIndex = 3
 
                     If Decimals1 = 3 Then
 

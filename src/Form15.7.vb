@@ -157,4 +157,11 @@ Partial Class Form15
     Private Sub DataGridView1_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
 
     End Sub
+    ' Mono keeps a bound grid's columns when its source changes shape, so the grid is bound anew.
+    Private Sub BindingSource1_DataSourceChanged(sender As Object, e As System.EventArgs) Handles BindingSource1.DataSourceChanged
+        If DataGridView1.DataSource Is BindingSource1 Then
+            DataGridView1.DataSource = Nothing
+            DataGridView1.DataSource = BindingSource1
+        End If
+    End Sub
 End Class

@@ -356,7 +356,8 @@ Public Class SalesTests
 
     <Fact>
     Public Sub J10_ReprintTheLastReceiptAndAFoundInvoice()
-        Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"), PayCash("40"))
+        Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"))
+        Play(Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "40"), Click("Form5", "Button19", "Text1", "Jo", "Text2", "Doe"), Ok())
         Dim before = PdfCount()
         Play(Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F3))))
         Dim last = Printed(before)
@@ -371,6 +372,14 @@ Public Class SalesTests
         Assert.Equal((LastInvoice() - 1) & " Cash", found)
         Assert.Contains("Bread", again)
         Assert.DoesNotContain("Widget", again)
+
+        ' Look Up Invoice by last name, then by number: each grid's headers are those of its rows.
+        Dim grid = Function() CType(Ctl("Form15", "DataGridView1"), DataGridView)
+        Play(New Func(Of Boolean)(AddressOf CloseOthers), Act(Sub() F.lpi.PerformClick()), Click("Form15", "ImgUnOpt2"), Answer("Form15", "Doe", "Button8"),
+             Act(Sub() found = grid().Rows(0).Cells("invoiceid").Value & " " & grid().Rows(0).Cells("lname").Value),
+             Click("Form15", "ImgUnOpt1"), Answer("Form15", CStr(LastInvoice()), "Button8"),
+             Act(Sub() found &= " | " & grid().Columns(0).HeaderText & " " & grid().Rows(0).Cells(0).Value & " " & grid().Columns.Count))
+        Assert.Equal(LastInvoice() & " Doe | LineID 1 11", found)
     End Sub
 
     ' ---- J11 ----
