@@ -1,5 +1,5 @@
 ' Stand-in for cipeinet.EasyIntegrator, the ChargeItPro card-processing library: each call answers
-' from the request (amount approved = amount asked) with the test card of StandIn.TestCard.
+' from the request (amount approved = amount asked) with the card of StandInCard.
 Namespace cipeinet
 
     Public Class EasyIntegrator
@@ -52,7 +52,7 @@ Namespace cipeinet
         End Sub
 
         Public Function CreditSale() As Boolean
-            Return Charge("CreditSale", StandIn.TestCard.Brand)
+            Return Charge("CreditSale", CardBrand(CardNumber(False)))
         End Function
 
         Public Function DebitSale() As Boolean
@@ -60,7 +60,7 @@ Namespace cipeinet
         End Function
 
         Public Function CreditReturn() As Boolean
-            Return Charge("CreditReturn", StandIn.TestCard.Brand)
+            Return Charge("CreditReturn", CardBrand(CardNumber(False)))
         End Function
 
         Public Function DebitReturn() As Boolean
@@ -69,16 +69,16 @@ Namespace cipeinet
 
         Public Function GenericVoid() As Boolean
             If Trim(transFields.UniqueTransRef) = "" Then Return Declined("GenericVoid", "DECLINED: NO TRANSACTION TO VOID")
-            Approved("GenericVoid", StandIn.TestCard.Brand)
+            Approved("GenericVoid", CardBrand(CardNumber(False)))
             Return True
         End Function
 
         Public Function GiftAddValue() As Boolean
-            Dim amount As Decimal? = StandIn.TestCard.AmountAsked(transFields.AmountTotal)
-            If Not amount.HasValue Then Return Declined("GiftAddValue", "DECLINED: INVALID AMOUNT")
-            Balance += amount.Value
+            Dim amount As Decimal
+            If Not ParseAmount(transFields.AmountTotal, amount) Then Return Declined("GiftAddValue", "DECLINED: INVALID AMOUNT")
+            Balance += amount
             Approved("GiftAddValue", "GIFT")
-            resultsFields.AmountProcessed = amount.Value.ToString("0.00")
+            resultsFields.AmountProcessed = amount.ToString("0.00")
             Return True
         End Function
 
@@ -88,33 +88,33 @@ Namespace cipeinet
         End Function
 
         Public Function GiftRedeem() As Boolean
-            Dim amount As Decimal? = StandIn.TestCard.AmountAsked(transFields.AmountTotal)
-            If Not amount.HasValue Then Return Declined("GiftRedeem", "DECLINED: INVALID AMOUNT")
-            If amount.Value > Balance Then Return Declined("GiftRedeem", "DECLINED: INSUFFICIENT FUNDS")
-            Balance -= amount.Value
+            Dim amount As Decimal
+            If Not ParseAmount(transFields.AmountTotal, amount) Then Return Declined("GiftRedeem", "DECLINED: INVALID AMOUNT")
+            If amount > Balance Then Return Declined("GiftRedeem", "DECLINED: INSUFFICIENT FUNDS")
+            Balance -= amount
             Approved("GiftRedeem", "GIFT")
-            resultsFields.AmountProcessed = amount.Value.ToString("0.00")
+            resultsFields.AmountProcessed = amount.ToString("0.00")
             Return True
         End Function
 
         Private Property Balance As Decimal
             Get
                 Dim value As Decimal
-                StandIn.TestCard.GiftBalances.TryGetValue(StandIn.TestCard.Number, value)
+                GiftBalances.TryGetValue(CardNumber(False), value)
                 Return value
             End Get
             Set(ByVal value As Decimal)
-                StandIn.TestCard.GiftBalances(StandIn.TestCard.Number) = value
+                GiftBalances(CardNumber(False)) = value
             End Set
         End Property
 
         ' Sales and returns: the amount asked is the amount processed.
         Private Function Charge(ByVal transactionType As String, ByVal cardType As String) As Boolean
-            Dim amount As Decimal? = StandIn.TestCard.AmountAsked(transFields.AmountTotal)
-            If Not amount.HasValue Then Return Declined(transactionType, "DECLINED: INVALID AMOUNT")
-            If Not StandIn.TestCard.Valid Then Return Declined(transactionType, "DECLINED: INVALID CARD NUMBER")
+            Dim amount As Decimal
+            If Not ParseAmount(transFields.AmountTotal, amount) Then Return Declined(transactionType, "DECLINED: INVALID AMOUNT")
+            If Not LuhnValid(CardNumber(False)) Then Return Declined(transactionType, "DECLINED: INVALID CARD NUMBER")
             Approved(transactionType, cardType)
-            resultsFields.AmountProcessed = amount.Value.ToString("0.00")
+            resultsFields.AmountProcessed = amount.ToString("0.00")
             Return True
         End Function
 
@@ -123,9 +123,9 @@ Namespace cipeinet
             resultsFields.TransactionType = transactionType
             resultsFields.AccountCardType = cardType
             resultsFields.AccountEntryMethod = "Swiped"
-            resultsFields.MaskedAccount = StandIn.TestCard.Masked
-            resultsFields.ApprovalNumberResult = StandIn.TestCard.NextAuthCode()
-            resultsFields.UniqueTransID = StandIn.TestCard.NextReference()
+            resultsFields.MaskedAccount = Mask(CardNumber(False), "X"c)
+            resultsFields.ApprovalNumberResult = NextAuthCode()
+            resultsFields.UniqueTransID = NextReference()
             resultsFields.AmountBalance = Balance.ToString("0.00")
             resultsFields.ResultMessage = "APPROVED"
         End Sub
@@ -133,7 +133,7 @@ Namespace cipeinet
         Private Function Declined(ByVal transactionType As String, ByVal message As String) As Boolean
             resultsFields = New ResultFields
             resultsFields.TransactionType = transactionType
-            resultsFields.MaskedAccount = StandIn.TestCard.Masked
+            resultsFields.MaskedAccount = Mask(CardNumber(False), "X"c)
             resultsFields.AmountProcessed = "0.00"
             resultsFields.ResultMessage = message
             Return False

@@ -1,6 +1,6 @@
 ' Stand-in for DSIPDCXLib.DsiPDCX, the Mercury (Datacap) card-processing control: ProcessTransaction
 ' reads the XML request (TStream/Admin or TStream/Transaction) and answers with an RStream reply
-' computed from it (amount approved = amount asked) with the test card of StandIn.TestCard.
+' computed from it (amount approved = amount asked) with the card of StandInCard.
 Imports System.Xml
 
 Namespace DSIPDCXLib
@@ -35,14 +35,15 @@ Namespace DSIPDCXLib
             End If
 
             Dim reason As String = ""
-            Dim amount As Decimal? = StandIn.TestCard.AmountAsked(Field(doc, "Purchase"))
+            Dim amount As Decimal
+            Dim asked As Boolean = ParseAmount(Field(doc, "Purchase"), amount)
             If Field(doc, "MerchantID") = "" Then
                 reason = "MERCHANT ID MISSING"
             ElseIf tranCode = "VoidSaleByRecordNo" Then
                 If Field(doc, "RecordNo") = "" Then reason = "RECORD NUMBER MISSING"
-            ElseIf tranCode <> "Balance" AndAlso Not amount.HasValue Then
+            ElseIf tranCode <> "Balance" AndAlso Not asked Then
                 reason = "INVALID AMOUNT"
-            ElseIf Not StandIn.TestCard.Valid Then
+            ElseIf Not LuhnValid(CardNumber(False)) Then
                 reason = "INVALID CARD NUMBER"
             End If
             If reason <> "" Then
@@ -53,29 +54,29 @@ Namespace DSIPDCXLib
             Dim balance As String = ""
             If tranType = "PrePaid" Then
                 Dim current As Decimal
-                StandIn.TestCard.GiftBalances.TryGetValue(StandIn.TestCard.Number, current)
+                GiftBalances.TryGetValue(CardNumber(False), current)
                 Select Case tranCode
                     Case "Issue", "Reload", "Return"
-                        current += amount.Value
+                        current += amount
                     Case "Sale"
-                        If amount.Value > current Then
+                        If amount > current Then
                             Return Reply(Status("Declined", "INSUFFICIENT FUNDS") & "<TranResponse>" & Element("TranCode", tranCode) & "</TranResponse>")
                         End If
-                        current -= amount.Value
+                        current -= amount
                 End Select
-                StandIn.TestCard.GiftBalances(StandIn.TestCard.Number) = current
+                GiftBalances(CardNumber(False)) = current
                 balance = "<Balance>" & current.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "</Balance>"
             End If
 
-            Dim approved As String = If(amount.HasValue, amount.Value.ToString("0.00", Globalization.CultureInfo.InvariantCulture), "0.00")
-            Dim reference As String = StandIn.TestCard.NextReference()
+            Dim approved As String = If(asked, amount.ToString("0.00", Globalization.CultureInfo.InvariantCulture), "0.00")
+            Dim reference As String = NextReference()
             Dim tran As New Text.StringBuilder()
             tran.Append("<TranResponse>")
             tran.Append(Element("MerchantID", Field(doc, "MerchantID")))
-            tran.Append(Element("AcctNo", StandIn.TestCard.Masked))
-            tran.Append(Element("CardType", If(tranType = "PrePaid", "OTHER", If(tranType = "Debit", "DEBIT", StandIn.TestCard.Brand))))
+            tran.Append(Element("AcctNo", Mask(CardNumber(False), "X"c)))
+            tran.Append(Element("CardType", If(tranType = "PrePaid", "OTHER", If(tranType = "Debit", "DEBIT", CardBrand(CardNumber(False))))))
             tran.Append(Element("TranCode", tranCode))
-            tran.Append(Element("AuthCode", StandIn.TestCard.NextAuthCode()))
+            tran.Append(Element("AuthCode", NextAuthCode()))
             tran.Append(Element("CaptureStatus", "Captured"))
             tran.Append(Element("RefNo", reference))
             tran.Append(Element("InvoiceNo", Field(doc, "InvoiceNo")))

@@ -1,5 +1,5 @@
 ' Stand-in for SIM.Charge, the library that talks to the PCCharge payment server: Process answers
-' from the request itself (amount approved = amount asked) with the test card of StandIn.TestCard.
+' from the request itself (amount approved = amount asked) with the card of StandInCard.
 Namespace SIM
 
     Public Class Charge
@@ -57,22 +57,23 @@ Namespace SIM
         ' in GetResult: CAPTURED, or NOT CAPTURED with the reason in GetAuthCode.
         Public Function Process() As Boolean
             Dim reason As String = ""
+            Dim asked As Decimal
             If Action = Command.CreditVoid Then
                 If Trim(TroutD) = "" Then reason = "INVALID TROUTD"
-            ElseIf Not StandIn.TestCard.AmountAsked(Amount).HasValue Then
+            ElseIf Not ParseAmount(Amount, asked) Then
                 reason = "INVALID AMOUNT"
-            ElseIf Not StandIn.TestCard.Valid Then
+            ElseIf Not LuhnValid(CardNumber(False)) Then
                 reason = "INVALID CARD NUMBER"
             End If
-            card = StandIn.TestCard.Masked
+            card = Mask(CardNumber(False), "X"c)
             ErrorCode = 0
             ErrorDescription = ""
             If reason = "" Then
                 result = "CAPTURED"
                 resultCode = "0"
-                authCode = StandIn.TestCard.NextAuthCode()
-                reference = StandIn.TestCard.NextReference()
-                troutDResult = If(Action = Command.CreditVoid, TroutD, StandIn.TestCard.NextReference())
+                authCode = NextAuthCode()
+                reference = NextReference()
+                troutDResult = If(Action = Command.CreditVoid, TroutD, NextReference())
                 responseText = "APPROVED " & authCode
             Else
                 result = "NOT CAPTURED"

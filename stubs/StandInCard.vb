@@ -1,6 +1,7 @@
-' Shared by the card-processor stand-in programs (stubs/XCharge, stubs/CayGen and
-' stubs/ProcessorHost each compile it in): the card the stand-in terminal reads, the checks the
-' processors make on it, and the files kept beside the program.
+' Shared by the card-processor stand-ins, those inside Stubs.dll (ChargeItPro, PCCharge, DsiPDCX)
+' and the programs stubs/XCharge, stubs/CayGen and stubs/ProcessorHost (each compiles it in): the
+' card the stand-in terminal reads, the checks the processors make on it, the amount a request
+' asks for, and the files kept beside the program.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -12,8 +13,8 @@ Module StandInCard
     End Function
 
     ''' <summary>
-    ''' The card the terminal reads: STANDIN_CARD, or STANDIN_GIFTCARD for gift cards; test cards
-    ''' otherwise.
+    ''' The card the terminal reads: STANDIN_CARD, or STANDIN_GIFTCARD for gift cards in the stand-in
+    ''' programs; test cards otherwise. The stand-ins inside Stubs.dll read STANDIN_CARD for every job.
     ''' </summary>
     Friend Function CardNumber(ByVal Gift As Boolean) As String
         Dim Card As String = Environment.GetEnvironmentVariable(If(Gift, "STANDIN_GIFTCARD", "STANDIN_CARD"))
@@ -54,6 +55,27 @@ Module StandInCard
         If Four = 6011 Or Two = 65 Then Return "DISCOVER"
         If (Two >= 51 And Two <= 55) Or (Four >= 2221 And Four <= 2720) Then Return "MASTERCARD"
         Return "OTHER"
+    End Function
+
+    ''' <summary>The amount a request asks for, read as CSng reads it (current culture); False when it is missing, not a number, or not above zero.</summary>
+    Friend Function ParseAmount(ByVal Text As String, ByRef Amount As Decimal) As Boolean
+        Return Decimal.TryParse(Trim(Text), NumberStyles.Number Or NumberStyles.AllowCurrencySymbol, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
+    End Function
+
+    ' Gift card balances the stand-ins inside Stubs.dll keep for this run of the program, by card number.
+    Friend ReadOnly GiftBalances As New Dictionary(Of String, Decimal)
+
+    Private ReadOnly Dice As New Random()
+    Private Counter As Integer
+
+    Friend Function NextAuthCode() As String
+        Return Dice.Next(0, 1000000).ToString("000000")
+    End Function
+
+    ' Time of the answer plus a per-run counter, so references differ between calls and runs.
+    Friend Function NextReference() As String
+        Counter += 1
+        Return Date.Now.ToString("yyMMddHHmmss") & (Counter Mod 100).ToString("00")
     End Function
 
     ''' <summary>A file beside the program.</summary>

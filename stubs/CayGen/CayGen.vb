@@ -174,14 +174,6 @@ Module CayGen
         Add(A, "AccountNumber", Mask(Card, "*"c))
     End Sub
 
-    ''' <summary>
-    ''' The amount as the form sent it, in the culture the form formats with; missing,
-    ''' non-numeric, zero and negative amounts are refused.
-    ''' </summary>
-    Private Function ParseAmount(ByVal Text As String, ByRef Amount As Decimal) As Boolean
-        Return Decimal.TryParse(Text, NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
-    End Function
-
     ' ---- journal of approved transactions ----
 
     Private Function JournalFile() As String

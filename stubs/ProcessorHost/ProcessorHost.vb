@@ -80,14 +80,6 @@ Module ProcessorHost
     End Function
 
     ''' <summary>
-    ''' The amount as the program sent it (for example "1,234.50"), in the culture it formats
-    ''' with; missing, non-numeric, zero and negative amounts are refused.
-    ''' </summary>
-    Friend Function ParseAmount(ByVal Text As String, ByRef Amount As Decimal) As Boolean
-        Return Decimal.TryParse(Trim(Text), NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
-    End Function
-
-    ''' <summary>
     ''' A new approval code: six digits, no leading zero.
     ''' </summary>
     Friend Function NewAuthCode() As String

@@ -245,14 +245,6 @@ Module XCharge
         Return TranType
     End Function
 
-    ''' <summary>
-    ''' The amount as the form sent it (for example "1,234.50"), in the culture the form formats
-    ''' with; missing, non-numeric, zero and negative amounts are refused.
-    ''' </summary>
-    Private Function ParseAmount(ByVal Text As String, ByRef Amount As Decimal) As Boolean
-        Return Decimal.TryParse(Text, NumberStyles.Number, CultureInfo.CurrentCulture, Amount) AndAlso Amount > 0
-    End Function
-
     Private Function CardAID(ByVal Card As String) As String
         Select Case CardBrand(Card)
             Case "VISA" : Return "A0000000031010"

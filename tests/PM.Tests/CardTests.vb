@@ -33,12 +33,10 @@ Public Class CardTests
     <Theory>
     <InlineData(1, "XCHARGE", "X-Charge|12.50|1112|PURCHASE|DECLINED", "")>
     Public Sub J13_ADeclinedCardIsLoggedAndNothingIsPaid(box As Integer, form As String, row As String, said As String)
-        Environment.SetEnvironmentVariable("PM_TEST_CARD", "4111111111111112")
         Environment.SetEnvironmentVariable("STANDIN_CARD", "4111111111111112")
         Try
             Play(Account(box), PayByCard(), Click(form, "Button17"), Logged(1), Click(form, "Button22"))
         Finally
-            Environment.SetEnvironmentVariable("PM_TEST_CARD", Nothing)
             Environment.SetEnvironmentVariable("STANDIN_CARD", Nothing)
         End Try
         Assert.Equal(said, String.Join("/", Messages.Skip(1)))
@@ -113,12 +111,12 @@ Public Class CardTests
         Dim added = ""
         ' A gift card of its own, whose balance no other test has changed (in-process stand-ins keep
         ' a balance per card for the whole run).
-        Environment.SetEnvironmentVariable("PM_TEST_CARD", "6050110000000201")
+        Environment.SetEnvironmentVariable("STANDIN_CARD", "6050110000000201")
         Try
             Play(Account(box), Menu("GiftCardsToolStripMenuItem"), Click(form, addValue, "TextAmount", "20.00"), Logged(1), Act(Sub() added = LastLog()),
                  If(balance = "", New Func(Of Boolean)(Function() True), Click(form, balance)), Logged(1), Click(form, "Button22"), PayByCard(), Click(form, sale), Logged(1, "Form5"), Click("Form5", "Button1"))
         Finally
-            Environment.SetEnvironmentVariable("PM_TEST_CARD", Nothing)
+            Environment.SetEnvironmentVariable("STANDIN_CARD", Nothing)
         End Try
         Assert.Equal(row, added)
         Assert.Matches(paid, CStr(LastInvoice("Payment")))

@@ -199,7 +199,6 @@ Public Class MercuryAndMerchantWareTests
     <InlineData("MercuryPay2", "DECLINED: invalid card number", "DECLINED: invalid card number")>
     <InlineData("MerchantWARE", "Result: DECLINED;Invalid card number", "DECLINED;Invalid card number")>
     Public Sub J13_ADeclinedCardIsNotPaid(form As String, said As String, logged As String)
-        Environment.SetEnvironmentVariable("PM_TEST_CARD", "4111111111111112")
         Environment.SetEnvironmentVariable("STANDIN_CARD", "4111111111111112")
         Try
             Select Case form
@@ -210,7 +209,6 @@ Public Class MercuryAndMerchantWareTests
             Messages.Clear()
             Play(PayByCard(), Click(form, If(form = "MerchantWARE", "Button10", "Button17")), Ok(), Click(form, If(form = "MerchantWARE", "Button18", "Button22")))
         Finally
-            Environment.SetEnvironmentVariable("PM_TEST_CARD", Nothing)
             Environment.SetEnvironmentVariable("STANDIN_CARD", Nothing)
         End Try
         Assert.StartsWith(said, Messages.Single())
