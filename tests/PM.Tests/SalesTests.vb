@@ -378,7 +378,8 @@ Public Class SalesTests
         Play(New Func(Of Boolean)(AddressOf CloseOthers), Act(Sub() F.lpi.PerformClick()), Click("Form15", "ImgUnOpt2"), Answer("Form15", "Doe", "Button8"),
              Act(Sub() found = grid().Rows(0).Cells("invoiceid").Value & " " & grid().Rows(0).Cells("lname").Value),
              Click("Form15", "ImgUnOpt1"), Answer("Form15", CStr(LastInvoice()), "Button8"),
-             Act(Sub() found &= " | " & grid().Columns(0).HeaderText & " " & grid().Rows(0).Cells(0).Value & " " & grid().Columns.Count))
+             Act(Sub() found &= " | " & grid().Columns(0).HeaderText & " " & grid().Rows(0).Cells(0).Value & " " & grid().Columns.Count),
+             New Func(Of Boolean)(AddressOf CloseOthers))
         Assert.Equal(LastInvoice() & " Doe | LineID 1 11", found)
     End Sub
 
