@@ -171,7 +171,9 @@ Partial Class Form1
         'show logo
         If logo <> "none" And FExists(logo) = True Then
             Image8.Visible = True
+            Dim OldLogo As Image = Image8.Image
             Image8.Image = Image.FromFile(logo)
+            If OldLogo IsNot Nothing Then OldLogo.Dispose()
         Else
             Image8.Visible = False
         End If
@@ -222,7 +224,9 @@ Partial Class Form1
 
         If logo <> "none" And FExists(logo) = True Then
             Image8.Visible = True
+            Dim OldLogo As Image = Image8.Image
             Image8.Image = Image.FromFile(logo)
+            If OldLogo IsNot Nothing Then OldLogo.Dispose()
         Else
             Image8.Visible = False
         End If
