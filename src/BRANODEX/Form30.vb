@@ -217,8 +217,10 @@ Friend Class Form30
 		End If 
 		
 		
-		ImgChk1.Visible = False
-		ImgUnchk1.Visible = True
+		If KeyAscii = 13 And Trim(Text2.Text) <> "" Then
+			ImgChk1.Visible = False
+			ImgUnchk1.Visible = True
+		End If
 		eventArgs.KeyChar = Chr(KeyAscii)
 		If KeyAscii = 0 Then
 			eventArgs.Handled = True
