@@ -69,9 +69,9 @@ Public Class CCProcessingLog
         XL.Workbooks.Add()
 
         XL.Cells(1, 1).Formula = "Date and time: "
-        XL.cells(1, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        XL.cells(1, 1).Borders.Value = Excel.XlLineStyle.xlContinuous
         XL.Cells(1, 2).Formula = sDate
-        XL.Cells(1, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        XL.Cells(1, 2).Borders.Value = Excel.XlLineStyle.xlContinuous
         Dim iCol As Integer = 1
         For Each oCol As DataGridViewColumn In Me.DataGridView1.Columns
             If oCol.Visible Then
@@ -79,7 +79,7 @@ Public Class CCProcessingLog
                 ' numbers or dates. Data cells below are not formatted, so Excel may convert them.
                 XL.Cells(3, iCol).style.NumberFormat = "@" ' this to format excel cell as text
                 XL.Cells(3, iCol).Formula = oCol.HeaderText
-                XL.Cells(3, iCol).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                XL.Cells(3, iCol).Borders.Value = Excel.XlLineStyle.xlContinuous
                 XL.Cells(3, iCol).Interior.ColorIndex = 15
                 iCol += 1
             End If
@@ -93,7 +93,7 @@ Public Class CCProcessingLog
                     ' Data starts at Excel row 4 (grid row 0 goes to row 4). Row 1 holds the date
                     ' stamp, row 2 is blank and row 3 holds the headers.
                     XL.Cells(nRowPos + 4, iCol).Formula = sVal
-                    XL.Cells(nRowPos + 4, iCol).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                    XL.Cells(nRowPos + 4, iCol).Borders.Value = Excel.XlLineStyle.xlContinuous
                     iCol += 1
                 End If
             Next
@@ -193,9 +193,9 @@ Public Class CCProcessingLog
         End If
         While nRowPos < Me.DataGridView1.Rows.Count
             oRow = Me.DataGridView1.Rows(nRowPos)
-            ' If the next row would reach the bottom margin, the page ends without advancing
+            ' If the next row would run past the bottom margin, the page ends without advancing
             ' nRowPos, so that row prints first on the next page.
-            If nTop + cellHeight >= e.MarginBounds.Height + e.MarginBounds.Top Then
+            If nTop + 2 * cellHeight > e.MarginBounds.Height + e.MarginBounds.Top Then
                 Me.DrawFooter(e, cellCount)
                 NewPage = True
                 nPageNo += 1
@@ -235,6 +235,7 @@ Public Class CCProcessingLog
                             Dim oBitmap As New Bitmap(oButton.Width, oButton.Height)
                             oButton.DrawToBitmap(oBitmap, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))
                             e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(oColumnNo), nTop))
+                            oBitmap.Dispose()
                         ElseIf oColumnTypes(oColumnNo) Is GetType(DataGridViewCheckBoxColumn) Then
                             oCheckbox.Size = New Size(14, 14)
                             oCheckbox.Checked = CType(oCell.Value, Boolean)
@@ -245,11 +246,14 @@ Public Class CCProcessingLog
                             ' 6), because CInt rounds 5.5 to 6.
                             oCheckbox.DrawToBitmap(oTempBitmap, New Rectangle(CInt((oTempBitmap.Width - oCheckbox.Width) / 2), CInt((oTempBitmap.Height - oCheckbox.Height) / 2), oCheckbox.Width, oCheckbox.Height))
                             e.Graphics.DrawImage(oTempBitmap, New Point(oColumnLefts(oColumnNo), nTop))
+                            oTempGraphics.Dispose()
+                            oTempBitmap.Dispose()
                         ElseIf oColumnTypes(oColumnNo) Is GetType(DataGridViewComboBoxColumn) Then
                             oComboBox.Size = New Size(oColumnWidths(oColumnNo), cellHeight)
                             Dim oBitmap As New Bitmap(oComboBox.Width, oComboBox.Height)
                             oComboBox.DrawToBitmap(oBitmap, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))
                             e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(oColumnNo), nTop))
+                            oBitmap.Dispose()
                             ' Leaves 16 units on the right so the text does not cover the
                             ' drop-down arrow in the combo bitmap.
                             e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(oColumnNo) + 1, nTop, oColumnWidths(oColumnNo) - 16, cellHeight), oStringFormatComboBox)
@@ -546,6 +550,7 @@ Public Class CCProcessingLog
             Else
                 MsgBox("The Post-Authorization or Tip-Adjust feature is only available with the Cayan, XCharge/OpenEdge and Mercury BlackLine processors, at this time.", MsgBoxStyle.Critical, "Error")
             End If
+            index += 1
         Else
             MsgBox("Please select a Transaction from the table first!", MsgBoxStyle.Critical, "Error")
         End If

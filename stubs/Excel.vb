@@ -13,6 +13,10 @@ Namespace Microsoft.Office.Interop.Excel
         xlEdgeLeft = 7
     End Enum
 
+    Public Enum XlLineStyle
+        xlContinuous = 1
+    End Enum
+
     Public Enum XlChartType
         xlColumnClustered = 51
     End Enum
