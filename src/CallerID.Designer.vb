@@ -10,6 +10,7 @@ Partial Class CallerID
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(Disposing)
     End Sub
 
     'Required by the Windows Form Designer
