@@ -80,14 +80,24 @@ Friend Class CallerID
             ' several CRLF-separated lines, or only part of a message.
             str = Modem.ReadExisting().ToString
 
+            'Add another line to the buffer
+            Buffer = Buffer & str
+            ' Only complete lines are parsed; a trailing partial line stays in the buffer.
+            Dim lines As String = ""
+            Dim lastBreak As Integer = Buffer.LastIndexOf(vbCrLf)
+            If lastBreak >= 0 Then
+                lines = Buffer.Substring(0, lastBreak)
+                Buffer = Buffer.Substring(lastBreak + 2)
+            End If
+
             'Good data?
-            If Trim(str) <> "" And str.Contains("NMBR") = True Then
+            If Trim(lines) <> "" Then
 
                 'Write the callerID to the grid
                 Dim DataArray() As String
-                ' A chunk is only parsed when it contains "NMBR". A NAME line that arrives in a
-                ' later chunk on its own is appended to the textbox but never reaches the grid.
-                DataArray = Split(str, vbCrLf)
+                ' Complete lines are parsed as they arrive, so a NAME line in a later chunk
+                ' still reaches the grid.
+                DataArray = Split(lines, vbCrLf)
 
                 Dim z As Int16
                 Dim str2 As String
@@ -103,9 +113,6 @@ Friend Class CallerID
                 Next
 
             End If
-
-            'Add another line to the buffer
-            Buffer = Buffer & str
 
             .AppendText(str)
             .ScrollToCaret()
@@ -148,10 +155,10 @@ Friend Class CallerID
         Dim DataArray() As String
         DataArray = Split(CIDName, " ")
         ' Writes into row i, which was set by the latest AddCIDNumber, so the NMBR line must come
-        ' before the NAME line. The name must contain a space. The first token goes to Last Name
+        ' before the NAME line. A name without a space goes to Last Name only. The first token goes to Last Name
         ' and the second to First Name, so "SMITH JOHN" becomes First "JOHN", Last "SMITH"; any
         ' further tokens are dropped.
-        DataGridView1.Rows(i).Cells(2).Value = DataArray(1)
+        If UBound(DataArray) >= 1 Then DataGridView1.Rows(i).Cells(2).Value = DataArray(1)
         DataGridView1.Rows(i).Cells(3).Value = DataArray(0)
         DataGridView1.RowHeadersVisible = False
         DataGridView1.AutoResizeColumns()
