@@ -269,12 +269,13 @@ Partial Friend Class ChangeProcessor
                 ' characters long, so nothing past the "Multiple: " prefix is kept. With digits
                 ' 1234 the result is "Multiple: CC:1234 ". The trailing space separates it from
                 ' any entry put in front of it later.
-                payment = "Multiple: " + "CC:" + inputbox1("Enter the last 4 digits of the charge card: ", "") + " "
+                Dim ccDigits As String = inputbox1("Enter the last 4 digits of the charge card: ", "")
                 If CnclChck = True Then
                     MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
                     CnclChck = False
                     Exit Sub
                 End If
+                payment = "Multiple: " + "CC:" + ccDigits + " "
                 ' Only the first set flag is cleared, in the order charge1, charge2, charge3.
                 ' charge3 is cleared whenever neither earlier flag is set, even if it was already
                 ' False.
@@ -295,12 +296,13 @@ Partial Friend Class ChangeProcessor
                 ' on. The new card therefore goes in front of the earlier entries. With payment =
                 ' "Multiple: Cash:20 " (18 characters) and digits 1234, Mid returns "Cash:20 " and
                 ' payment becomes "Multiple: CC:1234 Cash:20 ".
-                payment = "Multiple: " + "CC:" + inputbox1("Enter the last 4 digits of the charge card: ", "") + " " + Mid(payment, 11, Len(payment) - 10)
+                Dim ccDigits As String = inputbox1("Enter the last 4 digits of the charge card: ", "")
                 If CnclChck = True Then
                     MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
                     CnclChck = False
                     Exit Sub
                 End If
+                payment = "Multiple: " + "CC:" + ccDigits + " " + Mid(payment, 11, Len(payment) - 10)
                 If charge1 Then
                     charge1 = False
                 ElseIf charge2 Then
@@ -464,12 +466,13 @@ Partial Friend Class ChangeProcessor
                     Exit Sub
                 End If
             ElseIf Not Len(payment) > 11 Then
-                payment = "Multiple: " + "CC:" + inputbox1("Enter the last 4 digits of the charge card: ", "") + " "
+                Dim ccDigits As String = inputbox1("Enter the last 4 digits of the charge card: ", "")
                 If CnclChck = True Then
                     MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
                     CnclChck = False
                     Exit Sub
                 End If
+                payment = "Multiple: " + "CC:" + ccDigits + " "
                 If charge1 Then
                     charge1 = False
                 ElseIf charge2 Then
@@ -482,12 +485,13 @@ Partial Friend Class ChangeProcessor
                 Exit Sub
             Else
                 ' This keeps everything after the "Multiple: " prefix, as in Button17_Click.
-                payment = "Multiple: " + "CC:" + inputbox1("Enter the last 4 digits of the charge card: ", "") + " " + Mid(payment, 11, Len(payment) - 10)
+                Dim ccDigits As String = inputbox1("Enter the last 4 digits of the charge card: ", "")
                 If CnclChck = True Then
                     MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
                     CnclChck = False
                     Exit Sub
                 End If
+                payment = "Multiple: " + "CC:" + ccDigits + " " + Mid(payment, 11, Len(payment) - 10)
                 If charge1 Then
                     charge1 = False
                 ElseIf charge2 Then
