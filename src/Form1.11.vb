@@ -554,15 +554,15 @@ Errorhendler:
                 TmpC &= Hex(Byto).PadLeft(2, "0")
             Next
 
-            Buf = TmpC
+            Buf = Tmp
 
-            ' With two digits per byte, this needs a reply of at least four bytes.
+            ' This needs a reply of at least eight characters.
             If Len(Buf) > 7 Then
 
                 Buf = Microsoft.VisualBasic.Right(Buf, Len(Buf) - 1)
 
-                ' Drops the first hex digit and converts the next seven. Any character in those
-                ' seven that CDbl cannot read raises an error, which goes to the handler below.
+                ' Drops the first character, the marker, and converts the next seven. Any character
+                ' in those seven that CDbl cannot read raises an error, which goes to the handler below.
                 Buf = CDbl(Microsoft.VisualBasic.Left(Buf, 7))
 
                 ' Zero or a negative result leaves Text7 unchanged.
