@@ -14,6 +14,8 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private RungClassItem() As Short
+
 
 
     Private Sub GetCouponRestrictions(ByRef cpnname As String)
@@ -37,6 +39,7 @@ Partial Class Form1
 
         Dim objrs As SQL.SQLiteDataReader
 
+        Try
         objcon.Open()
         objrs = ObjectCommand.ExecuteReader
         While objrs.Read = True
@@ -159,6 +162,10 @@ Partial Class Form1
         End While
         objrs8.Close()
         objcon.Close()
+        Finally
+            If objrs IsNot Nothing Then objrs.Close()
+            objcon.Close()
+        End Try
 
 
     End Sub
@@ -180,7 +187,7 @@ Partial Class Form1
             '1st check Class Restrictions
             For I = 0 To UBound(ValidClass)
                 ' K indexes RungClass, which gets one entry per inventory row found for each item,
-                ' so it lines up with RungItem only when every item has exactly one row.
+                ' so RungClassItem maps each entry back to its RungItem index.
                 For K = 0 To UBound(RungClass)
 
                     If UCase(Trim(ValidClass(I))) = UCase(Trim(RungClass(K))) Then
@@ -193,9 +200,9 @@ Partial Class Form1
                         ' them continue from here.
                         If ItemRestrictions = False Then
                             ReDim Preserve AffectedItem(counter)
-                            ' K is a Short stored in a String array, so the index is kept as text,
-                            ' e.g. "2".
-                            AffectedItem(counter) = K
+                            ' The item index is a Short stored in a String array, so it is kept
+                            ' as text, e.g. "2".
+                            AffectedItem(counter) = RungClassItem(K)
                             counter = counter + 1
 
                         End If
@@ -276,6 +283,9 @@ Partial Class Form1
 
 
 
+        ReDim RungItem(-1)
+        ReDim RungClass(-1)
+        ReDim RungClassItem(-1)
         OpenSalesGrid()
 
 
@@ -308,7 +318,7 @@ Partial Class Form1
         objcon.Close()
 
 
-        ' With no rung items, the inventory lookup is skipped and RungClass is left as it was.
+        ' With no rung items, the inventory lookup is skipped and RungClass stays empty.
         If icnt > 0 Then
             icnt = 0
             Dim J As Short
@@ -331,8 +341,10 @@ Partial Class Form1
                 While objrs5.Read = True
 
                     ReDim Preserve RungClass(icnt)
+                    ReDim Preserve RungClassItem(icnt)
 
                     RungClass(icnt) = objrs5.Item("Class")
+                    RungClassItem(icnt) = J
 
                     icnt = icnt + 1
 
