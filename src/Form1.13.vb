@@ -47,7 +47,7 @@ Partial Class Form1
         End If
 
         If IsNumeric(Text6.Text) Then
-            If CSng(Text6.Text) <= DataGridView1.Rows.Count Then
+            If CSng(Text6.Text) >= 1 AndAlso CSng(Text6.Text) <= DataGridView1.Rows.Count Then
                 OpenInventory()
                 Dim cn As New SQLiteConnection(SQLConnectionString)
                 Dim cmd As New SQLiteCommand("SELECT * FROM Inventory WHERE ItemID = @Text1", cn)
