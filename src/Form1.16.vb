@@ -5,9 +5,9 @@ Partial Friend Class Form1
 
     ''' <summary>
     ''' Upgrades the configured database at dbpath to schema 2.337. Each step has its own empty
-    ''' Catch, so a failing step is skipped and the next one still runs. Only the order of the steps
-    ''' protects data: each table is renamed before its new version is created, and rows are copied
-    ''' before the old table is dropped.
+    ''' Catch, so a failing step is skipped and the next one still runs. Each table is renamed before
+    ''' its new version is created, rows are copied before the old table is dropped, and the old Cross
+    ''' and MerchantWARE tables are dropped only when their copy succeeded.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2337()
         Dim sqlConnection1 As New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
@@ -33,11 +33,11 @@ Partial Friend Class Form1
         ' column and a composite primary key.
         cmd = New SQLiteCommand("ALTER TABLE Cross RENAME TO CrossOld", sqlConnection1)
         cmd1 = New SQLiteCommand("CREATE TABLE Cross (InvoiceID integer NOT NULL DEFAULT 0, LineID integer NOT NULL DEFAULT 0, ItemID text NOT NULL DEFAULT none, CustomerID integer NOT NULL DEFAULT 0, Supply real NOT NULL DEFAULT 0, Price real NOT NULL DEFAULT 0, Warranty real NOT NULL DEFAULT 0, Shipping real NOT NULL DEFAULT 0, SpecialOrder text NOT NULL DEFAULT none, Qty real NOT NULL DEFAULT 0, Tax real NOT NULL DEFAULT 0, Tax2 real NOT NULL DEFAULT 0, PRIMARY KEY('InvoiceID','LineID'))", sqlConnection1)
-        ' Supply is filled from Inventory.SupplyPrice through an inner join. A CrossOld row whose
-        ' ItemID has no Inventory match is not copied, so it is gone once CrossOld is dropped. If
-        ' the copy breaks the InvoiceID/LineID key, the whole INSERT fails and copies nothing, but
-        ' the DROP below still runs.
-        cmd2 = New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Warranty, Shipping, SpecialOrder, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , Inventory.SupplyPrice , CrossOld.Price , CrossOld.Warranty , CrossOld.Shipping , CrossOld.SpecialOrder , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld,Inventory WHERE Inventory.ItemID=CrossOld.ItemID", sqlConnection1)
+        ' Supply is filled from Inventory.SupplyPrice through a left join. A CrossOld row whose
+        ' ItemID has no Inventory match is still copied, with a Supply of 0. If the copy breaks the
+        ' InvoiceID/LineID key, the whole INSERT fails and copies nothing, and CrossOld is then
+        ' kept.
+        cmd2 = New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Warranty, Shipping, SpecialOrder, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , IFNULL(Inventory.SupplyPrice, 0) , CrossOld.Price , CrossOld.Warranty , CrossOld.Shipping , CrossOld.SpecialOrder , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld LEFT JOIN Inventory ON Inventory.ItemID=CrossOld.ItemID", sqlConnection1)
         cmd3 = New SQLiteCommand("DROP TABLE CrossOld", sqlConnection1)
 
         ' SalesGrid is dropped and recreated, not copied, so any rows it held are discarded.
@@ -75,6 +75,8 @@ Partial Friend Class Form1
 
         ' One connection carries all the steps. They run without a transaction, so each statement
         ' commits on its own.
+        Dim crossCopied As Boolean = False
+        Dim merchantCopied As Boolean = False
         sqlConnection1.Open()
         Try
             cmd.ExecuteNonQuery()
@@ -86,10 +88,11 @@ Partial Friend Class Form1
         End Try
         Try
             cmd2.ExecuteNonQuery()
+            crossCopied = True
         Catch ex As Exception
         End Try
         Try
-            cmd3.ExecuteNonQuery()
+            If crossCopied Then cmd3.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -114,10 +117,11 @@ Partial Friend Class Form1
         End Try
         Try
             cmd9.ExecuteNonQuery()
+            merchantCopied = True
         Catch ex As Exception
         End Try
         Try
-            cmd10.ExecuteNonQuery()
+            If merchantCopied Then cmd10.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -171,7 +175,7 @@ Partial Friend Class Form1
 
         cmd = New SQLiteCommand("ALTER TABLE Cross RENAME TO CrossOld", sqlConnection1)
         cmd1 = New SQLiteCommand("CREATE TABLE Cross (InvoiceID integer NOT NULL DEFAULT 0, LineID integer NOT NULL DEFAULT 0, ItemID text NOT NULL DEFAULT none, CustomerID integer NOT NULL DEFAULT 0, Supply real NOT NULL DEFAULT 0, Price real NOT NULL DEFAULT 0, Warranty real NOT NULL DEFAULT 0, Shipping real NOT NULL DEFAULT 0, SpecialOrder text NOT NULL DEFAULT none, Qty real NOT NULL DEFAULT 0, Tax real NOT NULL DEFAULT 0, Tax2 real NOT NULL DEFAULT 0, PRIMARY KEY('InvoiceID','LineID'))", sqlConnection1)
-        cmd2 = New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Warranty, Shipping, SpecialOrder, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , Inventory.SupplyPrice , CrossOld.Price , CrossOld.Warranty , CrossOld.Shipping , CrossOld.SpecialOrder , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld,Inventory WHERE Inventory.ItemID=CrossOld.ItemID", sqlConnection1)
+        cmd2 = New SQLiteCommand("INSERT INTO Cross (invoiceid, LineID, ItemID, customerid, Supply, Price, Warranty, Shipping, SpecialOrder, Qty, Tax, Tax2) SELECT CrossOld.InvoiceID, CrossOld.LineID , CrossOld.ItemID , CrossOld.CustomerID , IFNULL(Inventory.SupplyPrice, 0) , CrossOld.Price , CrossOld.Warranty , CrossOld.Shipping , CrossOld.SpecialOrder , CrossOld.Qty , CrossOld.Tax , CrossOld.Tax2  FROM CrossOld LEFT JOIN Inventory ON Inventory.ItemID=CrossOld.ItemID", sqlConnection1)
         cmd3 = New SQLiteCommand("DROP TABLE CrossOld", sqlConnection1)
 
         cmd4 = New SQLiteCommand("DROP TABLE SalesGrid", sqlConnection1)
@@ -195,6 +199,8 @@ Partial Friend Class Form1
         cmd111.Parameters.AddWithValue("@dbver", "2.337")
 
 
+        Dim crossCopied As Boolean = False
+        Dim merchantCopied As Boolean = False
         sqlConnection1.Open()
         Try
             cmd.ExecuteNonQuery()
@@ -206,10 +212,11 @@ Partial Friend Class Form1
         End Try
         Try
             cmd2.ExecuteNonQuery()
+            crossCopied = True
         Catch ex As Exception
         End Try
         Try
-            cmd3.ExecuteNonQuery()
+            If crossCopied Then cmd3.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -234,10 +241,11 @@ Partial Friend Class Form1
         End Try
         Try
             cmd9.ExecuteNonQuery()
+            merchantCopied = True
         Catch ex As Exception
         End Try
         Try
-            cmd10.ExecuteNonQuery()
+            If merchantCopied Then cmd10.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
