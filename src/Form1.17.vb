@@ -132,13 +132,14 @@ Partial Class Form1
                 ' these methods runs.
                 If dr111("supplierid") = "NONE" Then
                     suppliedfound = True
-                    Dim cmd222 As New SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierweb <> @none or supplierservice <> @none or Comments <> @none", SQLConnection111)
+                    Dim cmd222 As New SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierid = @supplierid AND (supplierweb <> @none or supplierservice <> @none or Comments <> @none)", SQLConnection111)
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
+                    cmd222.Parameters.AddWithValue("@supplierid", "NONE")
                     cmd222.ExecuteNonQuery()
                     Exit Do
                 End If
@@ -312,13 +313,14 @@ Partial Class Form1
             Do While dr111.Read()
                 If dr111("supplierid") = "NONE" Then
                     suppliedfound = True
-                    Dim cmd222 As New SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierweb <> @none or supplierservice <> @none or Comments <> @none", SQLConnection111)
+                    Dim cmd222 As New SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierid = @supplierid AND (supplierweb <> @none or supplierservice <> @none or Comments <> @none)", SQLConnection111)
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
+                    cmd222.Parameters.AddWithValue("@supplierid", "NONE")
                     cmd222.ExecuteNonQuery()
                     Exit Do
                 End If
@@ -462,13 +464,14 @@ Partial Class Form1
             Do While dr111.Read()
                 If dr111("supplierid") = "NONE" Then
                     suppliedfound = True
-                    Dim cmd222 As New SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierweb <> @none or supplierservice <> @none or Comments <> @none", SQLConnection111)
+                    Dim cmd222 As New SQLiteCommand("UPDATE " + TableString + " SET supplierweb = @none, supplierservice = @none, Comments = @none WHERE supplierid = @supplierid AND (supplierweb <> @none or supplierservice <> @none or Comments <> @none)", SQLConnection111)
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
                     cmd222.Parameters.AddWithValue("@none", "none")
+                    cmd222.Parameters.AddWithValue("@supplierid", "NONE")
                     cmd222.ExecuteNonQuery()
                     Exit Do
                 End If

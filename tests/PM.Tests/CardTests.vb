@@ -157,6 +157,9 @@ Public Class CardTests
     <InlineData("15.00", "CC:****9876 Approval:12345", "TIP", "X-Charge|12.50|9876|PURCHASE|SUCCESS")>
     <InlineData("10.00", Nothing, "PARTIAL APPROVAL", "X-Charge|10.0|9876|PURCHASE|SUCCESS")>
     Public Sub J13_XChargeResultFilePaysAddsATipOrAPartialApproval(approved As String, paid As String, line As String, row As String)
+        ' A tip or partial approval line is sold from supplier NONE; the other suppliers keep their details.
+        Db("DELETE FROM Supplier WHERE SupplierID IN ('ACME', 'NONE')")
+        Db("INSERT INTO Supplier (SupplierID, SupplierWeb, SupplierService, Comments) VALUES ('ACME', 'acme.com', 'svc', 'note'), ('NONE', 'none', 'none', 'none')")
         Dim result = {"RESULT=success", "APPROVALCODE=012345", "ACCOUNT=XXXXXXXXXXXX9876", "ACCOUNTTYPE=VISA", "TYPE=PURCHASE", "XCTRANSACTIONID=77", "RECEIPT_ENTRYMETHOD=SWIPED", "APPROVEDAMOUNT=" & approved}
         Play(Choose(1), Click("XCHARGE", "Button1", "Combo1", "clerk", "TextBox1", "secret", "TextBox2", "MID9", "Text1", "/bin/true"), Ok(), Click("XCHARGE", "Button22"),
              PayByCard(), Click("XCHARGE", "Button17"), Act(Sub() IO.File.WriteAllLines(IO.Path.Combine(ProgramFolder, "XCResultFile.txt"), result)),
@@ -164,6 +167,7 @@ Public Class CardTests
         Assert.Equal(paid, LastInvoice("Payment"))
         Assert.Equal(row, LastLog())
         ' A paid sale has moved its lines from the ticket (SalesGrid) to the invoice ([Cross]).
+        Assert.Equal("acme.com svc note", Db("SELECT SupplierWeb || ' ' || SupplierService || ' ' || Comments FROM Supplier WHERE SupplierID = 'ACME'"))
         If line <> "" Then Assert.Equal(1L, Db("SELECT (SELECT COUNT(*) FROM SalesGrid WHERE ItemID = @p0) + (SELECT COUNT(*) FROM [Cross] WHERE ItemID = @p0)", line))
     End Sub
 
