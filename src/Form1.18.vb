@@ -26,7 +26,8 @@ Partial Friend Class Form1
     ''' <summary>
     ''' Rebuilds Setup in the file named by dbpath so it gains the BlackListChecked column, then
     ''' records version 2.341. Each statement commits on its own. A failure part way leaves the
-    ''' earlier steps applied, and the later steps are still attempted.
+    ''' earlier steps applied, and the later steps are still attempted, except that SetupOld is
+    ''' only dropped after the copy succeeds.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2341()
 
@@ -42,8 +43,7 @@ Partial Friend Class Form1
         Dim cmd1 As New SQLiteCommand("CREATE TABLE Setup (Pass text NOT NULL DEFAULT 0, CompanyName text NOT NULL DEFAULT 'Your Company Name Goes Here', CompanyPhone text NOT NULL DEFAULT '(000) 000-0000', CompanyAddress text NOT NULL DEFAULT 'Your Companys Address Goes Here', DatabasePath text NOT NULL DEFAULT 'none', ManagerPass text NOT NULL DEFAULT '123', register text NULL DEFAULT 1, location text NULL DEFAULT NY, Printer logical NOT NULL DEFAULT 1, CustInfo logical NOT NULL DEFAULT 1, Barcode integer NULL DEFAULT 13, endmsg text NOT NULL DEFAULT 'Thank you!', endmsg2 text NOT NULL DEFAULT 'Come Again!', endmsg3 text NOT NULL DEFAULT 'We appreciate your business!', curency text NOT NULL DEFAULT 'United States of America - Dollars - $', printeroff logical NOT NULL DEFAULT '0', logo text NOT NULL DEFAULT none, Drawer text NOT NULL DEFAULT none, CashDrawerString text NOT NULL DEFAULT none, BarcodeFont text NOT NULL DEFAULT '10/10/11/1/1/5160', tax1 text NOT NULL DEFAULT 'Tax', tax2 text NOT NULL DEFAULT none, InvNum integer NOT NULL DEFAULT 0, Language text NOT NULL DEFAULT English, CustNum integer NOT NULL DEFAULT 0, ReceiptPrinter text NOT NULL DEFAULT none, ReportsPrinter text NOT NULL DEFAULT none, BarcodePrinter text NOT NULL DEFAULT none, bDayNote logical NOT NULL DEFAULT 0, bDayNoteDays integer NOT NULL DEFAULT 14, Ver text NOT NULL DEFAULT 2, HorizontalReceiptMargin integer NOT NULL DEFAULT 0, Decimals integer NOT NULL DEFAULT 2, PolePORT text NOT NULL DEFAULT none, PoleChars integer NOT NULL DEFAULT 20, CCProcessing text NOT NULL DEFAULT 'none', ScalePORT text NOT NULL DEFAULT 'none', AutoComplete logical NOT NULL DEFAULT 1, TaxCodependent logical NOT NULL DEFAULT 0, backup1 text NOT NULL DEFAULT 'C:\', ModemPort text NOT NULL DEFAULT 'none', ModemATCommand1 text NOT NULL DEFAULT 'none', ModemAtCommand2 text NOT NULL DEFAULT 'none', BlackListChecked text NOT NULL DEFAULT '1/1/11', DBver text NOT NULL DEFAULT '2.341')", cn)
 
         ' The two column lists are matched by position. Every name listed must exist in SetupOld.
-        ' If one is missing, the copy fails, its error is dropped, and the next step still removes
-        ' SetupOld.
+        ' If one is missing, the copy fails, its error is dropped, and SetupOld is kept.
         Dim cmd2 As New SQLiteCommand("INSERT INTO Setup (Pass, CompanyName, CompanyPhone, CompanyAddress, DatabasePath, ManagerPass, register, location, Printer, CustInfo, Barcode, endmsg, endmsg2, endmsg3, curency, printeroff, logo, Drawer, CashDrawerString, BarcodeFont, tax1, tax2, InvNum, Language, CustNum, ReceiptPrinter, ReportsPrinter, BarcodePrinter, bDayNote, bDayNoteDays, Ver, HorizontalReceiptMargin, Decimals, PolePORT, PoleChars, CCProcessing, ScalePORT, AutoComplete, TaxCodependent, backup1, ModemPort, ModemATCommand1, ModemAtCommand2, DBver) SELECT Pass, CompanyName, CompanyPhone, CompanyAddress, DatabasePath, ManagerPass, register, location, Printer, CustInfo, Barcode, endmsg, endmsg2, endmsg3, curency, printeroff, logo, Drawer, CashDrawerString, BarcodeFont, tax1, tax2, InvNum, Language, CustNum, ReceiptPrinter, ReportsPrinter, BarcodePrinter, bDayNote, bDayNoteDays, Ver, HorizontalReceiptMargin, Decimals, PolePORT, PoleChars, CCProcessing, ScalePORT, AutoComplete, TaxCodependent, backup1, ModemPort, ModemATCommand1, ModemAtCommand2, DBver FROM SetupOld", cn)
 
         Dim cmd3 As New SQLiteCommand("DROP TABLE SetupOld", cn)
@@ -69,14 +69,16 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copied As Boolean = False
         Try
             cmd2.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
         Try
-            ' This runs after the copy is attempted but does not check whether the copy succeeded.
-            cmd3.ExecuteNonQuery()
+            ' This runs only when the copy succeeded, so SetupOld is kept otherwise.
+            If copied Then cmd3.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -124,13 +126,15 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copied As Boolean = False
         Try
             cmd2.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
         Try
-            cmd3.ExecuteNonQuery()
+            If copied Then cmd3.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -283,13 +287,15 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim inventoryCopied As Boolean = False
         Try
             cmd4.ExecuteNonQuery()
+            inventoryCopied = True
         Catch ex As Exception
 
         End Try
         Try
-            cmd5.ExecuteNonQuery()
+            If inventoryCopied Then cmd5.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -313,13 +319,15 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copied As Boolean = False
         Try
             cmd10.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
         Try
-            cmd11.ExecuteNonQuery()
+            If copied Then cmd11.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
