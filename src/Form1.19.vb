@@ -29,6 +29,8 @@ Partial Class Form1
         Dim cmd8 As New SQLiteCommand("CREATE TABLE accountingtemp (checkID text NULL DEFAULT 'none', date datetime NULL DEFAULT CURRENT_TIMESTAMP, payee text NULL DEFAULT 'none', cleared text NULL DEFAULT 'none', withdrawal real NULL DEFAULT '0', deposit real NULL DEFAULT '0', category text NULL DEFAULT 'none', description text NULL DEFAULT 'none', balance real NULL DEFAULT '0', IdentityColumn integer NOT NULL DEFAULT 0, AccountID text NULL DEFAULT 'none', TempPrimaryKey INTEGER PRIMARY KEY)", cnn)
         Dim cmd9 As New SQLiteCommand("UPDATE Setup SET dbver = @dbver", cnn)
         cmd9.Parameters.AddWithValue("@dbver", "2.344")
+        Dim inventoryCopied As Boolean = False
+        Dim ticketsCopied As Boolean = False
         cnn.Open()
         ' Each step sits in its own Try, so an error in one step (such as a table that already
         ' exists) is swallowed and the later steps still run.
@@ -53,13 +55,14 @@ Partial Class Form1
             ' MatrixItem is not in the copy list, so every carried-over item takes its default of
             ' 0 and starts as a non-matrix item.
             cmd3.ExecuteNonQuery()
+            inventoryCopied = True
         Catch ex As Exception
 
         End Try
         Try
             ' The old table is dropped only after the copy, so the rows are already in the new
             ' table when it goes.
-            cmd4.ExecuteNonQuery()
+            If inventoryCopied Then cmd4.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -86,11 +89,12 @@ Partial Class Form1
         Try
             ' MatrixVariations is not copied, so every saved ticket line gets 'none'.
             acmd0B.ExecuteNonQuery()
+            ticketsCopied = True
         Catch ex As Exception
 
         End Try
         Try
-            acmd0C.ExecuteNonQuery()
+            If ticketsCopied Then acmd0C.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -164,6 +168,7 @@ Partial Class Form1
             Dim cmd1 As New SQLiteCommand(SqlCommandString, cnn1)
 
             cnn1.Open()
+            Try
 
             Do While i <= DataGridView1.RowCount - 1
 
@@ -216,7 +221,9 @@ Partial Class Form1
 
 
             Loop
+            Finally
             cnn1.Close()
+            End Try
         End If
     End Sub
 
