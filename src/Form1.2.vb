@@ -51,6 +51,7 @@ Partial Friend Class Form1
                     If logo <> "none" Then
                         If FExists(logo) Then
                             Image8.Visible = True
+                            If Image8.Image IsNot Nothing Then Image8.Image.Dispose()
                             Image8.Image = Image.FromFile(logo)
                         Else
                             Image8.Visible = False
@@ -86,7 +87,6 @@ Partial Friend Class Form1
                     OpenSalesGrid()
                     Dim Sqlconnect1 As New SQLite.SQLiteConnection(SQLConnectionString) 'SalesInvoice
                     Dim sqlcommand1 As New SQLite.SQLiteCommand(SqlCommandString, Sqlconnect1)
-                    Sqlconnect1.Open()
 
                     'esta parte esta correcta
                     l = array1(1) * Text7.Text
@@ -113,6 +113,7 @@ Partial Friend Class Form1
                         array1(8) = 0
                         array1(10) = 0
                     End If
+                    Sqlconnect1.Open()
                     Dim sqlinsert_new2 As New SQLite.SQLiteCommand("INSERT INTO " & TableString & " (itemno,Description,supply,price,qty,specialorder,warranty,Shipping,itemid,tax,tax2) VALUES (@itemno,@Description,@supply,@price,@qty,@specialorder,@warranty,@Shipping,@itemid,@tax,@tax2)", Sqlconnect1)
                     ' Item numbers start at 1 and follow k, which only advances after a successful
                     ' insert.
@@ -241,6 +242,7 @@ Partial Friend Class Form1
                     array1(3) = myreader10("estimatedshipping").ToString()
                     If logo <> "none" And FExists(logo) Then
                         Image8.Visible = True
+                        If Image8.Image IsNot Nothing Then Image8.Image.Dispose()
                         Image8.Image = Image.FromFile(logo)
                     Else
                         Image8.Visible = False
@@ -277,7 +279,6 @@ Partial Friend Class Form1
                     OpenSalesGrid()
                     Dim Sqlconnect1 As New SQLite.SQLiteConnection(SQLConnectionString) 'SalesInvoice
                     Dim sqlcommand1 As New SQLite.SQLiteCommand(SqlCommandString, Sqlconnect1)
-                    Sqlconnect1.Open()
                     l = array1(1) * Text7.Text
                     e = l * array1(7) / 100
                     i = (l + e) * a / 100
@@ -286,6 +287,7 @@ Partial Friend Class Form1
                         array1(8) = 0
                         array1(10) = 0
                     End If
+                    Sqlconnect1.Open()
                     Dim sqlinsert_new2 As New SQLite.SQLiteCommand("INSERT INTO " & TableString & " (itemno,Description,supply,price,qty,specialorder,warranty,Shipping,itemid,tax,tax2) VALUES (@itemno,@Description,@supply,@price,@qty,@specialorder,@warranty,@Shipping,@itemid,@tax,@tax2)", Sqlconnect1)
                     sqlinsert_new2.Parameters.AddWithValue("@itemno", CInt(k + 1))
                     sqlinsert_new2.Parameters.AddWithValue("@Description", array1(0))
