@@ -23,6 +23,7 @@ Partial Friend Class Form1
         Dim i As Integer
 
         Dim Qty As Single
+        Dim QtySum As Single = 0
         Dim item As Short
         Dim totcount As Short = 1
         Dim pc As Single
@@ -114,6 +115,7 @@ Partial Friend Class Form1
                 e.Graphics.DrawImage(logoimage, 0, 0)
                 vert = vert + logoimage.Height
             End If
+            logoimage.Dispose()
             vert = vert + PrintFont.Height
 
         End If
@@ -122,10 +124,12 @@ Partial Friend Class Form1
         If BarcodeReceipt = True Then
             ' The invoice id is wrapped in asterisks and drawn in the barcode font. The receipt
             ' font is restored afterwards so that later measurements use it.
+            PrintFont.Dispose()
             PrintFont = New Font(BarcodeFont1, ReceiptFontSize)
             alignx = ((wdth - wdth * Hpm / 100 - e.Graphics.MeasureString("*" & invoiceid & "*", PrintFont).Width) / 2)
             e.Graphics.DrawString("*" & invoiceid & "*", PrintFont, Brushes.Black, alignx, vert)
             vert = vert + PrintFont.Height
+            PrintFont.Dispose()
             PrintFont = New Font(ReceiptFontName, ReceiptFontSize)
             vert = vert + PrintFont.Height
 
@@ -182,6 +186,7 @@ Partial Friend Class Form1
         ' One connection serves every insert in the loop and is closed after the last row.
         Dim cn As New SQLiteConnection(SQLConnectionString)
         Dim cmd As New SQLiteCommand(SqlCommandString, cn)
+        Try
         cn.Open()
 
         While i <= DataGridView1.RowCount - 1
@@ -207,7 +212,7 @@ Partial Friend Class Form1
             gt = FormatNumber(CSng(Text5.Text), Decimals1)
             ' Only the table name is concatenated into the SQL; every value goes in as a
             ' parameter.
-            Dim acmd As New SQLiteCommand("INSERT INTO " + TableString + " (invoiceid,lineid,itemid,qty,supply,price,tax,tax2,warranty,shipping,specialorder,customerid,serial) VALUES (@invoiceid, @lineid, @itemid, @qty, @supply, @price, @tax, @tax2, @warranty, @shipping, @specialorder, @customerid, @serial)", cn)
+            Using acmd As New SQLiteCommand("INSERT INTO " + TableString + " (invoiceid,lineid,itemid,qty,supply,price,tax,tax2,warranty,shipping,specialorder,customerid,serial) VALUES (@invoiceid, @lineid, @itemid, @qty, @supply, @price, @tax, @tax2, @warranty, @shipping, @specialorder, @customerid, @serial)", cn)
 
             acmd.Parameters.AddWithValue("@invoiceid", invoiceid)
             acmd.Parameters.AddWithValue("@lineid", item)
@@ -224,11 +229,12 @@ Partial Friend Class Form1
             acmd.Parameters.AddWithValue("@serial", sno)
 
             acmd.ExecuteNonQuery()
+            End Using
 
-            ' CInt rounds the running total after each line with banker's rounding, so fractional
-            ' quantities can drop out. For example, two lines of 0.5 give CInt(0.5) = 0 and then
-            ' CInt(0 + 0.5) = 0, so the item count prints 0.
-            QtyTotal = CInt(QtyTotal + Qty)
+            ' The running count is kept as a Single, so fractional quantities add up exactly.
+            ' For example, two lines of 0.5 give an item count of 1.
+            QtySum = QtySum + Qty
+            QtyTotal = QtySum
             e.Graphics.DrawString((Qty & " " & f1), PrintFont, Brushes.Black, 0, vert)
             vert = vert + PrintFont.Height
             e.Graphics.DrawString("   " & item_selected, PrintFont, Brushes.Black, 0, vert)
@@ -245,7 +251,11 @@ Partial Friend Class Form1
 
             End If
         End While
-        cn.Close()
+        Finally
+            cmd.Dispose()
+            cn.Close()
+            cn.Dispose()
+        End Try
 
         tipLabel = "TIP: "
         f6 = "TOTAL: "
@@ -354,7 +364,7 @@ Partial Friend Class Form1
         e.Graphics.DrawString(Line1, PrintFont, Brushes.Black, 0, vert)
         vert = vert + PrintFont.Height
 
-        e.Graphics.DrawString(itemslbl & " " & CStr(QtyTotal), PrintFont, Brushes.Black, 0, vert)
+        e.Graphics.DrawString(itemslbl & " " & CStr(QtySum), PrintFont, Brushes.Black, 0, vert)
 
         vert = vert + PrintFont.Height
 
@@ -402,9 +412,8 @@ Partial Friend Class Form1
                         e.Graphics.DrawString(Country, PrintFont, Brushes.Black, alignx, vert)
                         vert = vert + PrintFont.Height
                     End If
-                    ' This outer test requires a home number, so cell and work numbers print only
-                    ' when home is set too.
-                    If CustomerPhone = True And home <> "none" Then
+                    ' Each of the home, cell and work numbers prints when it is set.
+                    If CustomerPhone = True Then
                         If home <> "none" Then
                             alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString(homelbl & home, PrintFont).Width
                             e.Graphics.DrawString(homelbl & home, PrintFont, Brushes.Black, alignx, vert)
@@ -429,11 +438,11 @@ Partial Friend Class Form1
             End If
         End If
 
-        ' The scan tests every 1-based position from 1 to Len(Trim(payment)) - 3 for "CC", using
-        ' Mid on the untrimmed payment. A payment shorter than four characters makes maxlen zero
+        ' The scan tests every 1-based position from 1 to Len(payment) - 1 for "CC", using
+        ' Mid on the untrimmed payment. A payment shorter than two characters makes maxlen zero
         ' or less, so no card sections print.
         Dim increment As Integer = 1
-        Dim maxlen As Short = Len(Trim(payment)) - 3
+        Dim maxlen As Short = Len(payment) - 1
         For x = increment To maxlen
             If Trim(UCase(Mid(payment, x, 2))) = "CC" And EMV = True Then
                 ' EmvReceipt holds entries separated by "~", each written as key=value. The key
@@ -452,7 +461,7 @@ Partial Friend Class Form1
                 Next
             End If
 
-            If PreAuthorization = True Then
+            If PreAuthorization = True And x = increment Then
                 vert = vert + PrintFont.Height
 
                 alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString(tipLabel & "__________", PrintFont).Width
@@ -484,10 +493,10 @@ Partial Friend Class Form1
 
                 vert = vert + PrintFont.Height
                 vert = vert + PrintFont.Height
-                ' Setting x to Len(Trim(payment)) - 2 ends the scan after one signature slip,
+                ' Setting x to maxlen ends the scan after one signature slip,
                 ' because Next then moves x past maxlen. For example, with "Visa CC" the length is
-                ' 7 and maxlen is 4; x becomes 5, then 6 at Next, and the loop exits.
-                x = Len(Trim(payment)) - 2
+                ' 7 and maxlen is 6; x becomes 6, then 7 at Next, and the loop exits.
+                x = maxlen
             Else
 
             End If
@@ -564,6 +573,7 @@ Partial Friend Class Form1
 
         'Set amtcol back to 0 to start again
         amtcol = 0
+        PrintFont.Dispose()
 
         ' This is set only after all drawing and inserts have finished; an exception earlier
         ' leaves it unchanged.
