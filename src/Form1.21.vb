@@ -90,6 +90,7 @@ Partial Friend Class Form1
                 topMargin = topMargin + logoImage.Height
             End If
             topMargin = topMargin + f1.Height
+            logoImage.Dispose()
         End If
 
         OpenSetupNT()
@@ -109,6 +110,7 @@ Partial Friend Class Form1
         sqlconn1.Close()
 
         If BarcodeReceipt = True Then
+            f1.Dispose()
             f1 = New Font(BarcodeFont1, ReceiptFontSize)
             ' The asterisks are part of the drawn string and are measured with it, so the centring
             ' includes them. The receipt font is restored right after, because every later
@@ -116,6 +118,7 @@ Partial Friend Class Form1
             Dim centerX = ((ReceiptWidth - ((ReceiptWidth * Hpm) / 100)) - e.Graphics.MeasureString("*" & invoiceid & "*", f1).Width) / 2
             e.Graphics.DrawString("*" & invoiceid & "*", f1, Brushes.Black, centerX, topMargin)
             topMargin = topMargin + f1.Height
+            f1.Dispose()
             f1 = New Font(ReceiptFontName, ReceiptFontSize)
             topMargin = topMargin + f1.Height
         End If
@@ -138,7 +141,7 @@ Partial Friend Class Form1
         ' right-aligned against the usable width.
         e.Graphics.DrawString(reg & register, f1, Brushes.Black, 0, topMargin)
 
-        centerX2 = ((ReceiptWidth - ((ReceiptWidth * Hpm) / 100)) - e.Graphics.MeasureString(loc & " " & CompanyLocation, f1).Width)
+        centerX2 = ((ReceiptWidth - ((ReceiptWidth * Hpm) / 100)) - e.Graphics.MeasureString(loc & CompanyLocation, f1).Width)
         e.Graphics.DrawString(loc & CompanyLocation, f1, Brushes.Black, centerX2, topMargin)
         topMargin = topMargin + f1.Height
 
@@ -172,12 +175,13 @@ Partial Friend Class Form1
         DataGridRecordCount = sqlcomC.ExecuteScalar()
 
         sqlconn1.Close()
+        If DataGridRecordCount = 0 Then NotFinished = True
 
         QtyTotal = 0
         ' Each pass reads only the first sales row, deletes every row with that itemno and counts
         ' what is left. The loop ends when the count is zero, so printing empties the sales table.
-        ' Rows that share an itemno print as one line. With an empty table the body still runs
-        ' once, using the values left from declaration.
+        ' Rows that share an itemno print as one line. With an empty table the body does not
+        ' run.
         While NotFinished = False ' FOR the total number of records (grand total of all records)
             OpenSalesGrid()
 
@@ -272,6 +276,7 @@ Partial Friend Class Form1
         e.Graphics.DrawString(sign & "  " & FormatNumber(gt, Decimals1), f1, Brushes.Black, centerX3, topMargin)
         topMargin = topMargin + f1.Height
         topMargin = topMargin + f1.Height
+        f1.Dispose()
     End Sub
 
     Private Sub PrintDocument2_QueryPageSettings(sender As System.Object, e As System.Drawing.Printing.QueryPageSettingsEventArgs) Handles PrintDocument2.QueryPageSettings
@@ -434,6 +439,7 @@ Partial Friend Class Form1
     Private Function AddQuickButton(ButtonName As String, ButtonPicture As String) As Boolean
         Dim bflag As Boolean = False
         If LblCom5.Visible = False Then
+            If PicCom5.Image IsNot Nothing Then PicCom5.Image.Dispose()
             ' The picture is loaded only when the path is not "none" and the file exists.
             ' Otherwise the image is cleared so a picture from an earlier fill does not remain.
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
@@ -444,6 +450,7 @@ Partial Friend Class Form1
             LblCom5.Text = ButtonName
             ShowQuickButton5()
         ElseIf LblCom6.Visible = False Then
+            If PicCom6.Image IsNot Nothing Then PicCom6.Image.Dispose()
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
                 PicCom6.Image = Image.FromFile(ButtonPicture)
             Else
@@ -452,6 +459,7 @@ Partial Friend Class Form1
             LblCom6.Text = ButtonName
             ShowQuickButton6()
         ElseIf LblCom7.Visible = False Then
+            If PicCom7.Image IsNot Nothing Then PicCom7.Image.Dispose()
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
                 PicCom7.Image = Image.FromFile(ButtonPicture)
             Else
@@ -460,6 +468,7 @@ Partial Friend Class Form1
             LblCom7.Text = ButtonName
             ShowQuickButton7()
         ElseIf LblCom8.Visible = False Then
+            If PicCom8.Image IsNot Nothing Then PicCom8.Image.Dispose()
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
                 PicCom8.Image = Image.FromFile(ButtonPicture)
             Else
@@ -468,6 +477,7 @@ Partial Friend Class Form1
             LblCom8.Text = ButtonName
             ShowQuickButton8()
         ElseIf LblCom10.Visible = False Then
+            If PicCom10.Image IsNot Nothing Then PicCom10.Image.Dispose()
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
                 PicCom10.Image = Image.FromFile(ButtonPicture)
             Else
@@ -476,6 +486,7 @@ Partial Friend Class Form1
             LblCom10.Text = ButtonName
             ShowQuickButton10()
         ElseIf LblCom11.Visible = False Then
+            If PicCom11.Image IsNot Nothing Then PicCom11.Image.Dispose()
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
                 PicCom11.Image = Image.FromFile(ButtonPicture)
             Else
@@ -484,6 +495,7 @@ Partial Friend Class Form1
             LblCom11.Text = ButtonName
             ShowQuickButton11()
         ElseIf LblCom12.Visible = False Then
+            If PicCom12.Image IsNot Nothing Then PicCom12.Image.Dispose()
             If Not ButtonPicture = "none" And FExists(ButtonPicture) = True Then
                 PicCom12.Image = Image.FromFile(ButtonPicture)
             Else
