@@ -40,7 +40,7 @@ Partial Friend Class Form1
         ' The column lists are named on both sides, so column position does not matter.
         ' TrackSerial is left out, so every copied item gets its default of 0.
         Dim INVENTORYTRANSFER As New SQLiteCommand("INSERT INTO Inventory (ItemID, ItemDescription, SupplyPrice, DateSupplied, Class, EstimatedShipping, ItemPicture, GenLocShippingInf, ExactLoc, OnOrder, InvoicePath, SupplierID, Lsa, lsan, markup, comm, Stock, dtq, memberpackage, basedon, Expires, Weighed, MatrixItem) SELECT ItemID, ItemDescription, SupplyPrice, DateSupplied, Class, EstimatedShipping, ItemPicture, GenLocShippingInf, ExactLoc, OnOrder, InvoicePath, SupplierID, Lsa, lsan, markup, comm, Stock, dtq, memberpackage, basedon, Expires, Weighed, MatrixItem FROM InventoryOld", conn)
-        ' This drop runs even if the copy above threw.
+        ' This drop runs only if the copy above succeeded.
         Dim inventorydrop As New SQLiteCommand("DROP TABLE InventoryOld", conn)
 
         ' Cross is rebuilt with the same rename, create, copy and drop order as Inventory. The
@@ -73,6 +73,7 @@ Partial Friend Class Form1
         Dim updver As New SQLiteCommand("UPDATE Setup SET dbver = @dbver", conn)
         updver.Parameters.AddWithValue("@dbver", "2.347")
         conn.Open()
+        Dim invcopied, crosscopied, savcopied As Boolean
         ' Any step that throws is skipped silently and the remaining steps still run. The Setup
         ' dbver update runs last whether or not the earlier steps succeeded.
         Try
@@ -102,11 +103,12 @@ Partial Friend Class Form1
         End Try
         Try
             INVENTORYTRANSFER.ExecuteNonQuery()
+            invcopied = True
         Catch ew As Exception
 
         End Try
         Try
-            inventorydrop.ExecuteNonQuery()
+            If invcopied Then inventorydrop.ExecuteNonQuery()
         Catch ew As Exception
 
         End Try
@@ -122,11 +124,12 @@ Partial Friend Class Form1
         End Try
         Try
             crosstransfer.ExecuteNonQuery()
+            crosscopied = True
         Catch ew As Exception
 
         End Try
         Try
-            crossdrop.ExecuteNonQuery()
+            If crosscopied Then crossdrop.ExecuteNonQuery()
         Catch ew As Exception
 
         End Try
@@ -152,11 +155,12 @@ Partial Friend Class Form1
         End Try
         Try
             savioctransfer.ExecuteNonQuery()
+            savcopied = True
         Catch ew As Exception
 
         End Try
         Try
-            savioctransferdrop.ExecuteNonQuery()
+            If savcopied Then savioctransferdrop.ExecuteNonQuery()
         Catch ew As Exception
 
         End Try
@@ -341,9 +345,9 @@ Partial Friend Class Form1
                 menubtn6 = grab.Item("button6").ToString
                 menubtn7 = grab.Item("button7").ToString
                 menubtn8 = grab.Item("button8").ToString
-                ' Both branches insert button1, so slot 1 is copied on every row even when it
-                ' holds its default label. ihad1 is cleared the first time "Sub Menu 1" matches,
-                ' so later matches take the Else branch.
+                ' A default slot-1 label is copied only once, and only if Setup3 had a row in
+                ' "Sub Menu 1". ihad1 is cleared the first time "Sub Menu 1" matches, so later
+                ' default matches are skipped.
                 If Trim(menubtn1) = "Sub Menu 1" And ihad1 Then
                     ihad1 = False
                     Qbut = New SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", conn)
@@ -355,7 +359,7 @@ Partial Friend Class Form1
 
                     End Try
                     ctr = ctr + 1
-                Else
+                ElseIf Not Trim(menubtn1) = "Sub Menu 1" Then
                     Qbut = New SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", conn)
                     Qbut.Parameters.AddWithValue("@ButtonName", Trim(menubtn1))
                     Qbut.Parameters.AddWithValue("@ButtonOrder", ctr + 1)
