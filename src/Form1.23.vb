@@ -30,6 +30,7 @@ Partial Friend Class Form1
         Dim readersq As SQLite.SQLiteDataReader
         Dim MenuName As String
         Dim counter As Integer = 0
+        Dim copied As Boolean
 
         Dim sqlquery8 As New SQLite.SQLiteCommand("CREATE TABLE QuickButtons (ButtonPicture text NOT NULL DEFAULT none, ButtonName text NOT NULL DEFAULT none, SubMenu text NOT NULL DEFAULT none, ButtonOrder integer NULL DEFAULT 0, IdentityColumn INTEGER PRIMARY KEY AUTOINCREMENT NOT NULL)", sqliteconnect)
         Dim sqlquery9 As New SQLite.SQLiteCommand("CREATE TABLE QuickSubMenuButtons (ButtonName text NOT NULL DEFAULT none, ButtonOrder integer NULL DEFAULT 0, IdentityColumn INTEGER PRIMARY KEY AUTOINCREMENT NOT NULL)", sqliteconnect)
@@ -93,12 +94,14 @@ Partial Friend Class Form1
         End Try
 
         Try
+            copied = False
             sqlquery13.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
 
         Try
-            sqlquery14.ExecuteNonQuery()
+            If copied Then sqlquery14.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
@@ -113,12 +116,14 @@ Partial Friend Class Form1
         End Try
 
         Try
+            copied = False
             sqlquery17.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
 
         Try
-            sqlquery18.ExecuteNonQuery()
+            If copied Then sqlquery18.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
@@ -143,12 +148,14 @@ Partial Friend Class Form1
         End Try
 
         Try
+            copied = False
             sqlquery23.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
 
         Try
-            sqlquery24.ExecuteNonQuery()
+            If copied Then sqlquery24.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
@@ -307,9 +314,9 @@ Partial Friend Class Form1
                 qbutton7 = readersq3("button7").ToString
                 qbutton8 = readersq3("button8").ToString
 
-                ' Both branches insert qbutton1 with the next order number, so slot 1 is always
-                ' copied, even when it holds "Sub Menu 1". The only difference is that this branch
-                ' clears firstPass.
+                ' Both branches insert qbutton1 with the next order number. Slot 1 holding
+                ' "Sub Menu 1" is copied only once and only while firstPass is set, and this
+                ' branch clears firstPass.
                 If Trim(qbutton1) = "Sub Menu 1" And firstPass = True Then
                     firstPass = False
                     sqlquery2 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", sqliteconnect)
@@ -320,7 +327,7 @@ Partial Friend Class Form1
                     Catch ex As Exception
                     End Try
                     counter += 1
-                Else
+                ElseIf Not Trim(qbutton1) = "Sub Menu 1" Then
                     sqlquery2 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", sqliteconnect)
                     sqlquery2.Parameters.AddWithValue("@ButtonName", Trim(qbutton1))
                     sqlquery2.Parameters.AddWithValue("@ButtonOrder", counter + 1)
