@@ -74,6 +74,7 @@ Partial Class Form1
         myupdate = New SQLiteCommand("UPDATE Setup SET dbver = @dbver", sqlite)
         myupdate.Parameters.AddWithValue("@dbver", "2.3481")
 
+        Dim copied As Boolean = False
         sqlite.Open()
         Try
             myalter.ExecuteNonQuery()
@@ -85,10 +86,11 @@ Partial Class Form1
         End Try
         Try
             mycopy.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
         Try
-            mydrop.ExecuteNonQuery()
+            If copied Then mydrop.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -119,6 +121,7 @@ Partial Class Form1
         myupdate.Parameters.AddWithValue("@dbver", "2.3481")
 
 
+        Dim copied As Boolean = False
         sqlite.Open()
         Try
             myalter.ExecuteNonQuery()
@@ -130,10 +133,11 @@ Partial Class Form1
         End Try
         Try
             mycopy.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
         Try
-            mydrop.ExecuteNonQuery()
+            If copied Then mydrop.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -175,6 +179,7 @@ Partial Class Form1
         myupdate = New SQLiteCommand("UPDATE Setup SET dbver = @dbver", sqlite)
         myupdate.Parameters.AddWithValue("@dbver", "2.3483")
 
+        Dim copied As Boolean = False
         sqlite.Open()
         Try
             myalter.ExecuteNonQuery()
@@ -186,10 +191,11 @@ Partial Class Form1
         End Try
         Try
             mycopy.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
         Try
-            mydrop.ExecuteNonQuery()
+            If copied Then mydrop.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -200,12 +206,14 @@ Partial Class Form1
             mycreate2.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim copied2 As Boolean = False
         Try
             mycopy2.ExecuteNonQuery()
+            copied2 = True
         Catch ex As Exception
         End Try
         Try
-            mydrop2.ExecuteNonQuery()
+            If copied2 Then mydrop2.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -248,6 +256,7 @@ Partial Class Form1
         myupdate = New SQLiteCommand("UPDATE Setup SET dbver = @dbver", sqlite)
         myupdate.Parameters.AddWithValue("@dbver", "2.3483")
 
+        Dim copied As Boolean = False
         sqlite.Open()
         Try
             myalter.ExecuteNonQuery()
@@ -259,10 +268,11 @@ Partial Class Form1
         End Try
         Try
             mycopy.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
         Try
-            mydrop.ExecuteNonQuery()
+            If copied Then mydrop.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -273,12 +283,14 @@ Partial Class Form1
             mycreate2.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim copied2 As Boolean = False
         Try
             mycopy2.ExecuteNonQuery()
+            copied2 = True
         Catch ex As Exception
         End Try
         Try
-            mydrop2.ExecuteNonQuery()
+            If copied2 Then mydrop2.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
