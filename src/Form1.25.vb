@@ -179,7 +179,7 @@ Partial Friend Class Form1
 
 
         ' The steps run in order on one connection. Each step runs whether or not the one before
-        ' it succeeded.
+        ' it succeeded, except the drop, which runs only after a successful copy.
         cn.Open()
         Try
 
@@ -205,15 +205,17 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copied As Boolean = False
         Try
 
             cmd5.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
         Try
 
-            cmd6.ExecuteNonQuery()
+            If copied Then cmd6.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -280,15 +282,17 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copied As Boolean = False
         Try
 
             cmd5.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
         Try
 
-            cmd6.ExecuteNonQuery()
+            If copied Then cmd6.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -396,22 +400,24 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copiedInventory As Boolean = False
         Try
 
             cmdCopyInventory.ExecuteNonQuery()
+            copiedInventory = True
         Catch ex As Exception
 
         End Try
         Try
 
-            cmdDropInventory.ExecuteNonQuery()
+            If copiedInventory Then cmdDropInventory.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
         Try
 
-            ' If this rename fails, SetupOld does not exist. The copy and drop that follow then
-            ' fail, and the stamp still runs against the old Setup.
+            ' If this rename fails, SetupOld does not exist. The copy that follows then fails,
+            ' the drop is skipped, and the stamp still runs against the old Setup.
             cmdRenameSetup.ExecuteNonQuery()
         Catch ex As Exception
 
@@ -422,15 +428,17 @@ Partial Friend Class Form1
         Catch ex As Exception
 
         End Try
+        Dim copiedSetup As Boolean = False
         Try
 
             cmdCopySetup.ExecuteNonQuery()
+            copiedSetup = True
         Catch ex As Exception
 
         End Try
         Try
 
-            cmdDropSetup.ExecuteNonQuery()
+            If copiedSetup Then cmdDropSetup.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
