@@ -184,6 +184,7 @@ Partial Class Form1
             ' The port is opened and closed on every call. If another handle holds the port, Open
             ' throws and nothing here catches it.
             .Open()
+            Try
 
             String1 = "Collected:"
             String2 = Trim(Label11.Text) & FormatNumber(amtcol, Decimals1)
@@ -221,7 +222,9 @@ Partial Class Form1
                 .Write(Chr(31) & Chr(66) & Chr(24) & Chr(13) & PoleChangeString & " " & PoleAmountString)
             End If
 
-            .Close()
+            Finally
+                .Close()
+            End Try
         End With
     End Sub
 
@@ -382,7 +385,7 @@ Partial Class Form1
     ''' CashBalance is rebuilt by rename, create, copy and drop, and the order matters: dropping
     ''' before the copy would lose the counts. Only the coin and bill columns are copied, so
     ''' BalanceDate and BalanceAmount take their column defaults. Each step swallows its own error
-    ''' and the next step still runs.
+    ''' and the next step still runs, except that the drop is skipped when the copy fails.
     ''' </summary>
     Private Sub ExecuteUpgradeDB2353()
         Dim mconnection As New SQLiteConnection("Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD")
@@ -394,6 +397,7 @@ Partial Class Form1
         ' WHERE.
         Dim mcommand4 As New SQLiteCommand("UPDATE Setup SET dbver = @dbver, pass = '0'", mconnection)
         mcommand4.Parameters.AddWithValue("@dbver", "2.357")
+        Dim copied As Boolean = False
 
         mconnection.Open()
         Try
@@ -411,11 +415,12 @@ Partial Class Form1
 
         Try
             mcommand2.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
 
         Try
-            mcommand3.ExecuteNonQuery()
+            If copied Then mcommand3.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
@@ -436,6 +441,7 @@ Partial Class Form1
         Dim mcommand3 As New SQLiteCommand("DROP TABLE CashBalanceOld", mconnection)
         Dim mcommand4 As New SQLiteCommand("UPDATE Setup SET dbver = @dbver, pass = '0'", mconnection)
         mcommand4.Parameters.AddWithValue("@dbver", "2.357")
+        Dim copied As Boolean = False
 
         mconnection.Open()
         Try
@@ -453,11 +459,12 @@ Partial Class Form1
 
         Try
             mcommand2.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
         End Try
 
         Try
-            mcommand3.ExecuteNonQuery()
+            If copied Then mcommand3.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
