@@ -13,7 +13,7 @@ Partial Friend Class Form1
 
         ' The connection is built only after OpenEmployee, so it uses whatever SQLConnectionString
         ' holds at that point.
-        Dim connectEmp As New SQLite.SQLiteConnection(SQLConnectionString)
+        Using connectEmp As New SQLite.SQLiteConnection(SQLConnectionString)
         ' Both conditions must hold: the password must match and the pass13 flag must be true,
         ' since @pass is bound to True.
         Dim commandemp As New SQLite.SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @LogIn and pass13 = @pass", connectEmp)
@@ -23,6 +23,7 @@ Partial Friend Class Form1
         connectEmp.Open()
 
         readeremp = commandemp.ExecuteReader()
+        Using readeremp
 
         Dim tableemp = New DataTable(TableString)
         tableemp.Load(readeremp)
@@ -35,16 +36,19 @@ Partial Friend Class Form1
             result = True
         End If
         readeremp.Close()
+        End Using
         connectEmp.Close()
+        End Using
 
         'manager
         OpenSetupNT()
-        Dim connectsetup As New SQLite.SQLiteConnection(SQLConnectionString)
+        Using connectsetup As New SQLite.SQLiteConnection(SQLConnectionString)
         Dim commandsetup As New SQLite.SQLiteCommand(SqlCommandString, connectsetup)
         Dim readersetup As SQLite.SQLiteDataReader
         connectsetup.Open()
 
         readersetup = commandsetup.ExecuteReader()
+        Using readersetup
 
         Dim tablesetup = New DataTable(TableString)
         tablesetup.Load(readersetup)
@@ -58,7 +62,9 @@ Partial Friend Class Form1
             result = True
         End If
         readersetup.Close()
+        End Using
         connectsetup.Close()
+        End Using
 
         If result Then
             Dim f33 = Form33
