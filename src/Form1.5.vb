@@ -222,7 +222,12 @@ Partial Friend Class Form1
             DRV2 = BindingSource1.Current
             If BindingSource1.Count > 0 Then
                 itmid = DRV2.Row("itemid")
-                qty = DRV2.Row("qty")
+                qty = 0
+                For Each SalesRow As DataRow In DBTable3.Rows
+                    If CStr(SalesRow("itemid")) = itmid Then
+                        qty = qty + SalesRow("qty")
+                    End If
+                Next
                 Dim SQLiteCmd3b As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE itemid = @itemid", SQLiteConn3)
                 SQLiteCmd3b.Parameters.AddWithValue("@itemid", itmid)
                 SQLiteCmd3b.ExecuteNonQuery()
