@@ -26,8 +26,8 @@ Partial Class Form1
             q1 = "Please input the Discount amount"
             q2 = "DISCOUNT"
             ' Discount starts as Nothing, which is not numeric, so the prompt always shows at
-            ' least once. It repeats until a number is entered or the prompt is cancelled.
-            Do Until IsNumeric(Discount)
+            ' least once. It repeats until a number of zero or more is entered or the prompt is cancelled.
+            Do Until IsNumeric(Discount) AndAlso CSng(Discount) >= 0
                 Discount = inputbox1(q1, "")
                 If CnclChck = True Then Discount = "0"
             Loop
@@ -153,7 +153,7 @@ Partial Class Form1
         If DataGridView1.RowCount > 0 Then
             q1 = "Please input the (%) Discount"
 
-            Do Until IsNumeric(Discount)
+            Do Until IsNumeric(Discount) AndAlso CSng(Discount) >= 0 AndAlso CSng(Discount) <= 100
                 Discount = inputbox1(q1, "")
                 If CnclChck = True Then Discount = "0"
             Loop
@@ -255,7 +255,7 @@ Partial Class Form1
             q1 = "Please input the (%) Discount"
             dscnt = inputbox1(q1, "")
 
-            If IsNumeric(dscnt) Then
+            If IsNumeric(dscnt) AndAlso CDbl(dscnt) >= 0 AndAlso CDbl(dscnt) <= 100 Then
 
 
                 ' While the discount is being applied, Button8 shows the percentage and the
