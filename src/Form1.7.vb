@@ -121,32 +121,38 @@ Partial Friend Class Form1
         mycommand = New SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @LogIn and pass4 = @pass", myconnection)
         mycommand.Parameters.AddWithValue("@LogIn", LogIn)
         mycommand.Parameters.AddWithValue("@pass", True)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        ' Any number of matching rows grants the right, so duplicate employee rows make no
-        ' difference.
-        If BindingSource1.Count > 0 Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            ' Any number of matching rows grants the right, so duplicate employee rows make no
+            ' difference.
+            If BindingSource1.Count > 0 Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
 
         Call OpenSetupNT()
         myconnection = New SQLiteConnection(SQLConnectionString)
         mycommand = New SQLiteCommand(SqlCommandString, myconnection)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        ' Checked even when the employee query already granted access. This line can only turn
-        ' result on, never off.
-        If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            ' Checked even when the employee query already granted access. This line can only turn
+            ' result on, never off.
+            If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
         If result = True Then
             With My.Forms.Form20
                 .Show()
@@ -172,28 +178,34 @@ Partial Friend Class Form1
         mycommand = New SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @LogIn and pass11 = @pass", myconnection)
         mycommand.Parameters.AddWithValue("@LogIn", LogIn)
         mycommand.Parameters.AddWithValue("@pass", True)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If BindingSource1.Count > 0 Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If BindingSource1.Count > 0 Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
 
         Call OpenSetupNT()
         myconnection = New SQLiteConnection(SQLConnectionString)
         mycommand = New SQLiteCommand(SqlCommandString, myconnection)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
         If result = True Then
             With My.Forms.Form25
                 .Show()
@@ -219,28 +231,34 @@ Partial Friend Class Form1
         mycommand = New SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @LogIn and pass5 = @pass", myconnection)
         mycommand.Parameters.AddWithValue("@LogIn", LogIn)
         mycommand.Parameters.AddWithValue("@pass", True)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If BindingSource1.Count > 0 Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If BindingSource1.Count > 0 Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
 
         Call OpenSetupNT()
         myconnection = New SQLiteConnection(SQLConnectionString)
         mycommand = New SQLiteCommand(SqlCommandString, myconnection)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
         If result = True Then
             With My.Forms.Form16
                 .Show()
@@ -271,28 +289,34 @@ Partial Friend Class Form1
         mycommand = New SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @LogIn and pass10 = @pass10", myconnection)
         mycommand.Parameters.AddWithValue("@LogIn", LogIn)
         mycommand.Parameters.AddWithValue("@pass10", True)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If BindingSource1.Count > 0 Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If BindingSource1.Count > 0 Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
 
         Call OpenSetupNT()
         myconnection = New SQLiteConnection(SQLConnectionString)
         mycommand = New SQLiteCommand(SqlCommandString, myconnection)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
         If result = True Then
             With My.Forms.Form2
                 .Show()
@@ -572,28 +596,34 @@ Partial Friend Class Form1
         mycommand = New SQLiteCommand("SELECT * FROM Employee WHERE EmpPass = @LogIn and pass12 = @pass", myconnection)
         mycommand.Parameters.AddWithValue("@LogIn", LogIn)
         mycommand.Parameters.AddWithValue("@pass", True)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If BindingSource1.Count > 0 Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If BindingSource1.Count > 0 Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
 
         Call OpenSetupNT()
         myconnection = New SQLiteConnection(SQLConnectionString)
         mycommand = New SQLiteCommand(SqlCommandString, myconnection)
-        myconnection.Open()
-        myreader = mycommand.ExecuteReader()
-        mytable = New DataTable(TableString)
-        mytable.Load(myreader)
-        BindingSource1.DataSource = mytable
-        CurrentRowView = BindingSource1.Current
-        If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
-        myreader.Close()
-        myconnection.Close()
+        Try
+            myconnection.Open()
+            myreader = mycommand.ExecuteReader()
+            mytable = New DataTable(TableString)
+            mytable.Load(myreader)
+            BindingSource1.DataSource = mytable
+            CurrentRowView = BindingSource1.Current
+            If CurrentRowView.Row.Item("managerpass") = LogIn Then result = True
+        Finally
+            If myreader IsNot Nothing Then myreader.Close()
+            myconnection.Close()
+        End Try
         If result = True Then
 
             With My.Forms.Form52
@@ -660,7 +690,7 @@ Partial Friend Class Form1
                     Dim Localw As String = System.Windows.Forms.Application.StartupPath & "\PM.db3"
                     ' The local file must be attached to connection2 before the insert, because
                     ' the insert reads aDB.SalesGrid through that connection.
-                    Dim attach As SQLiteCommand = New SQLiteCommand("ATTACH DATABASE '" & Localw & "' AS aDB", connection2)
+                    Dim attach As SQLiteCommand = New SQLiteCommand("ATTACH DATABASE '" & Localw.Replace("'", "''") & "' AS aDB", connection2)
                     Dim insertQuery As SQLiteCommand = New SQLiteCommand("INSERT INTO " & TableString & " (ItemNo, Description, SpecialOrder, ItemID, Qty, price, warranty, shipping, tax, tax2, Supply, MatrixVariations) SELECT ItemNo, Description, SpecialOrder, ItemID, Qty, price, warranty, shipping, tax, tax2, Supply, MatrixVariations  FROM aDB.SalesGrid", connection2)
                     ' Every saved-ticket row still marked 'none' gets the new designation, so this
                     ' must run after the insert that adds the ticket's lines.
@@ -674,15 +704,21 @@ Partial Friend Class Form1
                     ' Order matters: attach, copy, name, clear, detach. The local grid is emptied
                     ' only after its lines are copied, and the detach runs while connection2 is
                     ' still open.
-                    connection2.Open()
-                    Localwcon.Open()
-                    attach.ExecuteNonQuery()
-                    insertQuery.ExecuteNonQuery()
-                    updateQuery.ExecuteNonQuery()
-                    deQuery.ExecuteNonQuery()
-                    detQuery.ExecuteNonQuery()
-                    connection2.Close()
-                    Localwcon.Close()
+                    Try
+                        connection2.Open()
+                        Localwcon.Open()
+                        attach.ExecuteNonQuery()
+                        Using tx As SQLiteTransaction = connection2.BeginTransaction()
+                            insertQuery.ExecuteNonQuery()
+                            updateQuery.ExecuteNonQuery()
+                            tx.Commit()
+                        End Using
+                        deQuery.ExecuteNonQuery()
+                        detQuery.ExecuteNonQuery()
+                    Finally
+                        connection2.Close()
+                        Localwcon.Close()
+                    End Try
                 Else
                     Call OpenSavedTickets()
 
@@ -694,11 +730,17 @@ Partial Friend Class Form1
                     Dim updateQuery As SQLiteCommand = New SQLiteCommand("UPDATE SavedTickets SET Designation = @Designation WHERE Designation = 'none'", connection2)
                     updateQuery.Parameters.AddWithValue("@Designation", nID & "_" & Today & "_" & TimeOfDay)
                     Dim deQuery As SQLiteCommand = New SQLiteCommand("DELETE FROM SalesGrid", connection2)
-                    connection2.Open()
-                    insertQuery.ExecuteNonQuery()
-                    updateQuery.ExecuteNonQuery()
-                    deQuery.ExecuteNonQuery()
-                    connection2.Close()
+                    Try
+                        connection2.Open()
+                        Using tx As SQLiteTransaction = connection2.BeginTransaction()
+                            insertQuery.ExecuteNonQuery()
+                            updateQuery.ExecuteNonQuery()
+                            deQuery.ExecuteNonQuery()
+                            tx.Commit()
+                        End Using
+                    Finally
+                        connection2.Close()
+                    End Try
                 End If
 
 
