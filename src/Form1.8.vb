@@ -264,8 +264,7 @@ Partial Friend Class Form1
                 ' On error number 5 the connection string is assumed to end in a 25-character
                 ' password clause, the same length as the one appended below. It is cut off, the
                 ' file is opened without a password, the password is set, and the connection is
-                ' reopened with the clause restored. Any other error falls through, and CN stays
-                ' unopened.
+                ' reopened with the clause restored. Any other error is rethrown.
                 SQLConnectionString = Strings.Left(SQLConnectionString, Len(SQLConnectionString) - 25)
 
                 CN = New SQLiteConnection(SQLConnectionString)
@@ -284,6 +283,8 @@ Partial Friend Class Form1
 
                 CN.Open()
 
+            Else
+                Throw
             End If
         End Try
 
@@ -585,6 +586,8 @@ Partial Friend Class Form1
 
                     CN4.Open()
 
+                Else
+                    Throw
                 End If
 
 
