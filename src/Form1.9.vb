@@ -266,14 +266,15 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		' This test can only turn result on, never off. So the manager password passes even when
-		' the employee query found nothing.
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			' This test can only turn result on, never off. So the manager password passes even when
+			' the employee query found nothing.
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -338,12 +339,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -431,12 +433,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -503,12 +506,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -566,12 +570,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -630,12 +635,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -697,12 +703,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -760,12 +767,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -824,12 +832,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -898,12 +907,13 @@ Partial Friend Class Form1
 		BindingSource1.DataSource = table
 
 
-		rowv = BindingSource1.Current
-		If rowv.Row.Item("managerpass") = LogIn Then result = True
-
-
-		reader.Close()
-		cn.Close()
+		Try
+			rowv = BindingSource1.Current
+			If rowv.Row.Item("managerpass") = LogIn Then result = True
+		Finally
+			reader.Close()
+			cn.Close()
+		End Try
 
 		If result = True Then
 
@@ -934,11 +944,11 @@ Partial Friend Class Form1
 				
 				Dim cn As SQLiteConnection = New SQLiteConnection(SQLConnectionString)
 				
-				' SQLite LIKE ignores case for ASCII letters, and "%" or "_" typed by the user act
-				' as wildcards. When the case differs, the typed prefix is kept and only the rest
+				' SQLite LIKE ignores case for ASCII letters, and "%" or "_" typed by the user are
+				' matched literally. When the case differs, the typed prefix is kept and only the rest
 				' of the ItemID is added.
-				Dim cmd As SQLiteCommand = New SQLiteCommand("SELECT * FROM Inventory WHERE ItemID LIKE @Text1 ORDER BY ItemID", cn)
-				cmd.Parameters.AddWithValue("@Text1", Text1.Text & "%")
+				Dim cmd As SQLiteCommand = New SQLiteCommand("SELECT * FROM Inventory WHERE ItemID LIKE @Text1 ESCAPE '\' ORDER BY ItemID", cn)
+				cmd.Parameters.AddWithValue("@Text1", Text1.Text.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_") & "%")
 				Dim reader As SQLiteDataReader
 				Dim table As DataTable
 				Dim rowv As DataRowView
