@@ -289,6 +289,7 @@ Partial Friend Class Form13
                             End If
                         Loop
                         dr2.Close()
+                        anothercounter2 = 0
                         If notaxitemcounter2 > 0 Then
                             anothercounter2 = 0
                             passedlooper = False
