@@ -61,6 +61,10 @@ Partial Friend Class Form13
         Pause(0.04!)
         Button4.Top = Button4.Top - 1
         'close register and display report
+        If Trim(Text4.Text) = "" Or Trim(Text5.Text) = "" Then
+            Timer1.Enabled = True
+            Exit Sub
+        End If
         ry = CSng(FormatNumber(CSng(Text4.Text), Decimals1))
         rtx = CSng(FormatNumber(CSng(Text5.Text), Decimals1))
         Dim i As Short
@@ -306,8 +310,8 @@ Partial Friend Class Form13
         MonthView1.Visible = False
     End Sub
     Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click
-        ' Any error here, including an array not yet filled, ends the sub with no message. By then
-        ' the window may already be showing.
+        ' Any error here, including an array not yet filled, hides the window and shows the error
+        ' message.
         On Error GoTo ErrorHandler
         With GeneralGridWindow
             .Show()
@@ -320,6 +324,7 @@ Partial Friend Class Form13
             .DataGridView1.Columns(1).HeaderText = "Amount"
             Dim j As Integer
             Dim totalwidth As Double
+            .DataGridView1.Rows.Clear()
             For j = 0 To UBound(RefundsExplainedArray, 2)
                 ' Rows(j) refers to the row just added only while the grid starts with no rows.
                 .DataGridView1.Rows.Add()
@@ -351,6 +356,8 @@ Partial Friend Class Form13
         End With
         Exit Sub
 ErrorHandler:
+        GeneralGridWindow.Hide()
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub Label18_Click(sender As Object, e As EventArgs) Handles Label18.Click
@@ -369,6 +376,7 @@ ErrorHandler:
             .DataGridView1.Columns(3).HeaderText = "Tax Percentage (%)"
             Dim j As Integer
             Dim totalwidth As Double
+            .DataGridView1.Rows.Clear()
             For j = 0 To UBound(Tax1ExplainedArray, 2)
                 .DataGridView1.Rows.Add()
                 .DataGridView1.Rows(j).Cells(0).Value = Tax1ExplainedArray(0, j)
@@ -401,6 +409,8 @@ ErrorHandler:
         End With
         Exit Sub
 ErrorHandler:
+        GeneralGridWindow.Hide()
+        MsgBox(Err.Description)
     End Sub
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
         On Error GoTo ErrorHandler
@@ -419,6 +429,7 @@ ErrorHandler:
             .DataGridView1.Columns(3).HeaderText = "Tax Percentage (%)"
             Dim j As Integer
             Dim totalwidth As Double
+            .DataGridView1.Rows.Clear()
             For j = 0 To UBound(Tax2ExplainedArray, 2)
                 .DataGridView1.Rows.Add()
                 .DataGridView1.Rows(j).Cells(0).Value = Tax2ExplainedArray(0, j)
@@ -450,5 +461,7 @@ ErrorHandler:
         End With
         Exit Sub
 ErrorHandler:
+        GeneralGridWindow.Hide()
+        MsgBox(Err.Description)
     End Sub
 End Class
