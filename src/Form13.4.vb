@@ -18,6 +18,7 @@ Partial Class Form13
             .DataGridView1.Columns(1).HeaderText = "Line#"
             .DataGridView1.Columns(2).HeaderText = "Item Price"
             Dim t As Integer
+            .DataGridView1.Rows.Clear()
             ' The second dimension indexes rows and the first holds the three columns. If this
             ' array is Nothing, UBound raises an error and On Error jumps to EndProc, leaving the
             ' window shown with no rows.
@@ -38,6 +39,7 @@ Partial Class Form13
                     .DataGridView1.Rows(NewRow).Cells(1).Value = Tax2ExplainedArray(1, t)
                     .DataGridView1.Rows(NewRow).Cells(2).Value = Tax2ExplainedArray(2, t)
                 Next
+                t += UBound(Tax1ExplainedArray, 2) + 1
             End If
             ' The cells hold strings, so invoice numbers sort as text: "10" comes before "9".
             .DataGridView1.Sort(.DataGridView1.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
@@ -52,8 +54,8 @@ Partial Class Form13
             .DataGridView1.AutoResizeColumns()
             .DataGridView1.ClearSelection()
             Dim TotalColumnsWidth As Double = .DataGridView1.Columns(0).Width + .DataGridView1.Columns(1).Width + .DataGridView1.Columns(2).Width
-            ' After a loop, t is one past its upper bound, so this counts the rows from the last
-            ' loop that ran. More than 14 rows adds 21 px instead of 3. For example, columns of
+            ' After the loops, t holds the total number of rows added from both arrays. More
+            ' than 14 rows adds 21 px instead of 3. For example, columns of
             ' 100+40+70 give 231, otherwise 213.
             If t > 14 Then
                 .DataGridView1.Width = TotalColumnsWidth + 21
@@ -84,6 +86,7 @@ EndProc:
             .DataGridView1.Columns(1).HeaderText = "Line#"
             .DataGridView1.Columns(2).HeaderText = "Item Price"
             Dim t As Integer
+            .DataGridView1.Rows.Clear()
             For t = 0 To UBound(NonTaxedExplainedArray, 2)
                 .DataGridView1.Rows.Add()
                 .DataGridView1.Rows(t).Cells(0).Value = NonTaxedExplainedArray(0, t)
