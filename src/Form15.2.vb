@@ -87,7 +87,11 @@ Partial Friend Class Form15
                                 ' file exists and ReceiptLogo is on.
                                 If logo <> "none" And FExists(logo) And ReceiptLogo = True Then
                                     .Image8.Visible = True
-                                    .Image8.Image = Image.FromFile(logo)
+                                    Dim oldLogo As Image = .Image8.Image
+                                    Using img As Image = Image.FromFile(logo)
+                                        .Image8.Image = New Bitmap(img)
+                                    End Using
+                                    If oldLogo IsNot Nothing Then oldLogo.Dispose()
                                 Else
                                     .Image8.Visible = False
                                 End If
@@ -203,9 +207,10 @@ Partial Friend Class Form15
                         For wwZ = 0 To UBound(CstrArrayR)
                             index = CstrArrayR(wwZ)
                             If PostTaxInsertion = True Then
-                                ' Price plus each tax taken as a percent of the price, rounded to
-                                ' Decimals1. For example, price 20 with Tx 8 and Tr 0 adds 21.6.
-                                RefundAmt = RefundAmt + (FormatNumber(((Ukr(index - 1) + Ukr(index - 1) * Tx(index - 1) / 100) + (Ukr(index - 1) * Tr(index - 1) / 100)), Decimals1))
+                                ' Price plus each tax taken as a percent of the price, plus warranty
+                                ' and shipping, rounded to Decimals1. For example, price 20 with Tx 8,
+                                ' Tr 0 and warranty 2 adds 23.6.
+                                RefundAmt = RefundAmt + (FormatNumber(((Ukr(index - 1) + Ukr(index - 1) * Tx(index - 1) / 100) + (Ukr(index - 1) * Tr(index - 1) / 100)) + TarO1(index - 1) + TrAar1(index - 1), Decimals1))
                             Else
                                 RefundAmt = RefundAmt + Ukr(index - 1)
                             End If
@@ -352,10 +357,10 @@ Partial Friend Class Form15
                                         .Button5.Visible = False
                                         ' The processor reference is the text after its marker in
                                         ' Text6, taken as element 1 of the Split. If the marker is
-                                        ' absent, the Split returns one element and index 1 is out
-                                        ' of range.
+                                        ' absent, the Split returns one element and the field is
+                                        ' left empty.
                                         Dim txtrefnum As Object = Split(Text6.Text, "Approval:")
-                                        .txtRefNum.Text = txtrefnum(1)
+                                        .txtRefNum.Text = If(UBound(txtrefnum) >= 1, CStr(txtrefnum(1)), "")
                                         .ShowDialog()
                                     End With
                                 ElseIf CCProcessing = "MerchantWARE" Then
@@ -363,7 +368,7 @@ Partial Friend Class Form15
                                         .TextAmount.Text = FormatNumber(RefundAmt, Decimals1)
                                         .Text3.Text = Trim(Text12.Text)
                                         Dim txtrefnum As Object = Split(Text6.Text, "RefNum:")
-                                        .txtRefNum.Text = txtrefnum(1)
+                                        .txtRefNum.Text = If(UBound(txtrefnum) >= 1, CStr(txtrefnum(1)), "")
                                         .Button17.Visible = False
                                         .Button5.Visible = False
                                         .Button19.Visible = False
@@ -375,7 +380,7 @@ Partial Friend Class Form15
                                         .TextAmount.Text = FormatNumber(RefundAmt, Decimals1)
                                         .Text3.Text = Trim(Text12.Text)
                                         Dim txtrefnum As Object = Split(Text6.Text, "TroutD:")
-                                        .txtTroutD.Text = txtrefnum(1)
+                                        .txtTroutD.Text = If(UBound(txtrefnum) >= 1, CStr(txtrefnum(1)), "")
                                         .Button17.Visible = False
                                         .Button18.Visible = False
                                         .Button21.Visible = False
@@ -386,7 +391,7 @@ Partial Friend Class Form15
                                         .TextAmount.Text = FormatNumber(RefundAmt, Decimals1)
                                         .Text3.Text = Trim(Text12.Text)
                                         Dim txtrefnum As Object = Split(Text6.Text, "UniqueTransID:")
-                                        .TextBox_UniqueTransRef.Text = txtrefnum(1)
+                                        .TextBox_UniqueTransRef.Text = If(UBound(txtrefnum) >= 1, CStr(txtrefnum(1)), "")
                                         .Button5.Visible = False
                                         .Button17.Visible = False
                                         .Button18.Visible = False
@@ -406,7 +411,7 @@ Partial Friend Class Form15
                                         .Button6.Visible = False
                                         .Button4.Visible = False
                                         Dim txtrefnum As Object = Split(Text6.Text, "Auth:")
-                                        .txtRefNum.Text = txtrefnum(1)
+                                        .txtRefNum.Text = If(UBound(txtrefnum) >= 1, CStr(txtrefnum(1)), "")
                                         .ShowDialog()
                                     End With
                                 ElseIf CCProcessing = "Mercury2" Then
@@ -422,7 +427,7 @@ Partial Friend Class Form15
                                         .Button6.Visible = False
                                         .Button4.Visible = False
                                         Dim txtrefnum As Object = Split(Text6.Text, "Ref#:")
-                                        .txtRefNum.Text = txtrefnum(1)
+                                        .txtRefNum.Text = If(UBound(txtrefnum) >= 1, CStr(txtrefnum(1)), "")
                                         .ShowDialog()
                                     End With
                                 Else

@@ -355,6 +355,23 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub J10_ALineRefundGivesBackItsWarranty()
+        ' 15.00, its taxes 1.50 and 0.75, and its warranty (10 %) 1.50.
+        Play(Act(Sub() F.Button10.PerformClick()), Ring("1", "W1"), PayCash("20"))
+        Dim sale = LastInvoice()
+        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(sale), "Button8"),
+             Act(Sub()
+                     Dim g = CType(Ctl("Form15", "DataGridView1"), DataGridView)
+                     g.CurrentCell = g.Rows(0).Cells(0)
+                     g.Rows(0).Selected = True
+                     Raise(g, "OnClick", EventArgs.Empty)
+                 End Sub),
+             Click("Form15", "Button17"), Yes(), Ok(), Ok())
+        Assert.Contains("Transaction done! CHANGE: 18.75", Messages)
+        Assert.Equal(18.75, CDbl(Db("SELECT Amount FROM Refunds WHERE InvoiceID = @p0", sale)))
+    End Sub
+
+    <Fact>
     Public Sub J10_ReprintTheLastReceiptAndAFoundInvoice()
         Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"))
         Play(Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "40"), Click("Form5", "Button19", "Text1", "Jo", "Text2", "Doe"), Ok())
