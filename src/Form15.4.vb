@@ -85,7 +85,10 @@ Partial Class Form15
                 ' is on.
                 If logo <> "none" And FExists(logo) And ReceiptLogo Then
                     Form6.Image8.Visible = True
-                    Form6.Image8.Image = Image.FromFile(logo)
+                    If Form6.Image8.Image IsNot Nothing Then Form6.Image8.Image.Dispose()
+                    Using logoImg As Image = Image.FromFile(logo)
+                        Form6.Image8.Image = New Bitmap(logoImg)
+                    End Using
                 Else
                     Form6.Image8.Visible = False
                 End If
@@ -239,11 +242,12 @@ Partial Class Form15
                     TXX2Table.Load(XX2RD)
                     BindingSource1.DataSource = TXX2Table
                     Dim CurXX2 As DataRowView = BindingSource1.Current
+                    Dim InventoryTable As String = TableString
 
-
+                    Try
                     For count As Short = 0 To xcount1 - 1 Step 1
                         ' Only the inventory row with dtq = 0 gets the stock back.
-                        Dim XX2Bcmd As New SQLiteCommand("UPDATE " & TableString & " SET stock = stock + @stock WHERE itemid = @itemid and dtq = @dtq", XX2con)
+                        Dim XX2Bcmd As New SQLiteCommand("UPDATE " & InventoryTable & " SET stock = stock + @stock WHERE itemid = @itemid and dtq = @dtq", XX2con)
                         XX2Bcmd.Parameters.AddWithValue("@stock", qty(count))
                         XX2Bcmd.Parameters.AddWithValue("@itemid", itemid(count))
                         XX2Bcmd.Parameters.AddWithValue("@dtq", 0)
@@ -292,9 +296,10 @@ Partial Class Form15
                             XXXR.Close()
                         End If
                     Next
-
+                    Finally
                     XX2RD.Close()
                     XX2con.Close()
+                    End Try
 
                     Dim xcount2 As Short
                     Dim t1(,) As String
