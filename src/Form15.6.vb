@@ -140,6 +140,7 @@ Partial Class Form15
                 e.Graphics.DrawImage(Img, 0, 0)
                 yPos = Img.Height + TopMargin
             End If
+            Img.Dispose()
         End If
         yPos = yPos + printfont.Height
         If BarcodeReceipt = True Then
@@ -182,7 +183,7 @@ Partial Class Form15
         e.Graphics.DrawString(registerlit & register, printfont, Brushes.Black, LeftMargin, yPos)
         Dim sizef4 As SizeF
         Dim linepos4 As Single
-        sizef4 = e.Graphics.MeasureString(locationlit & " " & CompanyLocation, printfont)
+        sizef4 = e.Graphics.MeasureString(locationlit & CompanyLocation, printfont)
         linepos4 = (rightmargin - ((rightmargin * Hpm) / 100)) - sizef4.Width
         e.Graphics.DrawString(locationlit & CompanyLocation, printfont, Brushes.Black, linepos4, yPos)
         yPos = yPos + printfont.Height
@@ -228,6 +229,7 @@ Partial Class Form15
         DR10.Close()
         DA10.Close()
         QtyTotal = 0
+        Dim rowpos As Integer = 0
         ' Each pass reloads the invoice lines into BindingSource1 and prints the row at its
         ' current position. The quantity and description go on one line, then the item id with
         ' the price right-aligned on the same line.
@@ -244,8 +246,10 @@ Partial Class Form15
             DT1.Load(DR1) ' Load contents of the DataReader into the DataTable.
             ' Populate the BindingSource.
             BindingSource1.DataSource = DT1
+            BindingSource1.Position = rowpos
             DR1.Close()
             DA1.Close()
+            If BindingSource1.Current Is Nothing Then Exit Do
             Dim currentRowView As DataRowView
             currentRowView = CType(BindingSource1.Current, DataRowView)
             line = currentRowView.Row("lineid")
@@ -261,6 +265,7 @@ Partial Class Form15
             gt = gt + currentRowView.Row("price") + currentRowView.Row("warranty") + currentRowView.Row("shipping")
             itemdescription = currentRowView.Row("Description")
             BindingSource1.MoveNext()
+            rowpos = BindingSource1.Position
             currentRowView = CType(BindingSource1.Current, DataRowView)
             ' A BindingSource keeps its position when MoveNext is called on its last row.
             ' Reading the same lineid again therefore means the row just printed was the last
@@ -573,7 +578,7 @@ Partial Class Form15
         If AutoReprint = False Then EMV = False
 
         '----EMV-----
-        For x = 1 To Len(Trim(payment)) - 3
+        For x = 1 To Len(Trim(payment)) - 1
             ' Every position where "CC" starts, in any case, triggers the card blocks.
             ' EmvReceipt holds "~"-separated entries, each written as "name=value". The name
             ' prints with only its first letter upper case and a colon added, and the value is
@@ -598,7 +603,7 @@ Partial Class Form15
             End If
 
 
-            If PreAuthorization = True Then
+            If PreAuthorization = True And x = 1 Then
                 yPos = yPos + printfont.Height
                 Dim sizef15 As SizeF
                 Dim linepos15 As Single
@@ -643,9 +648,9 @@ Partial Class Form15
                 e.Graphics.DrawString("agreement with issuer.", printfont, Brushes.Black, linepos9, yPos)
                 yPos = yPos + printfont.Height
                 yPos = yPos + printfont.Height
-                ' Setting x to the trimmed length minus 2 carries it past the loop's upper
+                ' Setting x to the trimmed length minus 1 carries it past the loop's upper
                 ' bound on Next, so the signature block prints at most once.
-                x = Len(Trim(payment)) - 2
+                x = Len(Trim(payment)) - 1
             End If
         Next
 
