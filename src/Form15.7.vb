@@ -74,8 +74,10 @@ Partial Class Form15
 				' LineID comes from the first cell of the grid row, not from the row position, so
 				' it still matches when the grid is sorted.
 				commandI.Parameters.AddWithValue("@LineID", Trim(DataGridView1.Item(0, index - 1).Value)) ' sets to value selected is case sorted
+				Dim readerI As SQLiteDataReader = Nothing
+				Try
 				connectionI.Open() ' open connection to access table
-				Dim readerI As SQLiteDataReader = commandI.ExecuteReader ' reads invoices table
+				readerI = commandI.ExecuteReader ' reads invoices table
 				Dim lnid As Short
 				Dim linePrice As Single
 				Dim lineQty As Single
@@ -141,8 +143,11 @@ Partial Class Form15
 						command.ExecuteNonQuery()
 					Next l
 				End If
+				Finally
+				If readerI IsNot Nothing Then readerI.Close()
 				' Opened and closed once for each selected line.
 				connectionI.Close() ' close connection
+				End Try
 			Next
 			Button8_Click(Button8, New System.EventArgs())
 
