@@ -132,7 +132,7 @@ Partial Friend Class Form15
                                 If gift = True Then .List8.Visible = False : .Label10.Visible = False : .Label11.Visible = False : .Label12.Visible = False
                                 If drawer <> "none" Then KickDrawer()
                                 .PrintForm6() : SharePrinter.Printer.EndDoc()
-                                .List1.Items.Clear() : .List2.Items.Clear() : .List3.Items.Clear() : .List4.Items.Clear() : .List5.Items.Clear() : .List7.Items.Clear() : .List8.Items.Clear() : .Label7.Text = .Label7.Text + CStr(count)
+                                .List1.Items.Clear() : .List2.Items.Clear() : .List3.Items.Clear() : .List4.Items.Clear() : .List5.Items.Clear() : .List7.Items.Clear() : .List8.Items.Clear() : .Label7.Text = .Label7.Text.Substring(0, .Label7.Text.Length - If(count > 2, CStr(count - 1).Length, 0)) + CStr(count)
                                 .List1.Items.Add(CStr(line)) : .List2.Items.Add(itemdescription) : .List3.Items.Add(itemid) : .List4.Items.Add(CStr(warranty)) : .List5.Items.Add(CStr(shipping)) : .List7.Items.Add(CStr(qty)) : .List8.Items.Add(FormatNumber(price, Decimals1))
                             End If
                             .List1.EndUpdate() : .List2.EndUpdate() : .List3.EndUpdate() : .List4.EndUpdate() : .List5.EndUpdate() : .List7.EndUpdate() : .List8.EndUpdate()
@@ -249,6 +249,7 @@ Partial Friend Class Form15
                         If gift = True Then .List8.Visible = False : .Label10.Visible = False : .Label11.Visible = False : .Label12.Visible = False
                         .PrintForm6()
                         SharePrinter.Printer.EndDoc()
+                        If .Image8.Image IsNot Nothing Then .Image8.Image.Dispose() : .Image8.Image = Nothing
                         .Close()
                     End With
                 Else
