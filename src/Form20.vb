@@ -93,6 +93,7 @@ Friend Class Form20
 
             DBConnection.Open()
             DBReader = DBCommand.ExecuteReader()
+            Try
             While DBReader.Read()
 
                 ' The match ignores case and surrounding spaces, and the first matching row wins.
@@ -109,8 +110,13 @@ Friend Class Form20
                     Exit While
                 End If
             End While
-            DBReader.Close()
-            DBConnection.Close()
+            Catch
+                Me.Cursor = Cursors.Default
+                Throw
+            Finally
+                DBReader.Close()
+                DBConnection.Close()
+            End Try
 
             Dim mF1 As Date
             Dim mF2 As Date
@@ -152,9 +158,9 @@ Friend Class Form20
                 While DBReader.Read()
                     DateFIter = False
                     DateFIter2 = False
-                    ' This match is exact. Unlike the employee lookup above, there is no trimming
-                    ' or case folding.
-                    If CStr(DBReader("empnumber").ToString()) = Text3.Text Then
+                    ' Like the employee lookup above, this match ignores case and surrounding
+                    ' spaces.
+                    If Trim(UCase(DBReader("empnumber").ToString())) = Trim(UCase(Text3.Text)) Then
                         month3 = CShort(Month(CDate(DBReader("Date").ToString())))
                         day3 = CShort(DateAndTime.Day(CDate(DBReader("Date").ToString())))
                         year3 = CShort(Year(CDate(DBReader("Date").ToString())))
@@ -396,8 +402,8 @@ Friend Class Form20
                 While DBReader.Read()
                     ' An invoice counts when its date is inside the inclusive range and its
                     ' trimmed salesperson equals the trimmed employee number, compared
-                    ' case-sensitively.
-                    If CDate(DBReader("Date").ToString()) >= mF1 And CDate(DBReader("Date").ToString()) <= mF2 And Trim(DBReader("salesperson").ToString()) = Trim(Text3.Text) Then
+                    ' without regard to case.
+                    If CDate(DBReader("Date").ToString()) >= mF1 And CDate(DBReader("Date").ToString()) <= mF2 And Trim(UCase(DBReader("salesperson").ToString())) = Trim(UCase(Text3.Text)) Then
                         List2.Items.Add(CStr(DBReader("invoiceid").ToString()))
                     End If
                 End While
