@@ -32,7 +32,9 @@ Partial Friend Class Form21
         Dim command As New System.Data.SQLite.SQLiteCommand(SqlCommandString, connection)
         connection.Open()
 
-        Dim datareader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
+        Dim datareader As System.Data.SQLite.SQLiteDataReader = Nothing
+        Try
+        datareader = command.ExecuteReader()
 
         Dim dTable As DataTable = New DataTable(TableString)
         dTable.Load(datareader)
@@ -46,8 +48,10 @@ Partial Friend Class Form21
 
         ' The new customer number is the stored CustNum plus one, e.g. 41 gives "42".
         Text4.Text = CStr(X + 1)
-        datareader.Close()
+        Finally
+        If datareader IsNot Nothing Then datareader.Close()
         connection.Close()
+        End Try
 
         ' The prompts repeat until both names are filled. On cancel both boxes get "cancel", so
         ' every loop ends and the check below catches it.
@@ -206,6 +210,7 @@ Partial Friend Class Form21
         End If
 
         connection.Open()
+        Try
 
         Dim commanddd As New System.Data.SQLite.SQLiteCommand("INSERT INTO " & TableString & " (customerid,FName,Lname,mi, Address, city, State, Zip, Country, home, Cell, [Work], Email, birthdate, Picture, Comments, comment2, comment3, specialssent, Carrier) VALUES (@customerid, @FName, @Lname, @mi, @Address, @city, @State, @Zip, @Country, @home, @Cell, @work, @Email, @birthdate, @Picture, @Comments, @comment2, @comment3, @specialssent, @Carrier)", connection)
 
@@ -234,7 +239,9 @@ Partial Friend Class Form21
 
         commanddd.ExecuteNonQuery()
 
+        Finally
         connection.Close()
+        End Try
 
 
         ' The form is reset for the next entry whether or not anything else changed.
