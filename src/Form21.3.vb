@@ -227,7 +227,7 @@ Partial Friend Class Form21
 			If Trim(Text1.Text) <> "" Then
 				
 				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-				Dim dbSQLConnection As New SQLite.SQLiteConnection(SQLConnectionString)
+				Using dbSQLConnection As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Rows whose FName is "BUSINESS" or "none" are left out, so business entries are
 				' never suggested as first names.
 				Dim query As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE FName LIKE @Text1 and FName <> @BUSINESS and FName <> @none ORDER BY FName", dbSQLConnection)
@@ -237,7 +237,7 @@ Partial Friend Class Form21
 				query.Parameters.AddWithValue("@BUSINESS", "BUSINESS")
 				query.Parameters.AddWithValue("@none", "none")
 				dbSQLConnection.Open()
-				Dim readerToSearch As SQLite.SQLiteDataReader = query.ExecuteReader
+				Using readerToSearch As SQLite.SQLiteDataReader = query.ExecuteReader
 				Dim dta As New DataTable(TableString)
 				dta.Load(readerToSearch)
 				BindingSource1.DataSource = dta
@@ -258,7 +258,9 @@ Partial Friend Class Form21
 					Text1.SelectionLength = Ant
 				End If
 				readerToSearch.Close()
+				End Using
 				dbSQLConnection.Close()
+				End Using
 			End If
 		ElseIf Not Text1Focus And Trim(UCase(Text1.Text)) = "BUSINESS" Then 
 			' Reached when autocomplete is off and Text1 is not focused. Text reading "BUSINESS"
