@@ -32,6 +32,7 @@ Partial Friend Class Form21
 				MsgBox("There are more than one records matching this name." & Chr(10) & "You can view more details in the 'Customer'>'Browse Customer Data'" & Chr(10) & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
 			End If
 			Me.Combo1.BeginUpdate()
+			Try
 			While dr2.Read
 				' With a middle initial typed, only rows whose "mi" matches are loaded and the
 				' loop keeps going, so the last matching row wins; without one, the first row is
@@ -79,6 +80,7 @@ Partial Friend Class Form21
 						Me.Combo1.Items.Clear()
 						If Not Trim(dr2("Email")) = "none" Then
 							Dim I As Integer = 1
+							J = 1
 							For index = I To Len(Trim(dr2("Email")))
 								If Mid(Trim(dr2("Email")), index, 1) = ";" Then
 									Me.Combo1.Items.Add(Mid(Trim(dr2("Email")), J, index - J))
@@ -188,9 +190,11 @@ Partial Friend Class Form21
 					Exit While
 				End If
 			End While
-			Me.Combo1.EndUpdate()
-			dr2.Close()
-			cn.Close()
+			Finally
+				Me.Combo1.EndUpdate()
+				dr2.Close()
+				cn.Close()
+			End Try
 		End If
 		If AutoCompleteSetting = True Then
 			AutoComplete = True
@@ -363,11 +367,14 @@ Partial Friend Class Form21
 	Private Sub Text17_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text17.TextChanged
 		' A path to a file that does not exist leaves the previous picture in place; only an empty
 		' path clears it.
+		Dim OldImage As System.Drawing.Image = Me.Image1.Image
 		If FExists(Trim(Text17.Text)) = True Then
 			Me.Image1.Image = System.Drawing.Image.FromFile(Trim(Text17.Text))
+			If OldImage IsNot Nothing Then OldImage.Dispose()
 		End If
 		If Trim(Text17.Text) = "" Then
 			Me.Image1.Image = Nothing
+			If OldImage IsNot Nothing Then OldImage.Dispose()
 		End If
 	End Sub
 	
