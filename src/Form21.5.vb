@@ -57,10 +57,12 @@ Partial Friend Class Form21
             cmd2.Parameters.AddWithValue("@Text2", UCase(Trim(Text2.Text)))
 
             Dim count as Integer
+            Dim reader1 As SQLiteDataReader = Nothing
+            Try
             sqlconnection1.Open()
             ' The count is read before the reader opens on the same connection.
             count = cmd2.ExecuteScalar()
-            Dim reader1 As SQLiteDataReader = cmd1.ExecuteReader()
+            reader1 = cmd1.ExecuteReader()
 
             ' Duplicates only raise a notice; every matching row is still read below.
             If count > 1 Then
@@ -73,6 +75,7 @@ Partial Friend Class Form21
             Combo1.BeginUpdate()
             Do While reader1.Read() 
 
+                AutoComplete = False
                 ' With a middle initial entered, only rows whose mi matches it case-insensitively
                 ' are loaded. The "none" test here is case-sensitive.
                 If Trim(Text12.Text) <> "" And Trim(Text12.Text) <> "none" Then
@@ -245,8 +248,10 @@ Partial Friend Class Form21
 
             Loop
             Combo1.EndUpdate()
-            reader1.Close()
-            sqlconnection1.Close()
+            Finally
+                If reader1 IsNot Nothing Then reader1.Close()
+                sqlconnection1.Close()
+            End Try
         End If
 
         ' Completion comes back only when the setting allows it.
