@@ -46,6 +46,7 @@ Partial Friend Class Form21
                 If Trim(dr("Cell")) <> "none" Then Text5.Text = dr("Cell")
                 Combo1.Items.Clear()   'Used to reinitalize the Comboboc when the clear function is used.
                 If Trim(dr("Email")) <> "none" Then
+                    j = 1
                     For i = 1 To Len(Trim(dr("Email")))
                         If Mid(Trim(dr("Email")), i, 1) = ";" Then
                             Combo1.Items.Add(Mid(Trim(dr("Email")), j, i - j))
