@@ -12,7 +12,7 @@ Partial Class Form21
         Button2.Top += 1 ' makes button appear to animate
         Pause(0.04)
         Button2.Top += -1
-        Dim lngEQ, i As Integer, ctid As String, ctid2 As String
+        Dim lngEQ, i As Integer, ctid As String, ctid2 As String, merged As Boolean
         ' msgboxYN returns the text "vbYes", not a MsgBoxResult value.
         If msgboxYN("Are you sure you wish to merge two customer profiles into one?", "Yes", "No", False) = "vbYes" Then
             ctid = inputbox1("Enter the CustomerID of the first(older) customer profile or the lower CustomerID number:", "")
@@ -207,7 +207,7 @@ Partial Class Form21
                         UpdateCustomerCommand10.Parameters.AddWithValue("@comment2", comment2)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@comment3", comment3)
                         UpdateCustomerCommand10.Parameters.AddWithValue("@customerid", Trim(ctid))
-                        UpdateCustomerCommand10.ExecuteNonQuery()
+                        merged = UpdateCustomerCommand10.ExecuteNonQuery() > 0
                         Button18.Visible = False
                         Button19.Visible = True
                         Button21.Visible = True
@@ -219,11 +219,15 @@ Partial Class Form21
                 Button20_Click(Button20, New System.EventArgs())
                 ' The newer row is deleted only after its values have been copied into the older
                 ' row above.
-                Dim DeleteCustomerCommand1 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE customerid = @customerid", SqlConnection)
-                DeleteCustomerCommand1.Parameters.AddWithValue("@customerid", Trim(ctid2))
-                DeleteCustomerCommand1.ExecuteNonQuery()
+                If merged And Val(Trim(ctid)) <> Val(Trim(ctid2)) Then
+                    Dim DeleteCustomerCommand1 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE customerid = @customerid", SqlConnection)
+                    DeleteCustomerCommand1.Parameters.AddWithValue("@customerid", Trim(ctid2))
+                    DeleteCustomerCommand1.ExecuteNonQuery()
+                End If
                 SqlDataReader.Close()
                 SqlConnection.Close()
+                ' Sold lines move to the older ID only when the merge was written to it.
+                If merged Then
                 OpenCross()
                 ' A new connection and command are built after OpenCross. This way the re-key
                 ' below uses the connection string and table name as they are after that call.
@@ -237,6 +241,7 @@ Partial Class Form21
                 UpdateCustomerCommand1.Parameters.AddWithValue("@customerid2", Trim(ctid2))
                 UpdateCustomerCommand1.ExecuteNonQuery()
                 SqlConnection.Close()
+                End If
                 If AutoCompleteSetting = True Then AutoComplete = True
             End If
         End If

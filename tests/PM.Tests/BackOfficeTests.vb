@@ -122,6 +122,7 @@ Public Class BackOfficeTests
         Db("UPDATE Customer SET cell = '222' WHERE CustomerID = 6")
         Db("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID, Price, Qty) VALUES (1, 1, 'W1', 6, 15, 1), (2, 1, 'B1', 7, 4, 1), (3, 1, 'B1', 5, 4, 1)")
         Play(Menu("ci"), Click("Form21", "Button2"), Yes(), Click("Form43", "Button1", "Text1", "5"), Click("Form43", "Button1", "Text1", "6"),
+             Click("Form21", "Button2"), Yes(), Click("Form43", "Button1", "Text1", "99"), Click("Form43", "Button1", "Text1", "5"),
              Click("Form21", "Button20"),
              Act(Sub()
                      Dim c = Global.PM.My.MyProject.Forms.Form21
@@ -129,6 +130,7 @@ Public Class BackOfficeTests
                      Raise(c.Text1, "OnLeave")
                  End Sub),
              Click("Form21", "Button21"), Yes(), Ok())
+        ' Merging into an ID that is not on file (99) keeps customer 5 and its sold lines.
         Assert.Equal("111|222|b@x.com;a@x.com;|first" & vbCrLf & "second", Db("SELECT Home || '|' || cell || '|' || email || '|' || comments FROM Customer WHERE CustomerID = 5"))
         Assert.Equal(CLng(0), Db("SELECT COUNT(*) FROM Customer WHERE CustomerID IN (6, 7)"))
         ' Every sold line still names a customer on file: the merged one or "no customer" (0).
