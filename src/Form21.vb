@@ -65,6 +65,7 @@ Partial Friend Class Form21
             ' paired with EndUpdate after the loop.
             Combo1.BeginUpdate()
 
+            Try
             While reader.Read
                 ' This is an exact match when the stored list is just the typed address plus one
                 ' semicolon. The comparison ignores case.
@@ -187,7 +188,8 @@ Partial Friend Class Form21
                     For pos1 = 1 To Len(Trim(reader("Email"))) - Len(Trim(Combo1.Text)) + 1
 
                         If Trim(UCase(Combo1.Text)) & ";" = _
-                                Trim(UCase(Mid(reader("Email"), pos1, Len(Trim(Combo1.Text)) + 1))) Then
+                                Trim(UCase(Mid(reader("Email"), pos1, Len(Trim(Combo1.Text)) + 1))) _
+                                AndAlso (pos1 = 1 OrElse Mid(reader("Email"), pos1 - 1, 1) = ";") Then
 
                             If reader("FName") = "BUSINESS" Then
                                 If ImgUnOpt2.Visible = True Then
@@ -286,11 +288,13 @@ Partial Friend Class Form21
                     Next pos1
                 End If
             End While
+            Finally
 
             Combo1.EndUpdate()
 
             reader.Close()
             connection.Close()
+            End Try
 
         End If
 
