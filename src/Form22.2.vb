@@ -246,10 +246,10 @@ Partial Class Form22
                     'Get empty spaces
                     For Counter = 1 To Len(Trim(Text4.Text))
 
-                        If Mid(Text4.Text, Counter, 1) = " " Then
+                        If Mid(Trim(Text4.Text), Counter, 1) = " " Then
                             SpacePos = SpacePos + 1
                         ElseIf SpacePos < 3 Then
-                            customer(SpacePos) = customer(SpacePos) & Mid(Text4.Text, Counter, 1)
+                            customer(SpacePos) = customer(SpacePos) & Mid(Trim(Text4.Text), Counter, 1)
                         End If
 
                     Next
@@ -287,7 +287,7 @@ Partial Class Form22
                         OpenCustomer()
                         SqlConnection = New SQLiteConnection(SQLConnectionString)
                         SqlCommand = New SQLiteCommand("SELECT (FName || ' ' || Lname) AS FullName FROM " & TableString & " WHERE upper(FullName) = @name", SqlConnection)
-                        SqlCommand.Parameters.AddWithValue("@name", Trim(UCase(Text4.Text)))
+                        SqlCommand.Parameters.AddWithValue("@name", UCase(customer(0) & " " & customer(2)))
                         SqlConnection.Open() : Reader = SqlCommand.ExecuteReader()
                         While Reader.Read()
                             Alreadyexists = True
