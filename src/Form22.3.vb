@@ -53,15 +53,15 @@ Partial Friend Class Form22
             ' The start time is taken as AM when ImgChk1 is showing and as PM otherwise. The end
             ' time uses ImgChk3 the same way.
             If ImgChk1.Visible = True Then
-                timeString = CDate(Text2.Text & ":" & Text7.Text & " AM")
+                If IsDate(Text2.Text & ":" & Text7.Text & " AM") Then timeString = CDate(Text2.Text & ":" & Text7.Text & " AM")
             Else
-                timeString = CDate(Text2.Text & ":" & Text7.Text & " PM")
+                If IsDate(Text2.Text & ":" & Text7.Text & " PM") Then timeString = CDate(Text2.Text & ":" & Text7.Text & " PM")
             End If
 
             If ImgChk3.Visible = True Then
-                timeString2 = CDate(Text9.Text & ":" & Text8.Text & " AM")
+                If IsDate(Text9.Text & ":" & Text8.Text & " AM") Then timeString2 = CDate(Text9.Text & ":" & Text8.Text & " AM")
             Else
-                timeString2 = CDate(Text9.Text & ":" & Text8.Text & " PM")
+                If IsDate(Text9.Text & ":" & Text8.Text & " PM") Then timeString2 = CDate(Text9.Text & ":" & Text8.Text & " PM")
             End If
 
             If Not IsDate(Text1.Text) Then
@@ -71,18 +71,18 @@ Partial Friend Class Form22
             ElseIf Trim(Text2.Text) = "" Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text2.Focus()
-            ElseIf CDbl(Strings.Left(Text2.Text, 2)) < 6 And ImgChk1.Visible = True Then
+            ElseIf IsNumeric(Strings.Left(Text2.Text, 2)) AndAlso CDbl(Strings.Left(Text2.Text, 2)) < 6 And ImgChk1.Visible = True Then
                 MsgBox("The earliest time needs to be 6am.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text2.Text = ""
                 Text2.Focus()
-            ElseIf Len(Text2.Text) > 2 Or Not IsNumeric(Text2.Text) Or Text2.Text > 24 Or Text2.Text < 0 Then
+            ElseIf Len(Text2.Text) > 2 OrElse Not IsNumeric(Text2.Text) OrElse Text2.Text > 24 OrElse Text2.Text < 0 Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text2.Text = ""
                 Text2.Focus()
             ElseIf Trim(Text7.Text) = "" Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text7.Focus()
-            ElseIf Len(Text7.Text) > 2 Or Not IsNumeric(Text7.Text) Or Text7.Text > 59 Or Text7.Text < 0 Then
+            ElseIf Len(Text7.Text) > 2 OrElse Not IsNumeric(Text7.Text) OrElse Text7.Text > 59 OrElse Text7.Text < 0 Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text7.Text = ""
                 Text7.Focus()
@@ -91,18 +91,18 @@ Partial Friend Class Form22
             ElseIf Trim(Text9.Text) = "" Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text9.Focus()
-            ElseIf CDbl(Strings.Left(Text9.Text, 2)) < 6 And ImgChk3.Visible = True Then
+            ElseIf IsNumeric(Strings.Left(Text9.Text, 2)) AndAlso CDbl(Strings.Left(Text9.Text, 2)) < 6 And ImgChk3.Visible = True Then
                 MsgBox("The latest time needs to be 12am.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text9.Text = ""
                 Text9.Focus()
-            ElseIf Len(Text9.Text) > 2 Or Not IsNumeric(Text9.Text) Or Text9.Text > 24 Or Text9.Text < 0 Then
+            ElseIf Len(Text9.Text) > 2 OrElse Not IsNumeric(Text9.Text) OrElse Text9.Text > 24 OrElse Text9.Text < 0 Then
                 MsgBox("Please put a proper time here", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text9.Text = ""
                 Text9.Focus()
             ElseIf Trim(Text8.Text) = "" Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text8.Focus()
-            ElseIf Len(Text8.Text) > 2 Or Not IsNumeric(Text8.Text) Or Text8.Text > 59 Or Text8.Text < 0 Then
+            ElseIf Len(Text8.Text) > 2 OrElse Not IsNumeric(Text8.Text) OrElse Text8.Text > 59 OrElse Text8.Text < 0 Then
                 MsgBox("Please put a proper time here or click on an existing appointment first", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
                 Text8.Text = ""
                 Text8.Focus()
