@@ -259,8 +259,8 @@ Partial Class Form22
         ' SQLiteDataReader.Read returns false when no more rows.
         Do While ssqldatareader.Read
 
-            FirstRow = 0
-            LastRow = 0
+            FirstRow = -1
+            LastRow = -1
 
             For i = 0 To NumEmployees - 1
                 ' Columns are matched by header text "first last". Two employees with the same
@@ -323,8 +323,11 @@ Partial Class Form22
                         End If
 
                     Next x
-                    ' FirstRow and LastRow are reset to 0 for each record, so a time that matches
-                    ' no row header maps to row 0.
+                    ' FirstRow and LastRow are reset to -1 for each record. A booking that starts
+                    ' before the first row or ends after the last is cut to the grid; one wholly
+                    ' outside it is left undrawn.
+                    If FirstRow < 0 And LastRow >= 0 Then FirstRow = 0
+                    If LastRow < 0 And FirstRow >= 0 Then LastRow = DataGridView1.RowCount - 1
                     If FirstRow >= 0 And LastRow >= 0 Then
                         ' Number of rows the booking spans, inclusive. FirstRow 4 and LastRow 7
                         ' give Cnt 4.
