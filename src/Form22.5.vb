@@ -58,7 +58,7 @@ Partial Friend Class Form22
 
                                 Text11.Text = SQLReader("Name") & Chr(13) & SQLReader("FromTime") & "-" & SQLReader("ToTime") & Chr(13) & SQLReader("comments1")
                                 DataGridView1.Rows(Row1).Cells(i).Value = SQLReader("Name") & Chr(13) & SQLReader("FromTime") & "-" & SQLReader("ToTime") & Chr(13) & SQLReader("comments1")
-                                NewHeight = Text11.Font.Height
+                                NewHeight = Text11.Font.Height * Split(Text11.Text, Chr(13)).Length
                                 If DataGridView1.Rows(Row1).Height < NewHeight Then
                                     ' Rows only grow here; a row already taller than NewHeight is
                                     ' left alone.
@@ -67,7 +67,7 @@ Partial Friend Class Form22
                             Else
                                 Text11.Text = DataGridView1.Item(i, Row1).Value & Chr(13) & SQLReader("Name") & Chr(13) & SQLReader("FromTime") & "-" & SQLReader("ToTime") & Chr(13) & SQLReader("comments1")
                                 DataGridView1.Rows(Row1).Cells(i).Value = DataGridView1.Item(i, Row1).Value & Chr(13) & SQLReader("Name") & Chr(13) & SQLReader("FromTime") & "-" & SQLReader("ToTime") & Chr(13) & SQLReader("comments1")
-                                NewHeight = Text11.Font.Height
+                                NewHeight = Text11.Font.Height * Split(Text11.Text, Chr(13)).Length
                                 If DataGridView1.Rows(Row1).Height < NewHeight Then
                                     DataGridView1.Rows(Row1).Height = NewHeight
                                 End If
