@@ -181,9 +181,10 @@ Partial Friend Class Form22
         AutoComplete = False
 
         Dim NumRecords As Int16 = 1
-        Dim SQLConnection As SQLiteConnection
-        Dim SQLreader As SQLiteDataReader
+        Dim SQLConnection As SQLiteConnection = Nothing
+        Dim SQLreader As SQLiteDataReader = Nothing
         Dim SqlCommand As SQLiteCommand
+        Try
         If Trim(Text4.Text) <> "" Then
 
             OpenCustomer()
@@ -212,22 +213,20 @@ Partial Friend Class Form22
                         Day = SQLreader.Item("birthdate")
 
                         Dim DateFromAccess As Date = Today
-                        ' Keeps the first six characters of the stored birthdate and appends this
-                        ' year, e.g. "03/15/1980" becomes "03/15/" plus the current year. The
-                        ' stored text must begin with a six-character day-and-month part for CDate
-                        ' to read it.
-                        Day = (Strings.Left(Day, 6)) & Year(Today)
+                        ' Takes the month and day of the stored birthdate and puts them in this
+                        ' year, e.g. "03/15/1980" becomes March 15 of the current year. A Feb 29
+                        ' birthday falls on Mar 1 in a non-leap year.
+                        Dim BirthDate As Date = CDate(Day)
 
-                        Dim DateFromAccessDay As Date = CDate(Day)
+                        Dim DateFromAccessDay As Date = DateSerial(Year(Today), BirthDate.Month, BirthDate.Day)
 
                         DayCountResult = DateFromAccessDay.ToOADate - DateFromAccess.ToOADate
 
 
-                        ' A birthday already past this year is moved 365 days ahead, e.g. one 349
-                        ' days ago gives -349 + 365 = 16 days.
+                        ' A birthday already past this year is moved to next year's date.
                         If DayCountResult < 0 Then
 
-                            DateFromAccessDay = Date.FromOADate(DateFromAccessDay.ToOADate + 365)
+                            DateFromAccessDay = DateSerial(Year(Today) + 1, BirthDate.Month, BirthDate.Day)
 
                             DayCountResult = DateFromAccessDay.ToOADate - DateFromAccess.ToOADate
 
@@ -254,11 +253,12 @@ Partial Friend Class Form22
 
             Loop
 
-            SQLreader.Close()
-            SQLConnection.Close()
-
         End If
-        If AutoCompleteSetting Then AutoComplete = True
+        Finally
+            If SQLreader IsNot Nothing Then SQLreader.Close()
+            If SQLConnection IsNot Nothing Then SQLConnection.Close()
+            If AutoCompleteSetting Then AutoComplete = True
+        End Try
     End Sub
 
 
