@@ -6,9 +6,9 @@ Partial Class Form22
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' As a Short this counter can reach only 32,767, so a grid with more rows overflows it.
+    ''' As an Integer this counter covers every row index the grid can hold.
     ''' </summary>
-    Private nRowPos As Short
+    Private nRowPos As Integer
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim objExcelApp As Object
@@ -29,18 +29,18 @@ Partial Class Form22
         objExcelApp.Workbooks.Add()
         ''''''''''''''''''''''''''''' Creating the Top Header:  '''''''''''''''''''''''''''''
         objExcelApp.Cells(1, 1).Formula = "Date and time: " ' Name the spreadsheet
-        objExcelApp.cells(1, 1).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
+        objExcelApp.cells(1, 1).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
         objExcelApp.Cells(1, 2).Formula = strHeader         ' Name the spreadsheet
-        objExcelApp.cells(1, 2).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
+        objExcelApp.cells(1, 2).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
         ''''''''''''''''''''''''''''' Creating the Headers of the columns in row 3
         i = 2
         ' Only visible columns are written, packed from column 2 with no gaps.
         For Each col In DataGridView1.Columns
             If col.Visible = True Then
                 ' Set the colors of the header:
-                objExcelApp.Cells(3, i).style.NumberFormat = "@"
+                objExcelApp.Cells(3, i).NumberFormat = "@"
                 objExcelApp.Cells(3, i).Formula = col.HeaderText    'Header starts in col 2 because col 1 is rezerved for Row Header
-                objExcelApp.Cells(3, i).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
+                objExcelApp.Cells(3, i).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
                 objExcelApp.Cells(3, i).Interior.ColorIndex = 15
                 i = i + 1
             End If
@@ -49,27 +49,26 @@ Partial Class Form22
         Do While nRowPos < DataGridView1.Rows.Count
             sRow = DataGridView1.Rows(nRowPos)
             i = 1
-            ' A row whose header cell holds no value throws here and ends the export, leaving the
-            ' sheet partly filled.
-            strSearchItems = DataGridView1.Rows(nRowPos).HeaderCell.Value.ToString
+            ' A row whose header cell holds no value is written with an empty row name.
+            strSearchItems = Convert.ToString(DataGridView1.Rows(nRowPos).HeaderCell.Value)
             ' Grid row 0 lands on sheet row 4, below the date in row 1, a blank row 2 and the
             ' column headers in row 3.
             objExcelApp.cells(nRowPos + 4, i).Formula = strSearchItems ' Row names
-            objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
-            objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
+            objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
+            objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
             objExcelApp.cells(nRowPos + 4, i).Interior.ColorIndex = 15
             i = i + 1
             For Each sCell In sRow.Cells
                 If sCell.Visible = True Then
-                    If sCell.Value <> Nothing Then
+                    If sCell.Value IsNot Nothing AndAlso Not IsDBNull(sCell.Value) Then
                         strSearchResult = sCell.Value.ToString
                         objExcelApp.cells(nRowPos + 4, i).Formula = strSearchResult
-                        objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
+                        objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
                         i = i + 1
                     Else
                         strSearchResult = ""
                         objExcelApp.cells(nRowPos + 4, i).Formula = strSearchResult
-                        objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlBordersIndex.xlEdgeLeft  ' Draw borders
+                        objExcelApp.cells(nRowPos + 4, i).Borders.Value = XlLineStyle.xlContinuous  ' Draw borders
                         i = i + 1
                     End If
 

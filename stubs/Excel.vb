@@ -358,6 +358,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Borders As New Borders
         Public ReadOnly Interior As New Interior
         Public ReadOnly Style As New Style
+        Public NumberFormat As Object
 
         Friend Sub New(ByVal owner As Worksheet, ByVal firstRow As Integer, ByVal firstColumn As Integer, ByVal lastRow As Integer, ByVal lastColumn As Integer)
             sheet = owner
