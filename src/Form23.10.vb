@@ -28,10 +28,10 @@ Partial Class Form23
         ' therefore loses its rows only after every insert succeeded. If an insert throws, the
         ' Access table keeps all its rows.
         Dim delCommand As New OleDbCommand("DELETE FROM inventory", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
@@ -76,11 +76,14 @@ Partial Class Form23
         ' does that, so the count appears when the box opens.
         Me.Label11.Text = "Status: " & k & " records copied..."
 
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         ' The table numbers are written by hand, so reordering the chain means renumbering these
@@ -123,9 +126,9 @@ Partial Class Form23
         End While
 
         Me.Label11.Text = "Status: " & k & " records copied..."
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
         myConnection.Close()
         sqliteConnection.Close()
 
@@ -167,9 +170,9 @@ Partial Class Form23
 
         Me.Label11.Text = "Status: " & k & " records copied..."
 
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
         myConnection.Close()
         sqliteConnection.Close()
 
@@ -234,9 +237,9 @@ Partial Class Form23
 
         Me.Label11.Text = "Status: " & k & " records copied..."
 
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
         myConnection.Close()
         sqliteConnection.Close()
 
@@ -290,9 +293,9 @@ Partial Class Form23
 
         Me.Label11.Text = "Status: " & k & " records copied..."
 
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
         myConnection.Close()
         sqliteConnection.Close()
 
@@ -340,9 +343,9 @@ Partial Class Form23
 
         Me.Label11.Text = "Status: " & k & " records copied..."
 
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
         myConnection.Close()
         sqliteConnection.Close()
 
@@ -417,9 +420,9 @@ Partial Class Form23
 
         Me.Label11.Text = "Status: " & k & " records copied..."
 
+        myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myReader.Close()
         myConnection.Close()
         sqliteConnection.Close()
 
