@@ -221,7 +221,7 @@ Partial Class Form23
                     End Try
 
                     Counter = Counter + 1
-                Else
+                ElseIf Trim(Bu1) <> "Sub Menu 1" Then
                     Cmd1 = New SQLite.SQLiteCommand("INSERT INTO QuickSubMenuButtons (ButtonName,ButtonOrder) VALUES (@ButtonName,@ButtonOrder)", Cn1)
                     Cmd1.Parameters.AddWithValue("@ButtonName", Trim(Bu1))
                     Cmd1.Parameters.AddWithValue("@ButtonOrder", Counter + 1)
