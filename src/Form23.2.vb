@@ -27,10 +27,11 @@ Partial Friend Class Form23
 
         Dim connection As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As SQLiteCommand = New SQLiteCommand("SELECT * FROM Employee", connection)
-        Dim reader As SQLiteDataReader
+        Dim reader As SQLiteDataReader = Nothing
 
 
         connection.Open()
+        Try
         reader = command.ExecuteReader()
 
 
@@ -97,12 +98,14 @@ Partial Friend Class Form23
         ' The old Employee table is cleared only after every row has been inserted into PM.db3. If
         ' any insert throws, execution never reaches this line and the old rows stay in place.
         fooRS = fooConn.Execute("DELETE FROM Employee")
-        fooConn.Close()
+        Finally
+            If (fooConn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then fooConn.Close()
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+        End Try
         fooRS = Nothing
         fooCmd = Nothing
         fooConn = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 9 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Each table step calls the next one directly, so the upgrade runs as one chain of nested
         ' calls. The "Table n of 20" text is fixed, not computed.
@@ -122,10 +125,11 @@ Partial Friend Class Form23
 
         Dim connection As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As SQLiteCommand = New SQLiteCommand("SELECT * FROM timeclock", connection)
-        Dim reader As SQLiteDataReader
+        Dim reader As SQLiteDataReader = Nothing
 
 
         connection.Open()
+        Try
         reader = command.ExecuteReader()
 
 
@@ -160,12 +164,14 @@ Partial Friend Class Form23
         ' As in employee, the old timeclock rows are deleted only after the whole loop has
         ' finished without an error.
         fooRS = fooConn.Execute("DELETE FROM timeclock")
-        fooConn.Close()
+        Finally
+            If (fooConn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then fooConn.Close()
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+        End Try
         fooRS = Nothing
         fooCmd = Nothing
         fooConn = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 10 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' The chain continues into setup3 only after this table's copy, delete and message box
         ' have completed.
@@ -335,10 +341,11 @@ Partial Friend Class Form23
 
         Dim connection As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As SQLiteCommand = New SQLiteCommand("SELECT * FROM [Cross]", connection)
-        Dim reader As SQLiteDataReader
+        Dim reader As SQLiteDataReader = Nothing
 
 
         connection.Open()
+        Try
         reader = command.ExecuteReader()
 
 
@@ -376,12 +383,14 @@ Partial Friend Class Form23
         ' The old [cross] rows are deleted only after every insert has succeeded. An error in the
         ' loop leaves them in the Access file.
         fooRS = fooConn.Execute("DELETE FROM [cross]")
-        fooConn.Close()
+        Finally
+            If (fooConn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then fooConn.Close()
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+        End Try
         fooRS = Nothing
         fooCmd = Nothing
         fooConn = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 7 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' The chain continues into appointments only after this table's copy, delete and message
         ' box have completed.

@@ -14,7 +14,19 @@ Namespace ADODB
         ' Nothing is open, so there is nothing to close.
         Public Sub Close()
         End Sub
+
+        ' Open never succeeds here, so the connection is always closed.
+        Public ReadOnly Property State As Integer
+            Get
+                Return ObjectStateEnum.adStateClosed
+            End Get
+        End Property
     End Class
+
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
 
     ' Declared by the program next to each Connection; nothing is called on them.
     Public Class Command
