@@ -14,9 +14,10 @@ Partial Friend Class Form23
         ' current directory is.
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Customer", connection)
-        Dim reader As SQLite.SQLiteDataReader
+        Dim reader As SQLite.SQLiteDataReader = Nothing
         Dim DataTable As DataTable
         connection.Open()
+        Try
         reader = cmd.ExecuteReader
         ' Dbq names only a file, so the driver looks for it in DefaultDir.
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
@@ -72,12 +73,14 @@ Partial Friend Class Form23
         ' this line is never reached and the old table keeps all its rows. Rows already written to
         ' the new file stay there, since no transaction wraps them.
         rs = adoconnect.Execute("DELETE FROM Customer")
-        adoconnect.Close()
+        Finally
+        If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
         rs = Nothing
         adocmd = Nothing
         adoconnect = Nothing
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         connection.Close()
+        End Try
         MsgBox("Table 6 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' Each table method calls the next one at its end. The methods therefore run nested, and
         ' an exception in a later table passes back up through every earlier method still on the
@@ -95,9 +98,10 @@ Partial Friend Class Form23
         Dim rs As New ADODB.Recordset
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Inventory", connection)
-        Dim reader As SQLite.SQLiteDataReader
+        Dim reader As SQLite.SQLiteDataReader = Nothing
         Dim DataTable As DataTable
         connection.Open()
+        Try
         reader = cmd.ExecuteReader
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
@@ -141,12 +145,14 @@ Partial Friend Class Form23
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
         rs = adoconnect.Execute("DELETE FROM Inventory")
-        adoconnect.Close()
+        Finally
+        If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
         rs = Nothing
         adocmd = Nothing
         adoconnect = Nothing
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         connection.Close()
+        End Try
         MsgBox("Table 3 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         supplier()
     End Sub
@@ -160,9 +166,10 @@ Partial Friend Class Form23
         Dim rs As New ADODB.Recordset
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Appointments", connection)
-        Dim reader As SQLite.SQLiteDataReader
+        Dim reader As SQLite.SQLiteDataReader = Nothing
         Dim DataTable As DataTable
         connection.Open()
+        Try
         reader = cmd.ExecuteReader
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
@@ -191,12 +198,14 @@ Partial Friend Class Form23
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
         rs = adoconnect.Execute("DELETE FROM Appointments")
-        adoconnect.Close()
+        Finally
+        If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
         rs = Nothing
         adocmd = Nothing
         adoconnect = Nothing
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         connection.Close()
+        End Try
         MsgBox("Table 8 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         employee()
     End Sub
@@ -211,9 +220,10 @@ Partial Friend Class Form23
         Dim rs As New ADODB.Recordset
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM invoice", connection)
-        Dim reader As SQLite.SQLiteDataReader
+        Dim reader As SQLite.SQLiteDataReader = Nothing
         Dim DataTable As DataTable
         connection.Open()
+        Try
         reader = cmd.ExecuteReader
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
@@ -243,12 +253,14 @@ Partial Friend Class Form23
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
         rs = adoconnect.Execute("DELETE FROM invoice")
-        adoconnect.Close()
+        Finally
+        If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
         rs = Nothing
         adocmd = Nothing
         adoconnect = Nothing
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         connection.Close()
+        End Try
         MsgBox("Table 2 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         inventory()
     End Sub
@@ -263,9 +275,10 @@ Partial Friend Class Form23
         Dim rs As New ADODB.Recordset
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Markup", connection)
-        Dim reader As SQLite.SQLiteDataReader
+        Dim reader As SQLite.SQLiteDataReader = Nothing
         Dim DataTable As DataTable
         connection.Open()
+        Try
         reader = cmd.ExecuteReader
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
@@ -289,12 +302,14 @@ Partial Friend Class Form23
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
         rs = adoconnect.Execute("DELETE FROM Markup")
-        adoconnect.Close()
+        Finally
+        If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
         rs = Nothing
         adocmd = Nothing
         adoconnect = Nothing
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         connection.Close()
+        End Try
         MsgBox("Table 5 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         customer()
     End Sub
