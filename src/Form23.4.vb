@@ -23,18 +23,15 @@ Partial Class Form23
 
         connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Setup", connection)
+        Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
+        Try
         connection.Open()
-        Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
+        reader = command.ExecuteReader()
 
         ' If Setup holds several rows, only the last row's dbver is kept.
         While reader.Read()
             dbver = reader("dbver").ToString()
         End While
-
-        ' This must run after dbver is read. Deleting first would lose the version written back
-        ' into the new rows.
-        command = New System.Data.SQLite.SQLiteCommand("DELETE FROM Setup", connection)
-        command.ExecuteNonQuery()
 
         ' Dbq holds only a file name, so the ODBC driver looks for PM229.mdb in DefaultDir,
         ' C:\POS, not in the startup folder.
@@ -49,6 +46,10 @@ Partial Class Form23
 
             da.Fill(table, t)
         End Using
+        ' This must run after dbver is read. Deleting first would lose the version written back
+        ' into the new rows.
+        command = New System.Data.SQLite.SQLiteCommand("DELETE FROM Setup", connection)
+        command.ExecuteNonQuery()
         ' There is no explicit transaction, so SQLite commits each INSERT on its own. A failure
         ' partway leaves the rows inserted so far in place.
         For Each row As System.Data.DataRow In table.Rows
@@ -107,6 +108,11 @@ Partial Class Form23
         db = Nothing
         reader.Close()
         connection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+            If db IsNot Nothing AndAlso db.State <> ADODB.ObjectStateEnum.adStateClosed Then db.Close()
+        End Try
         MsgBox("Table 1 of 21 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain with the invoice table.
         invoice()

@@ -407,6 +407,22 @@ Public Class BackOfficeTests
         Assert.Contains("MerchantWare", stopped.Message)
     End Sub
 
+    <Fact>
+    Public Sub J26_AnUpgradeFrom229ThatCantOpenTheAccessFileKeepsTheSettings()
+        Dim kept = Db("SELECT group_concat(CompanyName) FROM Setup")
+        Dim stopped As Exception = Nothing
+        Play(Menu("FromVer229ToolStripMenuItem"),
+             Act(Sub()
+                     Try
+                         GetType(Form23).GetMethod("setup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.PM.My.MyProject.Forms.Form23, Nothing)
+                     Catch ex As Reflection.TargetInvocationException
+                         stopped = ex.InnerException
+                     End Try
+                 End Sub))
+        Assert.Contains("can't be opened", stopped.Message)
+        Assert.Equal(kept, Db("SELECT group_concat(CompanyName) FROM Setup"))
+    End Sub
+
     ' ---- J27 ----
 
     <Theory>
