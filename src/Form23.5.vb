@@ -26,6 +26,7 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM cashbalance", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Try
         com.Open() 'sqlite
         msix = six.ExecuteReader 'sqlite
         ' The SQLite table is emptied before copying, so running this step twice leaves one copy
@@ -71,12 +72,14 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
-        con.Close()
+        Finally
+            If msix IsNot Nothing Then msix.Close()
+            com.Close()
+            If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
+        End Try
         rdrdata = Nothing
         cmm = Nothing
         con = Nothing
-        msix.Close()
-        com.Close()
         ' The message box is modal, so the next table is not touched until the user clicks OK.
         MsgBox("Table 15 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         mainsubmenubuttons()
@@ -93,6 +96,7 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM mainsubmenubuttons", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Try
         com.Open() 'sqlite
         msix = six.ExecuteReader 'sqlite
         Dim six2 As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", com) 'sqlite
@@ -120,12 +124,14 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
-        con.Close()
+        Finally
+            If msix IsNot Nothing Then msix.Close()
+            com.Close()
+            If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
+        End Try
         rdrdata = Nothing
         cmm = Nothing
         con = Nothing
-        msix.Close()
-        com.Close()
         MsgBox("Table 16 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         refunds()
     End Sub
@@ -141,7 +147,10 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM Refunds", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Dim tr As SQLite.SQLiteTransaction = Nothing 'sqlite
+        Try
         com.Open() 'sqlite
+        tr = com.BeginTransaction() 'sqlite
         msix = six.ExecuteReader 'sqlite
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
         con.Open(cn) 'access
@@ -152,7 +161,7 @@ Partial Friend Class Form23
         End Using
         For Each row As DataRow In dt.Rows
             'data inserted into SQLite database
-            Using m As New SQLite.SQLiteCommand("INSERT INTO Refunds ([Date],Amount,invoiceid) VALUES (@Date, @Amount, @invoiceid)", com)
+            Using m As New SQLite.SQLiteCommand("INSERT INTO Refunds ([Date],Amount,invoiceid) VALUES (@Date, @Amount, @invoiceid)", com, tr)
                 m.Parameters.AddWithValue("@Date", row("Date"))
                 m.Parameters.AddWithValue("@Amount", row("Amount"))
                 m.Parameters.AddWithValue("@invoiceid", row("invoiceid"))
@@ -164,13 +173,18 @@ Partial Friend Class Form23
         ' The Access rows are deleted only after every insert has run, so if an insert throws, the
         ' source rows remain for another attempt. Once this runs, a second pass finds nothing to
         ' copy.
+        tr.Commit() 'sqlite
         rdrdata = con.Execute("DELETE FROM Refunds") 'access
-        con.Close()
+        Finally
+            If msix IsNot Nothing Then msix.Close()
+            ' Rolls back an uncommitted copy; Close alone leaves it open while six is undisposed.
+            If tr IsNot Nothing Then tr.Dispose()
+            com.Close()
+            If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
+        End Try
         rdrdata = Nothing
         cmm = Nothing
         con = Nothing
-        msix.Close()
-        com.Close()
         MsgBox("Table 17 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         MerchantWare()
     End Sub
@@ -186,6 +200,7 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM MerchantWare", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Try
         com.Open() 'sqlite
         msix = six.ExecuteReader 'sqlite
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
@@ -209,12 +224,14 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & k & " records copied..."
         ' Runs after all inserts, for the same reason as in refunds.
         rdrdata = con.Execute("DELETE FROM MerchantWare") 'access
-        con.Close()
+        Finally
+            If msix IsNot Nothing Then msix.Close()
+            com.Close()
+            If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
+        End Try
         rdrdata = Nothing
         cmm = Nothing
         con = Nothing
-        msix.Close()
-        com.Close()
         MsgBox("Table 18 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         PCCharge()
     End Sub
@@ -238,6 +255,7 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM XCHARGE", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Try
         com.Open() 'sqlite
         msix = six.ExecuteReader 'sqlite
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
@@ -260,12 +278,14 @@ Partial Friend Class Form23
         Next
         Label11.Text = "Status: " & k & " records copied..."
         rdrdata = con.Execute("DELETE FROM XCHARGE") 'access
-        con.Close()
+        Finally
+            If msix IsNot Nothing Then msix.Close()
+            com.Close()
+            If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
+        End Try
         rdrdata = Nothing
         cmm = Nothing
         con = Nothing
-        msix.Close()
-        com.Close()
         ' These two run only after every table in this chain has been copied without an exception.
         UpgradeToNewButtons()
         UpgradeSupplyPricesInCrossTable()
