@@ -17,12 +17,14 @@ Partial Friend Class Form23
 
         Dim connection2 As SQLite.SQLiteConnection
 
+        Try
         connection.Open()
         ' The source reader is opened before the target connection, so both stores are open for
         ' the whole copy loop.
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connection2.Open()
+        Dim transaction2 As SQLite.SQLiteTransaction = connection2.BeginTransaction()
 
 
         While reader5.Read
@@ -53,14 +55,20 @@ Partial Friend Class Form23
         ' repaint.
         Label11.Text = "Status: " & k & " records copied..."
         ' The source rows are removed only after every row has been inserted. If any insert
-        ' throws, this line is never reached and pm.sdf keeps the whole table. No transaction
-        ' wraps the inserts, so rows already inserted stay in PM.db3.
+        ' throws, this line is never reached and pm.sdf keeps the whole table. The inserts run in
+        ' one transaction, so rows already inserted do not stay in PM.db3.
+        transaction2.Commit()
         deletecommand5.ExecuteNonQuery()
         ' Both connections are closed before the next table starts, so only one pair of
         ' connections is open at any time.
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         ' The table number is fixed text. Adding, removing or reordering a step means renumbering
         ' this message and the ones after it.
         MsgBox("Table 7 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -80,6 +88,7 @@ Partial Friend Class Form23
 
         Dim connection2 As SQLite.SQLiteConnection
 
+        Try
         connection.Open()
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
@@ -109,6 +118,11 @@ Partial Friend Class Form23
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         MsgBox("Table 8 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         employeeSDF()
 
@@ -124,6 +138,7 @@ Partial Friend Class Form23
 
         Dim connection2 As SQLite.SQLiteConnection
 
+        Try
         connection.Open()
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
@@ -183,6 +198,11 @@ Partial Friend Class Form23
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         MsgBox("Table 9 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         timeclockSDF()
 
@@ -198,6 +218,7 @@ Partial Friend Class Form23
 
         Dim connection2 As SQLite.SQLiteConnection
 
+        Try
         connection.Open()
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
@@ -227,6 +248,11 @@ Partial Friend Class Form23
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         MsgBox("Table 10 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         accountingSDF()
 
@@ -242,6 +268,7 @@ Partial Friend Class Form23
 
         Dim connection2 As SQLite.SQLiteConnection
 
+        Try
         connection.Open()
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
@@ -270,6 +297,11 @@ Partial Friend Class Form23
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         MsgBox("Table 11 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         cashbalanceSDF()
 
@@ -287,6 +319,7 @@ Partial Friend Class Form23
         Dim connection2 As SQLite.SQLiteConnection
         Dim deletecommand6 As SQLite.SQLiteCommand
 
+        Try
         connection.Open()
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
@@ -332,6 +365,11 @@ Partial Friend Class Form23
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         MsgBox("Table 12 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         mainsubmenubuttonsSDF()
     End Sub
@@ -348,6 +386,7 @@ Partial Friend Class Form23
 
         Dim connection2 As SQLite.SQLiteConnection
 
+        Try
         connection.Open()
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
@@ -378,6 +417,11 @@ Partial Friend Class Form23
         reader5.Close()
         connection.Close()
         connection2.Close()
+        Finally
+            If reader5 IsNot Nothing Then reader5.Close()
+            connection.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+        End Try
         MsgBox("Table 13 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         ' The chain continues with MerchantWareSDF. Every connection in this method is already
         ' closed before that call.
