@@ -14,20 +14,22 @@ Partial Class Form23
         ' the connection is open.
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM MerchantWare", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         ' The delete is only built here. It runs after every row has been read and inserted.
         cmdedelete = New SqlCeCommand("DELETE FROM MerchantWare", connectione)
 
-        Dim connectionr As SQLiteConnection
-        ' There is no transaction, so each insert commits on its own. A failure partway leaves the
-        ' rows already inserted in PM.db3 while the source still holds them all. Running this step
-        ' again would insert those rows a second time.
+        ' The inserts run in one transaction that commits after the loop, so a failure partway
+        ' leaves none of them in PM.db3 while the source still holds every row.
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         ' An empty source table skips the loop. k stays the same, the delete still runs, and the
         ' success message is still shown.
         Do While repe.Read
@@ -36,7 +38,7 @@ Partial Class Form23
             ' order in PM.db3 does not matter, but each named column must exist there.
             ' AddWithValue passes the reader value as it is, so a DBNull from the source is stored
             ' as NULL.
-            Using cmdr As SQLiteCommand = New SQLiteCommand("INSERT INTO MerchantWare (accountname,SiteID,Key1,ForcedDuplicates) VALUES (@accountname, @SiteID, @Key1, @ForcedDuplicates)", connectionr)
+            Using cmdr As SQLiteCommand = New SQLiteCommand("INSERT INTO MerchantWare (accountname,SiteID,Key1,ForcedDuplicates) VALUES (@accountname, @SiteID, @Key1, @ForcedDuplicates)", connectionr, trans)
                 cmdr.Parameters.AddWithValue("@accountname", repe("accountname"))
                 cmdr.Parameters.AddWithValue("@SiteID", repe("SiteID"))
                 ' The source column is named Key and the destination column is Key1. The two names
@@ -49,6 +51,7 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         ' The source table is emptied just after this status line. Because that delete comes after
         ' the loop, an exception during any insert leaves every source row in place.
         Label11.Text = "Status: " & k & " records copied..."
@@ -56,9 +59,11 @@ Partial Class Form23
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         ' The table numbers in these messages are fixed text. Adding or removing a step in the
         ' chain means renumbering every later message. MsgBox is modal, so the next table starts
