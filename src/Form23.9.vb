@@ -15,6 +15,7 @@ Partial Friend Class Form23
         sdf.Open()
         Dim reader As SqlCeDataReader = cmd.ExecuteReader()
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         sqlite.Open()
 
         While reader.Read
@@ -43,9 +44,11 @@ Partial Friend Class Form23
         ' THE OLD ROWS ARE DELETED ONLY AFTER THE WHOLE LOOP HAS INSERTED THEM. IF AN INSERT
         ' THROWS, THIS LINE IS NOT REACHED AND THE OLD TABLE KEEPS ITS DATA.
         cmd2.ExecuteNonQuery()
-        reader.Close()
-        sdf.Close()
-        sqlite.Close()
+        Finally
+            reader.Close()
+            sdf.Close()
+            sqlite.Close()
+        End Try
         ' THE MESSAGE BOX BLOCKS. THE NEXT TABLE STARTS ONLY AFTER THE USER CLOSES IT.
         MsgBox("Table 25 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponsSDF()
@@ -62,6 +65,7 @@ Partial Friend Class Form23
         sdf.Open()
         Dim reader As SqlCeDataReader = cmd.ExecuteReader()
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         sqlite.Open()
         ' THE NEW COUPONS TABLE IS CLEARED FIRST, SO ITS ROWS ARE REPLACED RATHER THAN DUPLICATED.
         ' COUPONLINES, COUPONTIME, PACKAGES AND INVOICE ARE NOT CLEARED AND APPEND TO WHAT IS
@@ -84,9 +88,11 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         cmd2.ExecuteNonQuery()
-        reader.Close()
-        sdf.Close()
-        sqlite.Close()
+        Finally
+            reader.Close()
+            sdf.Close()
+            sqlite.Close()
+        End Try
         MsgBox("Table 26 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         CouponTimeSDF()
     End Sub
@@ -100,6 +106,7 @@ Partial Friend Class Form23
         sdf.Open()
         Dim reader As SqlCeDataReader = cmd.ExecuteReader()
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         sqlite.Open()
 
         While reader.Read
@@ -113,9 +120,11 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         cmd2.ExecuteNonQuery()
-        reader.Close()
-        sdf.Close()
-        sqlite.Close()
+        Finally
+            reader.Close()
+            sdf.Close()
+            sqlite.Close()
+        End Try
         MsgBox("Table 27 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         PackagesSDF()
     End Sub
@@ -130,6 +139,7 @@ Partial Friend Class Form23
         sdf.Open()
         Dim reader As SqlCeDataReader = cmd.ExecuteReader()
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         sqlite.Open()
 
         While reader.Read
@@ -143,9 +153,11 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         cmd2.ExecuteNonQuery()
-        reader.Close()
-        sdf.Close()
-        sqlite.Close()
+        Finally
+            reader.Close()
+            sdf.Close()
+            sqlite.Close()
+        End Try
         MsgBox("Table 28 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         AppointmentsSetupSDF()
     End Sub
@@ -161,6 +173,7 @@ Partial Friend Class Form23
         sdf.Open()
         Dim reader As SqlCeDataReader = cmd.ExecuteReader()
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         sqlite.Open()
         ' AS WITH COUPONS, THE NEW TABLE IS EMPTIED SO THE OLD HOURS REPLACE ITS ROWS.
         cmd3 = New SQLiteCommand("DELETE FROM AppointmentsSetup", sqlite)
@@ -178,9 +191,11 @@ Partial Friend Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
         cmd2.ExecuteNonQuery()
-        reader.Close()
-        sdf.Close()
-        sqlite.Close()
+        Finally
+            reader.Close()
+            sdf.Close()
+            sqlite.Close()
+        End Try
         ' THESE RUN ONLY AFTER BOTH CONNECTIONS ABOVE ARE CLOSED.
         UpgradeToNewButtons()
         UpgradeSupplyPricesInCrossTable()
@@ -207,6 +222,7 @@ Partial Friend Class Form23
         dr = cmd.ExecuteReader()
         sqlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD") 'ACCDB INTO SQLITE
         Dim sqlcommand2 As New SQLiteCommand("SELECT * FROM Setup", sqlite)
+        Try
         sqlite.Open()
         Dim dr2 As SQLiteDataReader = sqlcommand2.ExecuteReader() 'GETS THE DATA READER PF THE SQLITE DATABASE
         Dim dbver As String = Nothing
@@ -269,9 +285,11 @@ Partial Friend Class Form23
         End While
         Label11.Text = "Status: " & k & " records copied..."
         cmddel.ExecuteNonQuery()
-        dr.Close()
-        accdb.Close()
-        sqlite.Close()
+        Finally
+            dr.Close()
+            accdb.Close()
+            sqlite.Close()
+        End Try
         MsgBox("Table 1 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         invoiceACCDB()
     End Sub
@@ -288,8 +306,10 @@ Partial Friend Class Form23
         accdb.Open()
         dr = cmd.ExecuteReader()
         sqlite = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD") 'ACCDB INTO SQLITE
+        Try
         sqlite.Open()
 
+        Dim tx As SQLiteTransaction = sqlite.BeginTransaction()
         While dr.Read
             ' DATE AND TIME ARE BRACKETED SO SQLITE TAKES THEM AS COLUMN NAMES. INVOICEID IS
             ' COPIED AS IT IS, SO INVOICE NUMBERS STAY THE SAME.
@@ -308,10 +328,13 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         cmd2.ExecuteNonQuery()
-        dr.Close()
-        accdb.Close()
-        sqlite.Close()
+        Finally
+            dr.Close()
+            accdb.Close()
+            sqlite.Close()
+        End Try
         MsgBox("Table 2 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
         inventoryACCDB()
     End Sub
