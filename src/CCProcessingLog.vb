@@ -77,7 +77,7 @@ Public Class CCProcessingLog
             If oCol.Visible Then
                 ' Header cells are set to text format so Excel does not turn header text into
                 ' numbers or dates. Data cells below are not formatted, so Excel may convert them.
-                XL.Cells(3, iCol).style.NumberFormat = "@" ' this to format excel cell as text
+                XL.Cells(3, iCol).NumberFormat = "@" ' this to format excel cell as text
                 XL.Cells(3, iCol).Formula = oCol.HeaderText
                 XL.Cells(3, iCol).Borders.Value = Excel.XlLineStyle.xlContinuous
                 XL.Cells(3, iCol).Interior.ColorIndex = 15

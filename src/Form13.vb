@@ -36,86 +36,86 @@ Partial Friend Class Form13
         i.Cells(3, 2).Formula = "Amount"
         i.Cells(3, 3).Formula = "Date - Time"
         'borders----------------------
-        i.Range("A3:C3").Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Range("A3:C3").Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         '--------------------------------
 
         For k As Int16 = 0 To List1.Items.Count - 1
             ' Row k+5 takes item k from List1, List2 and List3 together, so List2 and List3 must
             ' hold at least as many items as List1. With 3 sales the rows are 5 to 7.
             i.Cells(k + 5, 1).Formula = VB6.GetItemString(List1, k)
-            i.Cells(k + 5, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(k + 5, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(k + 5, 2).Formula = VB6.GetItemString(List2, k)
-            i.Cells(k + 5, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(k + 5, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(k + 5, 3).Formula = VB6.GetItemString(List3, k)
-            i.Cells(k + 5, 3).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(k + 5, 3).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         Next
         ' One blank row follows the sales, so with 3 sales the refunds go in row 9.
         i.Cells(List1.Items.Count + 6, 1).Formula = "Refunds from past sales: "
-        i.Cells(List1.Items.Count + 6, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 6, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 6, 2).Formula = FormatNumber(Text8.Text, Decimals1)
-        i.Cells(List1.Items.Count + 6, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 6, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 7, 1).Formula = "CASH:"
-        i.Cells(List1.Items.Count + 7, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 7, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 7, 2).Formula = FormatNumber(Text9.Text, Decimals1)
-        i.Cells(List1.Items.Count + 7, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 7, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 8, 1).Formula = Label15.Text
-        i.Cells(List1.Items.Count + 8, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 8, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 8, 2).Formula = FormatNumber(Text10.Text, Decimals1)
-        i.Cells(List1.Items.Count + 8, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 8, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 9, 1).Formula = Label16.Text
-        i.Cells(List1.Items.Count + 9, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 9, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 9, 2).Formula = FormatNumber(Text11.Text, Decimals1)
-        i.Cells(List1.Items.Count + 9, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 9, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 10, 1).Formula = Label8.Text
-        i.Cells(List1.Items.Count + 10, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 10, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         i.Cells(List1.Items.Count + 10, 2).Formula = FormatNumber(Text3.Text, Decimals1)
-        i.Cells(List1.Items.Count + 10, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Cells(List1.Items.Count + 10, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         ' When Label12 is shown, its extra row goes in at count+11, and every total after it moves
         ' down one row.
         If Label12.Visible = True Then
             i.Cells(List1.Items.Count + 11, 1).Formula = Label12.Text
-            i.Cells(List1.Items.Count + 11, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 11, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 11, 2).Formula = FormatNumber(Text7.Text, Decimals1)
-            i.Cells(List1.Items.Count + 11, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 11, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 12, 1).Formula = "Taxed total for this register: "
-            i.Cells(List1.Items.Count + 12, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 12, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 12, 2).Formula = FormatNumber(Text4.Text, Decimals1)
-            i.Cells(List1.Items.Count + 12, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 12, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 13, 1).Formula = "Untaxed total for this register: "
-            i.Cells(List1.Items.Count + 13, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 13, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 13, 2).Formula = FormatNumber(Text5.Text, Decimals1)
-            i.Cells(List1.Items.Count + 13, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 13, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 14, 1).Formula = "Grand total without taxes for this register: "
-            i.Cells(List1.Items.Count + 14, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 14, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             ' This total is computed from the rounded values rather than read from a text box.
             i.Cells(List1.Items.Count + 14, 2).Formula = FormatNumber(MyValueString + MyValueString2, Decimals1)
-            i.Cells(List1.Items.Count + 14, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 14, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 15, 1).Formula = "Grand total for this register: "
-            i.Cells(List1.Items.Count + 15, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 15, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 15, 2).Formula = FormatNumber(Text2.Text, Decimals1)
-            i.Cells(List1.Items.Count + 15, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 15, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         Else
             i.Cells(List1.Items.Count + 11, 1).Formula = "Taxed total for this register: "
-            i.Cells(List1.Items.Count + 11, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 11, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 11, 2).Formula = FormatNumber(Text4.Text, Decimals1)
-            i.Cells(List1.Items.Count + 11, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 11, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 12, 1).Formula = "Untaxed total for this register: "
-            i.Cells(List1.Items.Count + 12, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 12, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 12, 2).Formula = FormatNumber(Text5.Text, Decimals1)
-            i.Cells(List1.Items.Count + 12, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 12, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 13, 1).Formula = "Grand total without taxes for this register: "
-            i.Cells(List1.Items.Count + 13, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 13, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 13, 2).Formula = FormatNumber(MyValueString + MyValueString2, Decimals1)
-            i.Cells(List1.Items.Count + 13, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 13, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 14, 1).Formula = "Grand total for this register: "
-            i.Cells(List1.Items.Count + 14, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 14, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             i.Cells(List1.Items.Count + 14, 2).Formula = FormatNumber(Text2.Text, Decimals1)
-            i.Cells(List1.Items.Count + 14, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+            i.Cells(List1.Items.Count + 14, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         End If
         ' This runs after all rows are written, so the widths fit the final text.
         i.Columns("A:D").EntireColumn.AutoFit()
 
-        i.Range("A1:B1").Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        i.Range("A1:B1").Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         'charts---------------------
         myChart = i.Charts.Add
         i.ActiveChart.ChartType = Microsoft.Office.Interop.Excel.XlChartType.xlColumnClustered

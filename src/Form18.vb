@@ -143,17 +143,17 @@ Partial Friend Class Form18
         GridObject.Visible = True
         GridObject.Workbooks.Add()
         GridObject.Cells(1, 1).Formula = "Date and time: "
-        GridObject.cells(1, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        GridObject.cells(1, 1).Borders.Value = Excel.XlLineStyle.xlContinuous
         GridObject.Cells(1, 2).Formula = DateString
-        GridObject.Cells(1, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        GridObject.Cells(1, 2).Borders.Value = Excel.XlLineStyle.xlContinuous
         J = 1
         For Each oColumn In DataGridView1.Columns
             If oColumn.Visible = True Then
                 ' Header cells are formatted as text so Excel keeps them literally. Data cells get
                 ' no text format, so Excel converts values it recognises as numbers or dates.
-                GridObject.Cells(3, J).style.NumberFormat = "@"
+                GridObject.Cells(3, J).NumberFormat = "@"
                 GridObject.Cells(3, J).Formula = oColumn.HeaderText
-                GridObject.Cells(3, J).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                GridObject.Cells(3, J).Borders.Value = Excel.XlLineStyle.xlContinuous
                 GridObject.Cells(3, J).Interior.ColorIndex = 15
                 J = J + 1
             End If
@@ -172,7 +172,7 @@ Partial Friend Class Form18
                     ' Sheet row 1 holds the date and row 3 the headers, so grid row 0 lands on
                     ' sheet row 4.
                     GridObject.Cells(nRowPos + 4, J).Formula = GridRowColValue
-                    GridObject.Cells(nRowPos + 4, J).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                    GridObject.Cells(nRowPos + 4, J).Borders.Value = Excel.XlLineStyle.xlContinuous
                     J = J + 1
                 End If
             Next

@@ -162,18 +162,18 @@ Partial Friend Class Form25
         ' Sheet layout: row 1 holds the label and today's date, row 2 is blank, row 3 holds the
         ' headers, and grid row n goes to sheet row n + 4.
         appExcel.Cells(1, 1).Formula = "Date and time: "
-        appExcel.cells(1, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        appExcel.cells(1, 1).Borders.Value = Excel.XlLineStyle.xlContinuous
 
         appExcel.Cells(1, 2).Formula = todaytime
-        appExcel.Cells(1, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        appExcel.Cells(1, 2).Borders.Value = Excel.XlLineStyle.xlContinuous
         ColumnNo = 1
         For Each cv In DataGridView1.Columns
             If cv.Visible _
             Then
                 ' The "@" text format keeps header cells as literal text.
-                appExcel.Cells(3, ColumnNo).style.NumberFormat = "@"
+                appExcel.Cells(3, ColumnNo).NumberFormat = "@"
                 appExcel.Cells(3, ColumnNo).Formula = cv.HeaderText
-                appExcel.Cells(3, ColumnNo).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                appExcel.Cells(3, ColumnNo).Borders.Value = Excel.XlLineStyle.xlContinuous
                 appExcel.Cells(3, ColumnNo).Interior.ColorIndex = 15
 
                 ColumnNo = ColumnNo + 1
@@ -196,12 +196,12 @@ Partial Friend Class Form25
                         ' numeric text becomes a number, and text starting with "=" becomes a
                         ' formula.
                         appExcel.Cells(nRowPos + 4, ColumnNo).Formula = sCellVal
-                        appExcel.Cells(nRowPos + 4, ColumnNo).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                        appExcel.Cells(nRowPos + 4, ColumnNo).Borders.Value = Excel.XlLineStyle.xlContinuous
                         ColumnNo = ColumnNo + 1
                     Else
                         sCellVal = ""
                         appExcel.Cells(nRowPos + 4, ColumnNo).Formula = sCellVal
-                        appExcel.Cells(nRowPos + 4, ColumnNo).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                        appExcel.Cells(nRowPos + 4, ColumnNo).Borders.Value = Excel.XlLineStyle.xlContinuous
                         ColumnNo = ColumnNo + 1
                     End If
                 End If

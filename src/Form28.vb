@@ -424,38 +424,38 @@ Partial Friend Class Form28
         oApp.Cells(3, 3).Formula = "Final Price Total" 'insert the formula
         oApp.Cells(3, 4).Formula = "Supply Price Total" 'insert the formula
         oApp.Cells(3, 5).Formula = "Total Profit" 'insert the formula
-        oApp.Range("B3:E3").Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Range("B3:E3").Borders.Value = Excel.XlLineStyle.xlContinuous
 
         ' Data starts at row 6, and rows 4 and 5 stay empty.
         For i = 0 To List1.Items.Count - 1
             oApp.Cells(i + 6, 2).Formula = VB6.GetItemString(List1, i) 'insert the formula
-            oApp.Cells(i + 6, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+            oApp.Cells(i + 6, 2).Borders.Value = Excel.XlLineStyle.xlContinuous
 
             oApp.Cells(i + 6, 3).Formula = FormatNumber(VB6.GetItemString(List2, i), Decimals1) 'insert the formula
-            oApp.Cells(i + 6, 3).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+            oApp.Cells(i + 6, 3).Borders.Value = Excel.XlLineStyle.xlContinuous
 
             oApp.Cells(i + 6, 4).Formula = FormatNumber(VB6.GetItemString(List3, i), Decimals1) 'insert the formula
-            oApp.Cells(i + 6, 4).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+            oApp.Cells(i + 6, 4).Borders.Value = Excel.XlLineStyle.xlContinuous
 
             oApp.Cells(i + 6, 5).Formula = FormatNumber(VB6.GetItemString(List5, i), Decimals1)
-            oApp.Cells(i + 6, 5).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+            oApp.Cells(i + 6, 5).Borders.Value = Excel.XlLineStyle.xlContinuous
 
         Next i
         ' After the loop, i equals the item count. For example, with 3 invoices the data fills
         ' rows 6 to 8 and the totals go on row 10.
         oApp.Cells(i + 7, 1).Formula = "Totals: "
-        oApp.Cells(i + 7, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Cells(i + 7, 1).Borders.Value = Excel.XlLineStyle.xlContinuous
         oApp.Cells(i + 7, 2).Formula = Text1.Text
-        oApp.Cells(i + 7, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Cells(i + 7, 2).Borders.Value = Excel.XlLineStyle.xlContinuous
         oApp.Cells(i + 7, 3).Formula = FormatNumber(Text2.Text, Decimals1)
-        oApp.Cells(i + 7, 3).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Cells(i + 7, 3).Borders.Value = Excel.XlLineStyle.xlContinuous
         oApp.Cells(i + 7, 4).Formula = FormatNumber(Text3.Text, Decimals1)
-        oApp.Cells(i + 7, 4).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Cells(i + 7, 4).Borders.Value = Excel.XlLineStyle.xlContinuous
         oApp.Cells(i + 7, 5).Formula = FormatNumber(Text5.Text, Decimals1)
-        oApp.Cells(i + 7, 5).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Cells(i + 7, 5).Borders.Value = Excel.XlLineStyle.xlContinuous
 
         oApp.Columns("B:G").EntireColumn.AutoFit()
-        oApp.Range("A1:B1").Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        oApp.Range("A1:B1").Borders.Value = Excel.XlLineStyle.xlContinuous
         excelchart = oApp.Charts.Add
         oApp.ActiveChart.ChartType = Excel.XlChartType.xlColumnClustered ' Set the chart type
         ' With 3 invoices the source is B5:E8. That is the empty row 5 plus the data rows, and it

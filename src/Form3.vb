@@ -177,9 +177,9 @@ Friend Class Form3
 
         'Now we add our header, starting in cell [1,1] of our sheet
         ExcelObj.Cells(1, 1).Formula = "Date and time: "
-        ExcelObj.cells(1, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        ExcelObj.cells(1, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         ExcelObj.Cells(1, 2).Formula = sToday
-        ExcelObj.Cells(1, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+        ExcelObj.Cells(1, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
 
         'Now we will iterate through all header columns and add them as well
         Dim oColumn As DataGridViewColumn
@@ -193,9 +193,9 @@ Friend Class Form3
             If oColumn.Visible Then
                 ' Text format stops Excel from converting header names that look like numbers or
                 ' dates.
-                ExcelObj.Cells(3, q).style.NumberFormat = "@"
+                ExcelObj.Cells(3, q).NumberFormat = "@"
                 ExcelObj.Cells(3, q).Formula = oColumn.HeaderText
-                ExcelObj.Cells(3, q).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+                ExcelObj.Cells(3, q).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 ExcelObj.Cells(3, q).Interior.ColorIndex = 15
 
                 q = q + 1
@@ -217,7 +217,7 @@ Friend Class Form3
                     ' Writing through Formula makes Excel parse each value as if typed. Numeric
                     ' text becomes a number.
                     ExcelObj.Cells(nRowPos + 4, p).Formula = s
-                    ExcelObj.Cells(nRowPos + 4, p).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft
+                    ExcelObj.Cells(nRowPos + 4, p).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     p += 1
                 End If
             Next

@@ -308,18 +308,18 @@ Partial Friend Class Form31
         xlApp.Workbooks.Add()
 
         xlApp.Cells(1, 1).Formula = "Date and time: "
-        xlApp.cells(1, 1).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        xlApp.cells(1, 1).Borders.Value = Excel.XlLineStyle.xlContinuous
         xlApp.Cells(1, 2).Formula = sToday
-        xlApp.Cells(1, 2).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+        xlApp.Cells(1, 2).Borders.Value = Excel.XlLineStyle.xlContinuous
 
         col = 1
         For Each oColumn As DataGridViewColumn In DataGridView1.Columns
             If oColumn.Visible Then
                 ' Header cells are set to text format so Excel does not reinterpret header text as
                 ' a number or date.
-                xlApp.Cells(3, col).style.NumberFormat = "@"
+                xlApp.Cells(3, col).NumberFormat = "@"
                 xlApp.Cells(3, col).Formula = oColumn.HeaderText
-                xlApp.Cells(3, col).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                xlApp.Cells(3, col).Borders.Value = Excel.XlLineStyle.xlContinuous
                 xlApp.Cells(3, col).Interior.ColorIndex = 15
                 col = col + 1
             End If
@@ -334,7 +334,7 @@ Partial Friend Class Form31
                     ' 3 holds the headers. Values go in as the raw cell text, not the grid's N2/N3
                     ' display format.
                     xlApp.Cells(nRowPos + 4, col).Formula = sCellValue
-                    xlApp.Cells(nRowPos + 4, col).Borders.Value = Excel.XlBordersIndex.xlEdgeLeft
+                    xlApp.Cells(nRowPos + 4, col).Borders.Value = Excel.XlLineStyle.xlContinuous
                     col = col + 1
                 End If
             Next

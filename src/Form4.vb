@@ -480,9 +480,9 @@ Friend Class Form4
         xlApp.Visible = True 'the application can be seen
         xlApp.Workbooks.Add() ''adds a new workbook to the application
         xlApp.Cells(1, 1).Formula = "Date and time: " 'insert a string into cell 1,1
-        xlApp.cells(1, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft ''sets the cell borders
+        xlApp.cells(1, 1).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous ''sets the cell borders
         xlApp.Cells(1, 2).Formula = day 'insert the date of today into its correct cell
-        xlApp.Cells(1, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft 'sets the cell borders
+        xlApp.Cells(1, 2).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous 'sets the cell borders
 
         Dim col = 1 'set the column counter variable to 1
         'this first part is for entering the columns/headers into excel
@@ -490,9 +490,9 @@ Friend Class Form4
             If dgvc.Visible = True Then 'if the column is not the edit column
                 ' The text format is applied only to the header row 3. Data cells keep Excel's
                 ' default format.
-                xlApp.cells(3, col).style.NumberFormat = "@" 'makes the excel cell as a nvarchar format instead of general- to overcome cutting off long strings
+                xlApp.cells(3, col).NumberFormat = "@" 'makes the excel cell as a nvarchar format instead of general- to overcome cutting off long strings
                 xlApp.cells(3, col).Formula = dgvc.HeaderText 'insert the column header into the appropriate cell
-                xlApp.cells(3, col).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft 'sets the cell borders
+                xlApp.cells(3, col).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous 'sets the cell borders
                 xlApp.cells(3, col).Interior.ColorIndex = 15 'make the cell headers grey
                 col += 1 'increase the number of columns
             End If
@@ -517,7 +517,7 @@ Friend Class Form4
                     ' Excel rows are offset by 4: row 1 holds the date, row 2 is blank and row 3
                     ' holds the headers. Grid row 0 lands in Excel row 4, grid row 9 in row 13.
                     xlApp.Cells(nRowPos + 4, colf).Formula = rowform ''insert the cell value into the matching excel cell
-                    xlApp.cells(nRowPos + 4, colf).Borders.Value = Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeLeft ''sets the cell borders
+                    xlApp.cells(nRowPos + 4, colf).Borders.Value = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous ''sets the cell borders
                     colf += 1 'add a column to the numbers of columns
                 End If
             Next

@@ -9,10 +9,6 @@ Imports System.Text
 
 Namespace Microsoft.Office.Interop.Excel
 
-    Public Enum XlBordersIndex
-        xlEdgeLeft = 7
-    End Enum
-
     Public Enum XlLineStyle
         xlContinuous = 1
     End Enum
@@ -357,7 +353,6 @@ Namespace Microsoft.Office.Interop.Excel
         Private countsRows As Boolean
         Public ReadOnly Borders As New Borders
         Public ReadOnly Interior As New Interior
-        Public ReadOnly Style As New Style
         Public NumberFormat As Object
 
         Friend Sub New(ByVal owner As Worksheet, ByVal firstRow As Integer, ByVal firstColumn As Integer, ByVal lastRow As Integer, ByVal lastColumn As Integer)
@@ -451,10 +446,6 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Interior
         Public ColorIndex As Object
-    End Class
-
-    Public Class Style
-        Public NumberFormat As Object
     End Class
 
     Public Class Charts
