@@ -204,12 +204,14 @@ Partial Friend Class Form1
 
                         'ITEM PICTURE/IMAGE
                         If view.Row("itempicture") <> "none" AndAlso FExists(view.Row("itempicture")) Then
+                            If Image8.Image IsNot Nothing Then Image8.Image.Dispose()
                             Image8.Image = Image.FromFile(view.Row("itempicture"))
                             Image8.Visible = True
                         Else
                             If Not logo = "none" Then
                                 If FExists(logo) Then
                                     Image8.Visible = True
+                                    If Image8.Image IsNot Nothing Then Image8.Image.Dispose()
                                     Image8.Image = Image.FromFile(logo)
                                 Else
                                     Image8.Visible = False
@@ -958,11 +960,13 @@ SkipIt:
 
                         'ITEM PICTURE/IMAGE
                         If view.Row("itempicture") <> "none" And FExists(view.Row("itempicture")) Then
+                            If Image8.Image IsNot Nothing Then Image8.Image.Dispose()
                             Image8.Image = Image.FromFile(view.Row("itempicture"))
                             Image8.Visible = True
                         Else
                             If Not logo = "none" And FExists(logo) Then
                                 Image8.Visible = True
+                                If Image8.Image IsNot Nothing Then Image8.Image.Dispose()
                                 Image8.Image = Image.FromFile(logo)
                             Else
                                 Image8.Visible = False
