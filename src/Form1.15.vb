@@ -39,16 +39,18 @@ Partial Friend Class Form1
 
         End Try
 
+        Dim copied As Boolean = False
         Try
 
             InsertInSetup.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
 
         Try
 
-            DropOldSetup.ExecuteNonQuery()
+            If copied Then DropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -87,16 +89,18 @@ Partial Friend Class Form1
 
         End Try
 
+        Dim copied As Boolean = False
         Try
 
             InsertInSetup.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
 
         Try
 
-            DropOldSetup.ExecuteNonQuery()
+            If copied Then DropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -143,16 +147,18 @@ Partial Friend Class Form1
 
         End Try
 
+        Dim copied As Boolean = False
         Try
 
             InsertInSetup.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
 
         Try
 
-            DropOldSetup.ExecuteNonQuery()
+            If copied Then DropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
@@ -191,16 +197,18 @@ Partial Friend Class Form1
 
         End Try
 
+        Dim copied As Boolean = False
         Try
 
             InsertInSetup.ExecuteNonQuery()
+            copied = True
         Catch ex As Exception
 
         End Try
 
         Try
 
-            DropOldSetup.ExecuteNonQuery()
+            If copied Then DropOldSetup.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
