@@ -93,13 +93,15 @@ Partial Friend Class Form1
         Catch ex As Exception
         End Try
 
+        Dim copiedInventory As Boolean = False
         Try
             cmd2095.ExecuteNonQuery()
+            copiedInventory = True
         Catch ex As Exception
         End Try
 
         Try
-            cmd2096.ExecuteNonQuery()
+            If copiedInventory Then cmd2096.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
@@ -112,12 +114,14 @@ Partial Friend Class Form1
             cmd2098.ExecuteNonQuery()
         Catch ex As Exception
         End Try
+        Dim copiedSetup As Boolean = False
         Try
             cmd2099.ExecuteNonQuery()
+            copiedSetup = True
         Catch ex As Exception
         End Try
         Try
-            cmd2100.ExecuteNonQuery()
+            If copiedSetup Then cmd2100.ExecuteNonQuery()
         Catch ex As Exception
         End Try
         Try
