@@ -153,7 +153,7 @@ Partial Friend Class Form1
         vert = vert + PrintFont.Height
         e.Graphics.DrawString(f4 & register, PrintFont, Brushes.Black, 0, vert)
 
-        alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString(cl + " " + CompanyLocation, PrintFont).Width
+        alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString(cl + CompanyLocation, PrintFont).Width
         e.Graphics.DrawString(cl + CompanyLocation, PrintFont, Brushes.Black, alignx, vert)
 
         vert = vert + PrintFont.Height
@@ -241,7 +241,7 @@ Partial Friend Class Form1
             ' In gift mode the price becomes asterisks. Either branch advances vert past the line
             ' that holds both the item id and the price.
             If gift = True Then
-                alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString("  *****", PrintFont).Width
+                alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString(" *****", PrintFont).Width
                 e.Graphics.DrawString(" *****", PrintFont, Brushes.Black, alignx, vert)
                 vert = vert + PrintFont.Height
             Else
