@@ -20,8 +20,8 @@ Partial Class Form13
             Dim t As Integer
             .DataGridView1.Rows.Clear()
             ' The second dimension indexes rows and the first holds the three columns. If this
-            ' array is Nothing, UBound raises an error and On Error jumps to EndProc, leaving the
-            ' window shown with no rows.
+            ' array is Nothing, UBound raises an error and On Error jumps to EndProc, which hides
+            ' the window and shows the error message.
             For t = 0 To UBound(Tax1ExplainedArray, 2)
                 .DataGridView1.Rows.Add()
                 ' Rows(t) addresses the newly added row only while the grid started this loop with
@@ -71,6 +71,8 @@ Partial Class Form13
         End With
         Exit Sub
 EndProc:
+        GeneralGridWindow.Hide()
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub Label19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label19.Click
@@ -116,6 +118,8 @@ EndProc:
         End With
         Exit Sub
 EndProc:
+        GeneralGridWindow.Hide()
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub Label21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label21.Click
