@@ -375,8 +375,8 @@ Partial Class Form15
                     RefundPrint = True
 
                     ' A payment text starting with "CC:" marks a card sale. Each processor branch
-                    ' takes the reference found after its own marker, so that marker must be
-                    ' present in Text6, or RefString(1) is out of range.
+                    ' takes the reference found after its own marker; without that marker in
+                    ' Text6 the reference field is left empty.
                     If Microsoft.VisualBasic.Left(Text6.Text, 3) = "CC:" Then
                         If msgboxYN("This was a Charge payment." & vbNewLine & _
                         "Would you like to credit this refund back" & vbNewLine & _
@@ -396,7 +396,7 @@ Partial Class Form15
                                     .Button21.Visible = False
                                     Dim RefString As Object
                                     RefString = Split(Text6.Text, "Approval:")
-                                    .txtRefNum.Text = RefString(1)
+                                    .txtRefNum.Text = If(UBound(RefString) >= 1, CStr(RefString(1)), "")
                                     .ShowDialog()
                                 End With
                             ElseIf CCProcessing = "MerchantWARE" Then
@@ -405,7 +405,7 @@ Partial Class Form15
                                     .Text3.Text = Trim(Text12.Text)
                                     Dim RefString As Object
                                     RefString = Split(Text6.Text, "RefNum:")
-                                    .txtRefNum.Text = RefString(1)
+                                    .txtRefNum.Text = If(UBound(RefString) >= 1, CStr(RefString(1)), "")
                                     .Button17.Visible = False
                                     .Button19.Visible = False
                                     .Button10.Visible = False
@@ -417,7 +417,7 @@ Partial Class Form15
                                     .Text3.Text = Trim(Text12.Text)
                                     Dim RefString As Object
                                     RefString = Split(Text6.Text, "TroutD:")
-                                    .txtTroutD.Text = RefString(1)
+                                    .txtTroutD.Text = If(UBound(RefString) >= 1, CStr(RefString(1)), "")
                                     .Button17.Visible = False
                                     .Button21.Visible = False
                                     .ShowDialog()
@@ -430,7 +430,7 @@ Partial Class Form15
 
                                     RefString = Split(Text6.Text, "UniqueTransID:")
 
-                                    .TextBox_UniqueTransRef.Text = RefString(1)
+                                    .TextBox_UniqueTransRef.Text = If(UBound(RefString) >= 1, CStr(RefString(1)), "")
                                     .Button17.Visible = False
                                     .Button18.Visible = False
                                     .Button21.Visible = False
@@ -450,7 +450,7 @@ Partial Class Form15
                                     .Button4.Visible = False
                                     dim refstring as object
                                     RefString = Split(Text6.Text, "Auth:")
-                                    .txtRefNum.Text = RefString(1)
+                                    .txtRefNum.Text = If(UBound(RefString) >= 1, CStr(RefString(1)), "")
                                     .ShowDialog()
                                 End With
                             ElseIf CCProcessing = "Mercury2" Then
@@ -467,7 +467,7 @@ Partial Class Form15
                                     .Button4.Visible = False
                                     Dim RefString As Object
                                     RefString = Split(Text6.Text, "Ref#:")
-                                    .txtRefNum.Text = RefString(1)
+                                    .txtRefNum.Text = If(UBound(RefString) >= 1, CStr(RefString(1)), "")
                                     .ShowDialog()
                                 End With
                             Else
