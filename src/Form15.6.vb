@@ -280,7 +280,7 @@ Partial Class Form15
             If gift = True Then
                 Dim sizef6 As SizeF
                 Dim linepos6 As Single
-                sizef6 = e.Graphics.MeasureString("  *****", printfont)
+                sizef6 = e.Graphics.MeasureString(" *****", printfont)
                 linepos6 = (rightmargin - ((rightmargin * Hpm) / 100)) - sizef6.Width
                 e.Graphics.DrawString(" *****", printfont, Brushes.Black, linepos6, yPos)
                 yPos = yPos + printfont.Height
