@@ -228,13 +228,13 @@ Partial Friend Class Form21
 			AutoComplete = False
 			If Not Trim(Text13.Text) = "" Then
 				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
+				Using acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE State LIKE @Text13 ORDER BY State", acn)
 				' A prefix search: SQLite LIKE ignores case for ASCII letters, and ORDER BY makes
 				' the alphabetically first state the suggestion.
 				acom.Parameters.AddWithValue("@Text13", Text13.Text & "%")
 				acn.Open()
-				Dim dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
+				Using dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
 				Dim table1 As New DataTable(TableString)
 				table1.Load(dtat)
 				Me.BindingSource1.DataSource = table1
@@ -254,7 +254,9 @@ Partial Friend Class Form21
 					Text13.SelectionLength = DifferenceLen
 				End If
 				dtat.Close()
+				End Using
 				acn.Close()
+				End Using
 			End If
 		End If
 		If AutoCompleteSetting = True Then
@@ -284,12 +286,12 @@ Partial Friend Class Form21
 			AutoComplete = False
 			If Not Trim(Text14.Text) = "" Then
 				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
+				Using acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Same prefix suggestion as for the state, using the zip column.
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE zip LIKE @Text14 ORDER BY zip", acn)
 				acom.Parameters.AddWithValue("@Text14", Text14.Text & "%")
 				acn.Open()
-				Dim dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
+				Using dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
 				Dim table1 As New DataTable(TableString)
 				table1.Load(dtat)
 				Me.BindingSource1.DataSource = table1
@@ -305,7 +307,9 @@ Partial Friend Class Form21
 					Text14.SelectionLength = DifferenceLen
 				End If
 				dtat.Close()
+				End Using
 				acn.Close()
+				End Using
 			End If
 		End If
 		If AutoCompleteSetting = True Then
@@ -335,12 +339,12 @@ Partial Friend Class Form21
 			AutoComplete = False
 			If Not Trim(Text15.Text) = "" Then
 				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
+				Using acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Same prefix suggestion as for the state, using the country column.
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE country LIKE @Text15 ORDER BY country", acn)
 				acom.Parameters.AddWithValue("@Text15", Text15.Text & "%")
 				acn.Open()
-				Dim dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
+				Using dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
 				Dim table1 As New DataTable(TableString)
 				table1.Load(dtat)
 				Me.BindingSource1.DataSource = table1
@@ -356,7 +360,9 @@ Partial Friend Class Form21
 					Text15.SelectionLength = DifferenceLen
 				End If
 				dtat.Close()
+				End Using
 				acn.Close()
+				End Using
 			End If
 		End If
 		If AutoCompleteSetting = True Then
@@ -386,13 +392,13 @@ Partial Friend Class Form21
 			AutoComplete = False
 			If Not Trim(Text2.Text) = "" Then
 				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-				Dim acn As New SQLite.SQLiteConnection(SQLConnectionString)
+				Using acn As New SQLite.SQLiteConnection(SQLConnectionString)
 				' Rows whose last name is "none" are never offered as a suggestion.
 				Dim acom As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE Lname LIKE @Text2 and LName <> @none ORDER BY Lname", acn)
 				acom.Parameters.AddWithValue("@Text2", Text2.Text & "%")
 				acom.Parameters.AddWithValue("@none", "none")
 				acn.Open()
-				Dim dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
+				Using dtat As SQLite.SQLiteDataReader = acom.ExecuteReader
 				Dim table1 As New DataTable(TableString)
 				table1.Load(dtat)
 				Me.BindingSource1.DataSource = table1
@@ -410,7 +416,9 @@ Partial Friend Class Form21
 					Text2.SelectionLength = DifferenceLen
 				End If
 				dtat.Close()
+				End Using
 				acn.Close()
+				End Using
 			End If
 		End If
 		If AutoCompleteSetting = True Then
