@@ -279,6 +279,7 @@ Partial Friend Class Form21
 
 
                 sqlConnection1 = New SQLiteConnection(SQLConnectionString)
+                Using sqlConnection1
 
                 Dim cmd As SQLiteCommand
                 Dim strsql As String
@@ -296,6 +297,7 @@ Partial Friend Class Form21
                 sqlConnection1.Open()
 
                 reader = cmd.ExecuteReader()
+                Using reader
 
                 dt = New DataTable(TableString)
 
@@ -326,7 +328,9 @@ Partial Friend Class Form21
                     Text3.SelectionLength = difference
                 End If
                 reader.Close()
+                End Using
                 sqlConnection1.Close()
+                End Using
 
             End If
 
