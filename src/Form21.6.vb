@@ -144,13 +144,13 @@ Partial Friend Class Form21
             If Trim(Text5.Text) <> "" Then
                 ' This overwrites the shared connection string that the Leave handlers also use.
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-                Dim AutoConnection As New SQLite.SQLiteConnection(SQLConnectionString)
+                Using AutoConnection As New SQLite.SQLiteConnection(SQLConnectionString)
                 Dim AutoCommand As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE cell LIKE @Text5 ORDER BY cell", AutoConnection)
                 ' This is a prefix match. A "%" or "_" typed by the user also acts as a wildcard.
                 ' SQLite LIKE ignores ASCII case by default.
                 AutoCommand.Parameters.AddWithValue("@Text5", Text5.Text & "%")
                 AutoConnection.Open()
-                Dim AutoDataReader As SQLite.SQLiteDataReader = AutoCommand.ExecuteReader()
+                Using AutoDataReader As SQLite.SQLiteDataReader = AutoCommand.ExecuteReader()
                 Dim AutoDataTable As New DataTable(TableString)
                 AutoDataTable.Load(AutoDataReader)
                 BindingSource1.DataSource = AutoDataTable
@@ -174,7 +174,9 @@ Partial Friend Class Form21
                     Text5.SelectionLength = cellStln
                 End If
                 AutoDataReader.Close()
+                End Using
                 AutoConnection.Close()
+                End Using
             End If
         End If
         If AutoCompleteSetting Then AutoComplete = True
@@ -331,11 +333,11 @@ Partial Friend Class Form21
             Dim wkStln, WkLn, SelLn As Short
             If Trim(Text7.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-                Dim AutoConnection As New SQLite.SQLiteConnection(SQLConnectionString)
+                Using AutoConnection As New SQLite.SQLiteConnection(SQLConnectionString)
                 Dim AutoCommand As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE [Work] LIKE @Text7 ORDER BY work", AutoConnection)
                 AutoCommand.Parameters.AddWithValue("@Text7", Text7.Text & "%")
                 AutoConnection.Open()
-                Dim AutoDataReader As SQLite.SQLiteDataReader = AutoCommand.ExecuteReader()
+                Using AutoDataReader As SQLite.SQLiteDataReader = AutoCommand.ExecuteReader()
                 Dim AutoDataTable As New DataTable(TableString)
                 AutoDataTable.Load(AutoDataReader)
                 BindingSource1.DataSource = AutoDataTable
@@ -357,7 +359,9 @@ Partial Friend Class Form21
 
                 End If
                 AutoDataReader.Close
+                End Using
                 AutoConnection.Close
+                End Using
 
             End If
         End If
