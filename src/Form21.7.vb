@@ -90,14 +90,13 @@ Partial Friend Class Form21
 			AutoComplete = False
 			If Trim(Text8.Text) <> "" Then
 				SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
-				Dim cn1 As New SQLite.SQLiteConnection(SQLConnectionString)
+				Using cn1 As New SQLite.SQLiteConnection(SQLConnectionString)
 				Dim Cmd1 = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE city LIKE @Text8 ORDER BY city", cn1)
 				' A prefix match, so every returned city begins with the typed text and MaxLength
 				' below is never negative. SQLite LIKE ignores case for ASCII letters.
 				Cmd1.Parameters.AddWithValue("@Text8", Text8.Text + "%")
 				cn1.Open()
-				Dim dr1 As SQLite.SQLiteDataReader
-				dr1 = Cmd1.ExecuteReader
+				Using dr1 As SQLite.SQLiteDataReader = Cmd1.ExecuteReader
 				Dim tbl As New DataTable(TableString)
 				tbl.Load(dr1)
 
@@ -119,7 +118,9 @@ Partial Friend Class Form21
 					Text8.SelectionLength = MaxLength
 				End If
 				dr1.Close()
+				End Using
 				cn1.Close()
+				End Using
 			Else
 			End If
 		End If
