@@ -104,6 +104,7 @@ Partial Friend Class Form22
                 If Trim(Text4.Text) <> "" Then
                     SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     SQLConnection = New SQLiteConnection(SQLConnectionString)
+                    Using SQLConnection
                     ' SQLite LIKE ignores case for ASCII letters by default, so "jo" also matches
                     ' "John". The trailing % makes it a prefix match.
                     SqlCommand = New SQLiteCommand("SELECT * FROM Customer WHERE (FName || ' ' || Lname) LIKE @Text4 ORDER BY (FName || ' ' || Lname)", SQLConnection)
@@ -111,6 +112,7 @@ Partial Friend Class Form22
 
                     SQLConnection.Open()
                     SQLreader = SqlCommand.ExecuteReader
+                    Using SQLreader
                     DatTable = New DataTable(TableString)
                     DatTable.Load(SQLreader)
 
@@ -141,7 +143,9 @@ Partial Friend Class Form22
                     End If
 
                     SQLreader.Close()
+                    End Using
                     SQLConnection.Close()
+                    End Using
                 End If
             End If
             If AutoCompleteSetting Then AutoComplete = True
@@ -281,11 +285,13 @@ Partial Friend Class Form22
             If Trim(Text6.Text) <> "" Then
                 SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                 SQLConnection = New SQLiteConnection(SQLConnectionString)
+                Using SQLConnection
                 SqlCommand = New SQLiteCommand("SELECT * FROM Customer WHERE home LIKE @Text6 ORDER BY home", SQLConnection)
                 SqlCommand.Parameters.AddWithValue("@Text6", Text6.Text & "%")
 
                 SQLConnection.Open()
                 SQLreader = SqlCommand.ExecuteReader
+                Using SQLreader
                 DatTable = New DataTable(TableString)
                 DatTable.Load(SQLreader)
 
@@ -315,7 +321,9 @@ Partial Friend Class Form22
                 End If
 
                 SQLreader.Close()
+                End Using
                 SQLConnection.Close()
+                End Using
             End If
         End If
         If AutoCompleteSetting Then AutoComplete = True
