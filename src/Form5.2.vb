@@ -148,7 +148,8 @@ Partial Friend Class Form5
                 End If
                 If Len(Trim(Combo1.Text)) + 1 < Len(Trim(sqlreader("Email"))) Then
                     For n = 1 To Len(Trim(sqlreader("Email"))) - Len(Trim(Combo1.Text)) + 1
-                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(sqlreader("Email"), n, Len(Trim(Combo1.Text)) + 1))) Then
+                        If Trim(UCase(Combo1.Text)) & ";" = Trim(UCase(Mid(sqlreader("Email"), n, Len(Trim(Combo1.Text)) + 1))) _
+                                AndAlso (n = 1 OrElse Mid(sqlreader("Email"), n - 1, 1) = ";") Then
 
                             If sqlreader("FName") = "BUSINESS" Then
                                 If ImgUnOpt2.Visible = True Then ImgUnOpt2_Click(ImgUnOpt2, New System.EventArgs())
