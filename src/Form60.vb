@@ -196,20 +196,17 @@ Partial Friend Class Form60
 									If IsDate(ij.Row("birthdate")) = True Then
 										BD = ij.Row("birthdate")
 										ZZ = Today
-										' The year is swapped by keeping the first six characters.
-										' The rebuilt text only parses as this year's date when
-										' those six hold month, day and both separators, two
-										' digits each.
-										BD = Strings.Left(BD, 6) & Year(Today)
-										YY = BD
+										' The stored month and day are put in this year; a Feb 29
+										' birthday falls on Mar 1 in a non-leap year.
+										YY = DateSerial(Year(Today), CDate(BD).Month, CDate(BD).Day)
 										' PL is the number of days from today to this year's
 										' birthday. Today has no time part, so the difference is
 										' whole days. If it is negative the birthday has passed
-										' and 365 days are added, e.g. a birthday 10 days ago
-										' gives -10, then 355.
+										' and next year's date is used, e.g. a birthday 10 days
+										' ago gives -10, then 355 (356 over a Feb 29).
 										PL = YY.ToOADate - ZZ.ToOADate
 										If PL < 0 Then
-											YY = Date.FromOADate(YY.ToOADate + 365)
+											YY = DateSerial(Year(Today) + 1, CDate(BD).Month, CDate(BD).Day)
 											PL = YY.ToOADate - ZZ.ToOADate
 										End If
 									End If
