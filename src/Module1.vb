@@ -98,7 +98,7 @@ Partial Module Module1
     Public SignatureCaptureDevice As Boolean
     Public TableReceipt As Boolean
 
-    Public QtyTotal As Int32
+    Public QtyTotal As Single
 
     Public BlackListResult As Boolean
     Public ReceiptReprint As Boolean
