@@ -796,17 +796,17 @@ Err:
 
                     End If
 
-                    ' Adds a signature line when "CC" appears in payment. The scan stops three
-                    ' characters before the end, so a payment shorter than four characters never
-                    ' gets the line. After a match, pos jumps past the limit to end the loop.
-                    Dim last As Int16 = Len(Trim(payment)) - 3
+                    ' Adds a signature line when "CC" appears in payment. The scan tests every
+                    ' position where two characters start, so a payment shorter than two characters
+                    ' never gets the line. After a match, pos jumps to the limit to end the loop.
+                    Dim last As Int16 = Len(payment) - 1
 
                     For pos = 1 To last
 
                         If Trim(UCase(Mid(payment, pos, 2))) = "CC" Then
 
                             .Label13.Text = "X____________________________"
-                            pos = Len(Trim(payment)) - 2
+                            pos = last
 
                         End If
 
