@@ -35,9 +35,9 @@ Partial Class Form23
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
-        ' There is no transaction, so each INSERT commits on its own. A failure partway leaves the
-        ' earlier rows in SQLite while the source still holds them all. Running again would insert
-        ' those rows a second time.
+        ' The inserts run in one transaction, so a failure partway leaves none of them in SQLite
+        ' while the source still holds them all.
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
         While myReader.Read()
 
             ' The 22 names in the column list, the placeholders and the reader lookups must stay
@@ -75,6 +75,7 @@ Partial Class Form23
         ' The label is only repainted once window messages are processed. The modal MsgBox below
         ' does that, so the count appears when the box opens.
         Me.Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         myReader.Close()
         delCommand.ExecuteNonQuery()
@@ -103,13 +104,14 @@ Partial Class Form23
         Dim myReader As OleDbDataReader
         Dim myCommand As New OleDbCommand("SELECT * FROM supplier", myConnection)
         Dim delCommand As New OleDbCommand("DELETE FROM supplier", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
         While myReader.Read()
 
             ' Four columns are copied. supplierid is carried over as stored, so inventory rows
@@ -126,11 +128,15 @@ Partial Class Form23
         End While
 
         Me.Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         MsgBox("Table 4 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -148,13 +154,14 @@ Partial Class Form23
         Dim myReader As OleDbDataReader
         Dim myCommand As New OleDbCommand("SELECT * FROM Markup", myConnection)
         Dim delCommand As New OleDbCommand("DELETE FROM Markup", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
         While myReader.Read()
 
             Using cmd As New SQLite.SQLiteCommand("INSERT INTO Markup (Class,tax,tax2,Warranty) VALUES (@Class, @tax, @tax2, @Warranty)", sqliteConnection)
@@ -169,12 +176,16 @@ Partial Class Form23
         End While
 
         Me.Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         MsgBox("Table 5 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -192,10 +203,10 @@ Partial Class Form23
         Dim myReader As OleDbDataReader
         Dim myCommand As New OleDbCommand("SELECT * FROM Customer", myConnection)
         Dim delCommand As New OleDbCommand("DELETE FROM Customer", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
@@ -240,8 +251,11 @@ Partial Class Form23
         myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         MsgBox("Table 6 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -262,13 +276,14 @@ Partial Class Form23
         ' the delete.
         Dim myCommand As New OleDbCommand("SELECT * FROM [Cross]", myConnection)
         Dim delCommand As New OleDbCommand("DELETE FROM [Cross]", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
         While myReader.Read()
 
             ' invoiceid, lineid, itemid and customerid are copied unchanged, so these rows still
@@ -292,12 +307,16 @@ Partial Class Form23
         End While
 
         Me.Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         MsgBox("Table 7 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -315,13 +334,14 @@ Partial Class Form23
         Dim myReader As OleDbDataReader
         Dim myCommand As New OleDbCommand("SELECT * FROM Appointments", myConnection)
         Dim delCommand As New OleDbCommand("DELETE FROM Appointments", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
         While myReader.Read()
 
             ' [Date] is bracketed so the column name is read as an identifier and not as the
@@ -342,12 +362,16 @@ Partial Class Form23
         End While
 
         Me.Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         MsgBox("Table 8 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -366,13 +390,14 @@ Partial Class Form23
         Dim myReader As OleDbDataReader
         Dim myCommand As New OleDbCommand("SELECT * FROM Employee", myConnection)
         Dim delCommand As New OleDbCommand("DELETE FROM Employee", myConnection)
+        Dim sqliteConnection As SQLite.SQLiteConnection = Nothing
         myConnection.Open()
+        Try
         myReader = myCommand.ExecuteReader
-
-        Dim sqliteConnection As SQLite.SQLiteConnection
 
         sqliteConnection = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         sqliteConnection.Open()
+        Dim tx As SQLite.SQLiteTransaction = sqliteConnection.BeginTransaction()
         While myReader.Read()
 
             ' All 33 values, including EmpPass and pass1 to pass12, are copied exactly as read.
@@ -419,12 +444,16 @@ Partial Class Form23
         End While
 
         Me.Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         myReader.Close()
         delCommand.ExecuteNonQuery()
 
-        myConnection.Close()
-        sqliteConnection.Close()
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            myConnection.Close()
+            If sqliteConnection IsNot Nothing Then sqliteConnection.Close()
+        End Try
 
 
         MsgBox("Table 9 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")

@@ -25,7 +25,9 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
+        Dim tx As SQLiteTransaction = connpos.BeginTransaction()
 
         ' With an empty source table the loop runs zero times, but the delete, status text and
         ' message below still run, and k is unchanged.
@@ -42,9 +44,8 @@ Partial Class Form23
                 Cmd.Parameters.AddWithValue("@out2", myreader("out2"))
                 Cmd.Parameters.AddWithValue("@in3", myreader("in3"))
                 Cmd.Parameters.AddWithValue("@out3", myreader("out3"))
-                ' No transaction is opened, so each insert commits on its own. If an insert
-                ' throws, rows already inserted stay in PM.db3, and the source delete below is
-                ' never reached.
+                ' The inserts run in one transaction. If an insert throws, none of them stays in
+                ' PM.db3, and the source delete below is never reached.
                 Cmd.ExecuteNonQuery()
             End Using
             k = k + 1
@@ -53,12 +54,16 @@ Partial Class Form23
         ' Example: 5 timeclock rows followed by 3 accounting rows shows 5 here and 8 in the next
         ' method.
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         ' The source table is emptied only after every row was inserted without an exception.
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         ' The message box waits for OK before the next table starts. The "10 of 29" numbering
         ' counts every table across the whole conversion, not only the tables in this chain.
         MsgBox("Table 10 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
@@ -83,7 +88,9 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
+        Dim tx As SQLiteTransaction = connpos.BeginTransaction()
 
         Do While myreader.Read()
             Using Cmd As New SQLiteCommand("INSERT INTO accounting (checkid,Description,withdrawal,deposit,Category,cleared,[Date],payee,accountid) VALUES (@checkid, @Description, @withdrawal, @deposit, @Category, @cleared, @Date, @payee, @accountid)", connpos)
@@ -101,11 +108,15 @@ Partial Class Form23
             k = k + 1
         Loop
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 11 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         cashbalanceACCDB()
     End Sub
@@ -128,6 +139,7 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
 
         ' This runs before the loop, so only the rows read from pm.pos remain afterwards. If the
@@ -164,10 +176,13 @@ Partial Class Form23
 
         Label11.Text = "Status: " & k & " records copied..."
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 12 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         mainsubmenubuttonsACCDB()
     End Sub
@@ -190,6 +205,7 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
 
         ' The target must be cleared before the inserts start. Clearing it afterwards would also
@@ -213,10 +229,13 @@ Partial Class Form23
         Loop
         Label11.Text = "Status: " & k & " records copied..."
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 13 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         MerchantWareACCDB()
     End Sub
@@ -237,7 +256,9 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
+        Dim tx As SQLiteTransaction = connpos.BeginTransaction()
 
         Do While myreader.Read()
             ' The target column is named Key1, while the source column is Key. The mapping happens
@@ -256,11 +277,15 @@ Partial Class Form23
 
 
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 14 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         PCChargeACCDB()
     End Sub
@@ -281,7 +306,9 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
+        Dim tx As SQLiteTransaction = connpos.BeginTransaction()
 
         Do While myreader.Read()
             ' Square brackets quote the password column name. The column list and the VALUES list
@@ -303,11 +330,15 @@ Partial Class Form23
 
         Loop
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 15 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         refundsACCDB()
     End Sub
@@ -327,7 +358,9 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
+        Dim tx As SQLiteTransaction = connpos.BeginTransaction()
 
         Do While myreader.Read()
             ' Square brackets quote Date as an identifier, as in the timeclock insert.
@@ -341,11 +374,15 @@ Partial Class Form23
         Loop
 
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 16 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         XCHARGEACCDB()
     End Sub
@@ -365,7 +402,9 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
+        Dim tx As SQLiteTransaction = connpos.BeginTransaction()
 
         Do While myreader.Read()
             Using Cmd As New SQLiteCommand("INSERT INTO XCHARGE (UserID,[password],MerchantID,xcpath) VALUES (@UserID, @password, @MerchantID, @xcpath)", connpos)
@@ -380,11 +419,15 @@ Partial Class Form23
 
         Loop
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 17 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         setup2ACCDB()
     End Sub
@@ -407,6 +450,7 @@ Partial Class Form23
 
         ' ONLY USE THIS AT THE START OF PROGRAM ACCESSED BY SETUP2 OR SETTINGS
         Dim connpos As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         connpos.Open()
 
         ' This clears the target, the same as for cashbalance and mainsubmenubuttons, so a second
@@ -433,10 +477,13 @@ Partial Class Form23
         Loop
         Label11.Text = "Status: " & k & " records copied..."
 
-        cmddelete.ExecuteNonQuery()
         myreader.Close()
-        conn.Close()
-        connpos.Close()
+        cmddelete.ExecuteNonQuery()
+        Finally
+            myreader.Close()
+            conn.Close()
+            connpos.Close()
+        End Try
         MsgBox("Table 18 of 29 was copied succesfully, moving on to the next table now.", vbOKOnly + vbInformation, "Information")
         ' Last call made from this chain. The remaining tables are handled from setup3ACCDB
         ' onward.

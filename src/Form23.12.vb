@@ -26,6 +26,7 @@ Partial Friend Class Form23
         ' The target is PM.db3 in the same folder. Each step opens and closes its own SQLite
         ' connection.
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
         ' setup3 is emptied in the new database before copying, so running this step again
         ' replaces its rows rather than adding to them.
@@ -59,10 +60,13 @@ Partial Friend Class Form23
         Label11.Text = "Status: " & CStr(k) & " records copied..."
         ' The Access table is emptied only after every row has been inserted. If an insert throws,
         ' this line is not reached and the source rows stay in place.
-        myCommand2.ExecuteNonQuery()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         ' The message counts this as table 19 of 29. Execution waits here until the user dismisses
         ' it, and only then moves to the next table.
         MsgBox("Table 19 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
@@ -80,7 +84,9 @@ Partial Friend Class Form23
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         ' Unlike setup3, Coupons and AppointmentsSetup, this table is not emptied in the new
         ' database first. Copied rows are added to whatever ChargeItPro already holds there.
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         While ContentReader.Read
             ' The square brackets quote password as a column name in the SQL text. The parameter
             ' @password has the same spelling, but it is a separate name.
@@ -93,12 +99,16 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
+        tx.Commit()
         ' Runs only after the loop finishes, so the source keeps its rows whenever a copy fails
         ' partway.
-        myCommand2.ExecuteNonQuery()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 20 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponClassACCDB()
     End Sub
@@ -112,7 +122,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         ' No DELETE is run on the SQLite side before this loop, so rows are appended to any
         ' already present.
         While ContentReader.Read
@@ -124,10 +136,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 21 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponDateACCDB()
     End Sub
@@ -141,7 +157,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         ' Appends to CouponDate in the new database. A second run would add the same rows again
         ' unless the table was emptied some other way.
         While ContentReader.Read
@@ -153,10 +171,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 22 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponDayACCDB()
     End Sub
@@ -170,7 +192,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         ' Appends to CouponDay in the new database, with nothing cleared beforehand.
         While ContentReader.Read
             Using cmdss As New SQLiteCommand("INSERT INTO CouponDay (cpncode,CpnDay) VALUES (@cpncode,@CpnDay)", cn)
@@ -181,10 +205,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 23 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponItemACCDB()
     End Sub
@@ -198,7 +226,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         ' Appends to CouponItem in the new database, with nothing cleared beforehand.
         While ContentReader.Read
             Using cmdss As New SQLiteCommand("INSERT INTO CouponItem (cpncode,Item) VALUES (@cpncode,@Item)", cn)
@@ -209,10 +239,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 24 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponLinesACCDB()
     End Sub
@@ -226,7 +260,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         While ContentReader.Read
             ' lineNo is bracketed so it is read as a column name. All ten columns are copied as
             ' they are, with no conversion between the two databases.
@@ -246,10 +282,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 25 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponsACCDB()
     End Sub
@@ -263,6 +303,7 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
         ' Coupons is emptied in the new database before copying, so this table ends up holding
         ' only what the Access table holds.
@@ -281,10 +322,13 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 26 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         CouponTimeACCDB()
     End Sub
@@ -298,7 +342,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         ' Appends to CouponTime in the new database, with nothing cleared beforehand.
         While ContentReader.Read
             Using cmdss As New SQLiteCommand("INSERT INTO CouponTime (cpncode,cpntime) VALUES (@cpncode,@cpntime)", cn)
@@ -309,10 +355,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 27 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         PackagesACCDB()
     End Sub
@@ -326,7 +376,9 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
+        Dim tx As SQLiteTransaction = cn.BeginTransaction()
         ' Appends to Packages in the new database, with nothing cleared beforehand.
         While ContentReader.Read
             Using cmdss As New SQLiteCommand("INSERT INTO Packages (package,serviceproduct) VALUES (@package,@serviceproduct)", cn)
@@ -337,10 +389,14 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
+        tx.Commit()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
         MsgBox("Table 28 of 29 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         AppointmentsSetupACCDB()
     End Sub
@@ -358,6 +414,7 @@ Partial Friend Class Form23
         myConnection.Open()
         ContentReader = myCommand.ExecuteReader
         Dim cn As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         cn.Open()
         ' AppointmentsSetup is emptied in the new database first, so only the rows copied from
         ' Access remain there.
@@ -372,10 +429,13 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & CStr(k) & " records copied..."
-        myCommand2.ExecuteNonQuery()
         ContentReader.Close()
-        myConnection.Close()
-        cn.Close()
+        myCommand2.ExecuteNonQuery()
+        Finally
+            ContentReader.Close()
+            myConnection.Close()
+            cn.Close()
+        End Try
 
         ' These two calls run only after every table has been copied and emptied in Access, and
         ' before the restart.

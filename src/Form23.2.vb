@@ -28,11 +28,13 @@ Partial Friend Class Form23
         Dim connection As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As SQLiteCommand = New SQLiteCommand("SELECT * FROM Employee", connection)
         Dim reader As SQLiteDataReader = Nothing
+        Dim tx As SQLiteTransaction = Nothing
 
 
         connection.Open()
         Try
         reader = command.ExecuteReader()
+        tx = connection.BeginTransaction()
 
 
         ' Dbq together with DefaultDir resolves to C:\POS\PM229.mdb, the same file the 229 branch
@@ -95,12 +97,14 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' The old Employee table is cleared only after every row has been inserted into PM.db3. If
         ' any insert throws, execution never reaches this line and the old rows stay in place.
         fooRS = fooConn.Execute("DELETE FROM Employee")
         Finally
             If (fooConn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then fooConn.Close()
             If reader IsNot Nothing Then reader.Close()
+            If tx IsNot Nothing Then tx.Dispose()
             connection.Close()
         End Try
         fooRS = Nothing
@@ -126,11 +130,13 @@ Partial Friend Class Form23
         Dim connection As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As SQLiteCommand = New SQLiteCommand("SELECT * FROM timeclock", connection)
         Dim reader As SQLiteDataReader = Nothing
+        Dim tx As SQLiteTransaction = Nothing
 
 
         connection.Open()
         Try
         reader = command.ExecuteReader()
+        tx = connection.BeginTransaction()
 
 
         connectionString = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
@@ -161,12 +167,14 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' As in employee, the old timeclock rows are deleted only after the whole loop has
         ' finished without an error.
         fooRS = fooConn.Execute("DELETE FROM timeclock")
         Finally
             If (fooConn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then fooConn.Close()
             If reader IsNot Nothing Then reader.Close()
+            If tx IsNot Nothing Then tx.Dispose()
             connection.Close()
         End Try
         fooRS = Nothing
@@ -342,11 +350,13 @@ Partial Friend Class Form23
         Dim connection As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As SQLiteCommand = New SQLiteCommand("SELECT * FROM [Cross]", connection)
         Dim reader As SQLiteDataReader = Nothing
+        Dim tx As SQLiteTransaction = Nothing
 
 
         connection.Open()
         Try
         reader = command.ExecuteReader()
+        tx = connection.BeginTransaction()
 
 
         connectionString = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
@@ -380,12 +390,14 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' The old [cross] rows are deleted only after every insert has succeeded. An error in the
         ' loop leaves them in the Access file.
         fooRS = fooConn.Execute("DELETE FROM [cross]")
         Finally
             If (fooConn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then fooConn.Close()
             If reader IsNot Nothing Then reader.Close()
+            If tx IsNot Nothing Then tx.Dispose()
             connection.Close()
         End Try
         fooRS = Nothing

@@ -15,10 +15,12 @@ Partial Friend Class Form23
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Customer", connection)
         Dim reader As SQLite.SQLiteDataReader = Nothing
+        Dim tx As SQLite.SQLiteTransaction = Nothing
         Dim DataTable As DataTable
         connection.Open()
         Try
         reader = cmd.ExecuteReader
+        tx = connection.BeginTransaction()
         ' Dbq names only a file, so the driver looks for it in DefaultDir.
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
@@ -69,9 +71,10 @@ Partial Friend Class Form23
         ' With 40 invoices, 25 items and 10 customers, it reads 75 after customers if no other
         ' table in between added to k.
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' The old table is emptied only after every insert has succeeded. If an insert throws,
         ' this line is never reached and the old table keeps all its rows. Rows already written to
-        ' the new file stay there, since no transaction wraps them.
+        ' the new file are rolled back with the transaction.
         rs = adoconnect.Execute("DELETE FROM Customer")
         Finally
         If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
@@ -79,6 +82,7 @@ Partial Friend Class Form23
         adocmd = Nothing
         adoconnect = Nothing
         If reader IsNot Nothing Then reader.Close()
+        If tx IsNot Nothing Then tx.Dispose()
         connection.Close()
         End Try
         MsgBox("Table 6 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -99,10 +103,12 @@ Partial Friend Class Form23
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Inventory", connection)
         Dim reader As SQLite.SQLiteDataReader = Nothing
+        Dim tx As SQLite.SQLiteTransaction = Nothing
         Dim DataTable As DataTable
         connection.Open()
         Try
         reader = cmd.ExecuteReader
+        tx = connection.BeginTransaction()
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
         rs = adoconnect.Execute("SELECT * FROM Inventory")
@@ -144,6 +150,7 @@ Partial Friend Class Form23
         Next
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         rs = adoconnect.Execute("DELETE FROM Inventory")
         Finally
         If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
@@ -151,6 +158,7 @@ Partial Friend Class Form23
         adocmd = Nothing
         adoconnect = Nothing
         If reader IsNot Nothing Then reader.Close()
+        If tx IsNot Nothing Then tx.Dispose()
         connection.Close()
         End Try
         MsgBox("Table 3 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -167,10 +175,12 @@ Partial Friend Class Form23
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Appointments", connection)
         Dim reader As SQLite.SQLiteDataReader = Nothing
+        Dim tx As SQLite.SQLiteTransaction = Nothing
         Dim DataTable As DataTable
         connection.Open()
         Try
         reader = cmd.ExecuteReader
+        tx = connection.BeginTransaction()
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
         rs = adoconnect.Execute("SELECT * FROM Appointments")
@@ -197,6 +207,7 @@ Partial Friend Class Form23
         Next
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         rs = adoconnect.Execute("DELETE FROM Appointments")
         Finally
         If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
@@ -204,6 +215,7 @@ Partial Friend Class Form23
         adocmd = Nothing
         adoconnect = Nothing
         If reader IsNot Nothing Then reader.Close()
+        If tx IsNot Nothing Then tx.Dispose()
         connection.Close()
         End Try
         MsgBox("Table 8 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -221,10 +233,12 @@ Partial Friend Class Form23
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM invoice", connection)
         Dim reader As SQLite.SQLiteDataReader = Nothing
+        Dim tx As SQLite.SQLiteTransaction = Nothing
         Dim DataTable As DataTable
         connection.Open()
         Try
         reader = cmd.ExecuteReader
+        tx = connection.BeginTransaction()
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
         rs = adoconnect.Execute("SELECT * FROM invoice")
@@ -252,6 +266,7 @@ Partial Friend Class Form23
         Next
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         rs = adoconnect.Execute("DELETE FROM invoice")
         Finally
         If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
@@ -259,6 +274,7 @@ Partial Friend Class Form23
         adocmd = Nothing
         adoconnect = Nothing
         If reader IsNot Nothing Then reader.Close()
+        If tx IsNot Nothing Then tx.Dispose()
         connection.Close()
         End Try
         MsgBox("Table 2 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
@@ -276,10 +292,12 @@ Partial Friend Class Form23
         Dim connection As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         Dim cmd As New SQLite.SQLiteCommand("SELECT * FROM Markup", connection)
         Dim reader As SQLite.SQLiteDataReader = Nothing
+        Dim tx As SQLite.SQLiteTransaction = Nothing
         Dim DataTable As DataTable
         connection.Open()
         Try
         reader = cmd.ExecuteReader
+        tx = connection.BeginTransaction()
         strconn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;"
         adoconnect.Open(strconn)
         rs = adoconnect.Execute("SELECT * FROM Markup")
@@ -301,6 +319,7 @@ Partial Friend Class Form23
         Next
         ' This is a running total across tables, as in customer().
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         rs = adoconnect.Execute("DELETE FROM Markup")
         Finally
         If adoconnect.State <> ADODB.ObjectStateEnum.adStateClosed Then adoconnect.Close()
@@ -308,6 +327,7 @@ Partial Friend Class Form23
         adocmd = Nothing
         adoconnect = Nothing
         If reader IsNot Nothing Then reader.Close()
+        If tx IsNot Nothing Then tx.Dispose()
         connection.Close()
         End Try
         MsgBox("Table 5 of 20 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")

@@ -130,8 +130,12 @@ Partial Class Form23
 
         connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM Supplier", connection)
+        Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
+        Dim tx As System.Data.SQLite.SQLiteTransaction = Nothing
+        Try
         connection.Open()
-        Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
+        reader = command.ExecuteReader()
+        tx = connection.BeginTransaction()
         Dim strConnection As String = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
         db.Open(strConnection)
 
@@ -153,16 +157,20 @@ Partial Class Form23
 
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
 
         ' The Access Supplier table is emptied only after every row is inserted into SQLite. A
         ' rerun then finds nothing to copy from Access.
         t = db.Execute("DELETE FROM Supplier")
-        db.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If tx IsNot Nothing Then tx.Dispose()
+            connection.Close()
+            If db.State <> ADODB.ObjectStateEnum.adStateClosed Then db.Close()
+        End Try
         rs = Nothing
         cmd = Nothing
         db = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 4 of 20 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain with the markup table.
         markup()
@@ -195,11 +203,10 @@ Partial Class Form23
         Dim t As ADODB.Recordset
         connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM setup3", connection)
+        Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
+        Try
         connection.Open()
-        Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
-        ' Clearing before the insert means a rerun replaces rows rather than duplicating them.
-        command = New System.Data.SQLite.SQLiteCommand("DELETE FROM Setup3", connection)
-        command.ExecuteNonQuery()
+        reader = command.ExecuteReader()
         Dim strConnection As String = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
         db.Open(strConnection)
 
@@ -209,6 +216,9 @@ Partial Class Form23
 
             da.Fill(table, t)
         End Using
+        ' Clearing before the insert means a rerun replaces rows rather than duplicating them.
+        command = New System.Data.SQLite.SQLiteCommand("DELETE FROM Setup3", connection)
+        command.ExecuteNonQuery()
         For Each row As System.Data.DataRow In table.Rows
             Using command1 As New System.Data.SQLite.SQLiteCommand("INSERT INTO setup3 (menu,page,bp1,bp2,bp3,bp4,bp5,bp6,bp7,Button1,Button2,Button3,Button4,Button5,Button6,Button7) VALUES (@menu, @page, @bp1, @bp2, @bp3, @bp4, @bp5, @bp6, @bp7, @Button1, @Button2, @Button3, @Button4, @Button5, @Button6, @Button7)", connection)
                 command1.Parameters.AddWithValue("@menu", row("menu"))
@@ -233,12 +243,14 @@ Partial Class Form23
 
         Next
         Label11.Text = "Status: " & k & " records copied..."
-        db.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+            If db.State <> ADODB.ObjectStateEnum.adStateClosed Then db.Close()
+        End Try
         rs = Nothing
         cmd = Nothing
         db = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 11 of 20 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain with setup2.
         setup2()
@@ -255,11 +267,10 @@ Partial Class Form23
         Dim t As ADODB.Recordset
         connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM setup2", connection)
+        Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
+        Try
         connection.Open()
-        Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
-        ' Clearing before the insert means a rerun replaces rows rather than duplicating them.
-        command = New System.Data.SQLite.SQLiteCommand("DELETE FROM Setup2", connection)
-        command.ExecuteNonQuery()
+        reader = command.ExecuteReader()
         Dim strConnection As String = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
         db.Open(strConnection)
 
@@ -269,6 +280,9 @@ Partial Class Form23
 
             da.Fill(table, t)
         End Using
+        ' Clearing before the insert means a rerun replaces rows rather than duplicating them.
+        command = New System.Data.SQLite.SQLiteCommand("DELETE FROM Setup2", connection)
+        command.ExecuteNonQuery()
         For Each row As System.Data.DataRow In table.Rows
             Using command1 As New System.Data.SQLite.SQLiteCommand("INSERT INTO setup2 (DateFormat,PostTaxInsertion,ReceiptFontName,ReceiptFontSize,ReceiptLogo,ReceiptBarcode,ReceiptCustomerName,ReceiptCustomerAddress,ReceiptCustomerPhone) VALUES (@DateFormat, @PostTaxInsertion, @ReceiptFontName, @ReceiptFontSize, @ReceiptLogo, @ReceiptBarcode, @ReceiptCustomerName, @ReceiptCustomerAddress, @ReceiptCustomerPhone)", connection)
                 command1.Parameters.AddWithValue("@DateFormat", row("DateFormat"))
@@ -286,12 +300,14 @@ Partial Class Form23
 
         Next
         Label11.Text = "Status: " & k & " records copied..."
-        db.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            connection.Close()
+            If db.State <> ADODB.ObjectStateEnum.adStateClosed Then db.Close()
+        End Try
         rs = Nothing
         cmd = Nothing
         db = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 12 of 20 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain with accounting.
         accounting()
@@ -308,8 +324,12 @@ Partial Class Form23
         Dim t As ADODB.Recordset
         connection = New System.Data.SQLite.SQLiteConnection("Data Source=" & System.Windows.Forms.Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim command As New System.Data.SQLite.SQLiteCommand("SELECT * FROM accounting", connection)
+        Dim reader As System.Data.SQLite.SQLiteDataReader = Nothing
+        Dim tx As System.Data.SQLite.SQLiteTransaction = Nothing
+        Try
         connection.Open()
-        Dim reader As System.Data.SQLite.SQLiteDataReader = command.ExecuteReader()
+        reader = command.ExecuteReader()
+        tx = connection.BeginTransaction()
         Dim strConnection As String = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=<db-password>;"
         db.Open(strConnection)
 
@@ -337,14 +357,18 @@ Partial Class Form23
 
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' The Access source rows are removed only after all inserts have succeeded.
         t = db.Execute("DELETE FROM accounting")
-        db.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If tx IsNot Nothing Then tx.Dispose()
+            connection.Close()
+            If db.State <> ADODB.ObjectStateEnum.adStateClosed Then db.Close()
+        End Try
         rs = Nothing
         cmd = Nothing
         db = Nothing
-        reader.Close()
-        connection.Close()
         MsgBox("Table 13 of 20 was copied succesfully, moving on to the next table now.", vbInformation, "Information")
         ' Continues the chain with accountingtemp.
         accountingtemp()

@@ -29,10 +29,6 @@ Partial Friend Class Form23
         Try
         com.Open() 'sqlite
         msix = six.ExecuteReader 'sqlite
-        ' The SQLite table is emptied before copying, so running this step twice leaves one copy
-        ' of the Access rows, not two.
-        Dim six2 As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("DELETE FROM cashbalance", com) 'sqlite
-        six2.ExecuteNonQuery() 'sqlite
         ' Dbq names only the file; DefaultDir makes the driver look for PM229.mdb under C:\POS
         ' whatever the working folder is.
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
@@ -44,6 +40,10 @@ Partial Friend Class Form23
             ' row is loaded before the first insert runs.
             da.Fill(dt, rdrdata)
         End Using
+        ' The SQLite table is emptied before copying, so running this step twice leaves one copy
+        ' of the Access rows, not two.
+        Dim six2 As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("DELETE FROM cashbalance", com) 'sqlite
+        six2.ExecuteNonQuery() 'sqlite
         For Each row As DataRow In dt.Rows
             'data inserted into SQLite database
             Using m As New SQLite.SQLiteCommand("INSERT INTO cashbalance (coin1,coin2,coin3,coin4,coin5,coin6,coin7,coin8,coin9,coin10,bill1,bill2,bill3,bill4,bill5,bill6,bill7,bill8,bill9,bill10) VALUES (@coin1, @coin2, @coin3, @coin4, @coin5, @coin6, @coin7, @coin8, @coin9, @coin10, @bill1, @bill2, @bill3, @bill4, @bill5, @bill6, @bill7, @bill8, @bill9, @bill10)", com)
@@ -99,8 +99,6 @@ Partial Friend Class Form23
         Try
         com.Open() 'sqlite
         msix = six.ExecuteReader 'sqlite
-        Dim six2 As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", com) 'sqlite
-        six2.ExecuteNonQuery() 'sqlite
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
         con.Open(cn) 'access
         rdrdata = con.Execute("SELECT * FROM mainsubmenubuttons") 'access
@@ -108,6 +106,8 @@ Partial Friend Class Form23
         Using da As New OleDbDataAdapter
             da.Fill(dt, rdrdata)
         End Using
+        Dim six2 As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("DELETE FROM mainsubmenubuttons", com) 'sqlite
+        six2.ExecuteNonQuery() 'sqlite
         For Each row As DataRow In dt.Rows
             'data inserted into SQLite database
             Using m As New SQLite.SQLiteCommand("INSERT INTO mainsubmenubuttons (button1,button2,button3,button4,button5,button6,button7,button8) VALUES (@button1, @button2, @button3, @button4, @button5, @button6, @button7, @button8)", com)
@@ -200,8 +200,10 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM MerchantWare", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Dim tr As SQLite.SQLiteTransaction = Nothing 'sqlite
         Try
         com.Open() 'sqlite
+        tr = com.BeginTransaction() 'sqlite
         msix = six.ExecuteReader 'sqlite
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
         con.Open(cn) 'access
@@ -222,10 +224,12 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tr.Commit() 'sqlite
         ' Runs after all inserts, for the same reason as in refunds.
         rdrdata = con.Execute("DELETE FROM MerchantWare") 'access
         Finally
             If msix IsNot Nothing Then msix.Close()
+            If tr IsNot Nothing Then tr.Dispose()
             com.Close()
             If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
         End Try
@@ -255,8 +259,10 @@ Partial Friend Class Form23
         Dim com As New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath() & "\PM.db3;Password=YOUR_DB_PASSWORD") 'sqlite
         Dim six As SQLite.SQLiteCommand = New SQLite.SQLiteCommand("SELECT * FROM XCHARGE", com) 'sqlite
         Dim msix As SQLite.SQLiteDataReader 'sqlite
+        Dim tr As SQLite.SQLiteTransaction = Nothing 'sqlite
         Try
         com.Open() 'sqlite
+        tr = com.BeginTransaction() 'sqlite
         msix = six.ExecuteReader 'sqlite
         cn = "Driver={Microsoft Access Driver (*.mdb)};Dbq=PM229.mdb;DefaultDir=C:\POS;Uid=Admin;Pwd=YOUR_DB_PASSWORD;" 'access
         con.Open(cn) 'access
@@ -277,9 +283,11 @@ Partial Friend Class Form23
             k = k + 1
         Next
         Label11.Text = "Status: " & k & " records copied..."
+        tr.Commit() 'sqlite
         rdrdata = con.Execute("DELETE FROM XCHARGE") 'access
         Finally
             If msix IsNot Nothing Then msix.Close()
+            If tr IsNot Nothing Then tr.Dispose()
             com.Close()
             If con.State <> ObjectStateEnum.adStateClosed Then con.Close()
         End Try

@@ -15,10 +15,11 @@ Partial Friend Class Form23
         Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Setup", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Setup", PMsdf)
-        Dim pmsdfv As SqlCeDataReader
+        Dim pmsdfv As SqlCeDataReader = Nothing
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Dim sqliteselect As New SQLiteCommand("SELECT * FROM Setup", PMsqlite)
         Dim sqliteselectv As SQLiteDataReader
         Dim sqlitedelete As SQLiteCommand
@@ -92,9 +93,11 @@ Partial Friend Class Form23
         ' this line is not reached and the old rows stay in place, but rows already inserted into
         ' the new file remain there.
         sdfdelete.ExecuteNonQuery()
-        pmsdfv.Close()
-        PMsdf.Close()
-        PMsqlite.Close()
+        Finally
+            If pmsdfv IsNot Nothing Then pmsdfv.Close()
+            PMsdf.Close()
+            PMsqlite.Close()
+        End Try
         ' The modal message waits for OK before the next table starts copying.
         MsgBox("Table 1 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         invoiceSDF()
@@ -104,11 +107,13 @@ Partial Friend Class Form23
         Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM invoice", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM invoice", PMsdf)
-        Dim pmsdfv As SqlCeDataReader
+        Dim pmsdfv As SqlCeDataReader = Nothing
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
+        Dim tx As SQLiteTransaction = PMsqlite.BeginTransaction()
 
         While pmsdfv.Read
             ' Unlike Setup and Customer, the new invoice table is not emptied first, so rows are
@@ -128,10 +133,13 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         sdfdelete.ExecuteNonQuery()
-        pmsdfv.Close()
-        PMsdf.Close()
-        PMsqlite.Close()
+        Finally
+            If pmsdfv IsNot Nothing Then pmsdfv.Close()
+            PMsdf.Close()
+            PMsqlite.Close()
+        End Try
         MsgBox("Table 2 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         inventorySDF()
     End Sub
@@ -140,11 +148,13 @@ Partial Friend Class Form23
         Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM inventory", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM inventory", PMsdf)
-        Dim pmsdfv As SqlCeDataReader
+        Dim pmsdfv As SqlCeDataReader = Nothing
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
+        Dim tx As SQLiteTransaction = PMsqlite.BeginTransaction()
 
         While pmsdfv.Read
             ' Rows are added to the existing inventory table without clearing it first.
@@ -176,10 +186,13 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         sdfdelete.ExecuteNonQuery()
-        pmsdfv.Close()
-        PMsdf.Close()
-        PMsqlite.Close()
+        Finally
+            If pmsdfv IsNot Nothing Then pmsdfv.Close()
+            PMsdf.Close()
+            PMsqlite.Close()
+        End Try
         MsgBox("Table 3 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         supplierSDF()
     End Sub
@@ -188,11 +201,13 @@ Partial Friend Class Form23
         Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM supplier", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM supplier", PMsdf)
-        Dim pmsdfv As SqlCeDataReader
+        Dim pmsdfv As SqlCeDataReader = Nothing
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
+        Dim tx As SQLiteTransaction = PMsqlite.BeginTransaction()
 
         While pmsdfv.Read
             ' Rows are added to the existing supplier table without clearing it first.
@@ -206,10 +221,13 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         sdfdelete.ExecuteNonQuery()
-        pmsdfv.Close()
-        PMsdf.Close()
-        PMsqlite.Close()
+        Finally
+            If pmsdfv IsNot Nothing Then pmsdfv.Close()
+            PMsdf.Close()
+            PMsqlite.Close()
+        End Try
         MsgBox("Table 4 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         markupSDF()
     End Sub
@@ -217,11 +235,13 @@ Partial Friend Class Form23
         Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Markup", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Markup", PMsdf)
-        Dim pmsdfv As SqlCeDataReader
+        Dim pmsdfv As SqlCeDataReader = Nothing
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         PMsqlite.Open()
+        Dim tx As SQLiteTransaction = PMsqlite.BeginTransaction()
         While pmsdfv.Read
             ' Rows are added to the existing Markup table without clearing it first.
             Using sqlitecomm As SQLiteCommand = New SQLiteCommand("INSERT INTO Markup (Class,tax,tax2,Warranty) VALUES (@Class, @tax, @tax2, @Warranty)", PMsqlite)
@@ -234,10 +254,13 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         sdfdelete.ExecuteNonQuery()
-        pmsdfv.Close()
-        PMsdf.Close()
-        PMsqlite.Close()
+        Finally
+            If pmsdfv IsNot Nothing Then pmsdfv.Close()
+            PMsdf.Close()
+            PMsqlite.Close()
+        End Try
         MsgBox("Table 5 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         customerSDF()
     End Sub
@@ -245,10 +268,11 @@ Partial Friend Class Form23
         Dim PMsdf As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim sdfselect As New SqlCeCommand("SELECT * FROM Customer", PMsdf)
         Dim sdfdelete As New SqlCeCommand("DELETE FROM Customer", PMsdf)
-        Dim pmsdfv As SqlCeDataReader
+        Dim pmsdfv As SqlCeDataReader = Nothing
+        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
+        Try
         PMsdf.Open()
         pmsdfv = sdfselect.ExecuteReader
-        Dim PMsqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         ' The new Customer table is cleared before copying, so after this step it holds only
         ' customers from the old file.
         Dim sqlitedelete As New SQLiteCommand("DELETE FROM Customer", PMsqlite)
@@ -286,9 +310,11 @@ Partial Friend Class Form23
         End While
         Label11.Text = "Status: " & k & " records copied..."
         sdfdelete.ExecuteNonQuery()
-        pmsdfv.Close()
-        PMsdf.Close()
-        PMsqlite.Close()
+        Finally
+            If pmsdfv IsNot Nothing Then pmsdfv.Close()
+            PMsdf.Close()
+            PMsqlite.Close()
+        End Try
         MsgBox("Table 6 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Information")
         crossSDF()
     End Sub

@@ -93,6 +93,7 @@ Partial Friend Class Form23
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connection2.Open()
+        Dim transaction2 As SQLite.SQLiteTransaction = connection2.BeginTransaction()
 
 
         While reader5.Read
@@ -114,6 +115,7 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        transaction2.Commit()
         deletecommand5.ExecuteNonQuery()
         reader5.Close()
         connection.Close()
@@ -223,6 +225,7 @@ Partial Friend Class Form23
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connection2.Open()
+        Dim transaction2 As SQLite.SQLiteTransaction = connection2.BeginTransaction()
 
 
         While reader5.Read
@@ -244,6 +247,7 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        transaction2.Commit()
         deletecommand5.ExecuteNonQuery()
         reader5.Close()
         connection.Close()
@@ -273,6 +277,7 @@ Partial Friend Class Form23
         reader5 = command5.ExecuteReader()
         connection2 = New SQLite.SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         connection2.Open()
+        Dim transaction2 As SQLite.SQLiteTransaction = connection2.BeginTransaction()
 
 
         While reader5.Read
@@ -293,6 +298,7 @@ Partial Friend Class Form23
             k += 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        transaction2.Commit()
         deletecommand5.ExecuteNonQuery()
         reader5.Close()
         connection.Close()

@@ -78,16 +78,19 @@ Partial Class Form23
     Private Sub PCChargeSDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM PCCharge", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM PCCharge", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             ' password is wrapped in square brackets, which SQLite accepts as identifier quoting.
@@ -107,6 +110,7 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         ' This is set once per table after the loop, so during a large table the label still shows
         ' the previous total.
         Label11.Text = "Status: " & k & " records copied..."
@@ -114,9 +118,11 @@ Partial Class Form23
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 15 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -126,16 +132,19 @@ Partial Class Form23
     Private Sub refundsSDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM Refunds", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM Refunds", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             ' Date is bracket-quoted the same way. The value is passed through from the source
@@ -150,15 +159,18 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         ' The count includes refund rows, so it keeps growing from wherever PCCharge left it.
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 16 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -168,16 +180,19 @@ Partial Class Form23
     Private Sub XCHARGESDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM XCHARGE", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM XCHARGE", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             ' As in PCCharge, the password column is quoted with brackets. xcpath is copied as
@@ -193,14 +208,17 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 17 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -210,14 +228,16 @@ Partial Class Form23
     Private Sub setup2SDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM setup2", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM setup2", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
 
@@ -250,9 +270,11 @@ Partial Class Form23
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         ' The setup2 count reflects only the rows read from the source. The rows cleared from the
         ' destination beforehand are not subtracted.
@@ -264,14 +286,16 @@ Partial Class Form23
     Private Sub setup3SDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM setup3", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM setup3", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
 
@@ -313,9 +337,11 @@ Partial Class Form23
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 19 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -325,16 +351,19 @@ Partial Class Form23
     Private Sub ChargeItProSDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM ChargeItPro", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM ChargeItPro", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             ' This uses the same bracket quoting for password. Setup is copied as a single value,
@@ -348,14 +377,17 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 20 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -365,16 +397,19 @@ Partial Class Form23
     Private Sub CouponClassSDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM CouponClass", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM CouponClass", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             ' CouponClass, CouponDate, CouponDay and CouponItem each pair cpncode with one other
@@ -388,14 +423,17 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 21 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -405,16 +443,19 @@ Partial Class Form23
     Private Sub CouponDateSDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM CouponDate", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM CouponDate", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             Using cmdr As SQLiteCommand = New SQLiteCommand("INSERT INTO CouponDate (cpncode,CpnDate) VALUES (@cpncode,@CpnDate)", connectionr)
@@ -425,14 +466,17 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 22 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -442,16 +486,19 @@ Partial Class Form23
     Private Sub CouponDaySDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM CouponDay", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM CouponDay", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             Using cmdr As SQLiteCommand = New SQLiteCommand("INSERT INTO CouponDay (cpncode,CpnDay) VALUES (@cpncode,@CpnDay)", connectionr)
@@ -462,14 +509,17 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 23 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 
@@ -479,16 +529,19 @@ Partial Class Form23
     Private Sub CouponItemSDF()
         Dim connectione As New SqlCeConnection("Data Source=" & Application.StartupPath & "\pm.sdf" & ";Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=shared read;Persist Security Info=False")
         Dim cmde As New SqlCeCommand("SELECT * FROM CouponItem", connectione)
+        Dim repe As SqlCeDataReader = Nothing
+        Dim connectionr As SQLiteConnection = Nothing
+        Try
         connectione.Open()
-        Dim repe As SqlCeDataReader = cmde.ExecuteReader
+        repe = cmde.ExecuteReader
 
         ''Delete memory
         Dim cmdedelete As SqlCeCommand
         cmdedelete = New SqlCeCommand("DELETE FROM CouponItem", connectione)
 
-        Dim connectionr As SQLiteConnection
         connectionr = New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3" & ";Password=YOUR_DB_PASSWORD")
         connectionr.Open()
+        Dim trans As SQLiteTransaction = connectionr.BeginTransaction()
         Do While repe.Read
 
             Using cmdr As SQLiteCommand = New SQLiteCommand("INSERT INTO CouponItem (cpncode,Item) VALUES (@cpncode,@Item)", connectionr)
@@ -499,14 +552,17 @@ Partial Class Form23
             End Using
             k = k + 1
         Loop
+        trans.Commit()
         Label11.Text = "Status: " & k & " records copied..."
 
         ''Delete memory
         cmdedelete.ExecuteNonQuery()
 
-        repe.Close()
+        Finally
+        If repe IsNot Nothing Then repe.Close()
         connectione.Close()
-        connectionr.Close()
+        If connectionr IsNot Nothing Then connectionr.Close()
+        End Try
 
         MsgBox("Table 24 of 29 was copied succesfully, moving on to the next table now.", MsgBoxStyle.Information, "Information")
 

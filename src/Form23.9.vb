@@ -17,10 +17,11 @@ Partial Friend Class Form23
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Try
         sqlite.Open()
+        Dim tx As SQLiteTransaction = sqlite.BeginTransaction()
 
         While reader.Read
-            ' EACH ROW IS INSERTED ON ITS OWN WITHOUT A TRANSACTION, SO ROWS ALREADY WRITTEN STAY
-            ' IN SQLITE IF A LATER ROW FAILS.
+            ' THE ROWS ARE INSERTED IN ONE TRANSACTION, SO NONE STAYS IN SQLITE IF A LATER ROW
+            ' FAILS.
             Using writecmd As New SQLiteCommand("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES (@cpnname, @lineNo, @lntext, @fntsize, @fntcolor, @fntstyle, @fnteffect, @fntname, @txtalignment, @LineSpacing)", sqlite)
                 ' ADDWITHVALUE TAKES ITS TYPE FROM THE SOURCE VALUE. A DBNULL SOURCE FIELD IS
                 ' WRITTEN AS NULL.
@@ -41,6 +42,7 @@ Partial Friend Class Form23
 
         ' THE LABEL CHANGES ONCE PER TABLE, AFTER ITS LOOP, NOT PER ROW.
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         ' THE OLD ROWS ARE DELETED ONLY AFTER THE WHOLE LOOP HAS INSERTED THEM. IF AN INSERT
         ' THROWS, THIS LINE IS NOT REACHED AND THE OLD TABLE KEEPS ITS DATA.
         cmd2.ExecuteNonQuery()
@@ -108,6 +110,7 @@ Partial Friend Class Form23
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Try
         sqlite.Open()
+        Dim tx As SQLiteTransaction = sqlite.BeginTransaction()
 
         While reader.Read
             Using writecmd As New SQLiteCommand("INSERT INTO CouponTime (cpncode,cpntime) VALUES (@cpncode,@cpntime)", sqlite)
@@ -119,6 +122,7 @@ Partial Friend Class Form23
         End While
 
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         cmd2.ExecuteNonQuery()
         Finally
             reader.Close()
@@ -141,6 +145,7 @@ Partial Friend Class Form23
         Dim sqlite As New SQLiteConnection("Data Source=" & Application.StartupPath & "\PM.db3;Password=YOUR_DB_PASSWORD")
         Try
         sqlite.Open()
+        Dim tx As SQLiteTransaction = sqlite.BeginTransaction()
 
         While reader.Read
             Using writecmd As New SQLiteCommand("INSERT INTO Packages (package,serviceproduct) VALUES (@package,@serviceproduct)", sqlite)
@@ -152,6 +157,7 @@ Partial Friend Class Form23
         End While
 
         Label11.Text = "Status: " & k & " records copied..."
+        tx.Commit()
         cmd2.ExecuteNonQuery()
         Finally
             reader.Close()
@@ -284,6 +290,7 @@ Partial Friend Class Form23
             k = k + 1
         End While
         Label11.Text = "Status: " & k & " records copied..."
+        dr.Close()
         cmddel.ExecuteNonQuery()
         Finally
             dr.Close()
@@ -329,6 +336,7 @@ Partial Friend Class Form23
         End While
         Label11.Text = "Status: " & k & " records copied..."
         tx.Commit()
+        dr.Close()
         cmd2.ExecuteNonQuery()
         Finally
             dr.Close()
