@@ -358,6 +358,17 @@ Public Class BackOfficeTests
 
     ' ---- J26 ----
 
+    ''' <summary>Runs one of Form23's upgrade steps; the error that stops it goes to stopped.</summary>
+    Private Shared Function UpgradeStep(name As String, stopped As Action(Of Exception)) As Func(Of Boolean)
+        Return Act(Sub()
+                       Try
+                           GetType(Form23).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.PM.My.MyProject.Forms.Form23, Nothing)
+                       Catch ex As Reflection.TargetInvocationException
+                           stopped(ex.InnerException)
+                       End Try
+                   End Sub)
+    End Function
+
     <Fact>
     Public Sub J26_UpgradeFromSqlServerCompactCopiesTheTablesAndEmptiesTheOldFile()
         Dim db3 = Path.Combine(ProgramFolder, "PM.db3"), sdf = Path.Combine(ProgramFolder, "pm.sdf")
@@ -381,13 +392,7 @@ Public Class BackOfficeTests
         Dim version = Db("SELECT DBver FROM Setup")
         Try
             Play(Menu("FromVer23ToolStripMenuItem"),
-                 Act(Sub()
-                         Try
-                             GetType(Form23).GetMethod("SetupSDF", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.PM.My.MyProject.Forms.Form23, Nothing)
-                         Catch ex As Reflection.TargetInvocationException
-                             stopped = ex.InnerException
-                         End Try
-                     End Sub),
+                 UpgradeStep("SetupSDF", Sub(ex) stopped = ex),
                  Enumerable.Range(1, 13).Select(Function(i) Ok()).ToList())
             copied = CStr(Db("SELECT CompanyName || ' ' || DBver || ' ' || (SELECT group_concat(EmpNumber || EmpFN) FROM Employee) || ' ' || (SELECT FName FROM Customer WHERE CustomerID = 9) || ' ' || " &
                              "(SELECT group_concat(InvoiceID) FROM Invoice) || ' ' || (SELECT CustomerID FROM [Cross]) || ' ' || (SELECT in1 FROM TimeClock) FROM Setup"))
@@ -412,13 +417,7 @@ Public Class BackOfficeTests
         Dim kept = Db("SELECT group_concat(CompanyName) FROM Setup")
         Dim stopped As Exception = Nothing
         Play(Menu("FromVer229ToolStripMenuItem"),
-             Act(Sub()
-                     Try
-                         GetType(Form23).GetMethod("setup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Global.PM.My.MyProject.Forms.Form23, Nothing)
-                     Catch ex As Reflection.TargetInvocationException
-                         stopped = ex.InnerException
-                     End Try
-                 End Sub))
+             UpgradeStep("setup", Sub(ex) stopped = ex))
         Assert.Contains("can't be opened", stopped.Message)
         Assert.Equal(kept, Db("SELECT group_concat(CompanyName) FROM Setup"))
     End Sub

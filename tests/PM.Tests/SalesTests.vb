@@ -331,20 +331,25 @@ Public Class SalesTests
 
     ' ---- J10 ----
 
+    ''' <summary>Refunds (menu ref) the invoice's first line in cash; both messages are answered.</summary>
+    Private Function RefundFirstLine(invoice As Long) As Func(Of Boolean)()
+        Return {Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(invoice), "Button8"),
+                Act(Sub()
+                        Dim g = CType(Ctl("Form15", "DataGridView1"), DataGridView)
+                        g.CurrentCell = g.Rows(0).Cells(0)
+                        g.Rows(0).Selected = True
+                        Raise(g, "OnClick", EventArgs.Empty)
+                    End Sub),
+                Click("Form15", "Button17"), Yes(), Ok(), Ok()}
+    End Function
+
     <Fact>
     Public Sub J10_RefundALineThenTheWholeInvoiceInCash()
         Play(Ring("2", "W1"), Ring("3", "B1"), PayCash("50"))
         Dim first = LastInvoice()
         Play(Ring("1", "B1"), PayCash("4"))
         Dim second = LastInvoice()
-        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(first), "Button8"),
-             Act(Sub()
-                     Dim g = CType(Ctl("Form15", "DataGridView1"), DataGridView)
-                     g.CurrentCell = g.Rows(0).Cells(0)
-                     g.Rows(0).Selected = True
-                     Raise(g, "OnClick", EventArgs.Empty)
-                 End Sub),
-             Click("Form15", "Button17"), Yes(), Ok(), Ok())
+        Play(RefundFirstLine(first))
         Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(second), "Button8"), Click("Form15", "Button18"), Yes(), Ok())
         Assert.Equal({"Transaction done! CHANGE: 34.50", "Transaction completed!", "Transaction done! CHANGE: 4.00"}, Messages.Skip(2))
         Assert.Equal("W1 -30.0", Db("SELECT ItemID || ' ' || Price FROM [Cross] WHERE InvoiceID = @p0 AND LineID = 3", first))
@@ -359,14 +364,7 @@ Public Class SalesTests
         ' 15.00, its taxes 1.50 and 0.75, and its warranty (10 %) 1.50.
         Play(Act(Sub() F.Button10.PerformClick()), Ring("1", "W1"), PayCash("20"))
         Dim sale = LastInvoice()
-        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(sale), "Button8"),
-             Act(Sub()
-                     Dim g = CType(Ctl("Form15", "DataGridView1"), DataGridView)
-                     g.CurrentCell = g.Rows(0).Cells(0)
-                     g.Rows(0).Selected = True
-                     Raise(g, "OnClick", EventArgs.Empty)
-                 End Sub),
-             Click("Form15", "Button17"), Yes(), Ok(), Ok())
+        Play(RefundFirstLine(sale))
         Assert.Contains("Transaction done! CHANGE: 18.75", Messages)
         Assert.Equal(18.75, CDbl(Db("SELECT Amount FROM Refunds WHERE InvoiceID = @p0", sale)))
     End Sub
