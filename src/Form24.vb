@@ -12,7 +12,7 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Friend Class Form24
     Inherits System.Windows.Forms.Form
     ''' <summary>
-    ''' Set only in ImgUnOpt9_Click and used by BarcodeMerge.
+    ''' Set in ImgUnOpt9_Click or BarcodeMerge and used by BarcodeMerge.
     ''' </summary>
     Dim oApp As Word.Application
     ''' <summary>
@@ -122,6 +122,8 @@ Friend Class Form24
             If ImgChk4.Visible = True And List1.Items.Count > 0 Then
                 ' BeginUpdate and EndUpdate stop the hidden lists from repainting on every Add
                 ' while the lookups run.
+                List3.Items.Clear()
+                List4.Items.Clear()
                 List3.BeginUpdate()
                 List4.BeginUpdate()
                 For ItemIndex = 0 To List1.Items.Count - 1
@@ -134,13 +136,14 @@ Friend Class Form24
                     ' ignores case, in the same way as the duplicate check in Command1_Click.
                     LocalCommandInventory = New SQLiteCommand("SELECT * FROM " & TableString & " WHERE upper(itemid) = @itemid", LocalConnectionInventory)
                     LocalCommandInventory.Parameters.AddWithValue("@itemid", (Trim(UCase(VB6.GetItemString(List1, ItemIndex)))))
+                    Class_Renamed = ""
                     LocalConnectionInventory.Open()
                     ReaderInventory = LocalCommandInventory.ExecuteReader
                     While (ReaderInventory.Read())
                         ' List3 and List4 are filled in step with List1, and index i of List1
                         ' through List4 all describe the same item. This holds only when each item
-                        ' ID matches exactly one inventory row and its class matches exactly one
-                        ' markup row.
+                        ' ID matches at most one inventory row and its class matches at most one
+                        ' markup row. A missing row leaves a blank entry in its place.
                         List3.Items.Add((ReaderInventory("itemdescription")))
                         If Val(ReaderInventory("supplyprice")) <> 0 Then
                             SupplyPrice = ReaderInventory("supplyprice")
@@ -150,12 +153,13 @@ Friend Class Form24
                             SupplyPrice = 0.0001F
                         End If
                         markup = ReaderInventory("markup")
-                        ' Class_Renamed keeps its value from the previous item if this item's
-                        ' query returns no row. The markup lookup below then uses that old class.
+                        ' Class_Renamed is emptied before the query, so an item with no row
+                        ' looks up an empty class rather than the previous item's.
                         Class_Renamed = ReaderInventory("Class")
                     End While
                     ReaderInventory.Close()
                     LocalConnectionInventory.Close()
+                    If List3.Items.Count <= ItemIndex Then List3.Items.Add("")
                     OpenMarkup()
                     LocalConnectionInventory = New SQLiteConnection(SQLConnectionString)
                     LocalCommandInventory = New SQLiteCommand("SELECT * FROM " & TableString & " WHERE upper(class) = @class", LocalConnectionInventory)
@@ -182,6 +186,7 @@ Friend Class Form24
                     End While
                     ReaderMarkup.Close()
                     LocalConnectionInventory.Close()
+                    If List4.Items.Count <= ItemIndex Then List4.Items.Add("")
                 Next
                 List3.EndUpdate()
                 List4.EndUpdate()
@@ -319,7 +324,7 @@ Friend Class Form24
         End If
     End Sub
     Private Sub Form24_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim BarcodeSettings() As String
+        Dim BarcodeSettings() As String = "/////".Split("/"c)
         Dim LocalConnectionInventory As SQLiteConnection
         Dim LocalCommandInventory As SQLiteCommand
         Dim ReaderInventory As SQLiteDataReader
@@ -331,7 +336,7 @@ Friend Class Form24
         While (ReaderInventory.Read())
             ' If several rows exist, the last row read wins. All rows carry the same value after a
             ' save from Button18_Click.
-            BarcodeSettings = ReaderInventory("barcodefont").split("/")
+            BarcodeSettings = (ReaderInventory("barcodefont").ToString() & "/////").Split("/"c)
         End While
         ReaderInventory.Close()
         LocalConnectionInventory.Close()
@@ -413,9 +418,9 @@ Friend Class Form24
         ImgOpt8.Visible = False
         ImgUnOpt8.Visible = True
         ComboBox1.Items.Clear()
-        ' Word is started here and kept in oApp for BarcodeMerge. It stays hidden until the merge
-        ' finishes.
-        oApp = CreateObject("Word.Application")
+        ' Word is started here, unless a hidden one is already held, and kept in oApp for
+        ' BarcodeMerge. It stays hidden until the merge finishes.
+        If oApp Is Nothing Then oApp = CreateObject("Word.Application")
         'check word version
         If CDbl(oApp.Version) >= 12.0 Then
             Array1(0) = "1359804544 | Avery 2160 Mini-Sheet Mailing Label"
@@ -932,6 +937,10 @@ Friend Class Form24
             Text11.Visible = True
         End If
     End Sub
+    Private Sub Form24_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If oApp IsNot Nothing Then oApp.Quit(False)
+        oApp = Nothing
+    End Sub
 	''' <summary>
 	''' Keeps the item and quantity lists scrolled to the same row.
 	''' </summary>
@@ -954,8 +963,8 @@ Friend Class Form24
     End Sub
     ''' <summary>
     ''' Builds a Word mail merge onto label sheets from BCMM.txt. It uses oApp, which is created
-    ''' only in ImgUnOpt9_Click. The merge branch of Button17_Click is reached only after that
-    ''' click, because ImgOpt8 starts out visible.
+    ''' in ImgUnOpt9_Click, or here after an earlier merge. The merge branch of Button17_Click is
+    ''' reached only after that click, because ImgOpt8 starts out visible.
     ''' </summary>
     Private Sub BarcodeMerge()
         Dim MyMergeDocument As Word.Document
@@ -963,6 +972,7 @@ Friend Class Form24
         Dim MyMailMergeFields As Word.MailMergeFields
         Dim MyASI As Word.AutoTextEntry
         Dim LabelIndex As Integer
+        If oApp Is Nothing Then oApp = CreateObject("Word.Application")
         MyMergeDocument = oApp.Documents.Add
         MyMailMerge = MyMergeDocument.MailMerge
         MyMailMergeFields = MyMailMerge.Fields
@@ -1025,5 +1035,7 @@ Friend Class Form24
         ' Marks the Normal template as unchanged, so Word does not ask to save the temporary
         ' AutoText change when it closes.
         oApp.NormalTemplate.Saved = True
+        ' The visible Word now belongs to the user, so the next merge starts its own.
+        oApp = Nothing
     End Sub
 End Class

@@ -62,6 +62,12 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
+        ' Quitting closes every open document without writing it.
+        Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing)
+            Documents.Items.Clear()
+            ActiveDocument = Nothing
+        End Sub
+
         Friend Function NewDocument() As Document
             documentCount += 1
             Dim doc As New Document(Me, "Document" & documentCount)
