@@ -234,7 +234,7 @@ Friend Class Form26
 
                 ' The connection is opened only after the date passes IsDate. Otherwise no
                 ' database work happens and the save reports unsuccessful.
-                Dim cnn As New SQLite.SQLiteConnection(SQLConnectionString)
+                Using cnn As New SQLite.SQLiteConnection(SQLConnectionString)
                 cnn.Open()
                 'Cleanup fields of white space
                 If Trim(Text3.Text) <> "" Then
@@ -263,7 +263,7 @@ Friend Class Form26
 
 
                 ' Create SQL statement.
-                Dim cmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET in1 = @in1, out1 = @out1, in2 = @in2, out2 = @out2, in3 = @in3, out3 = @out3 WHERE [Date] = @Date And empnumber = @empnumber", cnn)
+                Using cmd As New SQLite.SQLiteCommand("UPDATE " & TableString & " SET in1 = @in1, out1 = @out1, in2 = @in2, out2 = @out2, in3 = @in3, out3 = @out3 WHERE [Date] = @Date And empnumber = @empnumber", cnn)
                 cmd.Parameters.AddWithValue("@in1", in1)
                 cmd.Parameters.AddWithValue("@out1", out1)
                 cmd.Parameters.AddWithValue("@in2", in2)
@@ -284,6 +284,8 @@ Friend Class Form26
                 ' when no row matched. A new Edit is needed before the next save.
                 Button18_Click(Button18, New System.EventArgs())
                 cnn.Close()
+                End Using
+                End Using
             End If
             
         End If
@@ -366,6 +368,7 @@ Friend Class Form26
         cnn = New SQLite.SQLiteConnection(SQLConnectionString)
         cmd = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE empnumber = @empnumber", cnn)
         cmd.Parameters.AddWithValue("@empnumber", Trim(Text1.Text))
+        Try
         cnn.Open()
         rdr = cmd.ExecuteReader()
         ' If more than one employee row matches, the last row read fills the name boxes.
@@ -375,8 +378,11 @@ Friend Class Form26
             Text10.Text = rdr.Item("empln")
             Found_date = True
         End While
-        rdr.Close()
-        cnn.Close()
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            cmd.Dispose()
+            cnn.Close()
+        End Try
 
 
         'Employee record is bogus or it is misspelled  if there is no record
@@ -397,13 +403,19 @@ Friend Class Form26
         cmd2 = New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE empnumber = @empnumber And Date = @date", cnn2)
         cmd2.Parameters.AddWithValue("@empnumber", Trim(Text1.Text))
         cmd2.Parameters.AddWithValue("@date", servicedate)
+        Try
         cnn2.Open()
         rdr2 = cmd2.ExecuteReader()
         While rdr2.Read
             Found_date = True
-            ' DBNull.ToString is empty, so NULL and empty columns are both skipped. Those boxes
-            ' keep whatever they held before, so Clear All is needed to empty them between
-            ' lookups.
+            ' DBNull.ToString is empty, so NULL and empty columns are both skipped. The boxes
+            ' are emptied first, so skipped columns leave their boxes blank.
+            Text3.Text = ""
+            Text4.Text = ""
+            Text5.Text = ""
+            Text6.Text = ""
+            Text7.Text = ""
+            Text8.Text = ""
             If rdr2.Item("in1").ToString <> "" Then
                 Text3.Text = rdr2.Item("in1") 'in1
             End If
@@ -423,8 +435,11 @@ Friend Class Form26
                 Text8.Text = rdr2.Item("out3") 'out3
             End If
         End While
-        rdr2.Close()
-        cnn2.Close()
+        Finally
+            If rdr2 IsNot Nothing Then rdr2.Close()
+            cmd2.Dispose()
+            cnn2.Close()
+        End Try
 
 
         'If Found_date is True then we found employee and time clock record and inserted their data in the corresponding text boxes
