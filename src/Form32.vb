@@ -43,8 +43,8 @@ Friend Class Form32
         Dim Drv As DataRowView
         Drv = BindingSource1.Current
         Dim RecordNotFound As Boolean
-        ' An empty sales grid only shows the message below. The deposit item is still written and
-        ' entered afterwards.
+        ' An empty sales grid only shows the message below, and no deposit item is written or
+        ' entered.
         If BindingSource1.Count > 0 Then
             RecordNotFound = False
         Else
@@ -83,6 +83,7 @@ Friend Class Form32
             '########################################################################################################
         Else
             MsgBox("The sales ticket is empty, there are no products/services entered to re-price!", MsgBoxStyle.Critical, "Error")
+            Exit Sub
         End If
 
         Dim zabal As Boolean
