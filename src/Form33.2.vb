@@ -94,10 +94,11 @@ Partial Friend Class Form33
 
 
                     row = BindingSource2.Current
+                    Text4.Text = ""
 
                     ' The loop stops at position 0, either by stepping back or because a match
                     ' moved to the first row.
-                    Do While BindingSource2.Position > 0
+                    Do
 
                         ' In this mode only rows with a zero deposit are taken, and their
                         ' withdrawal is shown.
@@ -145,8 +146,9 @@ Partial Friend Class Form33
                         End If
                         BindingSource2.MovePrevious()
                         row = BindingSource2.Current
-                        ' The loop body never looks at the row at position 0, so it is checked
-                        ' here, but only while no amount has been filled in.
+                        ' Unless it is the only row, the loop body never looks at the row at
+                        ' position 0, so it is checked here, but only while this lookup has filled
+                        ' in no amount.
                         If Trim(Text4.Text) = "" Then
                             If BindingSource2.Position = 0 Then
                                 If ImgOpt1.Visible = True Then
@@ -192,7 +194,7 @@ Partial Friend Class Form33
                             End If
                         End If
 
-                    Loop
+                    Loop While BindingSource2.Position > 0
                 End If
 
                 Reader.Close()
