@@ -98,13 +98,13 @@ Partial Class Form33
                     ' IsNumeric accepts a leading minus, so "-25" is stored as a negative value in
                     ' that column.
                     If ImgOpt1.Visible = True Then
-                        ' CSng keeps about seven significant digits, so 123456.78 is stored as
-                        ' "123456.8".
-                        SQLwithdrawalVar = CStr(CSng(Me.Text4.Text))
+                        ' The amount is read as a Decimal and stored as invariant-culture text, so
+                        ' 123456.78 keeps its cents.
+                        SQLwithdrawalVar = CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         Sqldepositvar = CStr(0)
                     ElseIf ImgOpt2.Visible = True Then
                         SQLwithdrawalVar = CStr(0)
-                        Sqldepositvar = CStr(CSng(Me.Text4.Text))
+                        Sqldepositvar = CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     End If
 
                     Dim SqlCategoryVar As String
@@ -211,7 +211,7 @@ Partial Class Form33
                         Dim SqlCommand6 As New SQLiteCommand("INSERT INTO " & TableString & " (checkid, Description, withdrawal, deposit, Category, cleared,[Date], payee, accountid) VALUES (@checkidSqlVar,@DescriptionSqlVar,@Text4,0,@CategorySqlVar,@clearedSqlVar,@Text3,@Combo2,@Combo5)", SqlConnection2)
                         SqlCommand6.Parameters.AddWithValue("@checkidSqlVar", SqlChkIdVar)
                         SqlCommand6.Parameters.AddWithValue("@DescriptionSqlVar", SqlDescriptionVar)
-                        SqlCommand6.Parameters.AddWithValue("@Text4", CSng(Me.Text4.Text))
+                        SqlCommand6.Parameters.AddWithValue("@Text4", CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture))
                         SqlCommand6.Parameters.AddWithValue("@CategorySqlVar", SqlCategoryVar)
                         SqlCommand6.Parameters.AddWithValue("@clearedSqlVar", SqlclearedVar)
                         SqlCommand6.Parameters.AddWithValue("@Text3", CDate(Me.Text3.Text))
@@ -258,7 +258,7 @@ Partial Class Form33
                         Dim SqlCommand4 As New SQLiteCommand("INSERT INTO " & TableString & " (checkid, Description, deposit, withdrawal, Category, cleared,[Date], payee, accountid) VALUES (@checkidSqlVar,@DescriptionSqlVar,@Text4,0,@CategorySqlVar,@clearedSqlVar,@Text3,@Combo2,@Combo4)", SqlConnection3)
                         SqlCommand4.Parameters.AddWithValue("@checkidSqlVar", SqlChkIdVar)
                         SqlCommand4.Parameters.AddWithValue("@DescriptionSqlVar", SqlDescriptionVar)
-                        SqlCommand4.Parameters.AddWithValue("@Text4", CSng(Me.Text4.Text))
+                        SqlCommand4.Parameters.AddWithValue("@Text4", CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture))
                         SqlCommand4.Parameters.AddWithValue("@CategorySqlVar", SqlCategoryVar)
                         SqlCommand4.Parameters.AddWithValue("@clearedSqlVar", SqlclearedVar)
                         SqlCommand4.Parameters.AddWithValue("@Text3", CDate(Me.Text3.Text))
@@ -337,11 +337,11 @@ Partial Class Form33
                             Dim SQLwithdrawalVar As String
                             Dim SqlDepositVar As String
                             If ImgOpt1.Visible = True Then
-                                SQLwithdrawalVar = CStr(CSng(Me.Text4.Text))
+                                SQLwithdrawalVar = CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                                 SqlDepositVar = CStr(0)
                             ElseIf ImgOpt2.Visible = True Then
                                 SQLwithdrawalVar = CStr(0)
-                                SqlDepositVar = CStr(CSng(Me.Text4.Text))
+                                SqlDepositVar = CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                             End If
 
                             Dim SqlCategoryVar As String
@@ -431,11 +431,11 @@ Partial Class Form33
                             Dim SQLwithdrawalVar As String
                             Dim SqlDepositVar As String
                             If ImgOpt1.Visible = True Then
-                                SQLwithdrawalVar = CStr(CSng(Me.Text4.Text))
+                                SQLwithdrawalVar = CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                                 SqlDepositVar = CStr(0)
                             ElseIf ImgOpt2.Visible = True Then
                                 SQLwithdrawalVar = CStr(0)
-                                SqlDepositVar = CStr(CSng(Me.Text4.Text))
+                                SqlDepositVar = CDec(Me.Text4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                             End If
 
                             Dim SqlCategoryVar As String
@@ -629,7 +629,7 @@ Partial Class Form33
                 Me.Text4.Text = ""
                 Me.Text4.Focus()
             End If
-            If Trim(Me.Combo1.Text) = "Choose Account" Then
+            If Trim(Me.Combo1.Text) = "Choose Account" Or Trim(Me.Combo1.Text) = "" Then
                 MsgBox("Please choose an account or write down a new one!", 16, "Error")
                 Me.Combo1.Text = ""
                 Me.Combo1.Focus()
