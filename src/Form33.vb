@@ -58,7 +58,7 @@ Partial Friend Class Form33
 		' Items.Count goes into a Short, so the list must stay below 32768 entries.
 		Itemnum = Combo5.Items.Count
 		If Trim(Combo5.Text) <> "" Then
-			If AutoComplete = True Then
+			If AutoCompleteSetting = True Then
 				' Cleared before the Text assignment so the resulting TextChanged does not append
 				' a completion.
 				AutoComplete = False
@@ -146,7 +146,7 @@ Partial Friend Class Form33
 		Dim Itemnum As Short
 		Itemnum = Combo4.Items.Count
 		If Trim(Combo4.Text) <> "" Then
-			If AutoComplete = True Then
+			If AutoCompleteSetting = True Then
 				AutoComplete = False
 				For K = 0 To Itemnum - 1
 					If UCase(Trim(Combo4.Text)) = UCase(Trim(VB6.GetItemString(Combo4, K))) Then
@@ -219,7 +219,7 @@ Partial Friend Class Form33
 		Dim Itemnum As Short
 		Itemnum = Combo3.Items.Count
 		If Trim(Combo3.Text) <> "" Then
-			If AutoComplete = True Then
+			If AutoCompleteSetting = True Then
 				AutoComplete = False
 				For K = 0 To Itemnum - 1
 					If UCase(Trim(Combo3.Text)) = UCase(Trim(VB6.GetItemString(Combo3, K))) Then
@@ -292,7 +292,7 @@ Partial Friend Class Form33
 		Dim Itemnum As Short
 		Itemnum = Combo2.Items.Count
 		If Trim(Combo2.Text) <> "" Then
-			If AutoComplete = True Then
+			If AutoCompleteSetting = True Then
 				AutoComplete = False
 				For K = 0 To Itemnum - 1
 					If UCase(Trim(Combo2.Text)) = UCase(Trim(VB6.GetItemString(Combo2, K))) Then
