@@ -294,20 +294,22 @@ Partial Friend Class Form37
             ' taken this number and would be deleted instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             ' Removes the buttons filed under this sub-menu. Unlike the sub-menu table named by
             ' TableString, this table is always QuickButtons.
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
             ' Closes the gap so orders stay consecutive, which the move-down handlers depend on
             ' when they look for N+1. Example: deleting order 2 from 1..5 turns 3, 4, 5 into 2, 3,
             ' 4.
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -354,16 +356,18 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
             ' Keeps orders consecutive. Example: removing 2 from 1..4 gives 1, 2, 3.
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -409,15 +413,17 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -463,15 +469,17 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -518,15 +526,17 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -573,15 +583,17 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -628,15 +640,17 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
@@ -684,17 +698,19 @@ Partial Friend Class Form37
             ' and be removed instead.
             Dim commnd As New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", sqlconnection1)
             commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            Dim Rows As Integer = commnd.ExecuteNonQuery()
 
             commnd = New SQLiteCommand("DELETE FROM QuickButtons WHERE SubMenu = @SubMenu", sqlconnection1)
             commnd.Parameters.AddWithValue("@SubMenu", ButtonName)
-            commnd.ExecuteReader()
+            commnd.ExecuteNonQuery()
 
             ' When the deleted sub-menu was last, no row has a higher order and nothing is
             ' renumbered.
-            commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
-            commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            commnd.ExecuteReader()
+            If Rows > 0 Then
+                commnd = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", sqlconnection1)
+                commnd.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                commnd.ExecuteNonQuery()
+            End If
 
             QuickreaderTask.Close()
             sqlconnection1.Close()
