@@ -242,7 +242,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             ' Runs only after the table is updated and the connection is closed, followed by the
@@ -277,7 +277,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             Form1.RefreshQuickButtons() : RefreshEditor()
@@ -310,7 +310,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             Form1.RefreshQuickButtons() : RefreshEditor()
@@ -343,7 +343,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             Form1.RefreshQuickButtons() : RefreshEditor()
@@ -376,7 +376,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             Form1.RefreshQuickButtons() : RefreshEditor()
@@ -409,7 +409,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             Form1.RefreshQuickButtons() : RefreshEditor()
@@ -442,7 +442,7 @@ Partial Class Form37
             command.Parameters.AddWithValue("@NewButtonName", Trim(ButtonName))
             command.Parameters.AddWithValue("@OldButtonName", TempButtonName)
             connection.Open()
-            command.ExecuteReader()
+            command.ExecuteNonQuery()
             connection.Close()
 
             Form1.RefreshQuickButtons() : RefreshEditor()
