@@ -571,7 +571,7 @@ Partial Friend Class Form5
             ' An empty list gives the range 0 To -1, so the loop does not run and the text is
             ' added.
             For i = 0 To CShort(Combo1.Items.Count - 1)
-                If GetItemString(Combo1, i) = Combo1.Text Then Onthelist = True
+                If GetItemString(Combo1, i) = Trim(Combo1.Text) Then Onthelist = True
             Next i
             ' The text is cleared only when it was added; a duplicate stays in the box.
             If Not Onthelist Then
@@ -591,7 +591,7 @@ Partial Friend Class Form5
         Dim i As Short
         If Trim(Combo1.Text) <> "" Then
             For i = 0 To CShort(Combo1.Items.Count - 1)
-                If GetItemString(Combo1, i) = Combo1.Text Then
+                If GetItemString(Combo1, i) = Trim(Combo1.Text) Then
                     Combo1.Items.RemoveAt(i)
                     ' Setting i to the new count ends the loop after the first match, so only one
                     ' item is removed and the shifted indexes are never read. The For bound was
