@@ -81,13 +81,13 @@ Partial Friend Class Form5
             Autocomplete = False
             x = 1
             OpenCustomer()
-            Dim SQLcnn As New SQLiteConnection(SQLconnectionstring)
+            Using SQLcnn As New SQLiteConnection(SQLconnectionstring)
             ' A table name cannot be bound as a parameter, so TableString is joined into the text
             ' while the customer number is bound.
             Dim cmd As New SQLiteCommand("SELECT * FROM " & TableString & " WHERE customerid = @customerid", SQLcnn)
             cmd.Parameters.AddWithValue("@customerid", ForceCustNum)
             SQLcnn.Open()
-            Dim reader As SQLiteDataReader = cmd.ExecuteReader()
+            Using reader As SQLiteDataReader = cmd.ExecuteReader()
             Combo1.BeginUpdate()
             Melissa = False
             Do While reader.Read()
@@ -159,7 +159,7 @@ Partial Friend Class Form5
                         End If
                     Next Len1
                     ' Shows the first parsed address.
-                    Combo1.Text = GetItemString(Combo1, 0)
+                    If Combo1.Items.Count > 0 Then Combo1.Text = GetItemString(Combo1, 0)
                 End If
                 ' Set once any row is read, so the buttons below change only when the customer was
                 ' found.
@@ -168,6 +168,8 @@ Partial Friend Class Form5
             Combo1.EndUpdate()
             reader.Close()
             SQLcnn.Close()
+            End Using
+            End Using
             If Melissa = True Then
                 Button19.Visible = False
                 Button18.Visible = True
