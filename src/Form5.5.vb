@@ -33,7 +33,7 @@ Partial Friend Class Form5
         AutoComplete = False
         If Trim(Text1.Text) <> "" And Trim(Text2.Text) <> "" And Button18.Visible = False Then
             OpenCustomer()
-            Dim conn As New SQLite.SQLiteConnection(SQLConnectionString)
+            Using conn As New SQLite.SQLiteConnection(SQLConnectionString)
             ' Both sides are upper-cased, so the name match ignores case. Rows with customerid 0
             ' are never offered.
             Dim comm As New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0", conn)
@@ -47,14 +47,13 @@ Partial Friend Class Form5
             ' The count comes from a separate query so the duplicate warning can be shown before
             ' any row is read.
             CntMatches = comm2.ExecuteScalar
-            Dim rd As SQLiteDataReader = comm.ExecuteReader
+            Using rd As SQLiteDataReader = comm.ExecuteReader
             If CntMatches > 1 Then
                 MsgBox("There are more than one records matching this name." + vbLf + "You can view more details in the 'Customer'>'Browse Customer Data'" + vbLf + "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
             End If
             Combo1.BeginUpdate()
-            ' The loop body ends in Exit Do, so only the first matching row is looked at. If
-            ' Text12 holds a middle initial that differs from that row's mi, nothing is filled in,
-            ' even when a later row would match.
+            ' The loop stops at the first row that is copied into the form. If Text12 holds a
+            ' middle initial, rows whose mi differs are skipped until one matches.
             Do While rd.Read
                 ' A middle initial already typed (other than "none") narrows the match. A blank
                 ' Text12 takes the first row as it is.
@@ -93,7 +92,7 @@ Partial Friend Class Form5
                                 End If
                             Next Counter
                             ' Shows the first address as the current choice.
-                            Combo1.Text = VB6.GetItemString(Combo1, 0)
+                            If Combo1.Items.Count > 0 Then Combo1.Text = VB6.GetItemString(Combo1, 0)
                         End If
                         If Trim(CType(rd.Item("birthdate"), String)) <> "none" Then Text16.Text = CType(rd.Item("birthdate"), String)
                         ' In this branch a "none" picture clears Text17, which also clears Image1
@@ -133,7 +132,7 @@ Partial Friend Class Form5
                                 StartPos = Counter + 1
                             End If
                         Next Counter
-                        Combo1.Text = VB6.GetItemString(Combo1, 0)
+                        If Combo1.Items.Count > 0 Then Combo1.Text = VB6.GetItemString(Combo1, 0)
                     End If
                     If Trim(CType(rd.Item("birthdate"), String)) <> "none" Then Text16.Text = CType(rd.Item("birthdate"), String)
                     ' Unlike the middle-initial branch, a "none" picture leaves Text17 and the
@@ -144,12 +143,14 @@ Partial Friend Class Form5
                     If Trim(CType(rd.Item("comment3"), String)) <> "none" Then Text11.Text = CType(rd.Item("comment3"), String)
                     Flag = True
                 End If
-                ' Stops after the first row whether or not it was used.
-                Exit Do
+                ' Stops once a row has been used.
+                If Flag Then Exit Do
             Loop
             Combo1.EndUpdate()
             rd.Close()
+            End Using
             conn.Close()
+            End Using
         End If
 
 		' Flag is set only when a row was copied into the form. Showing Button18 then also blocks
@@ -383,10 +384,14 @@ Partial Friend Class Form5
 	Private Sub Text17_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text17.TextChanged
 		If FExists(Trim(Text17.Text)) = True Then
 			' Image.FromFile keeps the file open for as long as the image exists.
+			Dim oldImage As Image = Image1.Image
 			Image1.Image = Image.FromFile(Trim(Text17.Text))
+			If oldImage IsNot Nothing Then oldImage.Dispose()
 		End If
 		If Trim(Text17.Text) = "" Then
+			Dim clearedImage As Image = Image1.Image
 			Image1.Image = Nothing
+			If clearedImage IsNot Nothing Then clearedImage.Dispose()
 		End If
 
 	End Sub
