@@ -43,7 +43,7 @@ Partial Friend Class Form5
         ' from reloading the record over the user's edits.
         If (Trim(Text1.Text) <> "" And Trim(Text2.Text) <> "") And Button18.Visible = False Then
             OpenCustomer()
-            Dim SQLConnect As New SQLiteConnection(SQLConnectionString)
+            Using SQLConnect As New SQLiteConnection(SQLConnectionString)
             ' Both sides are compared in upper case, so the lookup ignores case. The typed names
             ' are also trimmed, but the stored names are not. Customer id 0 is never matched.
             Comm.CommandText = "SELECT * FROM Customer WHERE upper(Lname) = @Text2 and upper(FName) = @Text1 and customerid <> 0"
@@ -60,8 +60,7 @@ Partial Friend Class Form5
             ' The count is read before the reader is opened, so the duplicate warning can appear
             ' before any field is filled.
             count = Comm1.ExecuteScalar
-            Dim custexists As SQLiteDataReader
-            custexists = Comm.ExecuteReader()
+            Using custexists As SQLiteDataReader = Comm.ExecuteReader()
 
             If count > 1 Then
                 MsgBox("There are more than one records matching this name." & vbLf & "You can view more details in the 'Customer'>'Browse Customer Data'" & vbLf & "menu later and see if the two records need to merged or not. ", MsgBoxStyle.Information, "Information")
@@ -123,7 +122,7 @@ Partial Friend Class Form5
                                 End If
                             Next k
 
-                            Combo1.Text = VB6.GetItemString(Combo1, 0)
+                            If Combo1.Items.Count > 0 Then Combo1.Text = VB6.GetItemString(Combo1, 0)
                         End If
                         If Trim(custexists("birthdate")) <> "none" Then
                             Text16.Text = custexists("birthdate")
@@ -197,7 +196,7 @@ Partial Friend Class Form5
                             End If
                         Next k
 
-                        Combo1.Text = VB6.GetItemString(Combo1, 0)
+                        If Combo1.Items.Count > 0 Then Combo1.Text = VB6.GetItemString(Combo1, 0)
                     End If
                     If Trim(custexists("birthdate")) <> "none" Then
                         Text16.Text = custexists("birthdate")
@@ -221,7 +220,9 @@ Partial Friend Class Form5
             Loop
             Combo1.EndUpdate()
             custexists.Close()
+            End Using
             SQLConnect.Close()
+            End Using
 
         End If
 
