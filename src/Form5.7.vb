@@ -10,11 +10,10 @@ Partial Friend Class Form5
         Dim found As Boolean
         Dim x As Short
         Dim old As Short
-        Dim conn As SQLiteConnection
         Dim dbcommand As SQLiteCommand
-        Dim dbreader As SQLiteDataReader
         ' AutoComplete is cleared first so that filling Text5 and Text7 below does not start their
-        ' TextChanged suggestion lookups. It is turned back on at the end only when
+        ' TextChanged suggestion lookups. Filling Text1 and the other boxes turns it back on, so it
+        ' is cleared again just before each of the two. It is turned back on at the end only when
         ' AutoCompleteSetting is True.
         AutoComplete = False
         old = 1
@@ -23,13 +22,13 @@ Partial Friend Class Form5
 		' customer is not refilled.
 		If Trim(Text3.Text) <> "" And Trim(Text3.Text) <> "(000)000-0000" And Trim(Text3.Text) <> "none" And Button18.Visible = False Then
 			Call OpenCustomer()
-            conn = New SQLiteConnection(SQLConnectionString)
+            Using conn As New SQLiteConnection(SQLConnectionString)
             ' Both sides are uppercased, so the home number matches regardless of letter case. The
             ' input is also trimmed.
             dbcommand = New SQLiteCommand("SELECT * FROM Customer WHERE upper(home) = @Text3", conn)
             dbcommand.Parameters.AddWithValue("@Text3", UCase(Trim(Text3.Text)))
             conn.Open()
-            dbreader = dbcommand.ExecuteReader()
+            Using dbreader As SQLiteDataReader = dbcommand.ExecuteReader()
             Combo1.BeginUpdate()
             ' Every matching row overwrites the same fields, so with duplicate numbers the last
             ' row read is the one shown.
@@ -67,15 +66,18 @@ Partial Friend Class Form5
                     Text15.Text = dbreader("Country")
                 End If
                 If Trim(dbreader("Cell")) <> "none" Then
+                    AutoComplete = False
                     Text5.Text = dbreader("Cell")
                 End If
                 If Trim(dbreader("work")) <> "none" Then
+                    AutoComplete = False
                     Text7.Text = dbreader("work")
                 End If
                 If Trim(dbreader("Carrier")) <> "none" Then
                     ComboBox1.Text = dbreader("Carrier")
                 End If
                 Combo1.Items.Clear()
+                old = 1
                 If Trim(dbreader("Email")) <> "none" Then
                     For x = 1 To Len(Trim(dbreader("Email")))
                         If Mid(Trim(dbreader("Email")), x, 1) = ";" Then
@@ -83,7 +85,9 @@ Partial Friend Class Form5
                             old = x + 1
                         End If
                     Next x
-                    Combo1.Text = VB6.GetItemString(Combo1, 0)
+                    If Combo1.Items.Count > 0 Then
+                        Combo1.Text = VB6.GetItemString(Combo1, 0)
+                    End If
                 End If
                 If Trim(dbreader("birthdate")) <> "none" Then
                     Text16.Text = dbreader("birthdate")
@@ -104,7 +108,9 @@ Partial Friend Class Form5
             End While
             Combo1.EndUpdate()
             dbreader.Close()
+            End Using
             conn.Close()
+            End Using
         End If
         ' found is True only if at least one row was read. Showing Button18 also blocks further
         ' lookups from either phone field.
@@ -191,20 +197,18 @@ Partial Friend Class Form5
 		Dim found As Boolean
 		Dim x As Short
 		Dim old As Short
-		Dim conn As SQLiteConnection
 		Dim dbcommand As SQLiteCommand
-		Dim dbreader As SQLiteDataReader
 		AutoComplete = False
 		old = 1
         ' This does the same lookup as Text3_Leave but matches Cell, and fills home into Text3
         ' instead of cell.
         If Trim(Text5.Text) <> "" And Trim(Text5.Text) <> "(000)000-0000" And Trim(Text5.Text) <> "none" And Button18.Visible = False Then
             Call OpenCustomer()
-            conn = New SQLiteConnection(SQLConnectionString)
+            Using conn As New SQLiteConnection(SQLConnectionString)
             dbcommand = New SQLiteCommand("SELECT * FROM Customer WHERE upper(Cell) = @Text5", conn)
             dbcommand.Parameters.AddWithValue("@Text5", UCase(Trim(Text5.Text)))
 			conn.Open()
-			dbreader = dbcommand.ExecuteReader()
+			Using dbreader As SQLiteDataReader = dbcommand.ExecuteReader()
 			Combo1.BeginUpdate()
 			While dbreader.Read()
 				If Trim(UCase(dbreader("mi"))) <> "NONE" Then
@@ -235,15 +239,18 @@ Partial Friend Class Form5
 					Text15.Text = dbreader("Country")
 				End If
 				If Trim(dbreader("home")) <> "none" Then
+					AutoComplete = False
 					Text3.Text = dbreader("home")
 				End If
 				If Trim(dbreader("work")) <> "none" Then
+					AutoComplete = False
 					Text7.Text = dbreader("work")
 				End If
 				If Trim(dbreader("Carrier")) <> "none" Then
 					ComboBox1.Text = dbreader("Carrier")
 				End If
 				Combo1.Items.Clear()
+				old = 1
 				If Trim(dbreader("Email")) <> "none" Then
 					For x = 1 To Len(Trim(dbreader("Email")))
 						If Mid(Trim(dbreader("Email")), x, 1) = ";" Then
@@ -251,7 +258,9 @@ Partial Friend Class Form5
 							old = x + 1
 						End If
 					Next x
-					Combo1.Text = VB6.GetItemString(Combo1, 0)
+					If Combo1.Items.Count > 0 Then
+						Combo1.Text = VB6.GetItemString(Combo1, 0)
+					End If
 				End If
 				If Trim(dbreader("birthdate")) <> "none" Then
 					Text16.Text = dbreader("birthdate")
@@ -272,7 +281,9 @@ Partial Friend Class Form5
 			End While
 			Combo1.EndUpdate()
 			dbreader.Close()
+			End Using
             conn.Close()
+            End Using
         End If
         If found = True Then
             Button19.Visible = False
