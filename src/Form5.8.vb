@@ -11,8 +11,6 @@ Partial Friend Class Form5
         Dim cust As Boolean
         Dim counter As Short
         Dim counter2 As Short = 1
-        Dim sqlconn As SQLiteConnection
-        Dim rdr As SQLiteDataReader
         Dim cms As SQLiteCommand
         Dim Leng As Short
         ' Skips the lookup for blank, the empty phone mask or "none", and once a customer is
@@ -20,12 +18,12 @@ Partial Friend Class Form5
         Cont = ((Trim(Text7.Text) <> "") And (Trim(Text7.Text) <> "(000)000-0000")) And Trim(Text7.Text) <> "none" And Button18.Visible = False                                       'check if the textbox is empty if it is theres no need to iterate through the table
         If Cont = True Then
             OpenCustomer()
-            sqlconn = New SQLiteConnection(SQLConnectionString)
+            Using sqlconn As New SQLiteConnection(SQLConnectionString)
             ' Both sides are upper-cased, so the phone match ignores case.
             cms = New SQLiteCommand("SELECT * FROM Customer WHERE upper(work) = @Text7", sqlconn)
             cms.Parameters.AddWithValue("@Text7", UCase(Trim(Text7.Text)))
             sqlconn.Open()
-            rdr = cms.ExecuteReader()
+            Using rdr As SQLiteDataReader = cms.ExecuteReader()
             Combo1.BeginUpdate()
             ' If several customers share the work phone, fields from the last row are left on
             ' screen.
@@ -52,13 +50,14 @@ Partial Friend Class Form5
                 Cont = (Trim(rdr("Country")) <> "none")
                 If Cont = True Then Text15.Text = rdr("Country")
                 Cont = (Trim(rdr("home")) <> "none")
-                If Cont = True Then Text3.Text = rdr("home")
+                If Cont = True Then AutoComplete = False : Text3.Text = rdr("home")
                 Cont = (Trim(rdr("Cell")) <> "none")
-                If Cont = True Then Text5.Text = rdr("Cell")
+                If Cont = True Then AutoComplete = False : Text5.Text = rdr("Cell")
                 Combo1.Items.Clear()
                 Cont = (Trim(rdr("Email")) <> "none")
                 If Cont = True Then
                     Dim iter2 As Integer = 1
+                    counter2 = 1
                     Leng = Len(Trim(rdr("Email")))
                     For counter = iter2 To Leng
                         cust = (Mid(Trim(rdr("Email")), counter, 1) = ";")
@@ -67,7 +66,7 @@ Partial Friend Class Form5
                             counter2 = counter + 1
                         End If
                     Next
-                    Combo1.Text = Support.GetItemString(Combo1, 0)
+                    If Combo1.Items.Count > 0 Then Combo1.Text = Support.GetItemString(Combo1, 0)
                 End If
                 ' cust is reused as a scratch flag until the end of the row.
                 cust = (Trim(rdr("birthdate")) <> "none")
@@ -86,7 +85,9 @@ Partial Friend Class Form5
             Loop
             Combo1.EndUpdate()
             rdr.Close()
+            End Using
             sqlconn.Close()
+            End Using
         End If
         If cust = True Then Button19.Visible = False : Button18.Visible = True : Button17.Visible = True
         ' Restored only if the user setting allows autocomplete.
