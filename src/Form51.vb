@@ -130,9 +130,10 @@ Friend Class Form51
 
         Dim SQLconn As New SQLiteConnection(SQLConnectionString)
         Dim SQLcomm As New SQLiteCommand(SqlCommandString, SQLconn)
-        Dim SQLreader As SQLiteDataReader
+        Dim SQLreader As SQLiteDataReader = Nothing
         ' Open SQL connection
         SQLconn.Open()
+        Try
 
         ' Execute the SQL Command
         SQLreader = SQLcomm.ExecuteReader()
@@ -268,9 +269,10 @@ Friend Class Form51
         End If
         Text1.Text = (drv.Row("barcode"))
 
-
-        SQLreader.Close()
-        SQLconn.Close()
+        Finally
+            If SQLreader IsNot Nothing Then SQLreader.Close()
+            SQLconn.Close()
+        End Try
     End Sub
 
 
