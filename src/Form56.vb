@@ -52,6 +52,7 @@ Friend Class Form56
         ' Open the database
         cn1.Open()
 
+        Try
         ' ImgOpt4 is "added in the end" and is stored as "1"; included in prices is stored as "0".
         ' Every row of the table is updated.
         If ImgOpt4.Visible = True Then
@@ -69,7 +70,9 @@ Friend Class Form56
         End If
 
         ' close connection
-        cn1.Close()
+        Finally
+            cn1.Close()
+        End Try
 
         ' The remaining fields go through the connection and table strings in effect after
         ' OpenSetupNT, not those used for PostTaxInsertion above.
@@ -84,6 +87,7 @@ Friend Class Form56
         ' Open the database
         cn.Open()
 
+        Try
         ' Execute the command
         Dim r1 As SQLiteDataReader = cmd.ExecuteReader
 
@@ -147,7 +151,9 @@ Friend Class Form56
 
         ' close connection
         r1.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
         ' The restart discards this process, so the values saved above take effect through the new
         ' instance.
@@ -568,7 +574,7 @@ Friend Class Form56
 		' each check the other choice, so the row opens whichever of the two is set second. 1815
 		' twips is Frame10's full designer height of 121 px at 96 DPI, which marks the expanded
 		' state. Collapsed, it is 855 twips.
-		If Me.ImgOpt3.Visible And VB6.PixelsToTwipsY(Frame10.Height) <= 1815 Then
+		If Me.ImgOpt3.Visible And VB6.PixelsToTwipsY(Frame10.Height) < 1815 Then
             Frame10.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Frame10.Height) + 960)
             Frame1.Top = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Frame1.Top) + 960)
             Frame3.Top = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Frame3.Top) + 960)
@@ -620,7 +626,7 @@ Friend Class Form56
         ImgOpt4.Visible = False
         ImgUnOpt4.Visible = True
 
-        If Me.ImgOpt24.Visible And VB6.PixelsToTwipsY(Frame10.Height) <= 1815 Then
+        If Me.ImgOpt24.Visible And VB6.PixelsToTwipsY(Frame10.Height) < 1815 Then
             Frame10.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Frame10.Height) + 960)
             Frame1.Top = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Frame1.Top) + 960)
             Frame3.Top = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Frame3.Top) + 960)
