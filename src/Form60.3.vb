@@ -27,8 +27,9 @@ Partial Friend Class Form60
 		' CreateObject binds late to Word through COM, so no fixed Interop version is needed for
 		' this call. It throws if Word is not registered on the machine, and then neither the list
 		' nor the text field is shown. The version check below cannot run until this call
-		' succeeds.
-		oApp = CreateObject("Word.Application")
+		' succeeds. A hidden Word held from an earlier click is used again, so clicking
+		' several times starts only one; MailMerge needs it, and closing the form quits it.
+		If oApp Is Nothing Then oApp = CreateObject("Word.Application")
 		' Word reports Version as a string such as "12.0". The late-bound comparison turns it into
 		' a number, so version 12 and every later release take the list branch, and anything older
 		' falls back to manual entry.

@@ -2,9 +2,15 @@ Partial Friend Class Form60
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Word, started late-bound by ImgUnOpt9_Click. MailMerge runs in it.
+    ''' Word, started late-bound by ImgUnOpt9_Click, or by MailMerge after an earlier merge. MailMerge
+    ''' runs in it and then hands it to the user; a Word never shown is quit when the form closes.
     ''' </summary>
     Private oApp As Object
+
+    Private Sub Form60_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If oApp IsNot Nothing Then oApp.Quit(False)
+        oApp = Nothing
+    End Sub
 
     ''' <summary>
     ''' Word's label products, indexes 0 to 494, each "ID | name". ImgUnOpt9_Click fills it and
@@ -30,6 +36,7 @@ Partial Friend Class Form60
         Dim MyASI As Object
         Dim LabelIndex As Integer
 
+        If oApp Is Nothing Then oApp = CreateObject("Word.Application")
         MyMergeDocument = oApp.Documents.Add
         MyMailMerge = MyMergeDocument.MailMerge
         MyMailMergeFields = MyMailMerge.Fields
@@ -74,6 +81,8 @@ Partial Friend Class Form60
         MyMergeDocument.Close(False)
         oApp.Visible = True
         oApp.NormalTemplate.Saved = True
+        ' The shown Word now belongs to the user, so the next merge starts its own.
+        oApp = Nothing
     End Sub
 
 End Class
