@@ -68,8 +68,10 @@ Partial Class Form60
             ' Only the first settings row is used, because the loop always exits after one pass.
             ' An empty table sends nothing but still reports completion.
             Dim statement As New SQLiteCommand("SELECT * FROM " & TableString, connection1)
+            Dim reader As SQLiteDataReader = Nothing
+            Try
             connection1.Open()
-            Dim reader As SQLiteDataReader = statement.ExecuteReader()
+            reader = statement.ExecuteReader()
             Do While reader.Read()
                 ' "none" marks an unset sender address or server.
                 If ((reader("email")).ToString() <> "none") And ((reader("server")).ToString() <> "none") Then
@@ -152,6 +154,7 @@ Partial Class Form60
 
                         ' One contact may hold several addresses separated by ";". Blank and
                         ' "none" entries are skipped.
+                        Try
                         Dim result As String() = Trim(MMD(cnt1, 1)).Split(";")
                         For cnt2 = 0 To UBound(result)
                             If Not Trim(result(cnt2)) = "" And Not LCase(Trim(result(cnt2))) = "none" Then
@@ -161,6 +164,10 @@ Partial Class Form60
 
                         ' Nothing is sent to a contact with no usable address.
                         If Not Trim(MMD(cnt1, 1)) = "none" And sendmail.To.Count > 0 Then smtpClient1.Send(sendmail)
+                        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is System.Net.Mail.SmtpException
+                        End Try
+                        sendmail.Dispose()
+                        smtpClient1.Dispose()
 
 
                     Next
@@ -170,8 +177,10 @@ Partial Class Form60
                 End If
                 Exit Do
             Loop
-            reader.Close()
-            connection1.Close()
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                connection1.Close()
+            End Try
             Label25.Visible = False
             MsgBox("Operation completed.", MsgBoxStyle.Information, "Done")
 
@@ -220,8 +229,10 @@ Partial Class Form60
             ' Both counters start at 0 and are shown in the final message.
             Dim report_sending_success, report_sending_failure As Integer
             Dim statement As New SQLiteCommand("SELECT * FROM " & TableString, connection1)
+            Dim reader As SQLiteDataReader = Nothing
+            Try
             connection1.Open()
-            Dim reader As SQLiteDataReader = statement.ExecuteReader()
+            reader = statement.ExecuteReader()
             Do While reader.Read()
                 If ((reader("email")).ToString() <> "none") And ((reader("server")).ToString() <> "none") Then
                     SmtpMail1 = (((reader("email")).ToString()))
@@ -281,7 +292,7 @@ Partial Class Form60
 
                         ' Keeps only the digits of the cell number, so "(555) 123-4567" becomes
                         ' "5551234567".
-                        For Each aDigit As Char In MMD(cnt1, 2).ToCharArray
+                        For Each aDigit As Char In If(MMD(cnt1, 2), "").ToCharArray
                             If Char.IsDigit(aDigit) Then
                                 fullphonedomain &= aDigit
                             End If
@@ -305,6 +316,7 @@ Partial Class Form60
                         If (Not Trim(fullphonedomain) = "") And (Not LCase(Trim(fullphonedomain)) = "none") And (Not Trim(MMD(cnt1, 3)) = "") And (Not LCase(Trim(MMD(cnt1, 3))) = "none") Then
                             ' The carrier value is appended directly, so it must carry the "@" and
                             ' the gateway domain for the result to be an address.
+                            Try
                             sendmail.To.Add(fullphonedomain.ToString & (Trim(MMD(cnt1, 3))))
                             If (Not Trim(fullphonedomain.ToString()) = "") And (Not Trim(MMD(cnt1, 3)) = "none") Then
                                 smtpClient1.Send(sendmail)
@@ -314,9 +326,14 @@ Partial Class Form60
                             Else
                                 report_sending_failure = report_sending_failure + 1
                             End If
+                            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is System.Net.Mail.SmtpException
+                                report_sending_failure = report_sending_failure + 1
+                            End Try
                         Else
                             report_sending_failure = report_sending_failure + 1
                         End If
+                        sendmail.Dispose()
+                        smtpClient1.Dispose()
 
 
                     Next
@@ -326,8 +343,10 @@ Partial Class Form60
                 End If
                 Exit Do
             Loop
-            reader.Close()
-            connection1.Close()
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                connection1.Close()
+            End Try
             Label25.Visible = False
             MsgBox("Operation completed." & Chr(13) & Chr(10) & report_sending_success & " - Recipients Succeeded." & Chr(13) & Chr(10) & report_sending_failure & " - Recipients Failed.", MsgBoxStyle.Information, "Done")
         End If
