@@ -77,6 +77,7 @@ Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.Even
     Dim Answer As String
     Dim Quest11 As String
     Dim Quest12 As String
+    Dim PayStart As String = payment
     
     Button19.Top = Button19.Top + 1
     Pause(0.04)
@@ -120,6 +121,9 @@ Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.Even
     If CnclChck = True Then
         MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
         CnclChck = False
+        payment = PayStart
+        charge1 = False
+        charge3 = False
         Exit Sub
     End If
 
@@ -161,9 +165,9 @@ End Sub
         Dim txt6 As Single
         Dim txt4 As Single
 
-        txt1 = Trim(Text1.Text)
-        txt2 = Trim(Text2.Text)
-        txt3 = Trim(Text3.Text)
+        Single.TryParse(Trim(Text1.Text), txt1)
+        Single.TryParse(Trim(Text2.Text), txt2)
+        Single.TryParse(Trim(Text3.Text), txt3)
 
         Text4.Text = FormatNumber(txt1 + txt2 + txt3, Decimals1)
 
