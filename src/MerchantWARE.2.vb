@@ -84,6 +84,7 @@ Partial Public Class MerchantWARE
             OpenCCTransactionLog()
             Dim con1 As New SQLiteConnection(SQLConnectionString)
             Dim cmd1 As New SQLiteCommand(SqlCommandString, con1)
+            Try
             con1.Open()
             cmd1 = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, PaymentType, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @PaymentType, @TransactionType, @ErrorCode, @ErrorMessage)", con1)
             cmd1.Parameters.AddWithValue("@DT", Date.Now)
@@ -100,8 +101,10 @@ Partial Public Class MerchantWARE
             cmd1.Parameters.AddWithValue("@ErrorCode", "Token: " & RefID)
             cmd1.Parameters.AddWithValue("@ErrorMessage", Status)
             cmd1.ExecuteNonQuery()
+            Finally
             con1.Close()
-            Button18.Visible = True
+            End Try
+            If Not Me.IsDisposed Then Button18.Visible = True
         Else
             If Ticks1 > 35 Then
                 Button18.Visible = True
@@ -176,6 +179,7 @@ Partial Public Class MerchantWARE
             OpenCCTransactionLog()
             Dim con1 As New SQLiteConnection(SQLConnectionString)
             Dim cmd1 As New SQLiteCommand(SqlCommandString, con1)
+            Try
             con1.Open()
             cmd1 = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con1)
             cmd1.Parameters.AddWithValue("@DT", Date.Now)
@@ -191,10 +195,14 @@ Partial Public Class MerchantWARE
             cmd1.Parameters.AddWithValue("@ErrorCode", "Token: " & RefID)
             cmd1.Parameters.AddWithValue("@ErrorMessage", Status)
             cmd1.ExecuteNonQuery()
+            Finally
             con1.Close()
-            Button18.Visible = True
-            Button9.Visible = True
-            Me.Cursor = Cursors.Default
+            End Try
+            If Not Me.IsDisposed Then
+                Button18.Visible = True
+                Button9.Visible = True
+                Me.Cursor = Cursors.Default
+            End If
         Else
             ' After about 36 ticks with no output, the buttons come back so the user can cancel.
             ' The timer is not stopped here, so polling goes on.
@@ -582,17 +590,17 @@ Partial Public Class MerchantWARE
         Dim con1 As New SQLiteConnection(SQLConnectionString)
         Dim cmd1 As New SQLiteCommand(SqlCommandString, con1)
         con1.Open()
-        ' A row is deleted only if the name, SiteID and key all match. The name is still removed
-        ' from the list even when no row matched.
+        ' A row is deleted only if the name, SiteID and key all match. The name is removed from
+        ' the list only when a row was deleted.
         cmd1 = New SQLiteCommand("DELETE FROM " & TableString & " WHERE accountname = @accountname And SiteID = @SiteID And Key1 = @Key1", con1)
         cmd1.Parameters.AddWithValue("@accountname", Trim(Combo1.Text))
         cmd1.Parameters.AddWithValue("@SiteID", Trim(TextBox1.Text))
         cmd1.Parameters.AddWithValue("@Key1", Trim(TextBox2.Text))
-        cmd1.ExecuteNonQuery()
+        Dim RowsDeleted As Integer = cmd1.ExecuteNonQuery()
         con1.Close()
 
 
-        If Not Trim(Combo1.Text) = "" Then
+        If RowsDeleted > 0 AndAlso Not Trim(Combo1.Text) = "" Then
             For i = 0 To Combo1.Items.Count - 1
                 If GetItemString(Combo1, i) = Combo1.Text Then
                     Combo1.Items.RemoveAt(i)
@@ -621,6 +629,8 @@ Partial Public Class MerchantWARE
                 Text6.Text = rdr1.Item("IPAddress").ToString
                 If Not rdr1.Item("TerminalID").ToString = "" And Not rdr1.Item("TerminalID").ToString = "none" Then
                     TextBox3.Text = rdr1.Item("TerminalID").ToString
+                Else
+                    TextBox3.Text = ""
                 End If
                 If Not CBool(rdr1.Item("Genius").ToString) Then
                     CheckBox2.Checked = False
