@@ -170,8 +170,11 @@ Partial Public Class MerchantWARE
         Invoice = Trim(Text3.Text)
         StrKey = Trim(TextBox2.Text)
         Amount = Trim(TextAmount.Text)
-        ' The card number is not checked. An empty entry is still sent.
+        ' The card number is not checked. An empty typed entry is still sent; a cancelled prompt ends the request.
         GCNumber = inputbox1("Please type or swipe the Gift Card number", "")
+        If CnclChck = True Then
+            Exit Sub
+        End If
 
         GCCode = ""
         strapplication = "GIFT ADD VALUE"
@@ -237,6 +240,9 @@ Partial Public Class MerchantWARE
         StrKey = TextBox2.Text
         StrOrderNum = Trim(Text3.Text)
         GCNumber = inputbox1("Please type or swipe the Gift Card number", "")
+        If CnclChck = True Then
+            Exit Sub
+        End If
         strCode = ""
         strapplication = "GIFT BALANCE"
 
@@ -425,16 +431,17 @@ Partial Public Class MerchantWARE
         e.Graphics.DrawString(Line1, mfont, System.Drawing.Brushes.Black, 0, y)
         y = y + mfont.Height
 
-        ' EmvReceipt is a list of name=value entries joined by "~". Each entry needs an "=",
-        ' because the value is read from index 1 of the split. Text after a second "=" is dropped.
+        ' EmvReceipt is a list of name=value entries joined by "~". An entry without an "=" or
+        ' with an empty name is skipped. Text after a second "=" is dropped.
         ' For example "AMOUNT=12.50~AUTH=0" prints "Amount:" on the left and "12.50" on the right,
         ' then "Auth:" and "0".
         StrArray1 = Trim(EmvReceipt).Split("~")
         y = y + mfont.Height
         For I As Integer = 0 To UBound(StrArray1)
             StrArray2 = Trim(StrArray1(I)).Split("=")
+            If StrArray2.Length < 2 OrElse Len(StrArray2(0)) = 0 Then Continue For
             ' The name is printed with only its first letter in upper case. A one-letter name such
-            ' as "A" prints as "A:". An empty name passes a length of -1 to Right.
+            ' as "A" prints as "A:".
             e.Graphics.DrawString(UCase(Microsoft.VisualBasic.Left(StrArray2(0), 1)) & LCase(Microsoft.VisualBasic.Right(StrArray2(0), Microsoft.VisualBasic.Len(StrArray2(0)) - 1)) & ":", mfont, System.Drawing.Brushes.Black, 0, y)
 
             usableWidth = x - x * Hpm / 100
@@ -445,6 +452,8 @@ Partial Public Class MerchantWARE
             e.Graphics.DrawString(StrArray2(1), mfont, System.Drawing.Brushes.Black, xposition, y)
             y = y + mfont.Height
         Next
+
+        mfont.Dispose()
 
     End Sub
 
@@ -602,10 +611,10 @@ Partial Public Class MerchantWARE
         strAmount = inputbox1("Enter the New Total:", TextAmount.Text)
 
 
-        ' A non-numeric entry becomes 0 and is rejected below. A numeric entry goes through Single
+        ' A non-numeric entry becomes 0 and is rejected below. A numeric entry goes through Double
         ' and back to a string, so "12.50" is sent as "12.5".
         If IsNumeric(strAmount) = True Then
-            strAmount = CSng(strAmount)
+            strAmount = CDbl(strAmount)
         Else
             strAmount = 0
         End If
