@@ -49,27 +49,31 @@ Partial Public Class MerchantWARE
             'credit card tran
             OpenCCTransactionLog()
 
-            Dim con As New SQLiteConnection(SQLConnectionString)
-            Dim cmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, con)
-            con.Open()
-            cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con)
-            cmd.Parameters.AddWithValue("@DT", DateTime.Now)
-            cmd.Parameters.AddWithValue("@Integration", "MerchantWare")
-            cmd.Parameters.AddWithValue("@MerchantID", MerchantID)
-            cmd.Parameters.AddWithValue("@UserID", UserID)
-            cmd.Parameters.AddWithValue("@Amount", AmountApproved)
-            cmd.Parameters.AddWithValue("@Invoice", Inv)
-            cmd.Parameters.AddWithValue("@Approval", "Refund")
-            cmd.Parameters.AddWithValue("@Employee", "N/A")
-            cmd.Parameters.AddWithValue("@Last4Digits", AccountNumber)
-            cmd.Parameters.AddWithValue("@TransactionType", "REFUND")
-            cmd.Parameters.AddWithValue("@ErrorCode", "Token: " & ReferenceID1)
-            cmd.Parameters.AddWithValue("@ErrorMessage", Status)
-            cmd.ExecuteNonQuery()
-            con.Close()
+            Using con As New SQLiteConnection(SQLConnectionString)
+                Dim cmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, con)
+                con.Open()
+                cmd.Dispose()
+                cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con)
+                Using cmd
+                    cmd.Parameters.AddWithValue("@DT", DateTime.Now)
+                    cmd.Parameters.AddWithValue("@Integration", "MerchantWare")
+                    cmd.Parameters.AddWithValue("@MerchantID", MerchantID)
+                    cmd.Parameters.AddWithValue("@UserID", UserID)
+                    cmd.Parameters.AddWithValue("@Amount", AmountApproved)
+                    cmd.Parameters.AddWithValue("@Invoice", Inv)
+                    cmd.Parameters.AddWithValue("@Approval", "Refund")
+                    cmd.Parameters.AddWithValue("@Employee", "N/A")
+                    cmd.Parameters.AddWithValue("@Last4Digits", AccountNumber)
+                    cmd.Parameters.AddWithValue("@TransactionType", "REFUND")
+                    cmd.Parameters.AddWithValue("@ErrorCode", "Token: " & ReferenceID1)
+                    cmd.Parameters.AddWithValue("@ErrorMessage", Status)
+                    cmd.ExecuteNonQuery()
+                End Using
+                con.Close()
+            End Using
             'credit card tran
 
-            Button18.Visible = True
+            If Not Me.IsDisposed Then Button18.Visible = True
         Else
             If Ticks1 > 35 Then 'this shows the cancel button if left on for longer
                 Button18.Visible = True
@@ -124,27 +128,31 @@ Partial Public Class MerchantWARE
             'credit card tran
             OpenCCTransactionLog()
 
-            Dim con As New SQLiteConnection(SQLConnectionString)
-            Dim cmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, con)
-            con.Open()
-            cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con)
-            cmd.Parameters.AddWithValue("@DT", DateTime.Now)
-            cmd.Parameters.AddWithValue("@Integration", "MerchantWare")
-            cmd.Parameters.AddWithValue("@MerchantID", MerchantID)
-            cmd.Parameters.AddWithValue("@UserID", UserID)
-            cmd.Parameters.AddWithValue("@Amount", Amount)
-            cmd.Parameters.AddWithValue("@Invoice", Invoice)
-            cmd.Parameters.AddWithValue("@Approval", "Void")
-            cmd.Parameters.AddWithValue("@Employee", "N/A")
-            cmd.Parameters.AddWithValue("@Last4Digits", AccountNumber)
-            cmd.Parameters.AddWithValue("@TransactionType", "VOID")
-            cmd.Parameters.AddWithValue("@ErrorCode", "Token: " & ReferenceID1)
-            cmd.Parameters.AddWithValue("@ErrorMessage", Status)
-            cmd.ExecuteNonQuery()
-            con.Close()
+            Using con As New SQLiteConnection(SQLConnectionString)
+                Dim cmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, con)
+                con.Open()
+                cmd.Dispose()
+                cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con)
+                Using cmd
+                    cmd.Parameters.AddWithValue("@DT", DateTime.Now)
+                    cmd.Parameters.AddWithValue("@Integration", "MerchantWare")
+                    cmd.Parameters.AddWithValue("@MerchantID", MerchantID)
+                    cmd.Parameters.AddWithValue("@UserID", UserID)
+                    cmd.Parameters.AddWithValue("@Amount", Amount)
+                    cmd.Parameters.AddWithValue("@Invoice", Invoice)
+                    cmd.Parameters.AddWithValue("@Approval", "Void")
+                    cmd.Parameters.AddWithValue("@Employee", "N/A")
+                    cmd.Parameters.AddWithValue("@Last4Digits", AccountNumber)
+                    cmd.Parameters.AddWithValue("@TransactionType", "VOID")
+                    cmd.Parameters.AddWithValue("@ErrorCode", "Token: " & ReferenceID1)
+                    cmd.Parameters.AddWithValue("@ErrorMessage", Status)
+                    cmd.ExecuteNonQuery()
+                End Using
+                con.Close()
+            End Using
             'credit card tran
 
-            Button18.Visible = True
+            If Not Me.IsDisposed Then Button18.Visible = True
         Else
             If Ticks1 > 35 Then 'this shows the cancel button if left on for longer
                 Button18.Visible = True
@@ -236,24 +244,28 @@ Partial Public Class MerchantWARE
             'credit card tran
             OpenCCTransactionLog()
 
-            Dim con As New SQLiteConnection(SQLConnectionString)
-            Dim cmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, con)
-            con.Open()
-            cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con)
-            cmd.Parameters.AddWithValue("@DT", DateTime.Now)
-            cmd.Parameters.AddWithValue("@Integration", "MerchantWare")
-            cmd.Parameters.AddWithValue("@MerchantID", MerchantID)
-            cmd.Parameters.AddWithValue("@UserID", UserID)
-            cmd.Parameters.AddWithValue("@Amount", Amount)
-            cmd.Parameters.AddWithValue("@Invoice", Invoice)
-            cmd.Parameters.AddWithValue("@Employee", Trim(salesperson))
-            cmd.Parameters.AddWithValue("@Last4Digits", Microsoft.VisualBasic.Right(GiftcardNumber, 4))
-            cmd.Parameters.AddWithValue("@Approval", "N/A")
-            cmd.Parameters.AddWithValue("@TransactionType", "GIFT ADD VALUE")
-            cmd.Parameters.AddWithValue("@ErrorCode", "Token:" & Token13)
-            cmd.Parameters.AddWithValue("@ErrorMessage", Status & " " & ErrorMessage)
-            cmd.ExecuteNonQuery()
-            con.Close()
+            Using con As New SQLiteConnection(SQLConnectionString)
+                Dim cmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, con)
+                con.Open()
+                cmd.Dispose()
+                cmd = New SQLiteCommand("INSERT INTO " & TableString & " (DT, Integration, MerchantID, UserID, Amount, Invoice, Employee, Last4Digits, Approval, TransactionType, ErrorCode, ErrorMessage) VALUES (@DT, @Integration, @MerchantID, @UserID, @Amount, @Invoice, @Employee, @Last4Digits, @Approval, @TransactionType, @ErrorCode, @ErrorMessage)", con)
+                Using cmd
+                    cmd.Parameters.AddWithValue("@DT", DateTime.Now)
+                    cmd.Parameters.AddWithValue("@Integration", "MerchantWare")
+                    cmd.Parameters.AddWithValue("@MerchantID", MerchantID)
+                    cmd.Parameters.AddWithValue("@UserID", UserID)
+                    cmd.Parameters.AddWithValue("@Amount", Amount)
+                    cmd.Parameters.AddWithValue("@Invoice", Invoice)
+                    cmd.Parameters.AddWithValue("@Employee", Trim(salesperson))
+                    cmd.Parameters.AddWithValue("@Last4Digits", Microsoft.VisualBasic.Right(GiftcardNumber, 4))
+                    cmd.Parameters.AddWithValue("@Approval", "N/A")
+                    cmd.Parameters.AddWithValue("@TransactionType", "GIFT ADD VALUE")
+                    cmd.Parameters.AddWithValue("@ErrorCode", "Token:" & Token13)
+                    cmd.Parameters.AddWithValue("@ErrorMessage", Status & " " & ErrorMessage)
+                    cmd.ExecuteNonQuery()
+                End Using
+                con.Close()
+            End Using
             'credit card tran
 
             Button18.Visible = True
@@ -292,6 +304,7 @@ Partial Public Class MerchantWARE
         Dim tempFile11 As String = FolderBrowserDialog1.SelectedPath.ToString & "\CayGen Installer.exe"
 
         Cursor.Current = Cursors.WaitCursor
+        If System.IO.File.Exists(tempFile11) Then System.IO.File.Delete(tempFile11)
         My.Computer.Network.DownloadFile("https://downloads.example/CayGen/CayGen Installer.exe", tempFile11)
 
         Cursor.Current = Cursors.Default
