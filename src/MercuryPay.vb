@@ -1395,6 +1395,10 @@ Public Class MercuryPay
         Dim employee As String = Trim(Text2.Text)
 
         Dim a = Split(txtRefNum.Text, "Rec#:")
+        If UBound(a) < 1 OrElse InStr(a(0), "Ref#:") = 0 Then
+            MsgBox("Please enter a credit card reference with a Ref# and Rec# first!", MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
         Dim RecordNo As String = a(1)
         a = Split(txtRefNum.Text, "Ref#:")
         Dim RefNo As String = Microsoft.VisualBasic.Left(a(1), Len(a(1)) - Len(RecordNo) - 6)
