@@ -328,7 +328,7 @@ Partial Public Class MercuryPay2
                             ' 30.
                             If CSng(Amount1) < CSng(Amount) Then
                                 MsgBox("The Approved amount on the customer's card ($" & CSng(Amount1) & "), was lower than the total amount that needed to be collected ($" & CSng(Amount) & "). The customer needs to pay an additional $" & FormatNumber(CSng(Amount) - CSng(Amount1), Decimals1), MsgBoxStyle.Information, "Partial Approval!")
-                                MsgBox("Auth:" & AuthCode & " Ref#:" & RefID, MsgBoxStyle.OkOnly, Status)
+                                MsgBox("Auth:" & AuthCode & " Ref#:" & RefID, MsgBoxStyle.OkOnly, ResultCode)
                                 OpenCCTransactionLog()
                                 Dim con1 As New SQLiteConnection(SQLConnectionString)
                                 Dim sqlCmd1 As New SQLiteCommand(SqlCommandString, con1)
