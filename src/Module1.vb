@@ -217,6 +217,8 @@ Partial Module Module1
 
         Exit Sub
 Err:
+        If reader IsNot Nothing Then reader.Close()
+        conn.Close()
         ' Error 9 is subscript out of range, raised when the stored index is past the end of
         ' Printers, so it gets the printer-not-found message. Every other error gets the general
         ' one.
@@ -546,7 +548,7 @@ Err:
         ElseIf charge2 = True Then
             If CCProcessing = "X-Charge" Then
                 With XCHARGE
-                    .TextAmount.Text = Form50Text2
+                    .TextAmount.Text = FormatNumber(Form50Text2, Decimals1)
                     .Button19.Visible = False
                     .Button20.Visible = False
                     .Button5.Visible = False
