@@ -308,6 +308,7 @@ Friend Class PCCharge
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim AlreadyExists As Boolean
+        Dim ExistingID As String = ""
 
         If Trim$(TextBox1.Text) <> "" And Trim$(txtMXIPaddress.Text) <> "" And Trim$(Combo1.Text) <> "" And Trim$(txtMXPort.Text) <> "" And Trim$(cboProc.Text) <> "" And Trim$(txtMerchant.Text) <> "" And Trim$(txtSwipeTimeout.Text) <> "" And Trim$(cboUSBDevices.Text) <> "" Then
             'save info
@@ -325,6 +326,7 @@ Friend Class PCCharge
             Do While iData.Read
                 If Trim$(UCase(Combo1.Text)) = Trim$(UCase(iData("UserID").ToString)) Then
                     AlreadyExists = True
+                    ExistingID = iData("UserID").ToString
                 End If
             Loop
 
@@ -355,7 +357,7 @@ Friend Class PCCharge
                 cmd.Parameters.AddWithValue("@swipetimeout", Trim$(txtSwipeTimeout.Text))
                 cmd.Parameters.AddWithValue("@usbdevice", Trim$(cboUSBDevices.Text))
                 cmd.Parameters.AddWithValue("@activated", Trim$(TextBox2.Text))
-                cmd.Parameters.AddWithValue("@UserID", Trim$(Combo1.Text))
+                cmd.Parameters.AddWithValue("@UserID", ExistingID)
                 cmd.ExecuteNonQuery()
                 MsgBox("Operation Completed!", MsgBoxStyle.Information, "Done")
             End If
@@ -390,10 +392,10 @@ Friend Class PCCharge
         cmd = New SQLiteCommand("DELETE FROM " & TableString & " WHERE UserID = @UserID And password = @password", conn)
         cmd.Parameters.AddWithValue("@UserID", Trim$(Combo1.Text))
         cmd.Parameters.AddWithValue("@password", Trim$(TextBox1.Text))
-        cmd.ExecuteNonQuery()
+        Dim RowsDeleted As Integer = cmd.ExecuteNonQuery()
         conn.Close()
 
-        If Trim$(Combo1.Text) <> "" Then
+        If RowsDeleted > 0 AndAlso Trim$(Combo1.Text) <> "" Then
             Dim i As Integer
             For i = 0 To Combo1.Items.Count - 1
                 If VB6.GetItemString(Combo1, i) = Combo1.Text Then
