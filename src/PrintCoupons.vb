@@ -108,6 +108,20 @@ Partial Friend Class PrintCoupons
         SQLConn.Close()
     End Sub
 
+    Private Sub PrintCoupons_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ReleaseWord()
+    End Sub
+
+    ''' <summary>
+    ''' Quits the Word instance if it was never shown, and releases the reference.
+    ''' </summary>
+    Private Sub ReleaseWord()
+        If oApp IsNot Nothing Then
+            If Not oApp.Visible Then oApp.Quit(False)
+            oApp = Nothing
+        End If
+    End Sub
+
     ''' <summary>
     ''' The button moves down 1 pixel for 0.04 seconds and back, as a pressed look, before the form
     ''' closes.
@@ -371,6 +385,7 @@ Partial Friend Class PrintCoupons
                         ' data source.
                         FileClose(1)
                         Dim docCoupons As Document
+                        If oApp Is Nothing Then oApp = CreateObject("Word.Application")
                         ' Documents.Add makes the new document active, so the Selection calls
                         ' below type into it.
                         docCoupons = oApp.Documents.Add
@@ -539,6 +554,8 @@ Partial Friend Class PrintCoupons
                         ' Marking the Normal template as saved keeps Word from asking to save it
                         ' because of the AutoText entry that was added and removed.
                         oApp.NormalTemplate.Saved = True
+                        ' The shown Word now belongs to the user, so the next print starts its own.
+                        oApp = Nothing
                     Next idx
 
                     SecondForm.Close()
@@ -580,6 +597,7 @@ Partial Friend Class PrintCoupons
         ' A new Word instance is created each time Full Sheet is picked. The full-sheet branch of
         ' Button17_Click uses oApp and can only be reached after this, since ImgOpt8 starts
         ' visible and is hidden only here.
+        ReleaseWord()
         oApp = CreateObject("Word.Application")
 
         ' For version 12 and later the label stock list is offered. Older versions show Text11 for
