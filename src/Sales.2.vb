@@ -181,6 +181,7 @@ Partial Friend Class Sales
 		' found is shared state and must be reset on every call, or an earlier match would let a
 		' missing sale go through to deletion.
 		found = False
+		Dim StoredSaleName As String = ""
 		OpenAutomatedSales()
 		Dim SQLcon As SQLiteConnection = New SQLiteConnection(SQLConnectionString)
 		Dim SQLCmd As SQLiteCommand = New SQLiteCommand(SqlCommandString, SQLcon)
@@ -193,6 +194,7 @@ Partial Friend Class Sales
 			' stored "SPRING".
 			If UCase(Trim(Combo2.Text)) = UCase(Trim(SQLReader("SaleName").ToString)) Then
 				found = True
+				StoredSaleName = SQLReader("SaleName").ToString
 				Exit While
 			End If
 		End While
@@ -216,7 +218,7 @@ Partial Friend Class Sales
 
 			' The sale name is bound as a parameter; only the table name is joined into the SQL
 			' text.
-			sqlDelete6.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+			sqlDelete6.Parameters.AddWithValue("@SaleName", StoredSaleName)
 
 			sqlDelete6.ExecuteNonQuery()
 			SQLcon.Close()
@@ -228,7 +230,7 @@ Partial Friend Class Sales
 
 			Dim sqlDelete1 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", SQLcon)
 
-			sqlDelete1.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+			sqlDelete1.Parameters.AddWithValue("@SaleName", StoredSaleName)
 
 			sqlDelete1.ExecuteNonQuery()
 			SQLcon.Close()
@@ -241,7 +243,7 @@ Partial Friend Class Sales
 
 			Dim sqlDelete2 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", SQLcon)
 
-			sqlDelete2.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+			sqlDelete2.Parameters.AddWithValue("@SaleName", StoredSaleName)
 
 			sqlDelete2.ExecuteNonQuery()
 			SQLcon.Close()
@@ -254,7 +256,7 @@ Partial Friend Class Sales
 
 			Dim sqlDelete3 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", SQLcon)
 
-			sqlDelete3.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+			sqlDelete3.Parameters.AddWithValue("@SaleName", StoredSaleName)
 
 			sqlDelete3.ExecuteNonQuery()
 			SQLcon.Close()
@@ -268,14 +270,14 @@ Partial Friend Class Sales
 
 			Dim sqlDelete4 As New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", SQLcon)
 
-			sqlDelete4.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
+			sqlDelete4.Parameters.AddWithValue("@SaleName", StoredSaleName)
 
 			sqlDelete4.ExecuteNonQuery()
 
 			SQLcon.Close()
 
-			' Removes the entry whose text equals Combo2.Text exactly.
-			Combo2.Items.Remove(Combo2.Text)
+			' Removes the entry with the stored name, which is how the list shows it.
+			Combo2.Items.Remove(StoredSaleName)
 			MsgBox("Data Deleted Succesfully!", MsgBoxStyle.Information, "Information")
 		End If
 
