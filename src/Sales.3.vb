@@ -145,7 +145,7 @@ Partial Friend Class Sales
                 NewSQLConnection = New SQLiteConnection(SQLConnectionString)
                 DBCommand = New SQLiteCommand(SqlCommandString, NewSQLConnection)
                 NewSQLConnection.Open()
-                Dim cmd As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", NewSQLConnection)
+                Dim cmd As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName COLLATE NOCASE", NewSQLConnection)
                 cmd.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 cmd.ExecuteNonQuery()
                 Dim cmd1 As SQLiteCommand = New SQLiteCommand("INSERT INTO " & TableString & " (SaleName, BuyQty, GetPercentageOff) VALUES (@SaleName, @BuyQty, @GetPercentageOff)", NewSQLConnection)
@@ -159,7 +159,7 @@ Partial Friend Class Sales
                 ' most one sale. This clears the sale from every row first, so items or classes
                 ' dropped from the lists stop pointing at it; the loops below only ever set the
                 ' column and never clear it.
-                Dim cmd2 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE AutomatedSale = @SaleName", NewSQLConnection)
+                Dim cmd2 As SQLiteCommand = New SQLiteCommand("UPDATE " & TableString & " SET AutomatedSale = 'none' WHERE AutomatedSale = @SaleName COLLATE NOCASE", NewSQLConnection)
                 cmd2.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 cmd2.ExecuteNonQuery()
 
@@ -184,7 +184,7 @@ Partial Friend Class Sales
                 'Update the database by deleting previous sale options
                 'NEXT UPDATE the dates someone may want the program to automatically update the coupons it needs to
                 OpenAutomatedSalesDate()
-                Dim cmd5 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", NewSQLConnection)
+                Dim cmd5 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName COLLATE NOCASE", NewSQLConnection)
                 cmd5.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 cmd5.ExecuteNonQuery()
                 'this piece of code writes down the dates that are elligible for coupons
@@ -200,7 +200,7 @@ Partial Friend Class Sales
                 'NEXT UPDATE the time that should be automatically set in the Sales and Inventory table for the specific items and the date frames
                 'this piece of code writes down the time ranges that an item is elligible for a sale
                 OpenAutomatedSalesTime()
-                Dim cmd7 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", NewSQLConnection)
+                Dim cmd7 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName COLLATE NOCASE", NewSQLConnection)
                 cmd7.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 cmd7.ExecuteNonQuery()
                 For ItemCounter = 0 To List3.Items.Count - 1
@@ -212,7 +212,7 @@ Partial Friend Class Sales
                 'END of the time part
                 'START of the day part
                 OpenAutomatedSalesDay()
-                Dim cmd9 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName", NewSQLConnection)
+                Dim cmd9 As SQLiteCommand = New SQLiteCommand("DELETE FROM " & TableString & " WHERE SaleName = @SaleName COLLATE NOCASE", NewSQLConnection)
                 cmd9.Parameters.AddWithValue("@SaleName", Trim(Combo2.Text))
                 cmd9.ExecuteNonQuery()
                 'the elligible days.....
