@@ -205,7 +205,7 @@ Partial Friend Class Sales
 		
 		If Len(Text2.Text) <= 2 And Len(Text7.Text) <= 2 Then
 			If IsNumeric(Text2.Text) And IsNumeric(Text7.Text) Then
-				If CDbl(Text2.Text) > 0 Then
+				If CDbl(Text2.Text) > 0 And CDbl(Text7.Text) >= 0 Then
 					If CDbl(Text2.Text) <= 12 And CDbl(Text7.Text) <= 59 Then
 						ValidTime1 = True
 					End If
@@ -215,7 +215,7 @@ Partial Friend Class Sales
 		
 		If Len(Text9.Text) <= 2 And Len(Text8.Text) <= 2 Then
 			If IsNumeric(Text9.Text) And IsNumeric(Text8.Text) Then
-				If CDbl(Text9.Text) > 0 Then
+				If CDbl(Text9.Text) > 0 And CDbl(Text8.Text) >= 0 Then
 					If CDbl(Text9.Text) <= 12 And CDbl(Text8.Text) <= 59 Then
 						ValidTime2 = True
 					End If
@@ -623,6 +623,8 @@ Partial Friend Class Sales
 					List3.Items.Add(myReader6("SaleTime").ToString())
 				Loop
 				myReader6.Close()
+				cnn.Close()
+			Else
 				cnn.Close()
 			End If
 		End If
