@@ -136,9 +136,9 @@ Handles PrintDocument1.PrintPage
 
         Dim ArrStr2() As String
 
-        ' EmvReceipt must be a list of name=value entries joined by "~". Every entry needs an "="
-        ' and a non-empty name, or temp(1) and the Len - 1 below fail. Split always gives at least
-        ' one element, so an empty receipt or a trailing "~" yields an empty entry.
+        ' EmvReceipt must be a list of name=value entries joined by "~". An entry without an "="
+        ' or with an empty name is skipped, such as the empty entry that Split gives for an empty
+        ' receipt or a trailing "~".
         ArrStr2 = Trim$(PM.Module1.EmvReceipt).Split("~")
 
         yPos += prtFont.Height
@@ -149,6 +149,7 @@ Handles PrintDocument1.PrintPage
         For idx = 0 To UBound(ArrStr2)
             TempStr = Trim$(ArrStr2(idx))
             temp = TempStr.Split("=")
+            If temp.Length < 2 OrElse Len(temp(0)) = 0 Then Continue For
 
             ' Each name is printed with only its first letter capital, so "CARD TYPE" becomes
             ' "Card type:". Only the text between the first and second "=" is printed as the
@@ -163,6 +164,8 @@ Handles PrintDocument1.PrintPage
             yPos += prtFont.Height
 
         Next idx
+
+        prtFont.Dispose()
 
     End Sub
 
@@ -210,9 +213,9 @@ Handles PrintDocument1.PrintPage
             ' written by this run.
             If FExists(path) Then Kill(Application.StartupPath & "\XCResultFile.txt")
 
-            ' Values are inserted unquoted and separated by single spaces, each followed by its
-            ' LOCK switch. Only this pre-authorization asks for the receipt in the result file, as
-            ' field values.
+            ' Values other than the result file path are inserted unquoted and separated by single
+            ' spaces, each followed by its LOCK switch. Only this pre-authorization asks for the
+            ' receipt in the result file, as field values.
             ts = "/TRANSACTIONTYPE:PREAUTH " & _
             "/LOCKTRANTYPE " & _
             "/AMOUNT:" & Trim$(TextAmount.Text) & " " & _
@@ -223,7 +226,7 @@ Handles PrintDocument1.PrintPage
             "/LOCKRECEIPT " & _
             "/CLERK:" & Trim$(Text2.Text) & " " & _
             "/LOCKCLERK" & " " & _
-            "/RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt" & " " & _
+            "/RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt""" & " " & _
             "/AUTOCLOSE " & _
             "/SMALLWINDOW " & _
             "/STAYONTOP " & _
@@ -277,10 +280,9 @@ Handles PrintDocument1.PrintPage
         OldAmount = TextAmount.Text
 
         Amount = inputbox1("Enter the New Total:", TextAmount.Text)
-        ' Non-numeric input becomes "0", which ends the handler below. CSng normalises the text,
-        ' so "12.50" becomes "12.5". It keeps only about seven significant digits, so 123456.78
-        ' becomes 123456.8.
-        If IsNumeric(Amount) Then Amount = CStr(CSng(Amount)) Else Amount = CStr(0)
+        ' Non-numeric input becomes "0", which ends the handler below. CDbl normalises the text,
+        ' so "12.50" becomes "12.5".
+        If IsNumeric(Amount) Then Amount = CStr(CDbl(Amount)) Else Amount = CStr(0)
 
         ' Amount is always numeric text here, so the comparison is made as a number. On cancel,
         ' zero or a negative total, TextAmount is left unchanged.
@@ -309,7 +311,7 @@ Handles PrintDocument1.PrintPage
             "/LOCKRECEIPT " & _
             "/CLERK:" & Trim$(Text2.Text) & " " & _
             "/LOCKCLERK" & " " & _
-            "/RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt" & " " & _
+            "/RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt""" & " " & _
             "/AUTOCLOSE " & _
             "/SMALLWINDOW " & _
             "/STAYONTOP " & _
