@@ -256,7 +256,7 @@ Module Module1
                     If .List1.Items.Count < 21 Then
                         If Not logo = "none" And FExists(logo) = True And ReceiptLogo = True Then
                             .Image8.Visible = True
-                            .Image8.Image = Image.FromFile(logo)
+                            If .Image8.Image Is Nothing Then .Image8.Image = Image.FromFile(logo)
                         Else
                             .Image8.Visible = False
                         End If
@@ -325,6 +325,7 @@ Module Module1
                 .PrintForm6()
 
                 SharePrinter.Printer.EndDoc()
+                If .Image8.Image IsNot Nothing Then .Image8.Image.Dispose() : .Image8.Image = Nothing
                 .Close()
             End With
 
@@ -398,11 +399,11 @@ Err:
         While reader.Read()
             ReportsPrinter = CType(reader.Item("ReportsPrinter"), Object).ToString
         End While
+        reader.Close()
+        conn.Close()
         If IsNumeric(ReportsPrinter) Then
             SharePrinter.Printer = Printers(Val(ReportsPrinter))
         End If
-        reader.Close()
-        conn.Close()
         SharePrinter.Printer.FontName = "Courier New"
         SharePrinter.Printer.FontSize = ReceiptFontSize
         SharePrinter.Printer.FontBold = True
@@ -1140,12 +1141,12 @@ Err:
     ''' respond during the wait.
     ''' </summary>
     Public Sub Pause(ByRef NbSec As Single)
-        Dim Start As Single
+        Dim Start As Diagnostics.Stopwatch
 
-        Start = DateAndTime.Timer + NbSec
+        Start = Diagnostics.Stopwatch.StartNew()
 
         Application.DoEvents()
-        Do While DateAndTime.Timer < Start
+        Do While Start.Elapsed.TotalSeconds < NbSec
         Loop
 
     End Sub
