@@ -44,6 +44,7 @@ Partial Friend Class Form60
 		FileOpen(1, Application.StartupPath & "\MMD.txt", OpenMode.Append)
 		FileClose(1)
 		FileOpen(1, Application.StartupPath & "\MMD.txt", OpenMode.Output)
+		Try
 		' Print adds no line break. The header columns follow the same ImgChk5, 6, 7 order as each
 		' record, so both must change together. The vbCrLf ends the header row.
 		Print(1, "Contact_Name")
@@ -179,6 +180,8 @@ Partial Friend Class Form60
 											A = k + 1
 										End If
 									Next 
+									' With no semicolon the whole field goes to the file, under its column.
+									If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 								End If
 								If ImgChk7.Visible = True Then
 									Text12.Text = Text12.Text & vbCrLf
@@ -245,6 +248,7 @@ Partial Friend Class Form60
 														Flag2 = True
 													End If
 												Next 
+												If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -297,6 +301,7 @@ Partial Friend Class Form60
 															Flag2 = True
 														End If
 													Next 
+													If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 												End If
 												If ImgChk7.Visible = True Then
 													Text12.Text = Text12.Text & vbCrLf
@@ -344,6 +349,7 @@ Partial Friend Class Form60
 														Flag2 = True
 													End If
 												Next 
+												If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -388,6 +394,7 @@ Partial Friend Class Form60
 														Flag2 = True
 													End If
 												Next 
+												If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -432,6 +439,7 @@ Partial Friend Class Form60
 														Flag2 = True
 													End If
 												Next 
+												If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 											End If
 											If ImgChk7.Visible = True Then
 												Text12.Text = Text12.Text & vbCrLf
@@ -443,7 +451,7 @@ Partial Friend Class Form60
 											End If
 										End If
 									End If
-								ElseIf Trim(Text6.Text) <> "" Then 'specific address fields not filled in
+								ElseIf ImgOpt7.Visible = True And Trim(Text6.Text) <> "" Then 'specific address fields not filled in
 									flag = False
 									If Len(Trim(Text6.Text)) = Len(Trim(ij.Row("Comments"))) Then
 										If Trim(UCase(Text6.Text)) = Trim(UCase(ij.Row("Comments"))) Then flag = True
@@ -500,6 +508,7 @@ Partial Friend Class Form60
 													Flag2 = True
 												End If
 											Next 
+											If A = 1 Then Print(1, vbTab & Trim(ij.Row("Email")))
 										End If
 										If ImgChk7.Visible = True Then
 											Text12.Text = Text12.Text & vbCrLf
@@ -517,9 +526,12 @@ Partial Friend Class Form60
 				End If
 			End If
 		Next 
+		Finally
 		FileClose(1)
-		rdT.Close()
-		cnT.Close()
+		If rdT IsNot Nothing Then rdT.Close()
+		If cnT IsNot Nothing Then cnT.Close()
+		If cnTO IsNot Nothing Then cnTO.Close()
 		Me.Cursor = System.Windows.Forms.Cursors.Default
+		End Try
 	End Sub
 End Class
