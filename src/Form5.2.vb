@@ -32,16 +32,14 @@ Partial Friend Class Form5
         If Trim(Combo1.Text) <> "" And Trim(Combo1.Text) <> "none" And Button18.Visible = False Then
             OpenCustomer()
 
-            Dim conn As SQLite.SQLiteConnection
-            Dim sqlreader As SQLite.SQLiteDataReader
             Dim selectsql As SQLite.SQLiteCommand
-            conn = New SQLite.SQLiteConnection(SQLConnectionString)
+            Using conn As New SQLite.SQLiteConnection(SQLConnectionString)
             ' LIKE only narrows the candidates; the loop below decides the real match. Any % or _
             ' typed by the user acts as a wildcard here.
             selectsql = New SQLite.SQLiteCommand("SELECT * FROM Customer WHERE Email LIKE @Combo1 ORDER BY Email", conn)
             selectsql.Parameters.AddWithValue("@Combo1", "%" & Combo1.Text & "%")
             conn.Open()
-            sqlreader = selectsql.ExecuteReader
+            Using sqlreader As SQLite.SQLiteDataReader = selectsql.ExecuteReader
             Combo1.BeginUpdate()
             While sqlreader.Read()
 
@@ -244,7 +242,9 @@ Partial Friend Class Form5
 
             Combo1.EndUpdate()
             sqlreader.Close()
+            End Using
             conn.Close()
+            End Using
         End If
         ' Any match switches the form into loaded-record mode, which also stops this handler from
         ' querying again.
