@@ -541,9 +541,8 @@ Partial Friend Class Form21
         If Trim(Combo1.Text) <> "" Then
 
             For i = 0 To Combo1.Items.Count - 1
-                ' The match is exact and case-sensitive on the untrimmed text, while the entry is
-                ' added trimmed.
-                If VB6.GetItemString(Combo1, i) = Combo1.Text Then
+                ' The match is exact and case-sensitive, on the trimmed text as the entry is added.
+                If VB6.GetItemString(Combo1, i) = Trim(Combo1.Text) Then
                     exist = True
                 End If
             Next
@@ -585,7 +584,7 @@ Partial Friend Class Form21
 
             ' Only the first exact match is removed.
             For i = 0 To Combo1.Items.Count - 1
-                If VB6.GetItemString(Combo1, i) = Combo1.Text Then
+                If VB6.GetItemString(Combo1, i) = Trim(Combo1.Text) Then
                     Combo1.Items.RemoveAt(i)
                     ' The index jumps past the end so the loop stops after the removal and never
                     ' reads the shifted items.
