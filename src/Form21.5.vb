@@ -135,7 +135,7 @@ Partial Friend Class Form21
                                 End If
 
                             Next cntr
-                            Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
+                            If Combo1.Items.Count > 0 Then Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
                         End If
 
 
@@ -219,7 +219,7 @@ Partial Friend Class Form21
                             End If
 
                         Next cntr
-                        Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
+                        If Combo1.Items.Count > 0 Then Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
                     End If
 
                     If Trim(reader1("birthdate")) <> "none" Then

@@ -92,7 +92,7 @@ Partial Friend Class Form21
                             temp_start = i + 1
                         End If
                     Next i
-                    Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
+                    If Combo1.Items.Count > 0 Then Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
                 End If
 
                 If Trim(DataReader3.Item("birthdate")) <> "none" Then
@@ -288,7 +288,7 @@ Partial Friend Class Form21
                             temp_start = i + 1
                         End If
                     Next i
-                    Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
+                    If Combo1.Items.Count > 0 Then Combo1.Text = Microsoft.VisualBasic.Compatibility.VB6.GetItemString(Combo1, 0)
                 End If
 
                 If Trim(DataReader5.Item("birthdate")) <> "none" Then

@@ -53,7 +53,7 @@ Partial Friend Class Form21
                             j = i + 1
                         End If
                     Next i
-                    Combo1.Text = Compatibility.VB6.Support.GetItemString(Combo1, 0)
+                    If Combo1.Items.Count > 0 Then Combo1.Text = Compatibility.VB6.Support.GetItemString(Combo1, 0)
 
                 End If
                 If Trim(dr("birthdate")) <> "none" Then Text16.Text = dr("birthdate")

@@ -66,7 +66,7 @@ Partial Class Form21
                                     lngEQ = i + 1
                                 End If
                             Next i
-                            Combo1.Text = GetItemString(Combo1, 0)
+                            If Combo1.Items.Count > 0 Then Combo1.Text = GetItemString(Combo1, 0)
                         End If
                         If Trim(dr.Row("birthdate")) <> "none" Then Text16.Text = dr.Row("birthdate")
                         If Trim(dr.Row("Picture")) <> "none" Then Text17.Text = dr.Row("Picture")
@@ -99,7 +99,7 @@ Partial Class Form21
                                     lngEQ = i + 1
                                 End If
                             Next i
-                            Combo1.Text = GetItemString(Combo1, 0)
+                            If Combo1.Items.Count > 0 Then Combo1.Text = GetItemString(Combo1, 0)
                         End If
                         ' Each item is written back with a trailing ";", which matches the format
                         ' the split loop above reads.

@@ -169,7 +169,7 @@ Partial Friend Class Form21
                             ' Replaces the typed text with the customer's first address. Later
                             ' rows from the reader are then compared against this new text, not
                             ' the one typed.
-                            Combo1.Text = VB6.GetItemString(Combo1, 0)
+                            If Combo1.Items.Count > 0 Then Combo1.Text = VB6.GetItemString(Combo1, 0)
                         End If
 
                         ' These button changes switch the form into edit mode.
@@ -272,7 +272,7 @@ Partial Friend Class Form21
 
                                 Next qstart
 
-                                Combo1.Text = VB6.GetItemString(Combo1, 0)
+                                If Combo1.Items.Count > 0 Then Combo1.Text = VB6.GetItemString(Combo1, 0)
                             End If
 
                             Button18.Visible = False
