@@ -501,7 +501,7 @@ Friend Class Form3
             '----------------------------------------------------------()
             'Check if the cell exceeds its sides on the page to generate a new page
 
-            If nTop + iRowSize >= e.MarginBounds.Height + e.MarginBounds.Top Then
+            If nTop + 2 * iRowSize > e.MarginBounds.Height + e.MarginBounds.Top Then
                 ' nCount is the number of rows drawn on this page only.
                 DrawFooter(e, nCount)
                 NewPage = True
@@ -549,7 +549,9 @@ Friend Class Form3
                         ' gets only its border.
                         If oColumnTypes(iCount) Is GetType(DataGridViewTextBoxColumn) OrElse oColumnTypes(iCount) Is GetType(DataGridViewLinkColumn) Then
 
-                            e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(iCount), nTop, oColumnWidths(iCount), iRowSize), oStringFormat)
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(iCount), nTop, oColumnWidths(iCount), iRowSize), oStringFormat)
+                            End Using
 
                         ElseIf oColumnTypes(iCount) Is GetType(DataGridViewButtonColumn) Then
 
@@ -558,6 +560,7 @@ Friend Class Form3
                             Dim oBitmap As New Bitmap(oButton.Width, oButton.Height)
                             oButton.DrawToBitmap(oBitmap, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))
                             e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(iCount), nTop))
+                            oBitmap.Dispose()
 
                         ElseIf oColumnTypes(iCount) Is GetType(DataGridViewCheckBoxColumn) Then
                             oCheckbox.Size = New Size(14, 14)
@@ -568,6 +571,8 @@ Friend Class Form3
                             ' The 14 x 14 checkbox is centred on a white cell-sized bitmap.
                             oCheckbox.DrawToBitmap(oBitmap, New Rectangle(CInt((oBitmap.Width - oCheckbox.Width) / 2), CInt((oBitmap.Height - oCheckbox.Height) / 2), oCheckbox.Width, oCheckbox.Height))
                             e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(iCount), nTop))
+                            oTempGraphics.Dispose()
+                            oBitmap.Dispose()
 
                         ElseIf (oColumnTypes(iCount) Is GetType(DataGridViewComboBoxColumn)) Then
 
@@ -575,8 +580,11 @@ Friend Class Form3
                             Dim oBitmap As New Bitmap(oComboBox.Width, oComboBox.Height)
                             oComboBox.DrawToBitmap(oBitmap, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))
                             e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(iCount), nTop))
+                            oBitmap.Dispose()
 
-                            e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(CInt(oColumnLefts(iCount) + 1), nTop, CInt(oColumnWidths(iCount) - 16), iRowSize), oStringFormatComboBox)
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(oCell.Value.ToString, oCell.InheritedStyle.Font, oBrush, New RectangleF(CInt(oColumnLefts(iCount) + 1), nTop, CInt(oColumnWidths(iCount) - 16), iRowSize), oStringFormatComboBox)
+                            End Using
 
                         ElseIf oColumnTypes(iCount) Is GetType(DataGridViewImageColumn) Then
 
