@@ -481,19 +481,22 @@ Partial Friend Class Form37
                 ' A three-step swap through the parking value 0, so the two rows never share an
                 ' order mid-swap. With current 5 and previous 3: first 5 becomes 0, then 3 becomes
                 ' 5, then 0 becomes 3.
-                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", newConnection3)
+                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", newConnection3)
+                myCommand1.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 myCommand1.Parameters.AddWithValue("@TempButtonOrder", 0)
                 myCommand1.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderCurrent)
                 myCommand1.ExecuteNonQuery()
                 ' This must run after the current row has been parked at 0. Otherwise both rows
                 ' would hold ButtonOrder 5, and the final step could not tell them apart.
-                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", newConnection3)
+                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", newConnection3)
+                myCommand1.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 myCommand1.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderCurrent)
                 myCommand1.Parameters.AddWithValue("@PreviousButtonOrder", ButtonOrderPrev)
                 myCommand1.ExecuteNonQuery()
                 ' Returns the parked row to the earlier slot. It has to be last, after the earlier
                 ' button has left that slot.
-                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", newConnection3)
+                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", newConnection3)
+                myCommand1.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 myCommand1.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderPrev)
                 myCommand1.Parameters.AddWithValue("@TempButtonOrder", 0)
                 myCommand1.ExecuteNonQuery()
@@ -555,15 +558,18 @@ Partial Friend Class Form37
                 ButtonOrderPrev = myCommand1.ExecuteScalar
             End If
             If ButtonOrderPrev <> 0 Then
-                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", newConnection3)
+                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", newConnection3)
+                myCommand1.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 myCommand1.Parameters.AddWithValue("@TempButtonOrder", 0)
                 myCommand1.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrderCurrent)
                 myCommand1.ExecuteNonQuery()
-                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @PreviousButtonOrder", newConnection3)
+                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @PreviousButtonOrder", newConnection3)
+                myCommand1.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 myCommand1.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderCurrent)
                 myCommand1.Parameters.AddWithValue("@PreviousButtonOrder", ButtonOrderPrev)
                 myCommand1.ExecuteNonQuery()
-                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", newConnection3)
+                myCommand1 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", newConnection3)
+                myCommand1.Parameters.AddWithValue("@SubMenu", MainSubMenu)
                 myCommand1.Parameters.AddWithValue("@NewButtonOrder", ButtonOrderPrev)
                 myCommand1.Parameters.AddWithValue("@TempButtonOrder", 0)
                 myCommand1.ExecuteNonQuery()

@@ -75,17 +75,20 @@ Partial Class Form37
             ' onto the current order would leave two rows with the same order and no way to tell
             ' them apart in the last step. Example: current 5, next 9 gives 5 to 0, then 9 to 5,
             ' then 0 to 9. No live row may hold order 0 while this runs.
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@TempButtonOrder", 0)
             command.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrder)
             command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@NewButtonOrder", ButtonOrder)
             command.Parameters.AddWithValue("@NextButtonOrder", TempButtonOrder)
             command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@NewButtonOrder", TempButtonOrder)
             command.Parameters.AddWithValue("@TempButtonOrder", 0)
             command.ExecuteNonQuery()
@@ -134,17 +137,20 @@ Partial Class Form37
         If TempButtonOrder <> 0 Then
             ' Three-step swap through 0 as in the slot 5 handler; the steps only work in this
             ' order.
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@TempButtonOrder", 0)
             command.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrder)
             command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@NewButtonOrder", ButtonOrder)
             command.Parameters.AddWithValue("@NextButtonOrder", TempButtonOrder)
             command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@NewButtonOrder", TempButtonOrder)
             command.Parameters.AddWithValue("@TempButtonOrder", 0)
             command.ExecuteNonQuery()
@@ -193,17 +199,20 @@ Partial Class Form37
         If TempButtonOrder <> 0 Then
             ' Parks the current row at 0 first so the two rows never share an order during the
             ' swap.
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE ButtonOrder = @CurrentButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @TempButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @CurrentButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@TempButtonOrder", 0)
             command.Parameters.AddWithValue("@CurrentButtonOrder", ButtonOrder)
             command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @NextButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @NextButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@NewButtonOrder", ButtonOrder)
             command.Parameters.AddWithValue("@NextButtonOrder", TempButtonOrder)
             command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE ButtonOrder = @TempButtonOrder", connection)
+            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = @NewButtonOrder WHERE SubMenu = @SubMenu and ButtonOrder = @TempButtonOrder", connection)
+            command.Parameters.AddWithValue("@SubMenu", MainSubMenu)
             command.Parameters.AddWithValue("@NewButtonOrder", TempButtonOrder)
             command.Parameters.AddWithValue("@TempButtonOrder", 0)
             command.ExecuteNonQuery()
@@ -484,13 +493,15 @@ Partial Class Form37
             ' button onto this order value, and the DELETE would remove it as well.
             command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
             command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            Dim Rows As Integer = command.ExecuteNonQuery()
 
             ' Closes the gap left by the deleted row. Example: orders 1, 2, 3, 4 with 2 deleted
             ' become 1, 2, 3.
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            If Rows > 0 Then
+                command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                command.ExecuteNonQuery()
+            End If
 
             reader.Close()
             connection.Close()
@@ -528,11 +539,13 @@ Partial Class Form37
             ' Delete first and shift second, as in the slot 1 handler.
             command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
             command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            Dim Rows As Integer = command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            If Rows > 0 Then
+                command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                command.ExecuteNonQuery()
+            End If
 
             reader.Close()
             connection.Close()
@@ -570,11 +583,13 @@ Partial Class Form37
             ' Delete first and shift second, as in the slot 1 handler.
             command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
             command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            Dim Rows As Integer = command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            If Rows > 0 Then
+                command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                command.ExecuteNonQuery()
+            End If
 
             reader.Close()
             connection.Close()
@@ -612,11 +627,13 @@ Partial Class Form37
             ' Delete first and shift second, as in the slot 1 handler.
             command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
             command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            Dim Rows As Integer = command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            If Rows > 0 Then
+                command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                command.ExecuteNonQuery()
+            End If
 
             reader.Close()
             connection.Close()
@@ -654,11 +671,13 @@ Partial Class Form37
             ' Delete first and shift second, as in the slot 1 handler.
             command = New SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", connection)
             command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            Dim Rows As Integer = command.ExecuteNonQuery()
 
-            command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
-            command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
-            command.ExecuteReader()
+            If Rows > 0 Then
+                command = New SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", connection)
+                command.Parameters.AddWithValue("@ButtonOrder", ButtonOrder)
+                command.ExecuteNonQuery()
+            End If
 
             reader.Close()
             connection.Close()

@@ -44,7 +44,7 @@ Friend Partial Class Form37
 
             Do While MYData15.Read()
                 ' Only the first matching row is used. If no row matches, ButtonOrder1 keeps its
-                ' default of 0 for the delete and shift below.
+                ' default of 0, so the delete below removes nothing and the shift is skipped.
                 ButtonOrder1 = CInt(MYData15("ButtonOrder"))
                 Exit Do
             Loop
@@ -54,14 +54,16 @@ Friend Partial Class Form37
             ' The delete matches by position, not name, so every row holding this ButtonOrder is
             ' removed.
             MyCommand15.Parameters.AddWithValue("@ButtonOrder", ButtonOrder1)
-            MyCommand15.ExecuteReader()
+            Dim Rows As Integer = MyCommand15.ExecuteNonQuery()
 
             'update rest of database to move items down
-            MyCommand15 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", MyConnection15)
-            ' This must run after the delete. If buttons 1,2,3,4 lose 2, then 3,4 become 2,3. Run
-            ' first, the old 3 would become 2 and be deleted too.
-            MyCommand15.Parameters.AddWithValue("@ButtonOrder", ButtonOrder1)
-            MyCommand15.ExecuteReader()
+            If Rows > 0 Then
+                MyCommand15 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", MyConnection15)
+                ' This must run after the delete. If buttons 1,2,3,4 lose 2, then 3,4 become 2,3. Run
+                ' first, the old 3 would become 2 and be deleted too.
+                MyCommand15.Parameters.AddWithValue("@ButtonOrder", ButtonOrder1)
+                MyCommand15.ExecuteNonQuery()
+            End If
 
             'UPDATE ControlArray
             MYData15.Close()
@@ -114,12 +116,14 @@ Friend Partial Class Form37
             'DELETE Button from quickbuttons
             MyCommand15 = New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE ButtonOrder = @ButtonOrder", MyConnection15)
             MyCommand15.Parameters.AddWithValue("@ButtonOrder", ButtonOrder1)
-            MyCommand15.ExecuteReader()
+            Dim Rows As Integer = MyCommand15.ExecuteNonQuery()
 
             'update rest of database to move items down
-            MyCommand15 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", MyConnection15)
-            MyCommand15.Parameters.AddWithValue("@ButtonOrder", ButtonOrder1)
-            MyCommand15.ExecuteReader()
+            If Rows > 0 Then
+                MyCommand15 = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET ButtonOrder = ButtonOrder-1 WHERE ButtonOrder > @ButtonOrder", MyConnection15)
+                MyCommand15.Parameters.AddWithValue("@ButtonOrder", ButtonOrder1)
+                MyCommand15.ExecuteNonQuery()
+            End If
 
             'UPDATE ControlArray
             MYData15.Close()
