@@ -260,7 +260,7 @@ Partial Friend Class Form18
 
             ' When the next row would cross the bottom margin, the page ends before nRowPos
             ' advances, so that row is printed first on the next page.
-            If nTop + h >= e.MarginBounds.Height + e.MarginBounds.Top Then
+            If nTop + 2 * h > e.MarginBounds.Height + e.MarginBounds.Top Then
                 ' On page 1, nRowPos equals the number of rows that fit on the page, and
                 ' DrawFooter uses it as rows per page.
                 DrawFooter(e, nRowPos)
@@ -303,7 +303,9 @@ Partial Friend Class Form18
                         ' Matching is on the exact column type, so a derived column type falls
                         ' through and gets only its border drawn.
                         If oColumnTypes(i) Is GetType(DataGridViewTextBoxColumn) OrElse oColumnTypes(i) Is GetType(DataGridViewLinkColumn) Then
-                            e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(i), nTop, oColumnWidths(i), h), oStringFormat)
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(sValue, oCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(i), nTop, oColumnWidths(i), h), oStringFormat)
+                            End Using
                         ElseIf oColumnTypes(i) Is GetType(DataGridViewButtonColumn) Then
                             oButton.Text = oCell.Value.ToString
                             oButton.Size = New Size(oColumnWidths(i), h)

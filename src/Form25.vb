@@ -1503,7 +1503,7 @@ Partial Friend Class Form25
             ' When the next row would cross the bottom margin, the page is closed without
             ' advancing nRowPos. That same row is then the first one drawn, under a fresh header,
             ' on the following page.
-            If nTopOffset + nRowHeight >= e.MarginBounds.Height + e.MarginBounds.Top Then
+            If nTopOffset + 2 * nRowHeight > e.MarginBounds.Height + e.MarginBounds.Top Then
 
                 DrawFooter(e, nRowsPerPage)
                 NewPage = True
@@ -1553,10 +1553,11 @@ Partial Friend Class Form25
                         ' column types by rendering a hidden control into a bitmap.
                         If oColumnTypes(nColumnPos) Is GetType(DataGridViewTextBoxColumn) OrElse _
                                 oColumnTypes(nColumnPos) Is GetType(DataGridViewLinkColumn) Then
-                            e.Graphics.DrawString(sCellContents, oCell.InheritedStyle.Font, _
-                                New SolidBrush(oCell.InheritedStyle.ForeColor), _
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(sCellContents, oCell.InheritedStyle.Font, oBrush, _
                                     New RectangleF(oColumnLefts(nColumnPos), nTopOffset, _
                                         oColumnWidths(nColumnPos), nRowHeight), oStringFormat)
+                            End Using
                         ElseIf oColumnTypes(nColumnPos) Is GetType(DataGridViewButtonColumn) Then
                             oButton.Text = oCell.Value.ToString
                             oButton.Size = New Size(oColumnWidths(nColumnPos), nRowHeight)

@@ -183,9 +183,9 @@ Partial Friend Class Form31
         ' or whether we reached the bottom of the current page
         While nRowPos < DataGridView1.Rows.Count
             oRow = DataGridView1.Rows(nRowPos)
-            ' The row is only drawn if it starts above the bottom margin. Otherwise the page is
+            ' The row is only drawn if it ends above the bottom margin. Otherwise the page is
             ' closed without advancing nRowPos, so the same row opens the next page.
-            If nTopOffset + nRowHeight >= e.MarginBounds.Height + e.MarginBounds.Top Then
+            If nTopOffset + 2 * nRowHeight > e.MarginBounds.Height + e.MarginBounds.Top Then
                 ' No more room on the current page
                 DrawFooter(e, nRowsPerPage)
                 NewPage = True
@@ -225,7 +225,9 @@ Partial Friend Class Form31
                         ' columns. The other branches draw control-style cells by rendering a
                         ' control to a bitmap.
                         If CBool(oColumnTypes(nColumnPos) Is GetType(DataGridViewTextBoxColumn)) OrElse CBool(oColumnTypes(nColumnPos) Is GetType(DataGridViewLinkColumn)) Then
-                            e.Graphics.DrawString(sText, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight), oStringFormat)
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(sText, oCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(nColumnPos), nTopOffset, oColumnWidths(nColumnPos), nRowHeight), oStringFormat)
+                            End Using
                         ElseIf CBool(oColumnTypes(nColumnPos) Is GetType(DataGridViewButtonColumn)) Then
                             oButton.Text = oCell.Value.ToString()
                             oButton.Size = New Size(oColumnWidths(nColumnPos), nRowHeight)

@@ -336,7 +336,7 @@ Friend Class Form4
             Dim oRow As DataGridViewRow = DataGridView1.Rows(nRowPos) 'the row will be the current accessed row of the datagridview
             ' The page-full test runs before the row is drawn. A row that would cross the bottom
             ' margin is left at nRowPos and becomes the first row of the next page.
-            If nTopMargin + s >= e.MarginBounds.Height + e.MarginBounds.Top Then 'if the top margin of the document is greater than or equal to the document height plus the top edge (ie at the end of the page)
+            If nTopMargin + 2 * s > e.MarginBounds.Height + e.MarginBounds.Top Then 'if the next row would end below the bottom margin (ie at the end of the page)
                 DrawFooter(e, nRowsPerPage) 'draw the page footer with the number of rows per page
                 NewPage = True 'new page is required so make newpage true
                 nPageNo += 1 'increase the page number to the next
@@ -379,7 +379,9 @@ Friend Class Form4
                         Dim oCellText As String = oCell.Value.ToString() 'ocelltext (for printing to paper) is the cell value converted into a string
 
                         If oColumnTypes(iCount) Is GetType(DataGridViewTextBoxColumn) OrElse oColumnTypes(iCount) Is GetType(DataGridViewLinkColumn) Then 'if the column type attaches to the text books 
-                            e.Graphics.DrawString(oCellText, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s), oStringFormat)
+                            Using oBrush As New SolidBrush(oCell.InheritedStyle.ForeColor)
+                                e.Graphics.DrawString(oCellText, oCell.InheritedStyle.Font, oBrush, New RectangleF(oColumnLefts(iCount), nTopMargin, oColumnWidths(iCount), s), oStringFormat)
+                            End Using
                             'create the cell
                             'text, font, background colour, rectangle to print into, format to print 
                         ElseIf oColumnTypes(iCount) Is GetType(DataGridViewButtonColumn) Then 'otherwise if the column type references a button column type
