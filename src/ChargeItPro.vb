@@ -505,10 +505,10 @@ Friend Class ChargeItPro
         Commandport = New SQLite.SQLiteCommand("DELETE FROM " & TableString & " WHERE UserID = @UserID And password = @password", conn)
         Commandport.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
         Commandport.Parameters.AddWithValue("@password", Trim(TextBox1.Text))
-        Commandport.ExecuteNonQuery()
+        Dim RowsDeleted As Integer = Commandport.ExecuteNonQuery()
         conn.Close()
 
-        If Trim(Combo1.Text) <> "" Then
+        If RowsDeleted > 0 AndAlso Trim(Combo1.Text) <> "" Then
             For index = 0 To Combo1.Items.Count - 1
                 If Support.GetItemString(Combo1, index) = Combo1.Text Then
                     Combo1.Items.RemoveAt(index)
@@ -812,6 +812,7 @@ Friend Class ChargeItPro
         TopMargin = TopMargin + PrintFont.Height 'Line feed before Printing
         For i As Integer = 0 To UBound(ary1)
             ary2 = Trim(ary1(i)).Split("=")
+            If ary2.Length < 2 OrElse Len(ary2(0)) = 0 Then Continue For
             e.Graphics.DrawString(UCase(Microsoft.VisualBasic.Left(ary2(0), 1)) & LCase(Microsoft.VisualBasic.Right(ary2(0), Len(ary2(0)) - 1)) & ":", PrintFont, Brushes.Black, 0, TopMargin)
             CenterPos = PrinterLineWidth - (PrinterLineWidth * Hpm / 100)
             CenterPos = CenterPos - e.Graphics.MeasureString(ary2(1), PrintFont).Width

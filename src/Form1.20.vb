@@ -448,12 +448,13 @@ Partial Friend Class Form1
                 ' EmvReceipt holds entries separated by "~", each written as key=value. The key
                 ' prints with only its first letter uppercase, and the value is right-aligned;
                 ' "MODE=Chip" prints "Mode:" on the left and "Chip" on the right. An entry without
-                ' "=" or with an empty key throws.
+                ' "=" or with an empty key is skipped.
                 Dim msg As String = Trim(EmvReceipt)
                 Dim spn() As String = msg.Split("~")
                 vert = vert + PrintFont.Height
                 For ij As Integer = 0 To UBound(spn)
                     Dim east() As String = Trim(spn(ij)).Split("=")
+                    If east.Length < 2 OrElse Len(east(0)) = 0 Then Continue For
                     e.Graphics.DrawString(UCase(Strings.Left(east(0), 1)) + LCase(Strings.Right(east(0), Len(east(0)) - 1)) + ":", PrintFont, Brushes.Black, 0, vert)
                     alignx = wdth - wdth * Hpm / 100 - e.Graphics.MeasureString(east(1), PrintFont).Width
                     e.Graphics.DrawString(east(1), PrintFont, Brushes.Black, alignx, vert)

@@ -1349,10 +1349,10 @@ Public Class MercuryPay
         commandDelete.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
         commandDelete.Parameters.AddWithValue("@password", TextBox1.Text)
         commandDelete.Parameters.AddWithValue("@MerchantID", Trim(cmbMerchantIDs.Text))
-        commandDelete.ExecuteNonQuery()
+        Dim RowsDeleted As Integer = commandDelete.ExecuteNonQuery()
         CN.Close()
 
-        If Trim(Combo1.Text) <> "" Then
+        If RowsDeleted > 0 AndAlso Trim(Combo1.Text) <> "" Then
 
             For x As Integer = 0 To Combo1.Items.Count - 1
                 If GetItemString(Combo1, x) = Combo1.Text Then

@@ -202,9 +202,9 @@ Partial Friend Class XCHARGE
                 End If
 
 
-                ' Arguments are separated by spaces and values are inserted unquoted, so a value
-                ' containing a space becomes separate tokens.
-                LogicString = "/TRANSACTIONTYPE:RETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                ' Arguments are separated by spaces and values other than the result file path are
+                ' inserted unquoted, so such a value containing a space becomes separate tokens.
+                LogicString = "/TRANSACTIONTYPE:RETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 ' Disabling and then re-enabling restarts the count, so the first tick comes 500
                 ' ms after this launch even if the timer was already running.
@@ -241,7 +241,7 @@ Partial Friend Class XCHARGE
                     Kill(Application.StartupPath & "\XCResultFile.txt")
                 End If
 
-                LogicString = "/TRANSACTIONTYPE:DEBITPURCHASE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                LogicString = "/TRANSACTIONTYPE:DEBITPURCHASE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -277,7 +277,7 @@ Partial Friend Class XCHARGE
                 End If
 
 
-                LogicString = "/TRANSACTIONTYPE:DEBITRETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                LogicString = "/TRANSACTIONTYPE:DEBITRETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -313,7 +313,7 @@ Partial Friend Class XCHARGE
 
                 ' PURCHASE is the credit counterpart of DEBITPURCHASE. The receipt comes back in the
                 ' result file so that a declined chip card can print its EMV receipt.
-                LogicString = "/TRANSACTIONTYPE:PURCHASE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text) & " /RECEIPTINRESULT /RECEIPTINRESULTFORMAT:FIELDVALUES"
+                LogicString = "/TRANSACTIONTYPE:PURCHASE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text) & " /RECEIPTINRESULT /RECEIPTINRESULTFORMAT:FIELDVALUES"
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -351,7 +351,7 @@ Partial Friend Class XCHARGE
                     Kill(Application.StartupPath & "\XCResultFile.txt")
                 End If
 
-                LogicString = "/TRANSACTIONTYPE:GIFTCARDREDEEM /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDREDEEM /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -408,7 +408,7 @@ Partial Friend Class XCHARGE
                     Kill(Application.StartupPath & "\XCResultFile.txt")
                 End If
 
-                LogicString = "/TRANSACTIONTYPE:GIFTCARDISSUE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDISSUE /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -442,7 +442,7 @@ Partial Friend Class XCHARGE
                     Kill(Application.StartupPath & "\XCResultFile.txt")
                 End If
 
-                LogicString = "/TRANSACTIONTYPE:GIFTCARDRETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDRETURN /LOCKTRANTYPE /AMOUNT:" & Trim(TextAmount.Text) & " /LOCKAMOUNT /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -479,7 +479,7 @@ Partial Friend Class XCHARGE
                     Kill(Application.StartupPath & "\XCResultFile.txt")
                 End If
 
-                LogicString = "/TRANSACTIONTYPE:GIFTCARDVOID /LOCKTRANTYPE /XCTRANSACTIONID:" & Trim(txtRefNum.Text) & " /LOCKXCTRANSACTIONID /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:" & Application.StartupPath & "\XCResultFile.txt /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
+                LogicString = "/TRANSACTIONTYPE:GIFTCARDVOID /LOCKTRANTYPE /XCTRANSACTIONID:" & Trim(txtRefNum.Text) & " /LOCKXCTRANSACTIONID /MID:" & Trim(TextBox2.Text) & " /LOCKMID /RECEIPT:" & Trim(Text3.Text) & " /LOCKRECEIPT /CLERK:" & Trim(Text2.Text) & " /LOCKCLERK /RESULTFILE:""" & Application.StartupPath & "\XCResultFile.txt"" /AUTOCLOSE /SMALLWINDOW /STAYONTOP /USERID:" & Trim(Combo1.Text) & " /PASSWORD:" & Trim(TextBox1.Text)
                 X = Shell(Trim(Text1.Text) & " " & LogicString, AppWinStyle.NormalFocus)
                 Timer1.Enabled = False
                 Timer1.Interval = 500
@@ -547,10 +547,10 @@ Partial Friend Class XCHARGE
         Command2.Parameters.AddWithValue("@UserID", Trim(Combo1.Text))
         Command2.Parameters.AddWithValue("@password", Trim(TextBox1.Text))
         Conn.Open()
-        Command2.ExecuteNonQuery()
+        Dim RowsDeleted As Integer = Command2.ExecuteNonQuery()
         Conn.Close()
 
-        If Trim(Combo1.Text) <> "" Then
+        If RowsDeleted > 0 AndAlso Trim(Combo1.Text) <> "" Then
             For i = 0 To Combo1.Items.Count - 1
                 If VB6.GetItemString(Combo1, i) = Combo1.Text Then
                     Combo1.Items.RemoveAt(i)
