@@ -113,6 +113,14 @@ Public Class BackOfficeTests
         Assert.Equal(saved, Db("SELECT in1 || '-' || ifnull(out1, '') FROM TimeClock"))
     End Sub
 
+    <Fact>
+    Public Sub J17_EditingAnotherDayShowsOnlyItsOwnPunches()
+        Db("INSERT INTO TimeClock (EmpNumber, [Date], in1, out1, in2, out2) VALUES ('1', @p0, '08:00:00 AM', '12:00:00 PM', '01:00:00 PM', '05:00:00 PM'), ('1', @p1, '09:00:00 AM', '11:00:00 AM', NULL, NULL)", Today.AddDays(-1), Today)
+        Play(Menu("tct"), Click("Form18", "Button17"), Click("Form26", "Button17", "Text1", "1", "Text9", CStr(Today.AddDays(-1))),
+             Click("Form26", "Button17", "Text9", CStr(Today)), Click("Form26", "Button19"), Ok())
+        Assert.Equal("09:00:00 AM-11:00:00 AM--", Db("SELECT in1 || '-' || out1 || '-' || ifnull(in2, '') || '-' || ifnull(out2, '') FROM TimeClock WHERE [Date] = @p0", Today))
+    End Sub
+
     ' ---- J18 ----
 
     <Fact>
@@ -200,6 +208,14 @@ Public Class BackOfficeTests
         Assert.Equal({"50.00", "Deposits: 120.00    Withdrawals: 50.00    Net: 70.00", "Capital,100,0,100 | Rent,0,30,-30 | none,20,20,0"}, shown)
     End Sub
 
+    <Fact>
+    Public Sub J20_LargeAmountsKeepTheirCents()
+        Db("DELETE FROM Accounting")
+        Play(Menu("Acc"), Click("Form33", "ImgUnOpt2"), Click("Form33", "Button21", "Combo1", "Bank", "Combo2", "Owner", "Combo3", "Capital", "Text4", "123456.78"),
+             Click("Form33", "ImgUnOpt3"), Click("Form33", "Button21", "Combo2", "Self", "Combo5", "Bank", "Combo4", "Cash", "Text4", "123456.78"))
+        Assert.Equal("123456.78,123456.78,123456.78", Db("SELECT group_concat(deposit + withdrawal) FROM Accounting"))
+    End Sub
+
     ' ---- J21 ----
 
     <Fact>
@@ -214,6 +230,15 @@ Public Class BackOfficeTests
         Assert.Equal("Hardware,Bakery", shown)
         Assert.Equal("Hardware", Db("SELECT SubMenu FROM QuickButtons"))
         Assert.StartsWith("This sub-menu button name was already used.", Messages.Single())
+    End Sub
+
+    <Fact>
+    Public Sub J21_MovingAButtonUpLeavesTheOtherSubMenusOrder()
+        Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
+        Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1), ('Tools', 2)")
+        Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'Q1', 'Bakery', 1), ('none', 'Q2', 'Bakery', 2), ('none', 'W1', 'Tools', 1), ('none', 'W2', 'Tools', 2)")
+        Play(Menu("qmb"), Click("Form37", "PictureBox9"))
+        Assert.Equal("Q2,Q1,W1,W2", Db("SELECT group_concat(ButtonName) FROM (SELECT ButtonName FROM QuickButtons ORDER BY SubMenu, ButtonOrder)"))
     End Sub
 
     ' ---- J22 ----
@@ -241,13 +266,18 @@ Public Class BackOfficeTests
         Dim sheet = Written("Document*.txt").Split(ChrW(10))
         Assert.Equal("Labels 1359804671 merged from BCMM.txt: 3 records", sheet(0))
         Assert.Equal({"", " ", " ", " ", "", "*W1*", "Widget", "$ 15.00", "", "*W1*", "Widget", "$ 15.00", ""}, sheet.Skip(1))
+        ' With B1 added and W1 taken off the list again, the next sheet has only B1's own label.
+        Play(Click("Form24", "Command1", "Combo1", "B1", "Text10", "1"), Act(Sub() CType(Ctl("Form24", "List1"), ListBox).SelectedIndex = 0),
+             Click("Form24", "Command9"), Click("Form24", "Button17", "Text9", "1"))
+        Assert.Equal({"", "*B1*", "Bread", "$ 4.00", ""}, Written("Document*.txt").Split(ChrW(10)).Skip(1).Take(5))
     End Sub
 
     ' ---- J23 ----
 
     <Fact>
     Public Sub J23_EmailBlastReachesTheListedCustomers()
-        Db("INSERT INTO Customer (CustomerID, FName, MI, LName, email) VALUES (5, 'Ann', 'B', 'Old', 'ann@x.com;a2@x.com;'), (6, 'Cy', 'none', 'Clark', 'none')")
+        ' Bo's address can't be sent to; the others are still mailed.
+        Db("INSERT INTO Customer (CustomerID, FName, MI, LName, email) VALUES (4, 'Bo', 'none', 'Bad', 'bo at x;'), (5, 'Ann', 'B', 'Old', 'ann@x.com;a2@x.com;'), (6, 'Cy', 'none', 'Clark', 'none')")
         Dim received As New List(Of String)
         Dim smtp = SmtpStandIn(received)
         Try
@@ -260,6 +290,14 @@ Public Class BackOfficeTests
         End Try
         Assert.Equal({"E-mail settings saved successfully!", "Only the contacts with a properly recorded email address from this list, will receive an email!", "Operation completed."}, Messages)
         Assert.Equal({"ann@x.com", "a2@x.com"}, received)
+    End Sub
+
+    <Fact>
+    Public Sub J23_WordLabelsForTheList()
+        Db("INSERT INTO Customer (CustomerID, FName, MI, LName, Address) VALUES (5, 'Ann', 'B', 'Old', '1 Main St')")
+        Play(Menu("MLS"), Click("Form60", "Button17"), Click("Form60", "ImgUnOpt9"), Click("Form60", "ImgUnOpt9"),
+             Click("Form60", "Button18", "ComboBox1", "Avery 5160 Easy Peel Address Label"))
+        Assert.StartsWith("Labels 1359804671 merged from MMD.txt:", Written("Document*.txt"))
     End Sub
 
     ''' <summary>A local mail server that takes every message and notes the recipients.</summary>

@@ -154,6 +154,14 @@ Public Class MercuryAndMerchantWareTests
         Assert.Equal(expected, Logged())
     End Sub
 
+    <Fact>
+    Public Sub J13_AMercuryVoidNeedsTheRefAndRecNumbers()
+        Sale("MercuryPay")
+        Play(RefundToCard(), Click("MercuryPay", "Button9", "txtRefNum", ""), Ok(), Click("MercuryPay", "Button22"))
+        Assert.Equal("Please enter a credit card reference with a Ref# and Rec# first!", Messages.Last())
+        Assert.Equal("MercuryPay|12.50|Sale|APPROVED", Logged())
+    End Sub
+
     ' ---- gift cards ----
 
     ''' <summary>The gift menu opens the processor's form for issue, add value and balance.</summary>

@@ -240,6 +240,21 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub J8_CustomersSharingAPhoneNumberLoadTheLastOne()
+        Db("INSERT OR REPLACE INTO Customer (CustomerID, FName, LName, Home, email) VALUES (905, 'Ann', 'Lee', '5550905', 'ann@x.com;'), (906, 'Bo', 'Lee', '5550905', 'bo@y.com;')")
+        Dim shown As String = Nothing
+        Play(Ring("1", "B1"), Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "10"),
+             Act(Sub()
+                     If OpenForm("Form5") Is Nothing Then Throw New Exception("no customer form")
+                     Ctl("Form5", "Text3").Text = "5550905"
+                     Raise(Ctl("Form5", "Text3"), "OnLeave")
+                     shown = Ctl("Form5", "Text4").Text & " " & Ctl("Form5", "Combo1").Text
+                 End Sub),
+             Click("Form5", "Button1"), Ok())
+        Assert.Equal("906 bo@y.com", shown)
+    End Sub
+
+    <Fact>
     Public Sub J8_ChequeWithoutCustomer()
         Play(Ring("1", "B1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F7))),
              Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F1))), Answer("Form43", "1001"), Ok(), Click("Form5", "Button1"))
@@ -327,6 +342,13 @@ Public Class SalesTests
         Assert.Equal("Transaction done! CHANGE: 10.00", Messages.Last())
         Assert.Equal(True, Db("SELECT Refunded FROM Invoice WHERE InvoiceID = @p0", deposit))
         Assert.Equal(20.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
+    End Sub
+
+    <Fact>
+    Public Sub J9_ALayawayOnAnEmptyTicketRingsNoDeposit()
+        Play(Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Text1").Text = "10"), Click("Form32", "Button17"), Ok(), Click("Form32", "Button21"))
+        Assert.StartsWith("The sales ticket is empty", Messages.Single())
+        Assert.Equal(0L, Db("SELECT COUNT(*) FROM Inventory WHERE ItemID = 'DEPOSIT'"))
     End Sub
 
     ' ---- J10 ----
