@@ -108,18 +108,12 @@ Partial Friend Class PrintCoupons
         SQLConn.Close()
     End Sub
 
-    Private Sub PrintCoupons_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        ReleaseWord()
-    End Sub
-
     ''' <summary>
-    ''' Quits the Word instance if it was never shown, and releases the reference.
+    ''' Quits a Word that was never shown; a shown one was already handed to the user.
     ''' </summary>
-    Private Sub ReleaseWord()
-        If oApp IsNot Nothing Then
-            If Not oApp.Visible Then oApp.Quit(False)
-            oApp = Nothing
-        End If
+    Private Sub PrintCoupons_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If oApp IsNot Nothing Then oApp.Quit(False)
+        oApp = Nothing
     End Sub
 
     ''' <summary>
@@ -594,11 +588,10 @@ Partial Friend Class PrintCoupons
         ' Cleared first so that repeated switches do not add the names twice.
         ComboBox1.Items.Clear()
 
-        ' A new Word instance is created each time Full Sheet is picked. The full-sheet branch of
+        ' Word is started here, unless a hidden one is already held. The full-sheet branch of
         ' Button17_Click uses oApp and can only be reached after this, since ImgOpt8 starts
         ' visible and is hidden only here.
-        ReleaseWord()
-        oApp = CreateObject("Word.Application")
+        If oApp Is Nothing Then oApp = CreateObject("Word.Application")
 
         ' For version 12 and later the label stock list is offered. Older versions show Text11 for
         ' a label name instead; its default is "5160".
