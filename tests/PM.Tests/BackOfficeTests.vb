@@ -2,7 +2,7 @@ Imports System.IO
 Imports PM
 
 ''' <summary>
-''' J15-J27: the back-office jobs played on one running program (login 1234, the first manager)
+''' The back-office jobs played on one running program (login 1234, the first manager)
 ''' through the menu items and the screens' own handlers, then the rules those jobs rest on.
 ''' </summary>
 Public Class BackOfficeTests
@@ -46,10 +46,10 @@ Public Class BackOfficeTests
         Return String.Join(" | ", grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.FormattedValue))))
     End Function
 
-    ' ---- J15 ----
+    ' ---- Inventory ----
 
     <Fact>
-    Public Sub J15_InventoryValueTotalsAndExcel()
+    Public Sub InventoryValueTotalsAndExcel()
         Dim shown As New List(Of String)
         Play(Menu("InventoryValueReportToolStripMenuItem"), Click("Form31", "ImgUnOpt3"),
              Act(Sub() shown.Add(Cells(Global.PM.My.MyProject.Forms.Form31.DataGridView1))),
@@ -60,10 +60,10 @@ Public Class BackOfficeTests
         Assert.Contains("Widget", Written("Book*.txt"))
     End Sub
 
-    ' ---- J16 ----
+    ' ---- Reports ----
 
     <Fact>
-    Public Sub J16_CloseRegisterAndProfitFromSalesMade()
+    Public Sub CloseRegisterAndProfitFromSalesMade()
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Ring("1", "B1"), PayCash("40"),
              Menu("mr"), Click("Form13", "Button3"),
@@ -81,10 +81,10 @@ Public Class BackOfficeTests
         Assert.Equal({"37.00 3.00 30.00 4.00 37.00", "1,1,30.00", "1 34.00 22.00 12.00"}, shown)
     End Sub
 
-    ' ---- J17 ----
+    ' ---- Employees and time clock ----
 
     <Fact>
-    Public Sub J17_PunchCorrectAndPaycheck()
+    Public Sub PunchCorrectAndPaycheck()
         Db("UPDATE Employee SET Hourly = 1, Commision = 1, PayRate = 10, Deduction1 = 5, Deduction2 = 0, Deduction3 = 0 WHERE EmpNumber = '1'")
         Dim pay As String = Nothing
         Play(Ring("2", "W1"), PayCash("40"),
@@ -103,7 +103,7 @@ Public Class BackOfficeTests
     <InlineData("05:00:00 PM", "09:00:00 AM", "Make sure that all of the consecutive times are later than the previous time./Operation unsuccessful!")>
     <InlineData("09:00:00 AM", "", "Operation completed!")>
     <InlineData("9:00 AM", "05:00:00 PM", "The entered time: 9:00 AM, is not a valid time format.")>
-    Public Sub J17_TimeClockCorrectionKeepsPunchesInOrder(in1 As String, out1 As String, expected As String)
+    Public Sub TimeClockCorrectionKeepsPunchesInOrder(in1 As String, out1 As String, expected As String)
         Db("INSERT INTO TimeClock (EmpNumber, [Date], in1, out1) VALUES ('1', @p0, '08:00:00 AM', '04:00:00 PM')", Today)
         Dim answers = expected.Split("/"c).Select(Function(x) Ok()).ToList()
         Play(Menu("tct"), Click("Form18", "Button17"), Click("Form26", "Button17", "Text1", "1"),
@@ -114,17 +114,17 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J17_EditingAnotherDayShowsOnlyItsOwnPunches()
+    Public Sub EditingAnotherDayShowsOnlyItsOwnPunches()
         Db("INSERT INTO TimeClock (EmpNumber, [Date], in1, out1, in2, out2) VALUES ('1', @p0, '08:00:00 AM', '12:00:00 PM', '01:00:00 PM', '05:00:00 PM'), ('1', @p1, '09:00:00 AM', '11:00:00 AM', NULL, NULL)", Today.AddDays(-1), Today)
         Play(Menu("tct"), Click("Form18", "Button17"), Click("Form26", "Button17", "Text1", "1", "Text9", CStr(Today.AddDays(-1))),
              Click("Form26", "Button17", "Text9", CStr(Today)), Click("Form26", "Button19"), Ok())
         Assert.Equal("09:00:00 AM-11:00:00 AM--", Db("SELECT in1 || '-' || out1 || '-' || ifnull(in2, '') || '-' || ifnull(out2, '') FROM TimeClock WHERE [Date] = @p0", Today))
     End Sub
 
-    ' ---- J18 ----
+    ' ---- Customers ----
 
     <Fact>
-    Public Sub J18_MergeAndDeleteKeepInvoicesLinked()
+    Public Sub MergeAndDeleteKeepInvoicesLinked()
         Db("INSERT INTO Customer (CustomerID, FName, LName, Home, email, comments) VALUES " &
            "(5, 'Ann', 'Old', '111', 'a@x.com;', 'first'), (6, 'Ann', 'New', 'none', 'b@x.com;', 'second'), (7, 'Carl', 'Gone', 'none', 'none', 'none')")
         Db("UPDATE Customer SET cell = '222' WHERE CustomerID = 6")
@@ -146,7 +146,7 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J18_PackagesListTheMemberPackagesBought()
+    Public Sub PackagesListTheMemberPackagesBought()
         Db("INSERT INTO Inventory (ItemID, ItemDescription, Class, memberpackage, basedon, Expires) VALUES ('PKG10', 'Ten visits', 'SERVICE', 1, 'visits', '10')")
         Db("INSERT INTO Packages (package, serviceproduct) VALUES ('PKG10', 'Haircut'), ('PKG10', 'Wash')")
         Db("INSERT INTO Customer (CustomerID, FName, LName) VALUES (5, 'Paula', 'Pass')")
@@ -163,7 +163,7 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J18_ImportFromTabSeparatedSheet()
+    Public Sub ImportFromTabSeparatedSheet()
         Db("INSERT INTO Customer (CustomerID, FName, LName) VALUES (5, 'Ann', 'Old')")
         Dim sheet = Path.Combine(Path.GetTempPath(), "customers.txt")
         File.WriteAllLines(sheet, {"FName" & vbTab & "LName" & vbTab & "MI" & vbTab & "Address" & vbTab & "City" & vbTab & "State" & vbTab & "Zip" & vbTab & "Country" & vbTab & "Home" & vbTab & "Cell" & vbTab & "Work" & vbTab & "Email" & vbTab & "Birthdate" & vbTab & "Comments",
@@ -174,10 +174,10 @@ Public Class BackOfficeTests
         Assert.Equal("Bob J Brown 1 Elm 5551111 bob@x.com;|Cy none Clark none none none", Db("SELECT group_concat(FName || ' ' || MI || ' ' || LName || ' ' || Address || ' ' || Home || ' ' || email, '|') FROM (SELECT * FROM Customer WHERE FName IN ('Bob', 'Cy') ORDER BY CustomerID)"))
     End Sub
 
-    ' ---- J19 ----
+    ' ---- Appointments ----
 
     <Fact>
-    Public Sub J19_BookAppointmentShowsInDayGrid()
+    Public Sub BookAppointmentShowsInDayGrid()
         Db("DELETE FROM Appointments")
         Dim shown As String = Nothing
         Play(Menu("ap"), Click("Form22", "ImgUnChk1"), Click("Form22", "ImgUnChk3"),
@@ -188,10 +188,10 @@ Public Class BackOfficeTests
         Assert.Equal("5552222", Db("SELECT Home FROM Customer WHERE FName = 'Dora' AND LName = 'Day'"))
     End Sub
 
-    ' ---- J20 ----
+    ' ---- Accounting register ----
 
     <Fact>
-    Public Sub J20_DepositWithdrawalTransferAndReport()
+    Public Sub DepositWithdrawalTransferAndReport()
         Db("DELETE FROM Accounting")
         Dim shown As New List(Of String)
         Play(Menu("Acc"), Click("Form33", "ImgUnOpt2"), Click("Form33", "Button21", "Combo1", "Bank", "Combo2", "Owner", "Combo3", "Capital", "Text4", "100"),
@@ -209,17 +209,17 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J20_LargeAmountsKeepTheirCents()
+    Public Sub LargeAmountsKeepTheirCents()
         Db("DELETE FROM Accounting")
         Play(Menu("Acc"), Click("Form33", "ImgUnOpt2"), Click("Form33", "Button21", "Combo1", "Bank", "Combo2", "Owner", "Combo3", "Capital", "Text4", "123456.78"),
              Click("Form33", "ImgUnOpt3"), Click("Form33", "Button21", "Combo2", "Self", "Combo5", "Bank", "Combo4", "Cash", "Text4", "123456.78"))
         Assert.Equal("123456.78,123456.78,123456.78", Db("SELECT group_concat(deposit + withdrawal) FROM Accounting"))
     End Sub
 
-    ' ---- J21 ----
+    ' ---- Setup ----
 
     <Fact>
-    Public Sub J21_QuickMenuEditorReordersAndRenamesTheSalesScreenButtons()
+    Public Sub QuickMenuEditorReordersAndRenamesTheSalesScreenButtons()
         Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
         Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1), ('Tools', 2)")
         Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'W1', 'Tools', 1)")
@@ -233,7 +233,7 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J21_MovingAButtonUpLeavesTheOtherSubMenusOrder()
+    Public Sub MovingAButtonUpLeavesTheOtherSubMenusOrder()
         Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
         Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1), ('Tools', 2)")
         Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('none', 'Q1', 'Bakery', 1), ('none', 'Q2', 'Bakery', 2), ('none', 'W1', 'Tools', 1), ('none', 'W2', 'Tools', 2)")
@@ -241,10 +241,10 @@ Public Class BackOfficeTests
         Assert.Equal("Q2,Q1,W1,W2", Db("SELECT group_concat(ButtonName) FROM (SELECT ButtonName FROM QuickButtons ORDER BY SubMenu, ButtonOrder)"))
     End Sub
 
-    ' ---- J22 ----
+    ' ---- Coupons and labels ----
 
     <Fact>
-    Public Sub J22_CouponSheetThroughWord()
+    Public Sub CouponSheetThroughWord()
         Db("DELETE FROM Coupons") : Db("DELETE FROM CouponLines")
         Db("INSERT INTO Coupons (cpncode, cpnname, brcdfntsize, barcodeAlignment) VALUES ('SPR10', 'Spring', 24, 'Center')")
         Db("INSERT INTO CouponLines (cpnname, [lineNo], lntext, fntsize, fntcolor, fntstyle, fnteffect, fntname, txtalignment, LineSpacing) VALUES " &
@@ -258,7 +258,7 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J22_BarcodeLabelsThroughWord()
+    Public Sub BarcodeLabelsThroughWord()
         ' The barcode font is missing here (a notice), the list of items is shown, W1 added twice.
         Play(Menu("bcd"), Ok(), Click("Form24", "ImgUnChk4"), Click("Form24", "Command1", "Combo1", "W1", "Text10", "2"),
              Click("Form24", "ImgUnOpt9"), Click("Form24", "Button17", "Text9", "2"))
@@ -272,10 +272,10 @@ Public Class BackOfficeTests
         Assert.Equal({"", "*B1*", "Bread", "$ 4.00", ""}, Written("Document*.txt").Split(ChrW(10)).Skip(1).Take(5))
     End Sub
 
-    ' ---- J23 ----
+    ' ---- Mailing list ----
 
     <Fact>
-    Public Sub J23_EmailBlastReachesTheListedCustomers()
+    Public Sub EmailBlastReachesTheListedCustomers()
         ' Bo's address can't be sent to; the others are still mailed.
         Db("INSERT INTO Customer (CustomerID, FName, MI, LName, email) VALUES (4, 'Bo', 'none', 'Bad', 'bo at x;'), (5, 'Ann', 'B', 'Old', 'ann@x.com;a2@x.com;'), (6, 'Cy', 'none', 'Clark', 'none')")
         Dim received As New List(Of String)
@@ -293,7 +293,7 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J23_WordLabelsForTheList()
+    Public Sub WordLabelsForTheList()
         Db("INSERT INTO Customer (CustomerID, FName, MI, LName, Address) VALUES (5, 'Ann', 'B', 'Old', '1 Main St')")
         Play(Menu("MLS"), Click("Form60", "Button17"), Click("Form60", "ImgUnOpt9"), Click("Form60", "ImgUnOpt9"),
              Click("Form60", "Button18", "ComboBox1", "Avery 5160 Easy Peel Address Label"))
@@ -333,12 +333,12 @@ Public Class BackOfficeTests
         Return listener
     End Function
 
-    ' ---- J24 ----
+    ' ---- Caller ID ----
 
     <Theory>
     <InlineData("SMITH JOHN", "5550000")>
     <InlineData("DOE JANE", "5551234")>
-    Public Sub J24_CallerIdOpensTheCallersCustomer(name As String, number As String)
+    Public Sub CallerIdOpensTheCallersCustomer(name As String, number As String)
         Db("INSERT INTO Customer (CustomerID, FName, LName, Home) VALUES (5, 'John', 'Smith', '5551234')")
         Dim modem As CallerID = Nothing
         Dim opened As String = Nothing
@@ -357,7 +357,7 @@ Public Class BackOfficeTests
         Assert.Equal("5", opened)
     End Sub
 
-    ' ---- J25 ----
+    ' ---- Bulk deletion ----
 
     <Theory>
     <InlineData("ImgUnOpt1", "Button2", "", "||B1,W1|0,5,6")>
@@ -366,7 +366,7 @@ Public Class BackOfficeTests
     <InlineData("ImgUnOpt4", "Button1", "Combo1=food", "1,2,3|1W15,2DELETED ITEM6,3W15|DELETED ITEM,W1|0,5,6")>
     <InlineData("ImgUnOpt5", "Button18", "", "1,2,3|1W10,2B10,3W10|B1,W1|0")>
     <InlineData("ImgUnOpt6", "Button18", "Text2=0;Text3=5", "1,2,3|1W10,2B16,3W10|B1,W1|0,6")>
-    Public Sub J25_BulkDeletionInAllAndRangeModes(mode As String, button As String, texts As String, expected As String)
+    Public Sub BulkDeletionInAllAndRangeModes(mode As String, button As String, texts As String, expected As String)
         Db("INSERT INTO Customer (CustomerID, FName, LName) VALUES (5, 'Ann', 'Old'), (6, 'Cy', 'Clark')")
         Db("INSERT INTO Invoice (InvoiceID) VALUES (1), (2), (3)")
         Db("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID) VALUES (1, 1, 'W1', 5), (2, 1, 'B1', 6), (3, 1, 'W1', 5)")
@@ -380,7 +380,7 @@ Public Class BackOfficeTests
     <Theory>
     <InlineData("5555", 0, "Access Denied!")>
     <InlineData("5555", 1, Nothing)>
-    Public Sub J25_BulkDeletionNeedsItsRight(password As String, pass14 As Integer, message As String)
+    Public Sub BulkDeletionNeedsItsRight(password As String, pass14 As Integer, message As String)
         Db("DELETE FROM Employee WHERE EmpNumber = '2'")
         Db("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass, Pass14) VALUES ('2', 'Jane', 'Doe', @p0, @p1)", password, pass14)
         Dim opened As Boolean
@@ -394,7 +394,7 @@ Public Class BackOfficeTests
         Assert.Equal(message Is Nothing, opened)
     End Sub
 
-    ' ---- J26 ----
+    ' ---- Upgrades from older versions ----
 
     ''' <summary>Runs one of Form23's upgrade steps; the error that stops it goes to stopped.</summary>
     Private Shared Function UpgradeStep(name As String, stopped As Action(Of Exception)) As Func(Of Boolean)
@@ -408,7 +408,7 @@ Public Class BackOfficeTests
     End Function
 
     <Fact>
-    Public Sub J26_UpgradeFromSqlServerCompactCopiesTheTablesAndEmptiesTheOldFile()
+    Public Sub UpgradeFromSqlServerCompactCopiesTheTablesAndEmptiesTheOldFile()
         Dim db3 = Path.Combine(ProgramFolder, "PM.db3"), sdf = Path.Combine(ProgramFolder, "pm.sdf")
         File.Copy(db3, db3 & ".kept", True)
         File.Delete(sdf)
@@ -451,7 +451,7 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J26_AnUpgradeFrom229ThatCantOpenTheAccessFileKeepsTheSettings()
+    Public Sub AnUpgradeFrom229ThatCantOpenTheAccessFileKeepsTheSettings()
         Dim kept = Db("SELECT group_concat(CompanyName) FROM Setup")
         Dim stopped As Exception = Nothing
         Play(Menu("FromVer229ToolStripMenuItem"),
@@ -460,12 +460,12 @@ Public Class BackOfficeTests
         Assert.Equal(kept, Db("SELECT group_concat(CompanyName) FROM Setup"))
     End Sub
 
-    ' ---- J27 ----
+    ' ---- Registration and About ----
 
     <Theory>
     <InlineData("0", "This copy is not registered. It runs in demo mode.")>
     <InlineData("Accepted", "This copy is registered.")>
-    Public Sub J27_AboutShowsTheRegistrationAsChecked(pass As String, expected As String)
+    Public Sub AboutShowsTheRegistrationAsChecked(pass As String, expected As String)
         Dim shown As String = Nothing
         Db("UPDATE Setup SET Pass = @p0", pass)
         Try

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J12-J14: card processing on one running program. The processor is chosen in Credit Card
+''' Card processing on one running program. The processor is chosen in Credit Card
 ''' Processing Setup (ChangeProcessor), its account saved in its own form; the sale is rung up
 ''' and paid by card (F6, F1) through that form and its stand-in.
 ''' </summary>
@@ -14,7 +14,7 @@ Public Class CardTests
     End Sub
 
     <Fact>
-    Public Sub J13_ChargeItProSale()
+    Public Sub ChargeItProSale()
         Play(Account(5), PayByCard(), Click("ChargeItPro", "Button17"), Click("Form5", "Button1"))
         Assert.Equal({"Operation Completed!"}, Messages)
         Assert.Matches("^CC:\*{4}1111 Approval:\d+ UniqueTransID:\d+$", CStr(LastInvoice("Payment")))
@@ -22,7 +22,7 @@ Public Class CardTests
     End Sub
 
     <Fact>
-    Public Sub J13_XChargeSale()
+    Public Sub XChargeSale()
         Play(XChargeAccount(), PayByCard(), Click("XCHARGE", "Button17"), Click("Form5", "Button1"), Act(Sub() Messages.Add("sales screen enabled: " & F.Enabled)))
         Assert.Equal({"Operation Completed!", "sales screen enabled: True"}, Messages)
         Assert.Matches("^CC:\*{4}1111 Approval:\d+$", CStr(LastInvoice("Payment")))
@@ -32,7 +32,7 @@ Public Class CardTests
     ''' <summary>A card failing the Luhn check: the row is logged as declined and the sale stays unpaid.</summary>
     <Theory>
     <InlineData(1, "XCHARGE", "X-Charge|12.50|1112|PURCHASE|DECLINED", "")>
-    Public Sub J13_ADeclinedCardIsLoggedAndNothingIsPaid(box As Integer, form As String, row As String, said As String)
+    Public Sub ADeclinedCardIsLoggedAndNothingIsPaid(box As Integer, form As String, row As String, said As String)
         Environment.SetEnvironmentVariable("STANDIN_CARD", "4111111111111112")
         Try
             Play(Account(box), PayByCard(), Click(form, "Button17"), Logged(1), Click(form, "Button22"))
@@ -48,7 +48,7 @@ Public Class CardTests
     <Theory>
     <InlineData("", "You need to pay the integration fee,")>
     <InlineData("12345", "Invalid Integration Password!")>
-    Public Sub J13_PCChargeWithoutAValidIntegrationPasswordRefusesTheSale(password As String, first As String)
+    Public Sub PCChargeWithoutAValidIntegrationPasswordRefusesTheSale(password As String, first As String)
         Play(Choose(4), Click("PCCharge", "Button1", "Combo1", "u1", "TextBox1", "p1", "cboProc", "FDC", "txtMerchant", "4455", "cboUSBDevices", "USB card reader", "TextBox2", password), Ok(), Click("PCCharge", "Button22"),
              PayByCard(), Click("PCCharge", "Button17"), Logged(0, "PayPalPayment"), Click("PayPalPayment", "Button1"), Ok(), Click("PayPalPayment", "Button2"), Click("PCCharge", "Button22"))
         Assert.StartsWith(first, Messages(1))
@@ -59,7 +59,7 @@ Public Class CardTests
 
     ''' <summary>No processor: the card is taken outside the program and its last four digits kept.</summary>
     <Fact>
-    Public Sub J13_NonIntegratedCardKeepsTheLastFourDigits()
+    Public Sub NonIntegratedCardKeepsTheLastFourDigits()
         Play(Choose(3), Ok(), PayByCard(), Click("ChangeProcessor", "Button18"), Click("Form43", "Button1", "Text1", "4242"), Logged(0, "Form5"), Click("Form5", "Button1"))
         Assert.Equal("CC:****4242", LastInvoice("Payment"))
         Assert.Equal(0L, Db("SELECT COUNT(*) FROM CCTransactionLog"))
@@ -67,7 +67,7 @@ Public Class CardTests
 
     ''' <summary>Split tender: two card amounts in Form50, each charged through X-Charge in turn.</summary>
     <Fact>
-    Public Sub J13_SplitTenderChargesTwoCards()
+    Public Sub SplitTenderChargesTwoCards()
         Dim first As Form = Nothing
         Play(XChargeAccount(), Ring("1", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F8))), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F1))),
              Click("Form50", "Button18"), Click("Form50", "ImgUnChk1"), Click("Form50", "ImgUnChk2"), Click("Form50", "Button19", "Text1", "5.00", "Text2", "7.50"),
@@ -79,7 +79,7 @@ Public Class CardTests
 
     ''' <summary>An X-Charge sale refunded from Form15 (whole invoice) back to the same card.</summary>
     <Fact>
-    Public Sub J13_XChargeRefundFromForm15()
+    Public Sub XChargeRefundFromForm15()
         Play(XChargeAccount(), PayByCard(), Click("XCHARGE", "Button17"), Click("Form5", "Button1"))
         Dim invoice = CStr(LastInvoice("InvoiceID"))
         Play(Act(Sub() F.ref.PerformClick()), Click("Form15", "Button8", "Text1", invoice), Click("Form15", "Button18"), Click("Form44", "Button3"), Click("Form44", "Button3"),
@@ -93,7 +93,7 @@ Public Class CardTests
     <Theory>
     <InlineData("Button19", "ChargeItPro|12.50|1111|CreditReturn|APPROVED")>
     <InlineData("Button5", "ChargeItPro|12.50|1111|GenericVoid|APPROVED")>
-    Public Sub J13_ChargeItProRefundAndVoidFromForm15(button As String, row As String)
+    Public Sub ChargeItProRefundAndVoidFromForm15(button As String, row As String)
         Play(Account(5), PayByCard(), Click("ChargeItPro", "Button17"), Click("Form5", "Button1"))
         Dim invoice = CStr(LastInvoice("InvoiceID"))
         Play(Act(Sub() F.ref.PerformClick()), Click("Form15", "Button8", "Text1", invoice), Click("Form15", "Button18"), Click("Form44", "Button3"), Click("Form44", "Button3"),
@@ -107,7 +107,7 @@ Public Class CardTests
     <Theory>
     <InlineData(1, "XCHARGE", "Button6", "", "Button8", "X-Charge|20.00|0001|GIFT ADD VALUE|SUCCESS", "^CC:\*{4}0001 Approval:\d+$")>
     <InlineData(5, "ChargeItPro", "Button10", "Button9", "Button8", "ChargeItPro|20.00|0201|GiftAddValue|APPROVED", "^CC:\*{4}0201 Approval:\d+ UniqueTransID:\d+$")>
-    Public Sub J13_GiftCardAddValueBalanceAndSale(box As Integer, form As String, addValue As String, balance As String, sale As String, row As String, paid As String)
+    Public Sub GiftCardAddValueBalanceAndSale(box As Integer, form As String, addValue As String, balance As String, sale As String, row As String, paid As String)
         Dim added = ""
         ' A gift card of its own, whose balance no other test has changed (in-process stand-ins keep
         ' a balance per card for the whole run).
@@ -124,12 +124,12 @@ Public Class CardTests
     End Sub
 
     ''' <summary>
-    ''' The log (J14): a pre-authorisation through X-Charge, the day's rows viewed, printed and sent
+    ''' The log: a pre-authorisation through X-Charge, the day's rows viewed, printed and sent
     ''' to Excel; then post-authorisation of the chosen row for a new total adds the difference as a
     ''' tip line to the invoice.
     ''' </summary>
     <Fact>
-    Public Sub J14_LogViewPrintExcelAndPostAuthorization()
+    Public Sub LogViewPrintExcelAndPostAuthorization()
         Dim shown = ""
         Play(XChargeAccount(), PayByCard(), Click("XCHARGE", "Button10"), Click("Form5", "Button1"))
         Dim before = PdfCount()
@@ -156,7 +156,7 @@ Public Class CardTests
     <InlineData("12.50", "CC:****9876 Approval:12345", "", "X-Charge|12.50|9876|PURCHASE|SUCCESS")>
     <InlineData("15.00", "CC:****9876 Approval:12345", "TIP", "X-Charge|12.50|9876|PURCHASE|SUCCESS")>
     <InlineData("10.00", Nothing, "PARTIAL APPROVAL", "X-Charge|10.0|9876|PURCHASE|SUCCESS")>
-    Public Sub J13_XChargeResultFilePaysAddsATipOrAPartialApproval(approved As String, paid As String, line As String, row As String)
+    Public Sub XChargeResultFilePaysAddsATipOrAPartialApproval(approved As String, paid As String, line As String, row As String)
         ' A tip or partial approval line is sold from supplier NONE; the other suppliers keep their details.
         Db("DELETE FROM Supplier WHERE SupplierID IN ('ACME', 'NONE')")
         Db("INSERT INTO Supplier (SupplierID, SupplierWeb, SupplierService, Comments) VALUES ('ACME', 'acme.com', 'svc', 'note'), ('NONE', 'none', 'none', 'none')")

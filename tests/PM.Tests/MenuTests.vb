@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Every menu item of the sales screen opens its screen from the program's start, logged in as
-''' the first manager (J15-J27 are reached this way), with no exception.
+''' the first manager (the back-office jobs are reached this way), with no exception.
 ''' </summary>
 Public Class MenuTests
 

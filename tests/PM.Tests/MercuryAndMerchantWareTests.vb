@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' J12-J13 for Mercury (the DsiPDCX control's stand-in in the program), Mercury2 (eConduit over
+''' Card processing for Mercury (the DsiPDCX control's stand-in in the program), Mercury2 (eConduit over
 ''' HTTP, answered by the stand-in program ProcessorHost) and MerchantWARE (the CayGen program):
 ''' the processor chosen in Credit Card Processing Setup, its account saved in its own form, then
 ''' the card jobs as the sale, Form15 and the gift menu open that form.
@@ -62,7 +62,7 @@ Public Class MercuryAndMerchantWareTests
     End Sub
 
     <Fact>
-    Public Sub J13_MercurySale()
+    Public Sub MercurySale()
         Sale("MercuryPay")
         Assert.Equal("Operation Completed!", Messages(0))
         Assert.StartsWith("CmdStatus: Approved", Messages(1))
@@ -93,7 +93,7 @@ Public Class MercuryAndMerchantWareTests
     End Sub
 
     <Fact>
-    Public Sub J13_Mercury2Sale()
+    Public Sub Mercury2Sale()
         Sale("MercuryPay2")
         Assert.StartsWith("Pairing completed!", Messages(0))
         Assert.Equal({"Operation Completed!", "APPROVED" & vbCrLf & "AuthCode: " & CStr(Db("SELECT Approval FROM CCTransactionLog"))}, Messages.Skip(1))
@@ -110,7 +110,7 @@ Public Class MercuryAndMerchantWareTests
     End Sub
 
     <Fact>
-    Public Sub J13_MerchantWarePreAuthorizedSale()
+    Public Sub MerchantWarePreAuthorizedSale()
         Sale("MerchantWARE")
         Assert.Equal("Operation Completed!", Messages(1))
         Assert.StartsWith("AuthCode: ", Messages(2))
@@ -119,14 +119,14 @@ Public Class MercuryAndMerchantWareTests
     End Sub
 
     ''' <summary>
-    ''' J14: the log's post-authorisation list (menu) holds the sale waiting for its final total; the
+    ''' The log's post-authorisation list (menu) holds the sale waiting for its final total; the
     ''' chosen row's Mercury2 tip adjust or MerchantWARE post-authorisation for a new total adds the
     ''' difference to the invoice as a tip line.
     ''' </summary>
     <Theory>
     <InlineData("MercuryPay2", "Button2", "MercuryPay2|15|TIP ADJUST|SUCCESS")>
     <InlineData("MerchantWARE", "Button9", "MerchantWare|15|POST-AUTHORIZATION|APPROVED")>
-    Public Sub J14_TipAdjustOrPostAuthorizationFromTheLog(form As String, button As String, expected As String)
+    Public Sub TipAdjustOrPostAuthorizationFromTheLog(form As String, button As String, expected As String)
         Sale(form)
         Dim invoice = CStr(LastInvoice("InvoiceID"))
         Dim listed = ""
@@ -148,14 +148,14 @@ Public Class MercuryAndMerchantWareTests
     <InlineData("MercuryPay2", "Button9", "MercuryPay2|12.5|Void|APPROVED")>
     <InlineData("MerchantWARE", "Button3", "MerchantWare|12.5|REFUND|APPROVED")>
     <InlineData("MerchantWARE", "Button5", "MerchantWare|12.50|VOID|APPROVED")>
-    Public Sub J13_RefundAndVoidFromForm15(form As String, button As String, expected As String)
+    Public Sub RefundAndVoidFromForm15(form As String, button As String, expected As String)
         Sale(form)
         Play(RefundToCard(), Click(form, button), Ok())
         Assert.Equal(expected, Logged())
     End Sub
 
     <Fact>
-    Public Sub J13_AMercuryVoidNeedsTheRefAndRecNumbers()
+    Public Sub AMercuryVoidNeedsTheRefAndRecNumbers()
         Sale("MercuryPay")
         Play(RefundToCard(), Click("MercuryPay", "Button9", "txtRefNum", ""), Ok(), Click("MercuryPay", "Button22"))
         Assert.Equal("Please enter a credit card reference with a Ref# and Rec# first!", Messages.Last())
@@ -174,7 +174,7 @@ Public Class MercuryAndMerchantWareTests
     <InlineData("MercuryPay2", "Button4", Nothing, "Current Balance: $", Nothing)>
     <InlineData("MerchantWARE", "Button6", "6050110000000001", "ApprovalStatus: APPROVED", "MerchantWare|20.00|GIFT ADD VALUE|APPROVED ")>
     <InlineData("MerchantWARE", "Button4", "6050110000000001", "ApprovalStatus: APPROVED", Nothing)>
-    Public Sub J13_GiftMenuJobs(form As String, button As String, card As String, said As String, expected As String)
+    Public Sub GiftMenuJobs(form As String, button As String, card As String, said As String, expected As String)
         Select Case form
             Case "MercuryPay" : MercuryAccount()
             Case "MercuryPay2" : Mercury2Account()
@@ -192,7 +192,7 @@ Public Class MercuryAndMerchantWareTests
     <Theory>
     <InlineData("MercuryPay", "^CC:\*{4}1111 Auth:\d+$", "MercuryPay|12.50|Return|APPROVED")>
     <InlineData("MercuryPay2", "^CC:\*{4}0001 Auth:\d{6} Ref#:\d+$", "MercuryPay2|12.5|Gift Refund|APPROVED")>
-    Public Sub J13_GiftCardSaleThenRefund(form As String, paid As String, expected As String)
+    Public Sub GiftCardSaleThenRefund(form As String, paid As String, expected As String)
         Sale(form)
         Play(Menu("GiftCardsToolStripMenuItem"), Click(form, "Button1", "TextAmount", "20.00"), Ok(), Click(form, "Button22"),
              PayByCard(), Click(form, "Button8"), Ok(), Click("Form5", "Button1"))
@@ -206,7 +206,7 @@ Public Class MercuryAndMerchantWareTests
     <InlineData("MercuryPay", "CmdStatus: Declined", "INVALID CARD NUMBER")>
     <InlineData("MercuryPay2", "DECLINED: invalid card number", "DECLINED: invalid card number")>
     <InlineData("MerchantWARE", "Result: DECLINED;Invalid card number", "DECLINED;Invalid card number")>
-    Public Sub J13_ADeclinedCardIsNotPaid(form As String, said As String, logged As String)
+    Public Sub ADeclinedCardIsNotPaid(form As String, said As String, logged As String)
         Environment.SetEnvironmentVariable("STANDIN_CARD", "4111111111111112")
         Try
             Select Case form

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports PM
 
 ''' <summary>
-''' J4-J11: the jobs of the sales screen, played on one running program through Form1's own
+''' The jobs of the sales screen, played on one running program through Form1's own
 ''' handlers and the dialogs they open, then the rules those jobs rest on.
 ''' </summary>
 Public Class SalesTests
@@ -84,10 +84,10 @@ Public Class SalesTests
         Return String.Join(" ", s)
     End Function
 
-    ' ---- J4 ----
+    ' ---- Ringing up ----
 
     <Fact>
-    Public Sub J4_RingUpByCodeWithQuantity_PricesBeforeTax()
+    Public Sub RingUpByCodeWithQuantity_PricesBeforeTax()
         Dim shown As String = Nothing
         Play(Ring("2", "W1"), Ring("3", "b1"), Act(Sub() shown = Totals() & " | " & Lines()))
         ' Widget 2 x 10 + 50 % = 30.00, taxed at 10 % and 5 %; bread 3 x 4 = 12.00, untaxed.
@@ -97,7 +97,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J4_QuickButtonsAndSubMenuPages()
+    Public Sub QuickButtonsAndSubMenuPages()
         Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
         Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1), ('Tools', 2)")
         For i = 1 To 7
@@ -118,10 +118,10 @@ Public Class SalesTests
         Assert.Equal("1:B1x1=4.00 2:W1x1=15.00", shown)
     End Sub
 
-    ' ---- J5 ----
+    ' ---- Changing a line ----
 
     <Fact>
-    Public Sub J5_ChangeQuantityDeleteLineAndReprice()
+    Public Sub ChangeQuantityDeleteLineAndReprice()
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Ring("3", "B1"),
              Act(Sub()
@@ -146,10 +146,10 @@ Public Class SalesTests
         Assert.Equal(25.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'B1'"))
     End Sub
 
-    ' ---- J6 ----
+    ' ---- Discounts and toggles ----
 
     <Fact>
-    Public Sub J6_DiscountsThroughTheDiscountOptions()
+    Public Sub DiscountsThroughTheDiscountOptions()
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Ring("3", "B1"),
              Act(Sub() F.Button8.PerformClick()), Answer("DiscountOptions", Nothing, "Button2"), Answer("Form43", "10"),
@@ -164,7 +164,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J6_TogglesTaxExemptWarrantyShipping()
+    Public Sub TogglesTaxExemptWarrantyShipping()
         Dim shown As New List(Of String)
         Play(Act(Sub() Raise(F.ImgUnChk3, "OnClick", EventArgs.Empty)), Ring("1", "W1"),
              Act(Sub() Raise(F.ImgChk3, "OnClick", EventArgs.Empty)),
@@ -179,7 +179,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J6_CustomItemAndVoid()
+    Public Sub CustomItemAndVoid()
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Act(Sub() F.Button7.PerformClick()), Yes(),
              Answer("Form43", "wrap"), Answer("Form43", "Gift wrap"), Answer("Form43", "3.5"), Answer("Form43", "10"),
@@ -191,10 +191,10 @@ Public Class SalesTests
         Assert.Equal(20.0, Db("SELECT Stock FROM Inventory WHERE ItemID = 'W1'"))
     End Sub
 
-    ' ---- J7 ----
+    ' ---- Coupons and automatic sales ----
 
     <Fact>
-    Public Sub J7_CouponsRungUpByCode()
+    Public Sub CouponsRungUpByCode()
         Db("INSERT INTO Coupons (cpncode, cpnname, pricedscnt, percentagedscnt) VALUES ('SAVE5', 'Five off', 5, 0), ('TENPC', 'Ten percent', 0, 10)")
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Ring("3", "B1"), Ring("1", "save5"), Act(Sub() shown.Add(Totals())),
@@ -205,7 +205,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J7_AutomaticSaleMadeInTheSalesForm()
+    Public Sub AutomaticSaleMadeInTheSalesForm()
         Play(Act(Sub() F.SaleAutomatedDiscountToolStripMenuItem.PerformClick()),
              Act(Sub()
                      Ctl("Sales", "Combo2").Text = "Buy2"
@@ -220,10 +220,10 @@ Public Class SalesTests
         Assert.Equal("1:W1x1=15.00 2:W1x1=15.00 3:W1x1=7.50 Widget | Buy 2 Get 1 50% Off", shown)
     End Sub
 
-    ' ---- J8 ----
+    ' ---- Payment ----
 
     <Fact>
-    Public Sub J8_CashWithNewCustomer_SavesInvoiceAndShowsChange()
+    Public Sub CashWithNewCustomer_SavesInvoiceAndShowsChange()
         Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "50"),
              Act(Sub()
                      If OpenForm("Form5") Is Nothing Then Throw New Exception("no customer form")
@@ -240,7 +240,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J8_CustomersSharingAPhoneNumberLoadTheLastOne()
+    Public Sub CustomersSharingAPhoneNumberLoadTheLastOne()
         Db("INSERT OR REPLACE INTO Customer (CustomerID, FName, LName, Home, email) VALUES (905, 'Ann', 'Lee', '5550905', 'ann@x.com;'), (906, 'Bo', 'Lee', '5550905', 'bo@y.com;')")
         Dim shown As String = Nothing
         Play(Ring("1", "B1"), Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "10"),
@@ -255,7 +255,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J8_ChequeWithoutCustomer()
+    Public Sub ChequeWithoutCustomer()
         Play(Ring("1", "B1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F7))),
              Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F1))), Answer("Form43", "1001"), Ok(), Click("Form5", "Button1"))
         Assert.Equal("CHK: 1001", Db("SELECT Payment FROM Invoice ORDER BY InvoiceID DESC LIMIT 1"))
@@ -263,7 +263,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J8_SplitCashAndCheque()
+    Public Sub SplitCashAndCheque()
         Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F8))),
              Act(Sub() F.Button9.PerformClick()),
              Click("Form50", "ImgUnChk1"), Act(Sub() Ctl("Form50", "Text1").Text = "20"),
@@ -284,7 +284,7 @@ Public Class SalesTests
     End Function
 
     <Fact>
-    Public Sub J8_ReceiptPrintsOnThePrinter()
+    Public Sub ReceiptPrintsOnThePrinter()
         Dim before = PdfCount()
         Play(ReceiptsOnPdf(), Ring("2", "W1"), Ring("3", "B1"), PayCash("50"), Act(Sub() printeroff = True))
         Dim text = Printed(before)
@@ -293,7 +293,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J6_GiftReceiptPrintsWithoutPrices()
+    Public Sub GiftReceiptPrintsWithoutPrices()
         Dim before = PdfCount()
         Play(ReceiptsOnPdf(), Ring("2", "W1"), Act(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(Keys.F9))), PayCash("40"), Act(Sub() printeroff = True))
         Dim text = Printed(before)
@@ -303,10 +303,10 @@ Public Class SalesTests
         Assert.DoesNotContain("34.50", text)
     End Sub
 
-    ' ---- J9 ----
+    ' ---- Parked tickets and layaway ----
 
     <Fact>
-    Public Sub J9_ParkATicketAndRecallIt()
+    Public Sub ParkATicketAndRecallIt()
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Ring("3", "B1"), Act(Sub() F.Stt.PerformClick()), Answer("Form43", "JD"), Ok(),
              Act(Sub() shown.Add(Lines())),
@@ -320,7 +320,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J9_LayawayDepositThenBalance()
+    Public Sub LayawayDepositThenBalance()
         Dim shown As New List(Of String)
         Play(Ring("2", "W1"), Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Text2").Text = "20"), Click("Form32", "Button17"),
              Act(Sub() shown.Add(Lines() & " " & F.Text5.Text)), PayCash("6.90"))
@@ -335,7 +335,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J9_LayawayCancelled()
+    Public Sub LayawayCancelled()
         Play(Ring("2", "W1"), Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Text1").Text = "10"), Click("Form32", "Button17"), PayCash("10"))
         Dim deposit = LastInvoice()
         Play(Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Combo1").Text = CStr(deposit)), Click("Form32", "Button20"), Yes(), Ok())
@@ -345,13 +345,13 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J9_ALayawayOnAnEmptyTicketRingsNoDeposit()
+    Public Sub ALayawayOnAnEmptyTicketRingsNoDeposit()
         Play(Act(Sub() F.lwy.PerformClick()), Act(Sub() Ctl("Form32", "Text1").Text = "10"), Click("Form32", "Button17"), Ok(), Click("Form32", "Button21"))
         Assert.StartsWith("The sales ticket is empty", Messages.Single())
         Assert.Equal(0L, Db("SELECT COUNT(*) FROM Inventory WHERE ItemID = 'DEPOSIT'"))
     End Sub
 
-    ' ---- J10 ----
+    ' ---- Reprints and refunds ----
 
     ''' <summary>Refunds (menu ref) the invoice's first line in cash; both messages are answered.</summary>
     Private Function RefundFirstLine(invoice As Long) As Func(Of Boolean)()
@@ -366,7 +366,7 @@ Public Class SalesTests
     End Function
 
     <Fact>
-    Public Sub J10_RefundALineThenTheWholeInvoiceInCash()
+    Public Sub RefundALineThenTheWholeInvoiceInCash()
         Play(Ring("2", "W1"), Ring("3", "B1"), PayCash("50"))
         Dim first = LastInvoice()
         Play(Ring("1", "B1"), PayCash("4"))
@@ -382,7 +382,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J10_ALineRefundGivesBackItsWarranty()
+    Public Sub ALineRefundGivesBackItsWarranty()
         ' 15.00, its taxes 1.50 and 0.75, and its warranty (10 %) 1.50.
         Play(Act(Sub() F.Button10.PerformClick()), Ring("1", "W1"), PayCash("20"))
         Dim sale = LastInvoice()
@@ -392,7 +392,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J10_ReprintTheLastReceiptAndAFoundInvoice()
+    Public Sub ReprintTheLastReceiptAndAFoundInvoice()
         Play(Ring("1", "B1"), PayCash("4"), Ring("2", "W1"))
         Play(Act(Sub() F.Button9.PerformClick()), Answer("CashCollection", "40"), Click("Form5", "Button19", "Text1", "Jo", "Text2", "Doe"), Ok())
         Dim before = PdfCount()
@@ -420,10 +420,10 @@ Public Class SalesTests
         Assert.Equal(LastInvoice() & " Doe | LineID 1 11", found)
     End Sub
 
-    ' ---- J11 ----
+    ' ---- Drawer, item search, new items, keyboard ----
 
     <Fact>
-    Public Sub J11_UnknownCodeAddedThroughForm2ThenSold()
+    Public Sub UnknownCodeAddedThroughForm2ThenSold()
         Play(Ring("1", "NEW1"), Yes(),
              Act(Sub()
                      Ctl("Form2", "Text2").Text = "New thing"
@@ -437,7 +437,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J11_ItemSearchAndSell()
+    Public Sub ItemSearchAndSell()
         Dim found As String = Nothing
         Play(Act(Sub() F.ins.PerformClick()), Act(Sub() Ctl("Form30", "Text2").Text = "idg"), Click("Form30", "Button17"),
              Act(Sub()
@@ -451,7 +451,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J11_OpenDrawerNeedsPermission()
+    Public Sub OpenDrawerNeedsPermission()
         Db("INSERT INTO Employee (EmpNumber, EmpFN, EmpLN, EmpPass) VALUES ('7', 'Temp', 'Clerk', '7777')")
         Play(Act(Sub() F.tor.PerformClick()), Act(Sub() Messages.Add(If(MessageBoxText(), "no message"))),
              Act(Sub() Module1.LogIn = "7777"), Act(Sub() F.tor.PerformClick()), Ok(), Act(Sub() Module1.LogIn = "1234"))
@@ -459,7 +459,7 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub J11_KeyboardStartsTheOnScreenKeyboard()
+    Public Sub KeyboardStartsTheOnScreenKeyboard()
         Play(Act(Sub() F.Button2.PerformClick()))
         Dim pgrep = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pgrep", "-f KeyboardExecuter.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim started = pgrep.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -599,7 +599,7 @@ Public Class SalesTests
 
 End Class
 
-''' <summary>J3: exit with the automatic backup, back up now, roll back to a restore point; each ends the program.</summary>
+''' <summary>Exit with the automatic backup, back up now, roll back to a restore point; each ends the program.</summary>
 Public Class ExitTests
 
     Private Shared ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pm-restore-points")
@@ -635,9 +635,9 @@ Public Class ExitTests
                End Function
     End Function
 
-    ''' <summary>J4: lines left on the ticket when the program was stopped without Exit are numbered on from.</summary>
+    ''' <summary>Lines left on the ticket when the program was stopped without Exit are numbered on from.</summary>
     <Fact>
-    Public Sub J4_LinesLeftByAnUncleanStopAreNumberedOnFrom()
+    Public Sub LinesLeftByAnUncleanStopAreNumberedOnFrom()
         FreshDatabase()
         Dim steps = StartSteps("1234")
         steps.Add(Function() OpenForm("Form39") Is Nothing AndAlso F.Visible)
@@ -662,7 +662,7 @@ Public Class ExitTests
     End Function
 
     <Fact>
-    Public Sub J3_ExitBacksUpAndARestorePointRollsBack()
+    Public Sub ExitBacksUpAndARestorePointRollsBack()
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         IO.Directory.CreateDirectory(Folder)
         FreshDatabase()

@@ -1,7 +1,7 @@
 Imports System.Data.SQLite
 Imports System.Diagnostics
 
-''' <summary>J1, J2: a first start creates the database, shows the registration notice and the login, and reaches the sales screen.</summary>
+''' <summary>A first start creates the database, shows the registration notice and the login, and reaches the sales screen.</summary>
 Public Class StartTests
 
     <Fact>
@@ -39,7 +39,7 @@ Public Class StartTests
         Assert.Equal("Access Denied!", refused)
     End Sub
 
-    ''' <summary>J1, J27: an unregistered copy past the demo limit says so and ends before the login, as a user sees it.</summary>
+    ''' <summary>An unregistered copy past the demo limit says so and ends before the login, as a user sees it.</summary>
     <Fact>
     Public Sub ThePastDemoLimitEndsTheProgramBeforeTheLogin()
         FreshDatabase()
