@@ -293,9 +293,9 @@ Partial Class Form1
                     While mreader.Read
                         ' Sale names match without regard to case, after the stored name is
                         ' trimmed. The first matching row supplies BuyQty and the percentage.
-                        If UCase(AutoSale) = UCase(Trim(CStr((mreader.Item("SaleName")).ToString))) Then
-                            ItemBuyQty = Trim(CStr((mreader.Item("BuyQty")).ToString))
-                            GetPercentageOff = Trim(CStr((mreader.Item("GetPercentageOff")).ToString))
+                        If UCase(AutoSale) = UCase(Trim(mreader.Item("SaleName").ToString)) Then
+                            ItemBuyQty = Trim(mreader.Item("BuyQty").ToString)
+                            GetPercentageOff = Trim(mreader.Item("GetPercentageOff").ToString)
                             Exit While
                         End If
                     End While

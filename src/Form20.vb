@@ -404,7 +404,7 @@ Friend Class Form20
                     ' trimmed salesperson equals the trimmed employee number, compared
                     ' without regard to case.
                     If CDate(DBReader("Date").ToString()) >= mF1 And CDate(DBReader("Date").ToString()) <= mF2 And Trim(UCase(DBReader("salesperson").ToString())) = Trim(UCase(Text3.Text)) Then
-                        List2.Items.Add(CStr(DBReader("invoiceid").ToString()))
+                        List2.Items.Add(DBReader("invoiceid").ToString())
                     End If
                 End While
                 List2.EndUpdate()
@@ -422,9 +422,9 @@ Friend Class Form20
                     For y = 0 To CInt(List2.Items.Count() - 1)
                         ' List3 and List4 are filled together, so the same index gives the price
                         ' and the item id of one sold line.
-                        If CStr(DBReader("invoiceid").ToString()) = GetItemString(List2, CInt(y)) Then
-                            List3.Items.Add(CStr(DBReader("price").ToString()))
-                            List4.Items.Add(CStr(DBReader("itemid").ToString()))
+                        If DBReader("invoiceid").ToString() = GetItemString(List2, CInt(y)) Then
+                            List3.Items.Add(DBReader("price").ToString())
+                            List4.Items.Add(DBReader("itemid").ToString())
                         End If
                     Next
                 End While
@@ -444,8 +444,8 @@ Friend Class Form20
                     For y = 0 To CInt(List4.Items.Count() - 1)
                         ' A sold line whose itemid has no inventory row adds no commission. For
                         ' example, a price of 50 with comm 10 adds 50 * 10 / 100 = 5.
-                        If CStr(DBReader("itemid").ToString()) = GetItemString(List4, CInt(y)) Then
-                            List5.Items.Add(CStr(DBReader("Class").ToString()))
+                        If DBReader("itemid").ToString() = GetItemString(List4, CInt(y)) Then
+                            List5.Items.Add(DBReader("Class").ToString())
                             volum = volum + (CDbl(GetItemString(List3, CInt(y))) * CDbl(DBReader("comm").ToString()) / 100)
                         End If
                     Next

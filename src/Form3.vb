@@ -555,7 +555,7 @@ Friend Class Form3
 
                         ElseIf oColumnTypes(iCount) Is GetType(DataGridViewButtonColumn) Then
 
-                            oButton.Text = CStr(oCell.Value.ToString)
+                            oButton.Text = oCell.Value.ToString
                             oButton.Size = New Size(oColumnWidths(iCount), iRowSize)
                             Dim oBitmap As New Bitmap(oButton.Width, oButton.Height)
                             oButton.DrawToBitmap(oBitmap, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))

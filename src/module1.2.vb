@@ -144,10 +144,10 @@ Module Module1
         ' Only the first Setup row is used. Exit While stops after it, and taxname1 and taxname2
         ' come from that row.
         While reader.Read()
-            If CStr(reader("printeroff").ToString) Then
+            If reader("printeroff").ToString Then
                 Prnter1 = True
 
-            ElseIf CStr(reader("Printer").ToString) Then
+            ElseIf reader("Printer").ToString Then
                 CCPage = True
             Else
                 CCPage = False
