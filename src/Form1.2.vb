@@ -6,7 +6,7 @@ Partial Friend Class Form1
     ''' subtotals, both tax totals and the grand total. PostTaxInsertion chooses between prices that
     ''' exclude tax and prices that include it.
     ''' </summary>
-    Sub pttr()
+    Sub AddItemToSale()
         'This subroutine handles Data insertion and incremental calculations
         Dim a As Single
         Dim e, i As Single

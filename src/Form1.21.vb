@@ -283,7 +283,7 @@ Partial Friend Class Form1
 
     End Sub
 
-    Sub Meintenance()
+    Sub Maintenance()
 
 
 
