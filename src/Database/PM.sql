@@ -11,8 +11,8 @@
 -- 2.357) and runs ExecuteUpgradeDB* only below that step. Those routines rename and rebuild
 -- tables that already exist, so this file creates every table in the layout the last upgrade
 -- leaves and stamps DBver '2.357': on a fresh database no upgrade routine runs. Tables the
--- upgrades build are copied here from their last CREATE TABLE in Form1.14-27; the others follow
--- the columns and values the program reads and writes.
+-- upgrades build are copied here from their last CREATE TABLE in the Form1 upgrade routines
+-- (ExecuteUpgradeDB*); the others follow the columns and values the program reads and writes.
 --
 -- First rows: one Setup row (registration not accepted: Pass '0'; DatabasePath 'none', which
 -- Form1_Load replaces by the program folder's PM.db3 without asking), one Setup2 row, one
@@ -27,7 +27,7 @@ CREATE TABLE IF NOT EXISTS Setup (Pass text NOT NULL DEFAULT 0, CompanyName text
 -- Receipt settings (Form1_Load, Form56).
 CREATE TABLE IF NOT EXISTS Setup2 (DateFormat text NULL DEFAULT 'none', PostTaxInsertion logical NOT NULL DEFAULT 1, ReceiptFontName text NOT NULL DEFAULT 'Courier New', ReceiptFontSize real NOT NULL DEFAULT 8, ReceiptLogo logical NOT NULL DEFAULT 1, ReceiptBarcode logical NOT NULL DEFAULT 0, ReceiptCustomerName logical NOT NULL DEFAULT 1, ReceiptCustomerAddress logical NOT NULL DEFAULT 1, ReceiptCustomerPhone logical NOT NULL DEFAULT 1);
 
--- Quick menu of older versions; read only by the upgrades to QuickButtons (Form1.22, Form1.23, Form23.13).
+-- Quick menu of older versions; read only by the upgrades to QuickButtons (Form1 ExecuteUpgradeDB2347, Form23 UpgradeToNewButtons).
 CREATE TABLE IF NOT EXISTS Setup3 (Menu text NULL DEFAULT 'none', Page integer NULL DEFAULT 0, Bp1 text NULL DEFAULT 'none', Bp2 text NULL DEFAULT 'none', Bp3 text NULL DEFAULT 'none', Bp4 text NULL DEFAULT 'none', Bp5 text NULL DEFAULT 'none', Bp6 text NULL DEFAULT 'none', Bp7 text NULL DEFAULT 'none', Button1 text NULL DEFAULT 'Button1', Button2 text NULL DEFAULT 'Button2', Button3 text NULL DEFAULT 'Button3', Button4 text NULL DEFAULT 'Button4', Button5 text NULL DEFAULT 'Button5', Button6 text NULL DEFAULT 'Button6', Button7 text NULL DEFAULT 'Button7');
 
 -- Sub menus of older versions; read only by the upgrades to QuickSubMenuButtons.
@@ -63,7 +63,7 @@ CREATE TABLE IF NOT EXISTS SalesGrid (ItemNo integer primary key NOT NULL DEFAUL
 
 CREATE TABLE IF NOT EXISTS SavedTickets (ItemNo integer NOT NULL DEFAULT '0', Description text NULL DEFAULT 'none', SpecialOrder text NULL DEFAULT 'none', ItemID text NULL DEFAULT 'none', Qty real NOT NULL DEFAULT '0', price real NOT NULL DEFAULT '0', warranty real NOT NULL DEFAULT '0', shipping real NOT NULL DEFAULT '0', tax real NOT NULL DEFAULT '0', tax2 real NOT NULL DEFAULT '0', Supply real NOT NULL DEFAULT '0', Designation text NULL DEFAULT 'none', MatrixVariations text NOT NULL DEFAULT 'none', Serial text NOT NULL DEFAULT none);
 
--- Sale headers: Date and Time are written as dates (module1.2 FinishSale); Refunded is read as a Boolean (Form13, Form15).
+-- Sale headers: Date and Time are written as dates (Module1 FinishSale); Refunded is read as a Boolean (Form13, Form15).
 CREATE TABLE IF NOT EXISTS Invoice (InvoiceID integer NOT NULL DEFAULT 0, [Date] datetime NULL DEFAULT CURRENT_TIMESTAMP, [Time] datetime NULL DEFAULT CURRENT_TIMESTAMP, SalesPerson text NULL DEFAULT 'none', Register text NULL DEFAULT 'none', LocationOrSource text NULL DEFAULT 'none', Payment text NULL DEFAULT 'none', MultiPayAmnts text NULL DEFAULT 'none', Refunded logical NOT NULL DEFAULT 0);
 
 -- Sale lines.
@@ -84,7 +84,7 @@ CREATE TABLE IF NOT EXISTS AccountingTemp (checkID text NULL DEFAULT 'none', dat
 -- Coin and bill counts of the cash drawer.
 CREATE TABLE IF NOT EXISTS CashBalance (coin1 text NOT NULL DEFAULT '0', coin2 text NOT NULL DEFAULT '0', coin3 text NOT NULL DEFAULT '0', coin4 text NOT NULL DEFAULT '0', coin5 text NOT NULL DEFAULT '0', coin6 text NOT NULL DEFAULT '1', coin7 text NOT NULL DEFAULT '0', coin8 text NOT NULL DEFAULT '0', coin9 text NOT NULL DEFAULT '0', coin10 text NOT NULL DEFAULT '0', bill1 text NOT NULL DEFAULT '1', bill2 text NOT NULL DEFAULT '2', bill3 text NOT NULL DEFAULT '5', bill4 text NOT NULL DEFAULT '10', bill5 text NOT NULL DEFAULT '20', bill6 text NOT NULL DEFAULT '50', bill7 text NOT NULL DEFAULT '100', bill8 text NOT NULL DEFAULT '0', bill9 text NOT NULL DEFAULT '0', bill10 text NOT NULL DEFAULT '0', BalanceDate text NOT NULL DEFAULT '01/01/2001', BalanceAmount text NOT NULL DEFAULT '0.00');
 
--- Coupons (Form1.10, Form1.12, PrintCoupons, Form58) and their restrictions.
+-- Coupons (Form1 item entry and coupon restrictions, PrintCoupons, Form58) and their restrictions.
 CREATE TABLE IF NOT EXISTS Coupons (cpncode text NULL DEFAULT 'none', cpnname text NULL DEFAULT 'none', brcdfntsize real NULL DEFAULT 0, pricedscnt real NULL DEFAULT 0, percentagedscnt real NULL DEFAULT 0, barcodeAlignment text NULL DEFAULT 'none');
 
 CREATE TABLE IF NOT EXISTS CouponLines (cpnname text NULL DEFAULT 'none', [lineNo] integer NULL DEFAULT 0, lntext text NULL DEFAULT 'none', fntsize real NULL DEFAULT 0, fntcolor text NULL DEFAULT 'none', fntstyle text NULL DEFAULT 'none', fnteffect text NULL DEFAULT 'none', fntname text NULL DEFAULT 'none', txtalignment text NULL DEFAULT 'none', LineSpacing real NULL DEFAULT 0);
@@ -99,7 +99,7 @@ CREATE TABLE IF NOT EXISTS CouponItem (cpncode text NULL DEFAULT 'none', Item te
 
 CREATE TABLE IF NOT EXISTS CouponTime (cpncode text NULL DEFAULT 'none', CpnTime text NULL DEFAULT 'none');
 
--- Automatic sales rules (Sales form, Form1.12, Form1.27).
+-- Automatic sales rules (Sales form, Form1 CheckSaleRestrictions and ComputeAutoSale).
 CREATE TABLE IF NOT EXISTS AutomatedSales (SaleName text NOT NULL DEFAULT 'none', BuyQty real NOT NULL DEFAULT '0', GetPercentageOff  real NOT NULL DEFAULT '0');
 
 CREATE TABLE IF NOT EXISTS AutomatedSalesDate (SaleName text NOT NULL DEFAULT 'none', SaleDate text NOT NULL DEFAULT 'none');
