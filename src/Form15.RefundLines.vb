@@ -16,21 +16,21 @@ Partial Friend Class Form15
         Dim sqlCmd As SQLiteCommand
         Dim sqlReader As SQLiteDataReader
         Dim dTable As DataTable
-        Dim CstrArray() As String
-        Dim Csar() As Int16
-        Dim CKar() As Single
-        Dim Ukr(), TarD(), NpR(), TarO1() As Single
-        Dim TarO() As String
+        Dim LineItemIds() As String
+        Dim LineIds() As Int16
+        Dim LineTotals() As Single
+        Dim LinePrices(), LineSupplies(), LineQtys(), LineWarranties() As Single
+        Dim LineSpecialOrders() As String
         Dim myrow As DataRowView
-        Dim SNcar() As String
+        Dim LineSerials() As String
         Dim SqLcommand As SQLite.SQLiteCommand
         Dim qq As Int16
-        Dim TxAar(), TrAar() As Single
-        Dim TrAar1() As Single
+        Dim RoundedTaxes(), RoundedTaxes2() As Single
+        Dim LineShippings() As Single
         Dim NoRefund As Boolean
-        Dim KlpR As Int16
-        Dim CstrArrayR() As String
-        Dim Tx(), Tr() As Single
+        Dim LineIndex As Int16
+        Dim SelectedLineNumbers() As String
+        Dim LineTaxes(), LineTaxes2() As Single
         Button17.Top = Button17.Top - 1
 
 
@@ -48,7 +48,7 @@ Partial Friend Class Form15
                         selectedIDs = selectedIDs & "," & (row.Index + 1)
                     End If
                 Next
-                CstrArrayR = Trim(selectedIDs).Split(",")
+                SelectedLineNumbers = Trim(selectedIDs).Split(",")
                 RefundAmt = 0
                 ' index is set outside this handler. At 0 nothing is written and the user is asked
                 ' to pick a row.
@@ -122,7 +122,7 @@ Partial Friend Class Form15
 
                     ' These arrays run in parallel: slot n of each holds the same invoice line, in
                     ' lineid order.
-                    ReDim Csar(qq - 1), Ukr(qq - 1), NpR(qq - 1), TarD(qq - 1), TarO(qq - 1), TarO1(qq - 1), TrAar1(qq - 1), CstrArray(qq - 1), Tx(qq - 1), Tr(qq - 1), CKar(qq - 1), TxAar(qq - 1), TrAar(qq - 1), SNcar(qq - 1)
+                    ReDim LineIds(qq - 1), LinePrices(qq - 1), LineQtys(qq - 1), LineSupplies(qq - 1), LineSpecialOrders(qq - 1), LineWarranties(qq - 1), LineShippings(qq - 1), LineItemIds(qq - 1), LineTaxes(qq - 1), LineTaxes2(qq - 1), LineTotals(qq - 1), RoundedTaxes(qq - 1), RoundedTaxes2(qq - 1), LineSerials(qq - 1)
 
                     SQLConnectionString = "Data Source=" & dbpath & ";Password=YOUR_DB_PASSWORD"
                     SqlCommandString = "select [cross].supply as Supply, [cross].lineid as LineID,[cross].itemid as ItemID,inventory.itemdescription as Description,[cross].qty as Qty,[cross].price as Price,[cross].warranty as Warranty,[cross].shipping as Shipping, [cross].specialOrder as SO,[cross].tax as Tax,[cross].tax2 as Tax2,[cross].Serial as Serial from invoice,[cross],customer,inventory where invoice.invoiceid=[cross].invoiceid and customer.customerid=[cross].customerid and inventory.itemid=[cross].itemid and invoice.invoiceid = @invoiceid order by [cross].lineid "
@@ -140,32 +140,32 @@ Partial Friend Class Form15
                     ' Walks the bound rows with MoveNext, relying on the same row count as the
                     ' counting query, which uses the same joins and invoice id.
                     For NN = 0 To qq - 1
-                        Csar(NN) = myrow.Row.Item("lineid")
-                        Ukr(NN) = myrow.Row.Item("price")
-                        TarD(NN) = myrow.Row.Item("supply")
-                        NpR(NN) = myrow.Row.Item("qty")
-                        TarO(NN) = myrow.Row.Item("SO")
-                        TarO1(NN) = myrow.Row.Item("warranty")
-                        TrAar1(NN) = myrow.Row.Item("shipping")
-                        CstrArray(NN) = myrow.Row.Item("itemid")
+                        LineIds(NN) = myrow.Row.Item("lineid")
+                        LinePrices(NN) = myrow.Row.Item("price")
+                        LineSupplies(NN) = myrow.Row.Item("supply")
+                        LineQtys(NN) = myrow.Row.Item("qty")
+                        LineSpecialOrders(NN) = myrow.Row.Item("SO")
+                        LineWarranties(NN) = myrow.Row.Item("warranty")
+                        LineShippings(NN) = myrow.Row.Item("shipping")
+                        LineItemIds(NN) = myrow.Row.Item("itemid")
                         ' Taxes are rounded to Decimals1 by FormatNumber and converted back to
                         ' Single.
-                        Tx(NN) = FormatNumber(CSng(myrow.Row.Item("tax")), Decimals1)
-                        Tr(NN) = FormatNumber(CSng(myrow.Row.Item("tax2")), Decimals1)
-                        SNcar(NN) = myrow.Row.Item("serial")
+                        LineTaxes(NN) = FormatNumber(CSng(myrow.Row.Item("tax")), Decimals1)
+                        LineTaxes2(NN) = FormatNumber(CSng(myrow.Row.Item("tax2")), Decimals1)
+                        LineSerials(NN) = myrow.Row.Item("serial")
                         If PostTaxInsertion = True Then
-                            ' CKar holds the line total and is only used for its sign in the check
+                            ' LineTotals holds the line total and is only used for its sign in the check
                             ' below. With PostTaxInsertion it is price + warranty + shipping +
                             ' both taxes, for example 10 + 2 + 0 + 0.8 + 0 = 12.8. Otherwise it is
                             ' the price alone.
-                            CKar(NN) = CKar(NN) + myrow.Row.Item("price") + myrow.Row.Item("warranty") + myrow.Row.Item("shipping") + FormatNumber(myrow.Row.Item("tax"), Decimals1) + FormatNumber(myrow.Row.Item("tax2"), Decimals1)
+                            LineTotals(NN) = LineTotals(NN) + myrow.Row.Item("price") + myrow.Row.Item("warranty") + myrow.Row.Item("shipping") + FormatNumber(myrow.Row.Item("tax"), Decimals1) + FormatNumber(myrow.Row.Item("tax2"), Decimals1)
                         Else
-                            CKar(NN) += myrow.Row.Item("price")
+                            LineTotals(NN) += myrow.Row.Item("price")
                         End If
-                        ' TxAar and TrAar start at 0 after ReDim, so += stores the rounded tax of
+                        ' RoundedTaxes and RoundedTaxes2 start at 0 after ReDim, so += stores the rounded tax of
                         ' each line.
-                        TxAar(NN) += FormatNumber(CDbl(myrow.Row.Item("tax")), Decimals1)
-                        TrAar(NN) += FormatNumber(CDbl(myrow.Row.Item("tax2")), Decimals1)
+                        RoundedTaxes(NN) += FormatNumber(CDbl(myrow.Row.Item("tax")), Decimals1)
+                        RoundedTaxes2(NN) += FormatNumber(CDbl(myrow.Row.Item("tax2")), Decimals1)
                         BindingSource1.MoveNext()
                         myrow = BindingSource1.Current()
                     Next
@@ -174,29 +174,29 @@ Partial Friend Class Form15
 
 
                     ' Each selected line is checked against the whole invoice. Lines with the same
-                    ' item id are split by the sign of their CKar total: positive lines count as
+                    ' item id are split by the sign of their LineTotals entry: positive lines count as
                     ' sold (QtyRE) and zero or negative lines count as already refunded (QtyADD).
                     ' For example, 3 sold and 1 refunded leaves 2, so a selected line of qty 3 is
                     ' refused. One refused line blocks the whole refund, because NoRefund is never
                     ' reset to False.
-                    For wwZ = 0 To UBound(CstrArrayR)
-                        index = CstrArrayR(wwZ)
+                    For wwZ = 0 To UBound(SelectedLineNumbers)
+                        index = SelectedLineNumbers(wwZ)
                         Dim QtyRE, QtyADD As Int16
                         QtyRE = 0
                         QtyADD = 0
-                        For KlpR = 0 To qq - 1
-                            If CstrArray(index - 1) = CstrArray(KlpR) Then
-                                If CKar(KlpR) > 0 Then
-                                    QtyRE = QtyRE + NpR(KlpR)
+                        For LineIndex = 0 To qq - 1
+                            If LineItemIds(index - 1) = LineItemIds(LineIndex) Then
+                                If LineTotals(LineIndex) > 0 Then
+                                    QtyRE = QtyRE + LineQtys(LineIndex)
                                 Else
-                                    QtyADD = QtyADD + NpR(KlpR)
+                                    QtyADD = QtyADD + LineQtys(LineIndex)
                                 End If
                             End If
                         Next
                         If QtyRE <= QtyADD Then
                             NoRefund = True
                         End If
-                        If QtyRE - QtyADD < NpR(index - 1) Then
+                        If QtyRE - QtyADD < LineQtys(index - 1) Then
                             NoRefund = True
                         End If
                     Next
@@ -204,19 +204,19 @@ Partial Friend Class Form15
 
                     If NoRefund = False Then
 
-                        For wwZ = 0 To UBound(CstrArrayR)
-                            index = CstrArrayR(wwZ)
+                        For wwZ = 0 To UBound(SelectedLineNumbers)
+                            index = SelectedLineNumbers(wwZ)
                             If PostTaxInsertion = True Then
                                 ' Price plus each tax taken as a percent of the price, plus warranty
-                                ' and shipping, rounded to Decimals1. For example, price 20 with Tx 8,
-                                ' Tr 0 and warranty 2 adds 23.6.
-                                RefundAmt = RefundAmt + (FormatNumber(((Ukr(index - 1) + Ukr(index - 1) * Tx(index - 1) / 100) + (Ukr(index - 1) * Tr(index - 1) / 100)) + TarO1(index - 1) + TrAar1(index - 1), Decimals1))
+                                ' and shipping, rounded to Decimals1. For example, price 20 with LineTaxes 8,
+                                ' LineTaxes2 0 and warranty 2 adds 23.6.
+                                RefundAmt = RefundAmt + (FormatNumber(((LinePrices(index - 1) + LinePrices(index - 1) * LineTaxes(index - 1) / 100) + (LinePrices(index - 1) * LineTaxes2(index - 1) / 100)) + LineWarranties(index - 1) + LineShippings(index - 1), Decimals1))
                             Else
-                                RefundAmt = RefundAmt + Ukr(index - 1)
+                                RefundAmt = RefundAmt + LinePrices(index - 1)
                             End If
                         Next
-                        For wwZ = 0 To UBound(CstrArrayR)
-                            index = CstrArrayR(wwZ)
+                        For wwZ = 0 To UBound(SelectedLineNumbers)
+                            index = SelectedLineNumbers(wwZ)
                             DataGridView1.Visible = False
                             ' The insert below uses TableString and the connection string as they
                             ' are after OpenCross.
@@ -231,18 +231,18 @@ Partial Friend Class Form15
                             ' Refund line ids carry on after the qq lines of the invoice that was
                             ' read. With qq = 4 and two selected rows they are 5 and 6. Qty stays
                             ' positive and every money field is negated, so these rows count as
-                            ' refunded (CKar <= 0) in the check above.
+                            ' refunded (LineTotals <= 0) in the check above.
                             SqLcommand.Parameters.AddWithValue("@lineid", qq + 1 + wwZ)
-                            SqLcommand.Parameters.AddWithValue("@itemid", CstrArray(index - 1))
+                            SqLcommand.Parameters.AddWithValue("@itemid", LineItemIds(index - 1))
                             SqLcommand.Parameters.AddWithValue("@customerid", Text4.Text)
-                            SqLcommand.Parameters.AddWithValue("@qty", NpR(index - 1))
-                            SqLcommand.Parameters.AddWithValue("@supply", TarD(index - 1))
-                            SqLcommand.Parameters.AddWithValue("@price", (Ukr(index - 1) * -1))
-                            SqLcommand.Parameters.AddWithValue("@tax", (Tx(index - 1) * -1))
-                            SqLcommand.Parameters.AddWithValue("@tax2", (Tr(index - 1) * -1))
-                            SqLcommand.Parameters.AddWithValue("@warranty", TarO1(index - 1) * -1)
-                            SqLcommand.Parameters.AddWithValue("@shipping", TrAar1(index - 1) * -1)
-                            SqLcommand.Parameters.AddWithValue("@specialorder", TarO(index - 1))
+                            SqLcommand.Parameters.AddWithValue("@qty", LineQtys(index - 1))
+                            SqLcommand.Parameters.AddWithValue("@supply", LineSupplies(index - 1))
+                            SqLcommand.Parameters.AddWithValue("@price", (LinePrices(index - 1) * -1))
+                            SqLcommand.Parameters.AddWithValue("@tax", (LineTaxes(index - 1) * -1))
+                            SqLcommand.Parameters.AddWithValue("@tax2", (LineTaxes2(index - 1) * -1))
+                            SqLcommand.Parameters.AddWithValue("@warranty", LineWarranties(index - 1) * -1)
+                            SqLcommand.Parameters.AddWithValue("@shipping", LineShippings(index - 1) * -1)
+                            SqLcommand.Parameters.AddWithValue("@specialorder", LineSpecialOrders(index - 1))
                             SqLcommand.ExecuteNonQuery()
                             sqlConnection1.Close()
                             OpenInventory()
@@ -257,26 +257,26 @@ Partial Friend Class Form15
                             ' Stock is returned only to the inventory row whose dtq is 0 for this
                             ' item.
                             SqLcommand = New SQLite.SQLiteCommand("UPDATE " & TableString & " SET stock = stock + @stock WHERE dtq = @dtq and itemid = @itemid", sqlConnection1)
-                            SqLcommand.Parameters.AddWithValue("@stock", NpR(index - 1))
+                            SqLcommand.Parameters.AddWithValue("@stock", LineQtys(index - 1))
                             SqLcommand.Parameters.AddWithValue("@dtq", 0)
-                            SqLcommand.Parameters.AddWithValue("@itemid", CstrArray(index - 1))
+                            SqLcommand.Parameters.AddWithValue("@itemid", LineItemIds(index - 1))
                             SqLcommand.ExecuteNonQuery()
 
                             ' A serial number goes back into the serial list unless it is blank or
                             ' the literal "none".
-                            If Not Trim(SNcar(index - 1)) = "" And Not Trim(SNcar(index - 1)) = "none" Then
+                            If Not Trim(LineSerials(index - 1)) = "" And Not Trim(LineSerials(index - 1)) = "none" Then
                                 OpenSerialNumbers()
                                 Dim SqL2command As New SQLite.SQLiteCommand("INSERT INTO " & TableString & " (ItemID,Serial) VALUES (@ItemID,@Serial)", sqlConnection1)
-                                SqL2command.Parameters.AddWithValue("@ItemID", CstrArray(index - 1))
-                                SqL2command.Parameters.AddWithValue("@Serial", SNcar(index - 1))
+                                SqL2command.Parameters.AddWithValue("@ItemID", LineItemIds(index - 1))
+                                SqL2command.Parameters.AddWithValue("@Serial", LineSerials(index - 1))
                                 SqL2command.ExecuteNonQuery()
                             End If
 
                             ' The same item id is bound to both the count and the row query.
                             Dim SqlCommand2 As New SQLiteCommand("SELECT COUNT(*) FROM Matrix WHERE upper(itemid) = @Text1", sqlConnection1)
-                            SqlCommand2.Parameters.AddWithValue("@Text1", CstrArray(index - 1))
+                            SqlCommand2.Parameters.AddWithValue("@Text1", LineItemIds(index - 1))
                             Dim SqlCommand2D As New SQLiteCommand("SELECT * FROM Matrix WHERE upper(itemid) = @Text1", sqlConnection1)
-                            SqlCommand2D.Parameters.AddWithValue("@Text1", CstrArray(index - 1))
+                            SqlCommand2D.Parameters.AddWithValue("@Text1", LineItemIds(index - 1))
                             Dim count As Integer = CInt(SqlCommand2.ExecuteScalar())
                             If (count > 0) Then
                                 ' The COUNT sizes the array filled by the following SELECT. Both
@@ -292,14 +292,14 @@ Partial Friend Class Form15
                                 Dim varDropdown1, ARVariation(1) As String
                                 ' Each choice is "Variation1~Variation2", so the Split on "~"
                                 ' gives the two values used to find the Matrix row to restock.
-                                varDropdown1 = DropDownInputBox1("Select the correct product variations for " & Chr(34) & CstrArray(index - 1) & Chr(34) & ", from the drop-down menu below:", VariationsAr)
+                                varDropdown1 = DropDownInputBox1("Select the correct product variations for " & Chr(34) & LineItemIds(index - 1) & Chr(34) & ", from the drop-down menu below:", VariationsAr)
                                 ARVariation = Trim(varDropdown1).Split("~")
 
                                 ' The quantity goes only to the Matrix row matching the item and
                                 ' both chosen variations.
                                 SqLcommand = New SQLite.SQLiteCommand("UPDATE Matrix SET qty = qty + @qty WHERE itemID = @itemID and Variation1 = @Variation1 and Variation2 = @Variation2", sqlConnection1)
-                                SqLcommand.Parameters.AddWithValue("@qty", NpR(index - 1))
-                                SqLcommand.Parameters.AddWithValue("@itemID", CstrArray(index - 1))
+                                SqLcommand.Parameters.AddWithValue("@qty", LineQtys(index - 1))
+                                SqLcommand.Parameters.AddWithValue("@itemID", LineItemIds(index - 1))
                                 SqLcommand.Parameters.AddWithValue("@Variation1", ARVariation(0))
                                 SqLcommand.Parameters.AddWithValue("@Variation2", ARVariation(1))
                                 SqLcommand.ExecuteNonQuery()

@@ -403,7 +403,7 @@ Partial Friend Class Form22
         Button1.Top = Button1.Top - 1
 
         OpenEmployee()
-        Dim VisaaL As Boolean = False
+        Dim AccessGranted As Boolean = False
 
         SQLConnection = New SQLiteConnection(SQLConnectionString)
         ' Access is granted by either check: an Employee row whose EmpPass equals LogIn with
@@ -421,7 +421,7 @@ Partial Friend Class Form22
         BindingSource1.DataSource = DatTable
         Dim DatRowView As DataRowView = BindingSource1.Current
 
-        If BindingSource1.Count > 0 Then VisaaL = True
+        If BindingSource1.Count > 0 Then AccessGranted = True
 
         SQLreader.Close()
         SQLConnection.Close()
@@ -442,13 +442,13 @@ Partial Friend Class Form22
         DatRowView = BindingSource1.Current
 
 
-        If DatRowView.Row("managerpass") = LogIn Then VisaaL = True
+        If DatRowView.Row("managerpass") = LogIn Then AccessGranted = True
 
         SQLreader.Close()
         SQLConnection.Close()
 
 
-        If VisaaL Then
+        If AccessGranted Then
 
             ' My.Forms returns the default instance, so repeated clicks bring the same setup form
             ' forward instead of opening another.

@@ -473,7 +473,6 @@ Partial Friend Class Form22
     Private Sub InitialDayGrid()
 
         Dim strName() As String
-        Dim employeatoms As String
         ' When ImgOpt4 is showing or the form is loading, names come from the whole employee
         ' table. Otherwise only the employee named in Combo1 is used.
         NumEmployees = 0
@@ -580,8 +579,7 @@ Partial Friend Class Form22
 
                 ' Update the header cell value.
                 For i = 0 To employeetimesec
-                    employeatoms = timeString.ToString("h:mm tt")
-                    .Rows(i).HeaderCell.Value = employeatoms
+                    .Rows(i).HeaderCell.Value = timeString.ToString("h:mm tt")
                     timeString = timeString.AddMinutes(15)
                 Next
 
@@ -596,7 +594,7 @@ Partial Friend Class Form22
     Private Sub InitialWeekGrid()
 
         Dim strName() As String
-        Dim employeatoms As Short
+        Dim DayIndex As Short
         ' Unlike the day grid, loading alone does not choose the whole table here; only ImgOpt4
         ' does.
         NumEmployees = 0
@@ -681,13 +679,13 @@ Partial Friend Class Form22
                 ' the time of day in either date can shift the count.
                 daysinweek = CShort((d2.ToOADate - d1.ToOADate))
 
-                For employeatoms = 0 To daysinweek
+                For DayIndex = 0 To daysinweek
                     .Rows.Add()
 
                     ' Adding n to the OLE date keeps d1's time of day. Assigning the Date to a
                     ' String formats it with the current culture.
-                    Dim timeString As String = Date.FromOADate(d1.ToOADate + employeatoms)
-                    .Rows(employeatoms).HeaderCell.Value = timeString
+                    Dim timeString As String = Date.FromOADate(d1.ToOADate + DayIndex)
+                    .Rows(DayIndex).HeaderCell.Value = timeString
                 Next
 
 

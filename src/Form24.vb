@@ -104,8 +104,8 @@ Friend Class Form24
         Dim ItemIndex As Short
         Dim Class_Renamed As String
         Dim markup As Single
-        Dim JSA As Single
-        Dim JSA2 As Single
+        Dim ClassTaxRate As Single
+        Dim ClassTax2Rate As Single
         Dim LocalConnectionInventory As SQLiteConnection
         Dim LocalCommandInventory As SQLiteCommand
         Dim SupplyPrice As Single
@@ -167,8 +167,8 @@ Friend Class Form24
                     LocalConnectionInventory.Open()
                     ReaderMarkup = LocalCommandInventory.ExecuteReader
                     While (ReaderMarkup.Read())
-                        JSA = ReaderMarkup("tax")
-                        JSA2 = ReaderMarkup("tax2")
+                        ClassTaxRate = ReaderMarkup("tax")
+                        ClassTax2Rate = ReaderMarkup("tax2")
                         Dim pricewithmarkup As Single
                         ' Markup is a percentage of the supply price. Example: supply 10 with
                         ' markup 25 gives 12.5.
@@ -181,7 +181,7 @@ Friend Class Form24
                             ' Both class tax rates are percentages of the marked-up price.
                             ' Example: 12.5 with taxes of 5 and 8 gives 12.5 + 0.625 + 1 = 14.125,
                             ' formatted to Decimals1 places.
-                            List4.Items.Add((sign & " " & FormatNumber(pricewithmarkup + ((pricewithmarkup * JSA) / 100) + ((pricewithmarkup * JSA2) / 100), Decimals1)))
+                            List4.Items.Add((sign & " " & FormatNumber(pricewithmarkup + ((pricewithmarkup * ClassTaxRate) / 100) + ((pricewithmarkup * ClassTax2Rate) / 100), Decimals1)))
                         End If
                     End While
                     ReaderMarkup.Close()

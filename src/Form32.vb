@@ -86,7 +86,7 @@ Friend Class Form32
             Exit Sub
         End If
 
-        Dim zabal As Boolean
+        Dim DepositItemUpdated As Boolean
 
         OpenInventory()
         Dim sqlconn2 As New SQLiteConnection(SQLConnectionString)
@@ -102,9 +102,9 @@ Friend Class Form32
         ' A row is inserted only when the update matched none, so repeated submits reuse the
         ' existing DEPOSIT row. The markup and supplier steps follow the same pattern.
         If nrrows4 > 0 Then
-            zabal = True
+            DepositItemUpdated = True
         End If
-        If Not zabal Then
+        If Not DepositItemUpdated Then
             Dim inrow5 As New SQLiteCommand("INSERT INTO " & TableString & " (itemid, itemdescription, supplyprice, datesupplied, Class, dtq) VALUES (@itemid, @itemdescription, @supplyprice, @datesupplied, @Class, @dtq)", sqlconn2)
             inrow5.Parameters.AddWithValue("@itemid", q1)
             inrow5.Parameters.AddWithValue("@itemdescription", q3)
@@ -200,8 +200,8 @@ Friend Class Form32
             Exit Sub
         End If
         If IsNumeric(Combo1.Text) Then
-            Dim Pprices() As String
-            Dim Proutine() As String
+            Dim ItemIds() As String
+            Dim Quantities() As String
             Dim i As Short
             Dim sqlconn2 As SQLiteConnection
             Dim retrieveinvoice As SQLiteCommand
@@ -310,11 +310,11 @@ Friend Class Form32
                 sqlconn2.Open()
                 Pcount = cmd.ExecuteScalar()
                 reader = retrieveinvoice.ExecuteReader()
-                ReDim Pprices(Pcount - 2)
-                ReDim Proutine(Pcount - 2)
+                ReDim ItemIds(Pcount - 2)
+                ReDim Quantities(Pcount - 2)
                 Do While reader.Read
-                    Pprices(i) = CStr(reader("itemid"))
-                    Proutine(i) = CStr(reader("qty"))
+                    ItemIds(i) = CStr(reader("itemid"))
+                    Quantities(i) = CStr(reader("qty"))
                     i = i + 1
                 Loop
                 reader.Close()
@@ -328,8 +328,8 @@ Friend Class Form32
                 For j = 0 To i - 1
                     ' The quantity goes into Form1.Text7 before the item id and the Enter, so each
                     ' line is entered with its stored qty.
-                    Form1.Text7.Text = Proutine(j)
-                    Form1.Text1.Text = Pprices(j)
+                    Form1.Text7.Text = Quantities(j)
+                    Form1.Text1.Text = ItemIds(j)
                     Form1.Text1_KeyPress(Nothing, New System.Windows.Forms.KeyPressEventArgs(CChar(ChrW(13))))
                 Next
                 Form1.Text1.Text = q5

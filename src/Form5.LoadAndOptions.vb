@@ -75,7 +75,7 @@ Partial Friend Class Form5
 
         If ForceCust Then
             Dim x As Short 'counter
-            Dim Melissa As Boolean
+            Dim CustomerFound As Boolean
             ' The lookup is off while the record fills Text1, so the stored first name is not
             ' extended by a suggestion.
             Autocomplete = False
@@ -89,7 +89,7 @@ Partial Friend Class Form5
             SQLcnn.Open()
             Using reader As SQLiteDataReader = cmd.ExecuteReader()
             Combo1.BeginUpdate()
-            Melissa = False
+            CustomerFound = False
             Do While reader.Read()
                 ' Unlike the other fields, mi is upper-cased before it is compared with the none
                 ' marker.
@@ -163,14 +163,14 @@ Partial Friend Class Form5
                 End If
                 ' Set once any row is read, so the buttons below change only when the customer was
                 ' found.
-                Melissa = True
+                CustomerFound = True
             Loop
             Combo1.EndUpdate()
             reader.Close()
             SQLcnn.Close()
             End Using
             End Using
-            If Melissa = True Then
+            If CustomerFound = True Then
                 Button19.Visible = False
                 Button18.Visible = True
                 Button17.Visible = True

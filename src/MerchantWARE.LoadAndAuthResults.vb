@@ -509,7 +509,7 @@ Partial Public Class MerchantWARE
         If Not Trim(TextBox1.Text) = "" And Not Trim(TextBox2.Text) = "" And Not Trim(Combo1.Text) = "" Then
             'does not exist so add this user
 
-            Dim ex As Boolean
+            Dim AccountExists As Boolean
             OpenMerchantWare()
             Dim con1 As New SQLiteConnection(SQLConnectionString)
             Dim cmd1 As New SQLiteCommand(SqlCommandString, con1)
@@ -519,22 +519,22 @@ Partial Public Class MerchantWARE
                 ' Names are compared without regard to case or surrounding spaces against every
                 ' saved account.
                 If UCase(Trim(Combo1.Text)) = UCase(Trim(rdr1.Item("accountname").ToString)) Then
-                    ex = True
+                    AccountExists = True
                 End If
             Loop
             rdr1.Close()
-            If ex = False Then
-                Dim stupidbools As Integer 'sqlite doesn't have a bool datatype
+            If AccountExists = False Then
+                Dim ForcedDuplicates As Integer 'sqlite doesn't have a bool datatype
                 If Not CheckBox1.Checked Then
-                    stupidbools = 0
+                    ForcedDuplicates = 0
                 Else
-                    stupidbools = 1
+                    ForcedDuplicates = 1
                 End If
-                Dim stupid2 As Integer
+                Dim Genius As Integer
                 If Not CheckBox2.Checked Then
-                    stupid2 = 0
+                    Genius = 0
                 Else
-                    stupid2 = 1
+                    Genius = 1
                 End If
                 Dim text6A As String
                 ' Blank values are stored as "none" and read back by the load and selection code.
@@ -553,8 +553,8 @@ Partial Public Class MerchantWARE
                 cmd1.Parameters.AddWithValue("@accountname", Trim(Combo1.Text))
                 cmd1.Parameters.AddWithValue("@SiteID", Trim(TextBox1.Text))
                 cmd1.Parameters.AddWithValue("@Key1", Trim(TextBox2.Text))
-                cmd1.Parameters.AddWithValue("@ForcedDuplicates", stupidbools)
-                cmd1.Parameters.AddWithValue("@Genius", stupid2)
+                cmd1.Parameters.AddWithValue("@ForcedDuplicates", ForcedDuplicates)
+                cmd1.Parameters.AddWithValue("@Genius", Genius)
                 cmd1.Parameters.AddWithValue("@IPAddress", text6A)
                 cmd1.Parameters.AddWithValue("@TerminalID", TextBox3A)
                 cmd1.ExecuteNonQuery()

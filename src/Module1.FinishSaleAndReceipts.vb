@@ -335,8 +335,8 @@ Module Module1
                     PrinterSettings.InstalledPrinters(Val(ReceiptPrinterData))
             End If
 
-            Dim doug As New Printing.PageSettings
-            With doug
+            Dim ReceiptPageSettings As New Printing.PageSettings
+            With ReceiptPageSettings
                 .Margins.Left = 0
                 .Margins.Right = 0
                 .Margins.Top = 0
@@ -344,7 +344,7 @@ Module Module1
                 .Landscape = False
 
             End With
-            Form1.PrintDocument2.DefaultPageSettings = doug
+            Form1.PrintDocument2.DefaultPageSettings = ReceiptPageSettings
             Form1.PrintDocument2.Print()
         End If
 
@@ -834,8 +834,8 @@ Err:
 
                 ' Zero margins in portrait are set on every print, replacing whatever page
                 ' settings PrintDocument1 held.
-                Dim doug As New Printing.PageSettings
-                With doug
+                Dim ReceiptPageSettings As New Printing.PageSettings
+                With ReceiptPageSettings
                     .Margins.Left = 0
                     .Margins.Right = 0
                     .Margins.Top = 0
@@ -843,7 +843,7 @@ Err:
                     .Landscape = False
 
                 End With
-                Form1.PrintDocument1.DefaultPageSettings = doug
+                Form1.PrintDocument1.DefaultPageSettings = ReceiptPageSettings
                 Form1.PrintDocument1.Print()
             End If
         Else

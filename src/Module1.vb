@@ -32,7 +32,7 @@ Partial Module Module1
 
     Public bDayNote As Boolean   'used in Form 1, menu 0, in the automation timer
     Public Tip As Single
-    Public Hpm As Int16  'variable holds the time of day i.e.=20 for midnight, used in FullScreenDisplay and FullScreenDisplayOthers
+    Public Hpm As Int16  'horizontal print margin: the percent of the receipt width left blank on the right (Setup.horizontalreceiptmargin)
     Public bDayNoteDays As Int16   'number of days away from current date
 
     ''' <summary>
