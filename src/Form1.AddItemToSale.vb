@@ -117,7 +117,7 @@ Partial Friend Class Form1
                     Dim sqlinsert_new2 As New SQLite.SQLiteCommand("INSERT INTO " & TableString & " (itemno,Description,supply,price,qty,specialorder,warranty,Shipping,itemid,tax,tax2) VALUES (@itemno,@Description,@supply,@price,@qty,@specialorder,@warranty,@Shipping,@itemid,@tax,@tax2)", Sqlconnect1)
                     ' Item numbers start at 1 and follow k, which only advances after a successful
                     ' insert.
-                    sqlinsert_new2.Parameters.AddWithValue("@itemno", CInt(k + 1))
+                    sqlinsert_new2.Parameters.AddWithValue("@itemno", k + 1)
                     sqlinsert_new2.Parameters.AddWithValue("@Description", array1(0))
                     sqlinsert_new2.Parameters.AddWithValue("@supply", array1(1))
                     sqlinsert_new2.Parameters.AddWithValue("@price", CDbl(FormatNumber(l + e - i, Decimals1)))
@@ -289,7 +289,7 @@ Partial Friend Class Form1
                     End If
                     Sqlconnect1.Open()
                     Dim sqlinsert_new2 As New SQLite.SQLiteCommand("INSERT INTO " & TableString & " (itemno,Description,supply,price,qty,specialorder,warranty,Shipping,itemid,tax,tax2) VALUES (@itemno,@Description,@supply,@price,@qty,@specialorder,@warranty,@Shipping,@itemid,@tax,@tax2)", Sqlconnect1)
-                    sqlinsert_new2.Parameters.AddWithValue("@itemno", CInt(k + 1))
+                    sqlinsert_new2.Parameters.AddWithValue("@itemno", k + 1)
                     sqlinsert_new2.Parameters.AddWithValue("@Description", array1(0))
                     sqlinsert_new2.Parameters.AddWithValue("@supply", array1(1))
                     sqlinsert_new2.Parameters.AddWithValue("@price", sum0)

@@ -333,7 +333,7 @@ SkipIt:
                             "VALUES (@itemno,@Description,@supply,@price,@qty,@specialorder,@warranty,@Shipping,@itemid,@tax,@tax2,@MatrixVariations,@Serial)", cn)     'Make a record in the SalesGrid
                             ' itemno is k + 1. k rises only after a row is inserted, so refused
                             ' entries do not use up a number.
-                            cmd4.Parameters.AddWithValue("@itemno", CType(k + 1, Integer))
+                            cmd4.Parameters.AddWithValue("@itemno", k + 1)
                             cmd4.Parameters.AddWithValue("@Description", array1(0))
                             cmd4.Parameters.AddWithValue("@supply", array1(1))
                             cmd4.Parameters.AddWithValue("@price", CType(FormatNumber(ProductPriceBeforeTax + ProductPriceMarkupPercent - ProductPriceMarkup, Decimals1), Double))
@@ -1058,7 +1058,7 @@ SkipIt:
                             End If
                             Dim cmd4 As New SQLiteCommand("INSERT INTO " & Module1.TableString & " (itemno,Description,supply,price,qty,specialorder,warranty,Shipping,itemid,tax,tax2,MatrixVariations,Serial) " & _
                             "VALUES (@itemno,@Description,@supply,@price,@qty,@specialorder,@warranty,@Shipping,@itemid,@tax,@tax2,@MatrixVariations,@Serial)", cn)     'Make a record in the SalesGrid
-                            cmd4.Parameters.AddWithValue("@itemno", CType(k + 1, Integer))
+                            cmd4.Parameters.AddWithValue("@itemno", k + 1)
                             cmd4.Parameters.AddWithValue("@Description", array1(0))
                             cmd4.Parameters.AddWithValue("@supply", array1(1))
                             cmd4.Parameters.AddWithValue("@price", ProductPriceWTaxMarkupDscnt)

@@ -346,8 +346,8 @@ Partial Friend Class Form13
                                     tax2 += CDbl(FormatNumber(CDbl(multiarraytaxes(bottomanothercounter, 2)) * (-1 * CDbl(multiarraytaxes(bottomanothercounter, 1))) / 100, Decimals1))
                                 End If
                             Next bottomanothercounter
-                            tax1 = FormatNumber(CSng(tax1), Decimals1)
-                            tax2 = FormatNumber(CSng(tax2), Decimals1)
+                            tax1 = FormatNumber(tax1, Decimals1)
+                            tax2 = FormatNumber(tax2, Decimals1)
                             ' Only in this mode are the taxes added to the invoice total;
                             ' otherwise the prices already include them.
                             nontaxtotals = FormatNumber(CSng(nontaxtotals + tax1 + tax2), Decimals1)
@@ -378,8 +378,8 @@ Partial Friend Class Form13
                                     End If
                                 End If
                             Next bottomanothercounter
-                            tax1 = FormatNumber(CSng(tax1), Decimals1)
-                            tax2 = FormatNumber(CSng(tax2), Decimals1)
+                            tax1 = FormatNumber(tax1, Decimals1)
+                            tax2 = FormatNumber(tax2, Decimals1)
                         End If
                         ' This is the line count of the current invoice; it restarts for the next
                         ' one.
@@ -456,8 +456,8 @@ Partial Friend Class Form13
                                         cctax2 += CDbl(FormatNumber(CDbl(multiarraytaxes(bottomanothercounter, 2)) * (-1 * CDbl(multiarraytaxes(bottomanothercounter, 1))) / 100, Decimals1))
                                     End If
                                 Next bottomanothercounter
-                                cctax1 = FormatNumber(CSng(cctax1), Decimals1)
-                                cctax2 = FormatNumber(CSng(cctax2), Decimals1)
+                                cctax1 = FormatNumber(cctax1, Decimals1)
+                                cctax2 = FormatNumber(cctax2, Decimals1)
                                 invoicetotalccamounts = FormatNumber(CSng(invoicetotalccamounts + cctax1 + cctax2), Decimals1)
                             End If
                         End If
@@ -525,8 +525,8 @@ Partial Friend Class Form13
                                             chktax2 += CDbl(FormatNumber(CDbl(multiarraytaxes(bottomanothercounter, 2)) * (-1 * CDbl(multiarraytaxes(bottomanothercounter, 1))) / 100, Decimals1))
                                         End If
                                     Next bottomanothercounter
-                                    chktax1 = FormatNumber(CSng(chktax1), Decimals1)
-                                    chktax2 = FormatNumber(CSng(chktax2), Decimals1)
+                                    chktax1 = FormatNumber(chktax1, Decimals1)
+                                    chktax2 = FormatNumber(chktax2, Decimals1)
                                     invoicetotalchkamounts = FormatNumber(CSng(invoicetotalchkamounts + chktax1 + chktax2), Decimals1)
                                 End If
                             End If
@@ -594,8 +594,8 @@ Partial Friend Class Form13
                                             cashtax2 += CDbl(FormatNumber(CDbl(multiarraytaxes(bottomanothercounter, 2)) * (-1 * CDbl(multiarraytaxes(bottomanothercounter, 1))) / 100, Decimals1))
                                         End If
                                     Next bottomanothercounter
-                                    cashtax1 = FormatNumber(CSng(cashtax1), Decimals1)
-                                    cashtax2 = FormatNumber(CSng(cashtax2), Decimals1)
+                                    cashtax1 = FormatNumber(cashtax1, Decimals1)
+                                    cashtax2 = FormatNumber(cashtax2, Decimals1)
                                     invoicetotalcashamounts = FormatNumber(CSng(invoicetotalcashamounts + cashtax1 + cashtax2), Decimals1)
                                 End If
                             End If
@@ -604,7 +604,7 @@ Partial Friend Class Form13
                         ' again.
                         invoicefound = False
 
-                        List2.Items.Add(FormatNumber(CSng(nontaxtotals), Decimals1))
+                        List2.Items.Add(FormatNumber(nontaxtotals, Decimals1))
                         ' These are the report-wide tax totals, each rounded after every addition.
                         totaltax1 = FormatNumber(CSng(totaltax1 + tax1), Decimals1)
                         totaltax2 = FormatNumber(CSng(totaltax2 + tax2), Decimals1)
@@ -618,17 +618,17 @@ Partial Friend Class Form13
                     ' Sales before tax are the grand total minus both taxes and the untaxed items.
                     ' For example, 230.00 - 20.00 - 10.00 - 50.00 = 150.00.
                     invoicebottomline = FormatNumber(CSng(gt - totaltax1 - totaltax2 - notaxitems), Decimals1)
-                    Text2.Text = FormatNumber(CSng(gt), Decimals1)
-                    Text3.Text = FormatNumber(CSng(totaltax1), Decimals1)
-                    Text4.Text = FormatNumber(CSng(invoicebottomline), Decimals1)
-                    Text5.Text = FormatNumber(CSng(notaxitems), Decimals1)
-                    Text9.Text = FormatNumber(CSng(invoicetotalcashamounts), Decimals1)
-                    Text10.Text = FormatNumber(CSng(invoicetotalccamounts), Decimals1)
-                    Text11.Text = FormatNumber(CSng(invoicetotalchkamounts), Decimals1)
+                    Text2.Text = FormatNumber(gt, Decimals1)
+                    Text3.Text = FormatNumber(totaltax1, Decimals1)
+                    Text4.Text = FormatNumber(invoicebottomline, Decimals1)
+                    Text5.Text = FormatNumber(notaxitems, Decimals1)
+                    Text9.Text = FormatNumber(invoicetotalcashamounts, Decimals1)
+                    Text10.Text = FormatNumber(invoicetotalccamounts, Decimals1)
+                    Text11.Text = FormatNumber(invoicetotalchkamounts, Decimals1)
 
                     ' Text7 is cleared and filled only while it is visible.
                     If Text7.Visible = True Then
-                        Text7.Text = FormatNumber(CSng(totaltax2), Decimals1)
+                        Text7.Text = FormatNumber(totaltax2, Decimals1)
                     End If
 
                     ' This is a selection sort of the three lists by invoice id. It swaps the same

@@ -16,9 +16,7 @@ Private Sub Button20_Click(ByVal eventSender As System.Object, ByVal eventArgs A
 		' The button is moved down one pixel during the pause to look pressed, then moved back
 		' before the dialog closes.
 		Button20.Top = Button20.Top + 1
-		Dim Flight As Single
-Flight = 0.04
-		Pause((Flight))
+		Pause(0.04)
 		Button20.Top = Button20.Top - 1
 		' The dialog closes first, then the main screen is shown and activated so it takes focus.
 		Me.Close()

@@ -247,7 +247,7 @@ Friend Class Form20
                                         y = q + 1
                                         ' Setting q to mLen ends the loop, so digits after the
                                         ' separator are never read as part of the hour.
-                                        q = CShort(mLen)
+                                        q = mLen
                                     End If
                                 Next q
                                 ' Two characters are taken as minutes when both are numeric;
@@ -270,7 +270,7 @@ Friend Class Form20
                                     Else
                                         i = q - 1
                                         y = q + 1
-                                        q = CShort(mLen)
+                                        q = mLen
                                     End If
                                 Next q
                                 If IsNumeric(Mid(DBReader("out1").ToString(), y, 2)) Then
@@ -296,7 +296,7 @@ Friend Class Form20
                                     Else
                                         i = q - 1
                                         y = q + 1
-                                        q = CShort(mLen)
+                                        q = mLen
                                     End If
                                 Next q
                                 If IsNumeric(Mid(DBReader("in2").ToString(), y, 2)) Then
@@ -317,7 +317,7 @@ Friend Class Form20
                                     Else
                                         i = q - 1
                                         y = q + 1
-                                        q = CShort(mLen)
+                                        q = mLen
                                     End If
                                 Next q
                                 If IsNumeric(Mid(DBReader("out2").ToString(), y, 2)) Then
@@ -342,7 +342,7 @@ Friend Class Form20
                                     Else
                                         i = q - 1
                                         y = q + 1
-                                        q = CShort(mLen)
+                                        q = mLen
                                     End If
                                 Next q
                                 If IsNumeric(Mid(DBReader("in3").ToString(), y, 2)) Then
@@ -363,7 +363,7 @@ Friend Class Form20
                                     Else
                                         i = q - 1
                                         y = q + 1
-                                        q = CShort(mLen)
+                                        q = mLen
                                     End If
                                 Next q
                                 If IsNumeric(Mid(DBReader("out3").ToString(), y, 2)) Then

@@ -212,7 +212,7 @@ Partial Friend Class Form31
                 End If
 
                 ' Draw Rows
-                nTopOffset += CShort(nRowHeight)
+                nTopOffset += nRowHeight
                 nColumnPos = 0
                 ' nColumnPos counts only visible cells, so it lines up with the arrays filled from
                 ' visible columns on page 1.

@@ -153,8 +153,8 @@ Module Module1
                 CCPage = False
 
             End If
-            taxname1 = CType(reader.Item("tax1"), Object).ToString
-            taxname2 = CType(reader.Item("tax2"), Object).ToString
+            taxname1 = reader.Item("tax1").ToString
+            taxname2 = reader.Item("tax2").ToString
             Exit While
 
         End While
@@ -206,10 +206,10 @@ Module Module1
                     ' The SELECT has no ORDER BY, so lines are taken one per pass in whatever
                     ' order SQLite returns them.
                     While reader2.Read()
-                        row = CType(reader2.Item("itemno"), Object).ToString
-                        price = CType(reader2.Item("price"), Object).ToString
-                        qty = CType(reader2.Item("qty"), Object).ToString
-                        partid = CType(reader2.Item("ItemID"), Object).ToString
+                        row = reader2.Item("itemno").ToString
+                        price = reader2.Item("price").ToString
+                        qty = reader2.Item("qty").ToString
+                        partid = reader2.Item("ItemID").ToString
                         gt = FormatNumber(CSng(Form1.Text5.Text), Decimals1)
                         Exit While
                     End While
@@ -244,8 +244,8 @@ Module Module1
                     ' The whole Inventory table is scanned for each line. The match ignores case
                     ' and surrounding spaces, and the last matching row supplies the description.
                     While reader.Read()
-                        If UCase(Trim(partid)) = UCase(Trim(CType(reader.Item("ItemID"), Object).ToString)) Then
-                            ds = CType(reader.Item("itemdescription"), Object).ToString
+                        If UCase(Trim(partid)) = UCase(Trim(reader.Item("ItemID").ToString)) Then
+                            ds = reader.Item("itemdescription").ToString
                         End If
                     End While
 
@@ -262,11 +262,11 @@ Module Module1
                         End If
                         .List1.Items.Add(CType(row, String))
 
-                        .List2.Items.Add(CType(ds, String))
-                        .List3.Items.Add(CType(partid, String))
+                        .List2.Items.Add(ds)
+                        .List3.Items.Add(partid)
 
                         .List7.Items.Add(CType(qty, String))
-                        .List8.Items.Add(FormatNumber(CSng(price), Decimals1))
+                        .List8.Items.Add(FormatNumber(price, Decimals1))
 
 
 
@@ -296,7 +296,7 @@ Module Module1
                         .List3.Items.Add(partid)
 
                         .List7.Items.Add(CType(qty, String))
-                        .List8.Items.Add(FormatNumber(CSng(price), Decimals1))
+                        .List8.Items.Add(FormatNumber(price, Decimals1))
 
 
                     End If
@@ -397,7 +397,7 @@ Err:
         reader = command.ExecuteReader()
 
         While reader.Read()
-            ReportsPrinter = CType(reader.Item("ReportsPrinter"), Object).ToString
+            ReportsPrinter = reader.Item("ReportsPrinter").ToString
         End While
         reader.Close()
         conn.Close()
@@ -696,12 +696,12 @@ Err:
                         ' print as 21, 21 and 3.
                         If .List1.Items.Count < 21 Then
                             .List1.Items.Add(CType(row, String))
-                            .List2.Items.Add(CType(ds, String))
-                            .List3.Items.Add(CType(partid, String))
+                            .List2.Items.Add(ds)
+                            .List3.Items.Add(partid)
                             .List4.Items.Add(CType(ws, String))
                             .List5.Items.Add(CType(ps, String))
                             .List7.Items.Add(CType(qty, String))
-                            .List8.Items.Add(FormatNumber(CSng(price), Decimals1))
+                            .List8.Items.Add(FormatNumber(price, Decimals1))
                         Else
                             i3 += 1
 
@@ -731,12 +731,12 @@ Err:
                             .Label7.Text = "Page # " & i3
 
                             .List1.Items.Add(CType(row, String))
-                            .List2.Items.Add(CType(ds, String))
-                            .List3.Items.Add(CType(partid, String))
+                            .List2.Items.Add(ds)
+                            .List3.Items.Add(partid)
                             .List4.Items.Add(CType(ws, String))
                             .List5.Items.Add(CType(ps, String))
                             .List7.Items.Add(CType(qty, String))
-                            .List8.Items.Add(FormatNumber(CSng(price), Decimals1))
+                            .List8.Items.Add(FormatNumber(price, Decimals1))
 
 
                         End If
@@ -1000,10 +1000,10 @@ Err:
             While reader.Read()
 
 
-                If "none" = LCase(Trim(CType(reader.Item("Lname"), Object).ToString)) Then
+                If "none" = LCase(Trim(reader.Item("Lname").ToString)) Then
 
                     result1 = True
-                    charge = CType(reader.Item("customerid"), Object).ToString
+                    charge = reader.Item("customerid").ToString
 
                     Exit While
 
@@ -1026,7 +1026,7 @@ Err:
                     ' Only the first row's CustNum is read. The new id is CustNum + 1 and the same
                     ' increment is written back, so CustNum 120 gives customer 121 and leaves 121
                     ' in Setup.
-                    CustNum = CType(reader.Item("CustNum"), Object).ToString
+                    CustNum = reader.Item("CustNum").ToString
                     Exit While
                 End While
 

@@ -207,7 +207,7 @@ Partial Module Module1
         reader = command.ExecuteReader()
 
         While reader.Read()
-            BarcodePrinterString = CType(reader.Item("BarcodePrinter"), Object).ToString
+            BarcodePrinterString = reader.Item("BarcodePrinter").ToString
         End While
         If IsNumeric(BarcodePrinterString) Then
             SharePrinter.Printer = Printers(Val(BarcodePrinterString))
