@@ -35,7 +35,7 @@ Partial Class Form1
             ' is reset so the next prompt starts clear.
             If CnclChck = True Or Discount = "0" Then
 
-                MsgBox("Operation Canceled!", 0 + 16, "Operation Canceled!")
+                MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
                 CnclChck = False
                 Discount = "none"
 
@@ -54,7 +54,7 @@ Partial Class Form1
 
                 Else
 
-                    MsgBox("The item(s) total is lower than the discount you are attempting to give!", 0 + 16, "Error")
+                    MsgBox("The item(s) total is lower than the discount you are attempting to give!", MsgBoxStyle.Critical, "Error")
                     Text1.Focus()
                     Exit Sub
 
@@ -138,7 +138,7 @@ Partial Class Form1
             End If
 
         Else
-            MsgBox("The sales ticket is empty, there are no products/services entered to discount!", 0 + 16, "Error")
+            MsgBox("The sales ticket is empty, there are no products/services entered to discount!", MsgBoxStyle.Critical, "Error")
         End If
         Text1.Focus()
     End Sub
@@ -159,7 +159,7 @@ Partial Class Form1
             Loop
             If CnclChck = True Or Discount = "0" Then
 
-                MsgBox("Operation Canceled!", 0 + 16, "Operation Canceled!")
+                MsgBox("Operation Canceled!", MsgBoxStyle.Critical, "Operation Canceled!")
                 CnclChck = False
                 Discount = "none"
 
@@ -195,7 +195,7 @@ Partial Class Form1
             End If
 
         Else
-            MsgBox("The sales ticket is empty, there are no products/services entered to discount!", 0 + 16, "Error")
+            MsgBox("The sales ticket is empty, there are no products/services entered to discount!", MsgBoxStyle.Critical, "Error")
         End If
         Text1.Focus()
     End Sub
@@ -361,7 +361,7 @@ Partial Class Form1
 
                     Else
 
-                        MsgBox("The sales ticket is empty, there are no products/services entered to re-price!", 0 + 16, "Error")
+                        MsgBox("The sales ticket is empty, there are no products/services entered to re-price!", MsgBoxStyle.Critical, "Error")
 
                         Text6.Text = ""
 
@@ -378,12 +378,12 @@ Partial Class Form1
             Else
 
                 dscnt = 0
-                MsgBox("Discont must be a numeric value!", 0 + 16, "Error")
+                MsgBox("Discont must be a numeric value!", MsgBoxStyle.Critical, "Error")
 
             End If
 
         Else
-            MsgBox("Access Denied!", 0 + 16, "Error")
+            MsgBox("Access Denied!", MsgBoxStyle.Critical, "Error")
         End If
 
         Text1.Focus()

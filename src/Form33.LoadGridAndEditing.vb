@@ -203,7 +203,7 @@ Partial Friend Class Form33
         Button19.Top = Button19.Top - 1
 
         If Trim(a(9)) = "" Then
-            MsgBox("Please select an entry in the register first!", 16, "Error")
+            MsgBox("Please select an entry in the register first!", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
 
@@ -320,7 +320,7 @@ Partial Friend Class Form33
         Button18.Top = Button18.Top - 1
 
         If Trim(a(9)) = "" Then
-            MsgBox("Please select an entry in the register first!", 16, "Error")
+            MsgBox("Please select an entry in the register first!", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
 
@@ -373,7 +373,7 @@ Partial Friend Class Form33
 
     Private Sub SetCleared(ByVal Cleared As String)
         If Trim(a(9)) = "" Then
-            MsgBox("Please select an entry in the register first!", 16, "Error")
+            MsgBox("Please select an entry in the register first!", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
 

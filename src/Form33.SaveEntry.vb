@@ -293,14 +293,14 @@ Partial Class Form33
 
                         ' With no "to" account nothing is inserted, and the field is emptied and
                         ' focused for another try.
-                        MsgBox("Please input a ""Transfer to"" account!", 16, "Error")
+                        MsgBox("Please input a ""Transfer to"" account!", MsgBoxStyle.Critical, "Error")
                         Combo4.Text = ""
                         Combo4.Focus()
 
                     End If
                 Else
 
-                    MsgBox("Please input a ""Transfer from"" account!", 16, "Error")
+                    MsgBox("Please input a ""Transfer from"" account!", MsgBoxStyle.Critical, "Error")
                     Combo5.Text = ""
                     Combo5.Focus()
 
@@ -397,7 +397,7 @@ Partial Class Form33
                                 ImgUnOpt3_Click(ImgUnOpt1, New System.EventArgs)
                             End If
                         Else
-                            MsgBox("Please input a ""Transfer to"" account!", 16, "Error")
+                            MsgBox("Please input a ""Transfer to"" account!", MsgBoxStyle.Critical, "Error")
                             Combo4.Text = ""
                             Combo4.Focus()
                         End If
@@ -491,7 +491,7 @@ Partial Class Form33
 
                         Else
 
-                            MsgBox("Please input a ""Transfer from"" account!", 16, "Error")
+                            MsgBox("Please input a ""Transfer from"" account!", MsgBoxStyle.Critical, "Error")
                             Combo5.Text = ""
                             Combo5.Focus()
 
@@ -594,12 +594,12 @@ Partial Class Form33
                                 ImgUnOpt3_Click(ImgUnOpt1, New System.EventArgs)
                             End If
                         Else
-                            MsgBox("Please input a ""Transfer to"" account!", 16, "Error")
+                            MsgBox("Please input a ""Transfer to"" account!", MsgBoxStyle.Critical, "Error")
                             Combo4.Text = ""
                             Combo4.Focus()
                         End If
                     Else
-                        MsgBox("Please input a ""Transfer from"" account!", 16, "Error")
+                        MsgBox("Please input a ""Transfer from"" account!", MsgBoxStyle.Critical, "Error")
                         Combo5.Text = ""
                         Combo5.Focus()
                     End If
@@ -613,24 +613,24 @@ Partial Class Form33
             ' Each failing check shows its own message, so several boxes can appear one after
             ' another. Focus ends on the last field that failed.
             If Trim(Me.Combo2.Text) = "" Then
-                MsgBox("Please input a valid Payee!", 16, "Error")
+                MsgBox("Please input a valid Payee!", MsgBoxStyle.Critical, "Error")
                 Me.Combo2.Text = ""
                 Me.Combo2.Focus()
             End If
             If IsDate(Me.Text3.Text) = False Then
                 ' A bad date is reported with style 64 (information), the other errors with 16
                 ' (critical).
-                MsgBox("Please enter a valid date", 64, "Information")
+                MsgBox("Please enter a valid date", MsgBoxStyle.Information, "Information")
                 Me.Text3.Text = ""
                 Me.Text3.Focus()
             End If
             If IsNumeric(Me.Text4.Text) = False Then
-                MsgBox("Please input a valid amount!", 16, "Error")
+                MsgBox("Please input a valid amount!", MsgBoxStyle.Critical, "Error")
                 Me.Text4.Text = ""
                 Me.Text4.Focus()
             End If
             If Trim(Me.Combo1.Text) = "Choose Account" Or Trim(Me.Combo1.Text) = "" Then
-                MsgBox("Please choose an account or write down a new one!", 16, "Error")
+                MsgBox("Please choose an account or write down a new one!", MsgBoxStyle.Critical, "Error")
                 Me.Combo1.Text = ""
                 Me.Combo1.Focus()
             End If

@@ -37,9 +37,9 @@ Partial Public Class MerchantWARE
             Dim ErrorMsg As String = GetStringBetween(xmlString, "<Error>", "</Error>")
             If Not Trim(ErrorMsg) = "" Then
                 If Trim(ErrorMsg) = "5   Unable to connect to the remote server" Then
-                    MsgBox("Could not connect to the device. Check the IP address.", 16, "Error")
+                    MsgBox("Could not connect to the device. Check the IP address.", MsgBoxStyle.Critical, "Error")
                 Else
-                    MsgBox(ErrorMsg, 16, "Error")
+                    MsgBox(ErrorMsg, MsgBoxStyle.Critical, "Error")
                 End If
                 Button18.Visible = True
                 Button18_Click(Button18, New System.EventArgs)
@@ -78,7 +78,7 @@ Partial Public Class MerchantWARE
                     chargeit()
                 End If
             Else
-                MsgBox("Result: " & Status, 16, "Declined")
+                MsgBox("Result: " & Status, MsgBoxStyle.Critical, "Declined")
             End If
 
             OpenCCTransactionLog()
@@ -140,9 +140,9 @@ Partial Public Class MerchantWARE
                 ' The error text must match exactly, spaces included. Any other wording is shown
                 ' as received.
                 If Trim(ErrorMsg) = "5   Unable to connect to the remote server" Then
-                    MsgBox("Could not connect to the device. Check the IP address.", 16, "Error")
+                    MsgBox("Could not connect to the device. Check the IP address.", MsgBoxStyle.Critical, "Error")
                 Else
-                    MsgBox(ErrorMsg, 16, "Error")
+                    MsgBox(ErrorMsg, MsgBoxStyle.Critical, "Error")
                 End If
                 Button18.Visible = True
                 Button9.Visible = True
@@ -172,7 +172,7 @@ Partial Public Class MerchantWARE
                 Form1.AddTipInDataBaseAsItem(InvoiceNum, CSng(strAmount) - CSng(Amount))
                 Me.Dispose()
             Else
-                MsgBox("Result: " & Status, 16, "Declined")
+                MsgBox("Result: " & Status, MsgBoxStyle.Critical, "Declined")
             End If
 
             ' A log row is written for both approved and declined results.
@@ -334,7 +334,7 @@ Partial Public Class MerchantWARE
                     chargeit()
                 End If
             Else
-                MsgBox("Result Code: " & lblResult.Text, 16, "Error")
+                MsgBox("Result Code: " & lblResult.Text, MsgBoxStyle.Critical, "Error")
             End If
 
             ' The attempt is logged whether it was approved or not.
@@ -559,11 +559,11 @@ Partial Public Class MerchantWARE
                 cmd1.Parameters.AddWithValue("@TerminalID", TextBox3A)
                 cmd1.ExecuteNonQuery()
 
-                MsgBox("Operation Completed!", 32, "Done")
+                MsgBox("Operation Completed!", MsgBoxStyle.Question, "Done")
                 Combo1.Items.Add(Trim(Combo1.Text))
 
             Else
-                MsgBox("This Account Name is already saved!" & vbCrLf & "If you need to change its SiteID or Key," & vbCrLf & "simply remove it and add it again with a correct SiteID or Key.", 32, "Already Exists")
+                MsgBox("This Account Name is already saved!" & vbCrLf & "If you need to change its SiteID or Key," & vbCrLf & "simply remove it and add it again with a correct SiteID or Key.", MsgBoxStyle.Question, "Already Exists")
             End If
             rdr1.Close()
             con1.Close()
