@@ -131,14 +131,14 @@ Partial Friend Class Form1
                     sqlinsert_new2.ExecuteNonQuery()
 
                     'Updating Price subtotal
-                    Dim ytr As Single = FormatNumber(l + e - i, Decimals1)
+                    Dim LinePrice As Single = FormatNumber(l + e - i, Decimals1)
                     ' A line with both rates zero adds to the untaxed subtotal in Text3. Otherwise
                     ' the price adds to t44, which keeps the taxed subtotal across calls. Warranty
                     ' and shipping always go to Text3, so they are never taxed.
                     If array1(8) = 0 And array1(10) = 0 Then
-                        Text3.Text = FormatNumber(Text3.Text + ytr + Convert.ToDouble(sumi) + Convert.ToDouble(pt), Decimals1)
+                        Text3.Text = FormatNumber(Text3.Text + LinePrice + Convert.ToDouble(sumi) + Convert.ToDouble(pt), Decimals1)
                     Else
-                        t44 = t44 + ytr
+                        t44 = t44 + LinePrice
                         Text4.Text = FormatNumber(t44, Decimals1)
                         Text3.Text = FormatNumber(Text3.Text + Convert.ToDouble(sumi) + Convert.ToDouble(pt), Decimals1)
                     End If

@@ -340,10 +340,10 @@ Partial Friend Class Form1
         sqlcon = New SQLiteConnection(SQLConnectionString)
         cmd = New SQLiteCommand("SELECT COUNT(*) FROM " & TableString & " WHERE CustomerID='0'", sqlcon)
         sqlcon.Open()
-        Dim N0A As Integer = cmd.ExecuteScalar
+        Dim DefaultCustomerCount As Integer = cmd.ExecuteScalar
 
         ' Customer '0' is the default customer and is created before the maximum is taken.
-        If N0A < 1 Then
+        If DefaultCustomerCount < 1 Then
             cmd = New SQLiteCommand("INSERT INTO " & TableString & " (customerID) VALUES (@customerID)", sqlcon)
             cmd.Parameters.AddWithValue("@customerID", "0")
             cmd.ExecuteNonQuery()

@@ -49,7 +49,7 @@ Partial Class Form15
         Dim worklit As String
         Dim tiplit As String
         Dim gtotallit As String
-        Dim XGT As Single
+        Dim SubtotalBeforeTax As Single
         ' If several employee rows match, the last one wins. If none match, EmpFN and EmpLN
         ' keep whatever they held before.
         If salesperson1 <> "none" Then
@@ -395,8 +395,8 @@ Partial Class Form15
         ' The subtotal is gt less both taxes. In post-tax mode gt already holds the taxes
         ' added above, so in both modes this leaves the sum before tax. Example: gt 16.20 with
         ' tx 1.20 and tx2 0 prints 15.00.
-        XGT = FormatNumber(gt, Decimals1) - FormatNumber(tx, Decimals1) - FormatNumber(tx2, Decimals1)
-        XGT = FormatNumber(XGT, Decimals1)
+        SubtotalBeforeTax = FormatNumber(gt, Decimals1) - FormatNumber(tx, Decimals1) - FormatNumber(tx2, Decimals1)
+        SubtotalBeforeTax = FormatNumber(SubtotalBeforeTax, Decimals1)
         ' ReceiptReprint is cleared every time this page is printed.
         ReceiptReprint = False
         e.Graphics.DrawString(Line1, printfont, Brushes.Black, LeftMargin, yPos)
@@ -412,9 +412,9 @@ Partial Class Form15
         Else
             Dim sizef6 As SizeF
             Dim linepos6 As Single
-            sizef6 = e.Graphics.MeasureString(sign & "  " & FormatNumber(XGT, Decimals1), printfont)
+            sizef6 = e.Graphics.MeasureString(sign & "  " & FormatNumber(SubtotalBeforeTax, Decimals1), printfont)
             linepos6 = (rightmargin - ((rightmargin * Hpm) / 100)) - sizef6.Width
-            e.Graphics.DrawString(sign & "  " & FormatNumber(XGT, Decimals1), printfont, Brushes.Black, linepos6, yPos)
+            e.Graphics.DrawString(sign & "  " & FormatNumber(SubtotalBeforeTax, Decimals1), printfont, Brushes.Black, linepos6, yPos)
             yPos = yPos + printfont.Height
         End If
 

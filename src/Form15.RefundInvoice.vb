@@ -178,8 +178,8 @@ Partial Class Form15
                 XX0con.Close()
 
                 'error checking#########################################################
-                Dim largentot As Short
-                Dim another As Boolean
+                Dim RefundedPairs As Short
+                Dim AlreadyRefunded As Boolean
                 ' Two different lines with the same item ID and quantity, one of which has a
                 ' negative ttax, mean that item was already refunded on its own. Any such pair
                 ' blocks refunding the whole invoice.
@@ -188,18 +188,18 @@ Partial Class Form15
                         If count <> count2 Then
                             If itemid(count) = itemid(count2) And qty(count2) = qty(count) Then
                                 If ttax(count2) < 0 Then
-                                    largentot = largentot + 1
+                                    RefundedPairs = RefundedPairs + 1
                                 End If
                             End If
                         End If
                     Next
                 Next
 
-                If largentot > 0 Then
-                    another = True
+                If RefundedPairs > 0 Then
+                    AlreadyRefunded = True
                 End If
 
-                If another = False Then
+                If AlreadyRefunded = False Then
                     DataGridView1.Visible = False
                     ' The INSERT below targets the table name set by this call.
                     OpenCross()

@@ -25,7 +25,7 @@ Partial Friend Class Form60
 		Dim cmT As SQLite.SQLiteCommand
 		Dim cmb As SQLite.SQLiteCommand
 		Dim rdr As SQLite.SQLiteDataReader
-		Dim BBB As Integer
+		Dim MatchingItemRows As Integer
 		Dim YY As Date
 		Dim tlB As DataTable
 		Dim JJ As Short
@@ -63,9 +63,9 @@ Partial Friend Class Form60
 			' The count of matching item rows is an upper bound on distinct customers, so ZA is
 			' never indexed past its end. With a count of 0 ZA is left unallocated, but the reader
 			' uses the same filter and yields no rows.
-			BBB = cmT.ExecuteScalar()
-			If BBB > 0 Then
-				ReDim ZA(BBB - 1)
+			MatchingItemRows = cmT.ExecuteScalar()
+			If MatchingItemRows > 0 Then
+				ReDim ZA(MatchingItemRows - 1)
 			End If
 			rdr = cmb.ExecuteReader
 			' One customer can appear on several item rows. Only the first occurrence is stored,
