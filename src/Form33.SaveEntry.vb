@@ -618,8 +618,7 @@ Partial Class Form33
                 Me.Combo2.Focus()
             End If
             If IsDate(Me.Text3.Text) = False Then
-                ' A bad date is reported with style 64 (information), the other errors with 16
-                ' (critical).
+                ' A bad date is reported as information, the other errors as critical.
                 MsgBox("Please enter a valid date", MsgBoxStyle.Information, "Information")
                 Me.Text3.Text = ""
                 Me.Text3.Focus()

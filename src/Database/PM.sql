@@ -27,7 +27,8 @@ CREATE TABLE IF NOT EXISTS Setup (Pass text NOT NULL DEFAULT 0, CompanyName text
 -- Receipt settings (Form1_Load, Form56).
 CREATE TABLE IF NOT EXISTS Setup2 (DateFormat text NULL DEFAULT 'none', PostTaxInsertion logical NOT NULL DEFAULT 1, ReceiptFontName text NOT NULL DEFAULT 'Courier New', ReceiptFontSize real NOT NULL DEFAULT 8, ReceiptLogo logical NOT NULL DEFAULT 1, ReceiptBarcode logical NOT NULL DEFAULT 0, ReceiptCustomerName logical NOT NULL DEFAULT 1, ReceiptCustomerAddress logical NOT NULL DEFAULT 1, ReceiptCustomerPhone logical NOT NULL DEFAULT 1);
 
--- Quick menu of older versions; read only by the upgrades to QuickButtons (Form1 ExecuteUpgradeDB2347, Form23 UpgradeToNewButtons).
+-- Quick menu of older versions; read only by the upgrades to QuickButtons
+-- (Form1 ExecuteUpgradeDB2347 and ExecuteUpgradeDB2347Local, Form23 UpgradeToNewButtons).
 CREATE TABLE IF NOT EXISTS Setup3 (Menu text NULL DEFAULT 'none', Page integer NULL DEFAULT 0, Bp1 text NULL DEFAULT 'none', Bp2 text NULL DEFAULT 'none', Bp3 text NULL DEFAULT 'none', Bp4 text NULL DEFAULT 'none', Bp5 text NULL DEFAULT 'none', Bp6 text NULL DEFAULT 'none', Bp7 text NULL DEFAULT 'none', Button1 text NULL DEFAULT 'Button1', Button2 text NULL DEFAULT 'Button2', Button3 text NULL DEFAULT 'Button3', Button4 text NULL DEFAULT 'Button4', Button5 text NULL DEFAULT 'Button5', Button6 text NULL DEFAULT 'Button6', Button7 text NULL DEFAULT 'Button7');
 
 -- Sub menus of older versions; read only by the upgrades to QuickSubMenuButtons.
