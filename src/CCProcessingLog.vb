@@ -331,6 +331,8 @@ Public Class CCProcessingLog
     End Sub
 
     Sub RefreshGrid()
+        ' A reloaded grid has no row picked.
+        index = 0
         If (IsDate(Trim(Text6.Text)) And IsDate(Trim(Text1.Text))) Then
             dt1 = CDate(Trim(Text6.Text))
             ' Adds one day so BETWEEN covers the whole To date. Example: To 3/5 gives dt2 = 3/6

@@ -74,40 +74,36 @@ Partial Class Form15
                 rdr.Close()
                 dbConnection.Close()
 
-                ' The refund check runs only while both buttons are showing. Once a refunded sale
-                ' hides them, later quick searches skip this block.
-                If Button17.Visible = True And Button18.Visible = True Then
-                    OpenInvoice()
+                ' Every quick search checks whether the invoice was refunded.
+                OpenInvoice()
 
-                    Dim dbConnection2 As New SQLite.SQLiteConnection(SQLConnectionString)
+                Dim dbConnection2 As New SQLite.SQLiteConnection(SQLConnectionString)
 
-                    Dim dbCommand2 As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE invoiceid = @invoiceid", dbConnection2)
+                Dim dbCommand2 As New SQLite.SQLiteCommand("SELECT * FROM " & TableString & " WHERE invoiceid = @invoiceid", dbConnection2)
 
-                    dbCommand2.Parameters.AddWithValue("@invoiceid", Trim(Text12.Text))
+                dbCommand2.Parameters.AddWithValue("@invoiceid", Trim(Text12.Text))
 
-                    dbConnection2.Open()
+                dbConnection2.Open()
 
-                    rdr = dbCommand2.ExecuteReader()
-                    ' Every invoice row with this id is read, and the last row's refunded value
-                    ' decides the label and the buttons.
-                    Do While rdr.Read
+                rdr = dbCommand2.ExecuteReader()
+                ' Every invoice row with this id is read, and the last row's refunded value
+                ' decides the label and the buttons.
+                Do While rdr.Read
 
-                        If rdr("refunded") Then
-                            Label12.Visible = True
-                            Button17.Visible = False
-                            Button18.Visible = False
-                        Else
-                            Label12.Visible = False
-                            Button17.Visible = True
-                            Button18.Visible = True
-                        End If
+                    If rdr("refunded") Then
+                        Label12.Visible = True
+                        Button17.Visible = False
+                        Button18.Visible = False
+                    Else
+                        Label12.Visible = False
+                        Button17.Visible = True
+                        Button18.Visible = True
+                    End If
 
-                    Loop
+                Loop
 
-                    rdr.Close()
-                    dbConnection2.Close()
-
-                End If
+                rdr.Close()
+                dbConnection2.Close()
 
                 ' SQLConnectionString is a shared field. It is set again here so the line-item
                 ' query opens dbpath whatever it held after the refund check.

@@ -56,24 +56,27 @@ Partial Class Form15
 		Dim l As Short
 		If DataGridView1.SelectedRows.Count <> 0 Then
 			s = ""
-			' Collects the 1-based row numbers of the selected rows as a comma-separated list.
+			' Collects the LineIDs (first cell) of the selected rows as a comma-separated list;
+			' index holds each one in turn below.
 			For Each row In DataGridView1.SelectedRows
 				If Trim(s) = "" Then
-					s = row.Index + 1
+					s = DataGridView1.Item(0, row.Index).Value
 				Else
-					s = s & "," & row.Index + 1
+					s = s & "," & DataGridView1.Item(0, row.Index).Value
 				End If
 			Next
 			Dim words As String() = Trim(s).Split(New Char() {","c})
+			' The highest line is split first: a split renumbers only the lines after it, and
+			' lineCount keeps the invoice's line count as the splits add lines.
+			Array.Sort(words, Function(a, b) CInt(b).CompareTo(CInt(a)))
+			Dim lineCount As Integer = DataGridView1.RowCount
 			For j As Integer = 0 To UBound(words)
 				index = CInt(words(j))
 				Call OpenCross()
 				Dim connectionI As New SQLiteConnection(SQLConnectionString)
 				Dim commandI = New SQLiteCommand("SELECT * FROM " & TableString & " WHERE InvoiceID = @InvoiceID and LineID = @LineID", connectionI)
 				commandI.Parameters.AddWithValue("@InvoiceID", Trim(Text1.Text))
-				' LineID comes from the first cell of the grid row, not from the row position, so
-				' it still matches when the grid is sorted.
-				commandI.Parameters.AddWithValue("@LineID", Trim(DataGridView1.Item(0, index - 1).Value)) ' sets to value selected is case sorted
+				commandI.Parameters.AddWithValue("@LineID", index)
 				Dim readerI As SQLiteDataReader = Nothing
 				Try
 				connectionI.Open() ' open connection to access table
@@ -91,7 +94,7 @@ Partial Class Form15
 				Dim serial As String
 				' Only the first matching record is read.
 				Do While readerI.Read()
-					lnid = Trim(DataGridView1.Item(0, index - 1).Value)
+					lnid = index
 					linePrice = readerI("Price")
 					lineQty = readerI("Qty")
 					Supply = readerI("Supply")
@@ -113,7 +116,7 @@ Partial Class Form15
 					command.Parameters.AddWithValue("@LineID", lnid)
 					command.ExecuteNonQuery()
 					' now need to juggle invoiceID and rename the old invoiceID new lineID in the old order, all following the splice
-					For l = lnid To DataGridView1.RowCount
+					For l = lnid To lineCount
 						command = New SQLiteCommand("UPDATE " & TableString & " SET LineID = @LineID WHERE InvoiceID = @InvoiceID and LineID = @LineID2", connectionI)
 						command.Parameters.AddWithValue("@LineID", l)
 						command.Parameters.AddWithValue("@InvoiceID", Trim(Text1.Text))
@@ -123,7 +126,7 @@ Partial Class Form15
 					' Appends lineQty new lines after the renumbered ones. For example, with 5
 					' rows and quantity 3, the old line is removed, the others become 1 to 4, and
 					' the new lines get 5, 6 and 7.
-					For l = DataGridView1.RowCount To (DataGridView1.RowCount + lineQty - 1)
+					For l = lineCount To (lineCount + lineQty - 1)
 						command = New SQLiteCommand("INSERT INTO " & TableString & " (invoiceid,lineid,itemid,customerid,qty,supply,price,tax,tax2,warranty,shipping,specialorder) VALUES (@invoiceid,@lineid,@itemid,@customerid,@qty,@supply,@price,@tax,@tax2,@warranty,@shipping,@specialorder)", connectionI)
 						command.Parameters.AddWithValue("@invoiceid", Trim(Text1.Text))
 						command.Parameters.AddWithValue("@lineid", l)
@@ -142,6 +145,7 @@ Partial Class Form15
 						command.Parameters.AddWithValue("@specialorder", lineSpecialOrder)
 						command.ExecuteNonQuery()
 					Next l
+					lineCount = lineCount + lineQty - 1
 				End If
 				Finally
 				If readerI IsNot Nothing Then readerI.Close()

@@ -461,13 +461,13 @@ Partial Friend Class Form25
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         Dim dateone, datetwo As Date
-        dateone = Text3.Text
-        datetwo = Text2.Text
+        If IsDate(Text3.Text) Then dateone = Text3.Text
+        If IsDate(Text2.Text) Then datetwo = Text2.Text
 
         ' Text3 sits under "From:" and Text2 under "To:", so dateone is the start and datetwo the
         ' end of the range. An end date earlier than the start date goes straight to the error
         ' message, with no database access and an already cleared grid.
-        If (IsDate(datetwo) And IsDate(dateone) And (datetwo >= dateone)) Then
+        If (IsDate(Text2.Text) And IsDate(Text3.Text) And (datetwo >= dateone)) Then
             If (ImgOpt5.Visible) Then
                 If (ImgOpt1.Visible) Then
                     Dim HeaderString1, HeaderString2 As String
@@ -619,7 +619,7 @@ Partial Friend Class Form25
                             DataGridView1.Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                             DataGridView1.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                             DataGridView1.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
-                            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
+                            If DataGridView1.RowCount > 0 Then DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
                             DataGridView1.ClearSelection()
                             If Decimals1 = 2 Then
                                 DataGridView1.Columns(3).DefaultCellStyle.Format = "F2"

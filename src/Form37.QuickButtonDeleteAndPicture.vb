@@ -147,8 +147,11 @@ Friend Partial Class Form37
                 .Filter = "JPG files (*.jpg)|*.jpg|BMP files (*.bmp)|*.bmp|GIF files (*.gif)|*.gif|ICO files (*.ico)|*.ico|TIF files (*.tif)|*.tif|PIF files (*.pif)|*.pif|PNG files (*.png)|*.png|JPEG files (*.jpeg)|*.jpeg"
 
 
+                ' A cancelled dialog leaves the button's picture as it is.
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     Picture1 = .FileName
+                Else
+                    Exit Sub
                 End If
             End With
 

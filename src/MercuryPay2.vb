@@ -66,17 +66,24 @@ Partial Public Class MercuryPay2
                                             Dim URLString As String = My.Settings.PM_econduit_api & "/pairTerminal?BusinessName=" & Uri.EscapeDataString(Trim(Text1.Text)) & "&ContactName=" & Uri.EscapeDataString(Trim(Tex2.Text)) & "&Address=" & Uri.EscapeDataString(Trim(Text3.Text)) & "&City=" & Uri.EscapeDataString(Trim(Text4.Text)) & "&State=" & Uri.EscapeDataString(Trim(Text5.Text)) & "&ZipCode=" & Uri.EscapeDataString(Trim(Text6.Text)) & "&Email=" & Uri.EscapeDataString(Trim(Text7.Text)) & "&Phone=" & Uri.EscapeDataString(Trim(Text8.Text)) & "&ResellerName=" & "examplereseller" & "&ReferenceID=" & Uri.EscapeDataString(Trim(TextBox5.Text)) & "&TerminalSerialNumber=" & Uri.EscapeDataString(Trim(TextBox2.Text))
                                             Dim request As WebRequest = WebRequest.Create(URLString)
                                             request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
-                                            Dim response As WebResponse = request.GetResponse()
-                                            Dim dataStream As Stream = response.GetResponseStream()
-                                            Dim reader As New StreamReader(dataStream)
-                                            Dim responseFromServer As String = reader.ReadToEnd()
-                                            reader.Close()
-                                            response.Close()
+                                            Dim responseFromServer As String
+                                            Try
+                                                Dim response As WebResponse = request.GetResponse()
+                                                Dim dataStream As Stream = response.GetResponseStream()
+                                                Dim reader As New StreamReader(dataStream)
+                                                responseFromServer = reader.ReadToEnd()
+                                                reader.Close()
+                                                response.Close()
+                                            Catch ex As WebException
+                                                ' No reply (terminal or network down, or the timeout passed): the error is shown
+                                                ' as the result.
+                                                responseFromServer = JsonConvert.SerializeObject(New With {.Status = "ERROR", .ErrorMessage = ex.Message})
+                                            End Try
                                             Dim pairResponseValue As pairResponse = JsonConvert.DeserializeObject(Of pairResponse)(responseFromServer)
                                             ' The key, password and terminal ID are read whatever
                                             ' the status is, but they only reach the text boxes on
                                             ' success.
-                                            TerminalID = pairResponseValue.TerminalID.ToString
+                                            TerminalID = CStr(pairResponseValue.TerminalID)
                                             ApiKey = pairResponseValue.ApiKey
                                             ApiPwd = pairResponseValue.ApiPassword
                                             Status = pairResponseValue.Status
@@ -300,19 +307,26 @@ Partial Public Class MercuryPay2
                         Dim URLString As String = My.Settings.PM_econduit_api & "/runTransaction?command=sale&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(Invoice) & "&terminalID=" & Uri.EscapeDataString(UserID)
                         Dim request As WebRequest = WebRequest.Create(URLString)
                         request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
-                        Dim response As WebResponse = request.GetResponse()
-                        Dim dataStream As Stream = response.GetResponseStream()
-                        Dim reader As New StreamReader(dataStream)
-                        Dim responseFromServer As String = reader.ReadToEnd()
-                        reader.Close()
-                        response.Close()
+                        Dim responseFromServer As String
+                        Try
+                            Dim response As WebResponse = request.GetResponse()
+                            Dim dataStream As Stream = response.GetResponseStream()
+                            Dim reader As New StreamReader(dataStream)
+                            responseFromServer = reader.ReadToEnd()
+                            reader.Close()
+                            response.Close()
+                        Catch ex As WebException
+                            ' No reply (terminal or network down, or the timeout passed): the error is shown
+                            ' and logged as the result.
+                            responseFromServer = JsonConvert.SerializeObject(New With {.ResultCode = "ERROR", .Message = ex.Message})
+                        End Try
                         Dim saleResponseValue As SaleResponse = JsonConvert.DeserializeObject(Of SaleResponse)(responseFromServer)
-                        ResultCode = saleResponseValue.ResultCode.ToString
+                        ResultCode = CStr(saleResponseValue.ResultCode)
                         AuthCode = saleResponseValue.AuthCode
-                        Amount1 = saleResponseValue.Amount.ToString
+                        Amount1 = CStr(saleResponseValue.Amount)
                         CardType = saleResponseValue.CardType
                         Last4 = saleResponseValue.Last4
-                        CashBack = saleResponseValue.CashBack.ToString
+                        CashBack = CStr(saleResponseValue.CashBack)
                         CashBackString = saleResponseValue.CashBackString
                         Message = saleResponseValue.Message
                         RefID = saleResponseValue.RefID
@@ -462,16 +476,23 @@ Partial Public Class MercuryPay2
                         Dim URLString As String = My.Settings.PM_econduit_api & "/runTransaction?command=refund&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(RefNum) & "&terminalID=" & Uri.EscapeDataString(UserID)
                         Dim request As WebRequest = WebRequest.Create(URLString)
                         request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
-                        Dim response As WebResponse = request.GetResponse()
-                        Dim dataStream As Stream = response.GetResponseStream()
-                        Dim reader As New StreamReader(dataStream)
-                        Dim responseFromServer As String = reader.ReadToEnd()
-                        reader.Close()
-                        response.Close()
+                        Dim responseFromServer As String
+                        Try
+                            Dim response As WebResponse = request.GetResponse()
+                            Dim dataStream As Stream = response.GetResponseStream()
+                            Dim reader As New StreamReader(dataStream)
+                            responseFromServer = reader.ReadToEnd()
+                            reader.Close()
+                            response.Close()
+                        Catch ex As WebException
+                            ' No reply (terminal or network down, or the timeout passed): the error is shown
+                            ' and logged as the result.
+                            responseFromServer = JsonConvert.SerializeObject(New With {.ResultCode = "ERROR", .Message = ex.Message})
+                        End Try
                         Dim refundResponseValue As RefundResponse = JsonConvert.DeserializeObject(Of RefundResponse)(responseFromServer)
-                        ResultCode = refundResponseValue.ResultCode.ToString
+                        ResultCode = CStr(refundResponseValue.ResultCode)
                         AuthCode = refundResponseValue.AuthCode
-                        Amount1 = refundResponseValue.Amount.ToString
+                        Amount1 = CStr(refundResponseValue.Amount)
                         CardType = refundResponseValue.CardType
                         Last4 = refundResponseValue.Last4
 

@@ -252,9 +252,9 @@ Friend Class BulkDeletion
                         ' is still open. The reader is closed only after the deletes.
                         cmdToExecute1 = New SQLiteCommand("UPDATE [cross] SET itemid = @itemid WHERE itemid = @itemid2", sqlConnection1)
                         cmdToExecute1.Parameters.AddWithValue("@itemid", "DELETED ITEM")
-                        ' Cross rows are matched on the item ID upper-cased and trimmed, with
-                        ' exact equality.
-                        cmdToExecute1.Parameters.AddWithValue("@itemid2", Trim(UCase(CrossItemID)))
+                        ' Cross rows keep the item ID as the inventory row holds it, so they
+                        ' are matched on it unchanged.
+                        cmdToExecute1.Parameters.AddWithValue("@itemid2", CrossItemID)
                         cmdToExecute1.ExecuteNonQuery()
                     End If
                 Loop
@@ -264,7 +264,7 @@ Friend Class BulkDeletion
                 sqlCommand2.Parameters.AddWithValue("@itemid1", "DELETED ITEM")
                 sqlCommand2.Parameters.AddWithValue("@itemid2", "DEPOSIT")
                 sqlCommand2.Parameters.AddWithValue("@itemid3", "LAYAWAY PICKED UP")
-                sqlCommand2.Parameters.AddWithValue("@itemid4", "*LAYAWAY Deposit*")
+                sqlCommand2.Parameters.AddWithValue("@itemid4", UCase("*LAYAWAY Deposit*"))
                 sqlCommand2.Parameters.AddWithValue("@itemid5", "LAYAWAY")
                 sqlCommand2.Parameters.AddWithValue("@itemid6", "+ APPLY DEPOSIT CREDIT")
                 sqlCommand2.Parameters.AddWithValue("@itemid7", "PARTIAL APPROVAL")
@@ -311,7 +311,7 @@ Friend Class BulkDeletion
                         If CrossItemID <> "DELETED ITEM" Then
                             cmdToExecute1 = New SQLiteCommand("UPDATE [cross] SET itemid = @itemid WHERE itemid = @itemid2", sqlConnection1)
                             cmdToExecute1.Parameters.AddWithValue("@itemid", "DELETED ITEM")
-                            cmdToExecute1.Parameters.AddWithValue("@itemid2", Trim(UCase(CrossItemID)))
+                            cmdToExecute1.Parameters.AddWithValue("@itemid2", CrossItemID)
                             cmdToExecute1.ExecuteNonQuery()
                         End If
                     Loop
@@ -320,7 +320,7 @@ Friend Class BulkDeletion
                     sqlCommand4.Parameters.AddWithValue("@itemid1", "DELETED ITEM")
                     sqlCommand4.Parameters.AddWithValue("@itemid2", "DEPOSIT")
                     sqlCommand4.Parameters.AddWithValue("@itemid3", "LAYAWAY PICKED UP")
-                    sqlCommand4.Parameters.AddWithValue("@itemid4", "*LAYAWAY Deposit*")
+                    sqlCommand4.Parameters.AddWithValue("@itemid4", UCase("*LAYAWAY Deposit*"))
                     sqlCommand4.Parameters.AddWithValue("@itemid5", "LAYAWAY")
                     sqlCommand4.Parameters.AddWithValue("@itemid6", "+ APPLY DEPOSIT CREDIT")
                     sqlCommand4.Parameters.AddWithValue("@itemid7", "PARTIAL APPROVAL")
@@ -361,11 +361,10 @@ Friend Class BulkDeletion
                 MsgBox("Operation completed!", MsgBoxStyle.Information, "Information")
             Else
                 If IsNumeric((Trim(Text2.Text))) = True And IsNumeric((Trim(Text3.Text))) = True Then
-                    ' Zero is raised to 1 before the range check, so customer ID 0 is never
-                    ' deleted. Cross rows are set to customer "0" below, so that ID stays
-                    ' reserved. For example, 0 to 5 becomes 1 to 5.
+                    ' A From of zero is raised to 1 before the range check, so customer ID 0 is
+                    ' never deleted. Cross rows are set to customer "0" below, so that ID stays
+                    ' reserved. For example, 0 to 5 becomes 1 to 5, and 0 to 0 fails the check.
                     If CDbl((Text2.Text)) = 0 Then Text2.Text = 1
-                    If CDbl((Text3.Text)) = 0 Then Text3.Text = 1
                     If CSng(Text2.Text) <= CSng(Text3.Text) Then
                         Call OpenCustomer()
                         Dim sqlConnection1 As New SQLiteConnection(SQLConnectionString)

@@ -81,6 +81,21 @@ Public Class BackOfficeTests
         Assert.Equal({"37.00 3.00 30.00 4.00 37.00", "1,1,30.00", "1 34.00 22.00 12.00"}, shown)
     End Sub
 
+    ''' <summary>
+    ''' The item summary of a day whose only item nets to nothing shows an empty grid; a date box
+    ''' that holds no date gives the date message.
+    ''' </summary>
+    <Fact>
+    Public Sub ItemSummaryOfNothingNetAndADateBoxWithoutADate()
+        Db("INSERT INTO Invoice (InvoiceID, [Date]) VALUES (1, @p0)", Today)
+        Db("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, Qty, Price) VALUES (1, 1, 'W1', 1, 15), (1, 2, 'W1', 1, -15)")
+        Dim rows = -1
+        Play(Menu("cstrep"), Click("Form25", "Button17"), Act(Sub() rows = CType(Ctl("Form25", "DataGridView1"), DataGridView).RowCount),
+             Click("Form25", "Button17", "Text3", "soon"), Ok())
+        Assert.Equal(0, rows)
+        Assert.Equal("Please make sure ""from date"" is earlier date than ""to date""", Messages.Single())
+    End Sub
+
     ' ---- Employees and time clock ----
 
     <Fact>
@@ -241,6 +256,21 @@ Public Class BackOfficeTests
         Assert.Equal("Q2,Q1,W1,W2", Db("SELECT group_concat(ButtonName) FROM (SELECT ButtonName FROM QuickButtons ORDER BY SubMenu, ButtonOrder)"))
     End Sub
 
+    <Fact>
+    Public Sub RenamingAButtonThenCancellingThePictureKeepsItsPicture()
+        Db("DELETE FROM QuickButtons") : Db("DELETE FROM QuickSubMenuButtons")
+        Db("INSERT INTO QuickSubMenuButtons (ButtonName, ButtonOrder) VALUES ('Bakery', 1)")
+        Db("INSERT INTO QuickButtons (ButtonPicture, ButtonName, SubMenu, ButtonOrder) VALUES ('bun.png', 'Q1', 'Bakery', 1)")
+        Play(Menu("qmb"), Click("Form37", "PictureBox6"), Click("Form43", "Button1", "Text1", "Q2"), Yes(),
+             New Func(Of Boolean)(Function()
+                 Dim picker = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal AndAlso x.GetType().Namespace = "System.Windows.Forms")
+                 If picker Is Nothing Then Return False
+                 picker.DialogResult = DialogResult.Cancel
+                 Return True
+             End Function))
+        Assert.Equal("Q2 bun.png", Db("SELECT ButtonName || ' ' || ButtonPicture FROM QuickButtons"))
+    End Sub
+
     ' ---- Coupons and labels ----
 
     <Fact>
@@ -375,6 +405,21 @@ Public Class BackOfficeTests
         Assert.Equal("Operation completed!", Messages.Single())
         Assert.Equal(expected, Db("SELECT ifnull((SELECT group_concat(InvoiceID) FROM Invoice), '') || '|' || ifnull((SELECT group_concat(InvoiceID || ItemID || CustomerID) FROM [Cross]), '') || '|' || " &
                                   "(SELECT group_concat(ItemID) FROM (SELECT ItemID FROM Inventory ORDER BY ItemID)) || '|' || (SELECT group_concat(CustomerID) FROM Customer)"))
+    End Sub
+
+    ''' <summary>
+    ''' Deleting all items keeps the layaway deposit item and moves the sales of an item whose code
+    ''' has small letters to DELETED ITEM; a customer range of 0 to 0 deletes no one.
+    ''' </summary>
+    <Fact>
+    Public Sub BulkDeletionKeepsTheReservedRowsAndTheSalesOfDeletedItems()
+        Db("INSERT INTO Inventory (ItemID, ItemDescription) VALUES ('*LAYAWAY Deposit*', 'Deposit'), ('w2', 'Wire')")
+        Db("INSERT INTO Customer (CustomerID, FName) VALUES (1, 'Al')")
+        Db("INSERT INTO [Cross] (InvoiceID, LineID, ItemID, CustomerID) VALUES (1, 1, 'w2', 1)")
+        Play(Menu("BulkSalesDeletionToolStripMenuItem"), Click("BulkDeletion", "ImgUnOpt3"), Click("BulkDeletion", "Button1"), Yes(), Ok(),
+             Click("BulkDeletion", "ImgUnOpt6"), Click("BulkDeletion", "Button18", "Text2", "0", "Text3", "0"), Yes(), Ok())
+        Assert.Equal("*LAYAWAY Deposit*,DELETED ITEM|DELETED ITEM|0,1", Db("SELECT (SELECT group_concat(ItemID) FROM (SELECT ItemID FROM Inventory ORDER BY ItemID)) || '|' || " &
+                                                                        "(SELECT ItemID FROM [Cross]) || '|' || (SELECT group_concat(CustomerID) FROM (SELECT CustomerID FROM Customer ORDER BY CustomerID))"))
     End Sub
 
     <Theory>

@@ -147,6 +147,14 @@ Public Class CardTests
         Assert.Equal(2.5, Db("SELECT Price FROM [Cross] WHERE InvoiceID = @p0 AND ItemID = 'TIP'", invoice))
     End Sub
 
+    ''' <summary>A log row picked before the dates change is no longer picked once the grid reloads.</summary>
+    <Fact>
+    Public Sub ALogRowPickedBeforeTheDatesChangeIsNotPostAuthorized()
+        Play(XChargeAccount(), PayByCard(), Click("XCHARGE", "Button10"), Click("Form5", "Button1"))
+        Play(Menu("PostAuthorizationToolStripMenuItem"), PickFirstLogRow(), Click("CCProcessingLog", "Button9", "Text6", "2001-01-01", "Text1", "2001-01-02"), Ok())
+        Assert.Equal("Please select a Transaction from the table first!", Messages.Last())
+    End Sub
+
     ''' <summary>
     ''' X-Charge's result file as the form reads it (written here where X-Charge would write it):
     ''' the approved amount pays the sale, adds a tip line on top, or is a partial approval whose

@@ -102,6 +102,18 @@ Public Class MercuryAndMerchantWareTests
         Assert.Equal("MercuryPay2|12.5|1111|Sale|APPROVED", LastLog())
     End Sub
 
+    ''' <summary>A sale whose terminal can't be reached ends in the error's message and log row; nothing is paid.</summary>
+    <Fact>
+    Public Sub AnUnreachableMercury2TerminalIsLoggedAndNothingIsPaid()
+        Mercury2Account()
+        Messages.Clear()
+        Global.PM.My.MySettings.Default("PM_econduit_api") = "http://127.0.0.1:9"
+        Play(PayByCard(), Click("MercuryPay2", "Button17"), Ok(), Click("MercuryPay2", "Button22"))
+        Assert.Single(Messages)
+        Assert.Equal("ERROR", Db("SELECT ErrorCode FROM CCTransactionLog"))
+        Assert.Equal(0L, Db("SELECT COUNT(*) FROM Invoice"))
+    End Sub
+
     ' ---- MerchantWARE ----
 
     Private Sub MerchantWareAccount()

@@ -420,6 +420,35 @@ Public Class SalesTests
         Assert.Equal(LastInvoice() & " Doe | LineID 1 11", found)
     End Sub
 
+    ''' <summary>A quick search after a refunded invoice shows the next invoice's refund buttons again.</summary>
+    <Fact>
+    Public Sub AQuickSearchAfterARefundedInvoiceShowsTheRefundButtonsAgain()
+        Play(Ring("1", "B1"), PayCash("4"))
+        Dim first = LastInvoice()
+        Play(Ring("1", "B1"), PayCash("4"))
+        Db("UPDATE Invoice SET Refunded = 1 WHERE InvoiceID = @p0", first)
+        Dim shown As New List(Of String)
+        Dim state = Sub() shown.Add(Ctl("Form15", "Label12").Visible & " " & Ctl("Form15", "Button18").Visible)
+        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(first), "Button8"), Act(state), Answer("Form15", CStr(LastInvoice()), "Button8"), Act(state),
+             New Func(Of Boolean)(AddressOf CloseOthers))
+        Assert.Equal({"True False", "False True"}, shown)
+    End Sub
+
+    ''' <summary>Two lines split in one click: every unit gets a line of its own, numbered on from 1.</summary>
+    <Fact>
+    Public Sub SplittingTwoLinesAtOnce()
+        Play(Ring("2", "W1"), Ring("3", "B1"), PayCash("50"))
+        Dim sale = LastInvoice()
+        Play(Act(Sub() F.ref.PerformClick()), Answer("Form15", CStr(sale), "Button8"),
+             Act(Sub()
+                     Dim g = CType(Ctl("Form15", "DataGridView1"), DataGridView)
+                     g.Rows(0).Selected = True
+                     g.Rows(1).Selected = True
+                 End Sub),
+             Click("Form15", "Button1"), New Func(Of Boolean)(AddressOf CloseOthers))
+        Assert.Equal("1B11.0,2B11.0,3B11.0,4W11.0,5W11.0", Db("SELECT group_concat(LineID || ItemID || Qty) FROM (SELECT * FROM [Cross] WHERE InvoiceID = @p0 ORDER BY LineID)", sale))
+    End Sub
+
     ' ---- Drawer, item search, new items, keyboard ----
 
     <Fact>
