@@ -305,21 +305,9 @@ Partial Public Class MercuryPay2
                         ' A sale sends the invoice as refid; a refund sends the reference number
                         ' instead.
                         Dim URLString As String = My.Settings.PM_econduit_api & "/runTransaction?command=sale&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(Invoice) & "&terminalID=" & Uri.EscapeDataString(UserID)
-                        Dim request As WebRequest = WebRequest.Create(URLString)
-                        request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
-                        Dim responseFromServer As String
-                        Try
-                            Dim response As WebResponse = request.GetResponse()
-                            Dim dataStream As Stream = response.GetResponseStream()
-                            Dim reader As New StreamReader(dataStream)
-                            responseFromServer = reader.ReadToEnd()
-                            reader.Close()
-                            response.Close()
-                        Catch ex As WebException
-                            ' No reply (terminal or network down, or the timeout passed): the error is shown
-                            ' and logged as the result.
-                            responseFromServer = JsonConvert.SerializeObject(New With {.ResultCode = "ERROR", .Message = ex.Message})
-                        End Try
+                        ' RunTransaction waits up to 3 minutes; no reply comes back as an ERROR result, shown
+                        ' and logged below.
+                        Dim responseFromServer As String = RunTransaction(URLString)
                         Dim saleResponseValue As SaleResponse = JsonConvert.DeserializeObject(Of SaleResponse)(responseFromServer)
                         ResultCode = CStr(saleResponseValue.ResultCode)
                         AuthCode = saleResponseValue.AuthCode
@@ -474,21 +462,9 @@ Partial Public Class MercuryPay2
                     Else
 
                         Dim URLString As String = My.Settings.PM_econduit_api & "/runTransaction?command=refund&key=" & Uri.EscapeDataString(Trim(TextBox4.Text)) & "&password=" & Uri.EscapeDataString(Trim(TextBox3.Text)) & "&amount=" & Uri.EscapeDataString(Amount) & "&refid=" & Uri.EscapeDataString(RefNum) & "&terminalID=" & Uri.EscapeDataString(UserID)
-                        Dim request As WebRequest = WebRequest.Create(URLString)
-                        request.Timeout = 180000 '  Set  the  Timeout  to  3  minutes  for  the  request.
-                        Dim responseFromServer As String
-                        Try
-                            Dim response As WebResponse = request.GetResponse()
-                            Dim dataStream As Stream = response.GetResponseStream()
-                            Dim reader As New StreamReader(dataStream)
-                            responseFromServer = reader.ReadToEnd()
-                            reader.Close()
-                            response.Close()
-                        Catch ex As WebException
-                            ' No reply (terminal or network down, or the timeout passed): the error is shown
-                            ' and logged as the result.
-                            responseFromServer = JsonConvert.SerializeObject(New With {.ResultCode = "ERROR", .Message = ex.Message})
-                        End Try
+                        ' RunTransaction waits up to 3 minutes; no reply comes back as an ERROR result, shown
+                        ' and logged below.
+                        Dim responseFromServer As String = RunTransaction(URLString)
                         Dim refundResponseValue As RefundResponse = JsonConvert.DeserializeObject(Of RefundResponse)(responseFromServer)
                         ResultCode = CStr(refundResponseValue.ResultCode)
                         AuthCode = refundResponseValue.AuthCode
