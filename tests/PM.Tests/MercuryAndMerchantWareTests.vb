@@ -107,8 +107,13 @@ Public Class MercuryAndMerchantWareTests
     Public Sub AnUnreachableMercury2TerminalIsLoggedAndNothingIsPaid()
         Mercury2Account()
         Messages.Clear()
+        Dim api = Global.PM.My.MySettings.Default("PM_econduit_api")
         Global.PM.My.MySettings.Default("PM_econduit_api") = "http://127.0.0.1:9"
-        Play(PayByCard(), Click("MercuryPay2", "Button17"), Ok(), Click("MercuryPay2", "Button22"))
+        Try
+            Play(PayByCard(), Click("MercuryPay2", "Button17"), Ok(), Click("MercuryPay2", "Button22"))
+        Finally
+            Global.PM.My.MySettings.Default("PM_econduit_api") = api
+        End Try
         Assert.Single(Messages)
         Assert.Equal("ERROR", Db("SELECT ErrorCode FROM CCTransactionLog"))
         Assert.Equal(0L, Db("SELECT COUNT(*) FROM Invoice"))
